@@ -1,0 +1,52 @@
+Partial Class MainForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuMfgrIssue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnureceiveMfgr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCreateProcess As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCustomerWiseSale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMetalCategory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuItemCategory As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSaleV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPurchaseV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCrnV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDrnV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuUpdateCashDeno As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRetCust As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSampleIss As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuApprovalReports As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBillList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SoftwareLockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemoveData As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSampleIssue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSampleReceive As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDepriciationV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSampleLedger As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLedgerWithItems As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBalanceSheetNEW As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTradingAcNew As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSBMessage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBankDetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSummaryLedgerTrial As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGSTReports As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGSTR2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDetailGSTR3B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSummaryGSTR3B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGSTR3B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem54 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuBillWiseGST As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGSTSale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGSTPurcase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGSTDRN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGSTCRN As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBillWiseGSTWithTax As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,62 @@
+Imports System.IO.Ports
+
+Public Class frmSendSMS
+    Dim SerialPort As New SerialPort()
+    Dim CR As String
+    Private Sub frmSendSMS_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    End Sub
+
+    Private Sub btnSMS_Click(sender As System.Object, e As System.EventArgs) Handles btnSMS.Click
+        ' Closes any earlier session so the port opens again with the settings below.
+        If SerialPort.IsOpen Then
+            SerialPort.Close()
+        End If
+
+        SerialPort.BaudRate = 9600
+        SerialPort.Parity = Parity.None
+        SerialPort.StopBits = StopBits.One
+        SerialPort.DataBits = 8
+        SerialPort.Handshake = Handshake.RequestToSend
+        SerialPort.DtrEnable = True
+        SerialPort.RtsEnable = True
+        SerialPort.NewLine = vbCrLf
+        Dim finalSTR As String
+        finalSTR = txtSMS.Text
+
+        Try
+            ' PortName is never set, so this opens the SerialPort default port.
+            SerialPort.Open()
+        Catch ex As Exception
+            MsgBox("The modem with the port '" & SerialPort.PortName & "'is not plugged in!!" & vbCrLf & "Please plug the modem and try again.")
+        End Try
+
+
+        If SerialPort.IsOpen = True Then
+
+            SerialPort.Write("AT" + vbCrLf)
+            ' Text mode, so the body is sent as plain characters.
+            SerialPort.Write("AT+CMGF=1" + vbCrLf)
+            SerialPort.Write("AT+CMGS=" + Chr(34) + txtPhone.Text + Chr(34) + vbCrLf)
+            ' Chr(26) is Ctrl+Z, which ends the body and tells the modem to send.
+            SerialPort.Write(finalSTR & Chr(26))
+        Else
+            MsgBox("Port '" & SerialPort.PortName & "' is not available!")
+        End If
+
+    End Sub
+
+    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
+        Try
+
+            ' Uses the port as btnSMS left it; any exception, such as a closed port, is dropped.
+            With SerialPort
+                .Write("at+cmgf=1" + vbCrLf)
+                System.Threading.Thread.Sleep(1000)
+                .Write("at+cmgs=" + Chr(34) + txtPhone.Text + Chr(34) + vbCrLf)
+                .Write(txtSMS.Text & Chr(26))
+                System.Threading.Thread.Sleep(1000)
+            End With
+        Catch ex As Exception
+        End Try
+    End Sub
+End Class
