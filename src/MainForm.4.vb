@@ -308,7 +308,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub mnuSlC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSlC.Click
-        ReportName = "SALE CHALLAN REPORT"
+        ReportName = "SALE CHL REPORT"
         VchrType = "SALE CHALLAN"
         Dim frmschln As New rptGridReports
 
@@ -319,7 +319,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub mnuPChl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPChl.Click
-        ReportName = "PURCHASE CHALLAN REPORT"
+        ReportName = "PURCHASE CHL REPORT"
         VchrType = "PURCHASE CHALLAN"
         Dim frmpchln As New rptGridReports
 

@@ -256,10 +256,6 @@ Module MainModule
     Public Declare Function SQLConfigDataSource Lib "ODBCCP32.DLL" (ByVal hwndParent As Integer, ByVal fRequest As Integer, ByVal lpszDriver As String, ByVal lpszAttributes As String) As Integer
 
     'NOTE: These routines allow your application to access INI files found in the Windows directory.
-    Public Declare Function GetPrivateProfileString Lib "kernel32.dll" Alias "GetPrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpDefault As String, ByVal lpReturnedString As System.Text.StringBuilder, ByVal nSize As Integer, ByVal lpFileName As String) As Integer
-    Public Declare Function WritePrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
-    Public Declare Function GetPrivateProfileInt Lib "kernel32.dll" Alias "GetPrivateProfileIntA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal nDefault As Integer, ByVal lpFileName As String) As Integer
-    Public Declare Function FlushPrivateProfileString Lib "kernel32.dll" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As Integer, ByVal lpKeyName As Integer, ByVal lpString As Integer, ByVal lpFileName As String) As Integer
 
     Private Const ODBC_ADD_SYS_DSN As Short = 4        ' Add a system DSN
     Private Const ODBC_CONFIG_DSN As Short = 2        ' Configure (edit) DSN
@@ -472,13 +468,13 @@ Module MainModule
             Else
                 FinStart = CurrDr("Start_Date")
                 FinEnd = CurrDr("End_Date")
-                Dim s_day As String = Day(FinStart)
+                Dim s_day As String = DateAndTime.Day(FinStart)
                 Dim s_month As String = Month(FinStart)
                 Dim s_year As String = Year(FinStart)
                 s_day = s_day.PadLeft(2, "0")
                 s_month = s_month.PadLeft(2, "0")
 
-                Dim e_day As String = Day(FinEnd)
+                Dim e_day As String = DateAndTime.Day(FinEnd)
                 Dim e_month As String = Month(FinEnd)
                 Dim e_year As String = Year(FinEnd)
                 e_day = e_day.PadLeft(2, "0")
@@ -1993,7 +1989,10 @@ Module MainModule
                         SmptpMail.EnableSsl = True
                         Exit Select
                     Case Else
-
+                        ' Any other provider: the mail server stored in the setup (Email Setting).
+                        CurrCmd = New OleDbCommand("SELECT smtp FROM Setup_Box WHERE Company_Code=?", CurrConn)
+                        CurrCmd.Parameters.AddWithValue("?", CompCode & "")
+                        SmptpMail.Host = CurrCmd.ExecuteScalar() & ""
                 End Select
 
                 Dim MailMsg As New MailMessage()

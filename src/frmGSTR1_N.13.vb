@@ -44,7 +44,7 @@ Partial Public Class frmGSTR1_N
             xVNo = CurrDr!VchrNo.ToString
             ' The voucher number is Invoice_Type followed by the last 6 characters of the trimmed
             ' VchrNo. Example: "A" and "00012345" give "A012345".
-            xVNo = CurrDr!Invoice_Type.ToString & Right(Trim(xVNo), 6)
+            xVNo = CurrDr!Invoice_Type.ToString & Microsoft.VisualBasic.Right(Trim(xVNo), 6)
             ' The dd/MM/yyyy format fixes the positions that the Mid calls read: day at 1-2, month
             ' at 4-5, year at 7-10. The date is rebuilt as day, the first three letters of
             ' ReturnMonthName's result, and year, joined by "-".

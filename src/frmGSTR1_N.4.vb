@@ -53,7 +53,7 @@ Partial Public Class frmGSTR1_N
             End If
             ' The invoice number is Bill_Series followed by the last 6 characters of the trimmed
             ' VchrNo. For example, "A" and " 1234567" give "A234567".
-            xVNo = CurrDr.Item("Bill_Series") + Right(Trim(xVNo) & "", 6)
+            xVNo = CurrDr.Item("Bill_Series") + Microsoft.VisualBasic.Right(Trim(xVNo) & "", 6)
             ' Mid reads the day, month and year from fixed positions 1-2, 4-5 and 7-10 of this
             ' layout. The result is day-Mon-year, using the first three letters of the month name.
             xVdt = Format(CurrDr.Item("Vchrdt"), "dd/MM/yyyy")

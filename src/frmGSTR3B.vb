@@ -64,7 +64,7 @@ Public Class frmGSTR3B
         Else
             Me.AutoScroll = True
             Me.AutoSize = True
-            Me.AutoSizeMode = Windows.Forms.AutoSizeMode.GrowAndShrink
+            Me.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         End If
         dgvGSTR.AutoResizeRows(DataGridViewAutoSizeRowsMode.AllCellsExceptHeaders)
     End Sub

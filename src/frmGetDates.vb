@@ -207,7 +207,7 @@ Public Class frmGetDates
     ''' Same flow as txtLCode_KeyPress, using masItem in "IHELP" mode with the result in the global
     ''' ICode. There is no Handles clause, so this runs only if wired elsewhere.
     ''' </summary>
-    Private Sub txtICode_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtICode_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtICode.KeyPress
         If e.KeyChar = Chr(13) Then
             If txtICode.Text = "" Then
                 ProcedureName = "IHELP"

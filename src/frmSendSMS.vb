@@ -24,7 +24,7 @@ Public Class frmSendSMS
         finalSTR = txtSMS.Text
 
         Try
-            ' PortName is never set, so this opens the SerialPort default port.
+            SerialPort.PortName = If(GetString("SMS", "Port", "", Application.StartupPath & "\CONFIG.INI"), SerialPort.PortName) ' frmSMSSetting's port, else the default
             SerialPort.Open()
         Catch ex As Exception
             MsgBox("The modem with the port '" & SerialPort.PortName & "'is not plugged in!!" & vbCrLf & "Please plug the modem and try again.")

@@ -199,7 +199,7 @@ Public Class rptGridReports
         dToDate = dtpToDate.Value
 
         txtTotalAmount.Clear()
-        If rName = "SALE REPORT" Or rName = "PURCHASE REPORT" Or rName = "PURCHASE CHALLAN REPORT" Or rName = "SALE CHALLAN REPORT" Or rName = "SAMPLE REPORT" Then
+        If rName = "SALE REPORT" Or rName = "PURCHASE REPORT" Or rName = "PURCHASE CHL REPORT" Or rName = "SALE CHL REPORT" Or rName = "SAMPLE REPORT" Then
 
             ' txtLCode is hidden and starts empty, so this unfiltered query is the one normally
             ' used.

@@ -86,7 +86,7 @@ Public Class rptLoanedCustomers
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
 
-            xDay = Day(CurrDr("AccountDate"))
+            xDay = DateAndTime.Day(CurrDr("AccountDate"))
 
             ' Only the day of the month is compared, so month and year are ignored: From 5, To 10
             ' keeps accounts opened on the 5th to the 10th of any month. If From is greater than

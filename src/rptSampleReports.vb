@@ -138,6 +138,8 @@ Public Class rptSampleReports
         Dim DrOpeningBalance As Double = 0
         Dim CrOpeningBalance As Double = 0
         Dim BalanceAmount As String
+        Dim CurrCmd1, CurrCmd2 As OleDbCommand
+        Dim CurrDr1, CurrDr2 As OleDbDataReader
         Dim LedgerDate, LedgerVType As String
 
         ' Both dates must be exactly ten characters in dd/MM/yyyy layout, because the parsing

@@ -173,7 +173,7 @@ Public Class rptViewer
         Return myReportDocument.PrintOptions.CustomPaperSource
     End Function
 
-    Private Sub CRV_ReportRefresh(ByVal source As Object, ByVal e As CrystalDecisions.Windows.Forms.ViewerEventArgs)
+    Private Sub CRV_ReportRefresh(ByVal source As Object, ByVal e As CrystalDecisions.Windows.Forms.ViewerEventArgs) Handles CRV.ReportRefresh
         e.Handled = True
     End Sub
     Private Sub LoadNViewReport()
@@ -724,12 +724,9 @@ Public Class rptViewer
                 ' Paper names are compared exactly and case-sensitively, and the first match wins.
                 ' If no name matches xPgSize, the report keeps the paper size it already had.
                 If PrintDoc.PrinterSettings.PaperSizes(i).PaperName = xPgSize Then
-                    ' The paper size is read from the private "kind" field by reflection rather
-                    ' than from the public Kind property. That field holds the driver's raw paper
-                    ' number, which is then handed to Crystal as a number. This depends on the
-                    ' field being named exactly "kind". If GetField finds nothing, it returns
-                    ' Nothing and the GetValue call throws.
-                    rawKind = PrintDoc.PrinterSettings.PaperSizes(i).GetType().GetField("kind", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic).GetValue(PrintDoc.PrinterSettings.PaperSizes(i))
+                    ' RawKind is the driver's raw paper number, which is then handed to Crystal as
+                    ' a number.
+                    rawKind = PrintDoc.PrinterSettings.PaperSizes(i).RawKind
                     CRName.PrintOptions.PaperSize = rawKind
                     Exit For
                 End If

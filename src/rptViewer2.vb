@@ -196,11 +196,9 @@ Public Class rptViewer2
         For i = 0 To PrintDoc.PrinterSettings.PaperSizes.Count - 1
             pSize = PrintDoc.PrinterSettings.PaperSizes.Item(i).PaperName
             If PrintDoc.PrinterSettings.PaperSizes.Item(i).PaperName = xPgSize Then
-                ' Reads the non-public "kind" field of the matching PaperSize by reflection. If
-                ' that field is not found, GetField returns Nothing and GetValue throws. If no
-                ' paper is named "USER", rawKind keeps its earlier value, which is 0 on first
-                ' load.
-                rawKind = PrintDoc.PrinterSettings.PaperSizes.Item(i).GetType.GetField("kind", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(PrintDoc.PrinterSettings.PaperSizes.Item(i))
+                ' Reads the raw paper number of the matching PaperSize. If no paper is named
+                ' "USER", rawKind keeps its earlier value, which is 0 on first load.
+                rawKind = PrintDoc.PrinterSettings.PaperSizes.Item(i).RawKind
                 Exit For
             End If
         Next

@@ -1264,7 +1264,7 @@ Public Class trnAmtDrCr
         txtVoucherNo.Text = Val(txtVoucherNo.Text) + 1
         Call MoveFields()
     End Sub
-    Private Sub Grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Grid.KeyDown
         Dim xRCol As Integer
         Try
             If e.KeyCode = Keys.Enter Then

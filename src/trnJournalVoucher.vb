@@ -175,7 +175,7 @@ Public Class trnJournalVoucher
         End Try
     End Sub
 
-    Private Sub txtVoucherDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtVoucherDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVoucherDate.TextChanged
         If Len(txtVoucherDate.Text) = 10 Then
             dtpVoucherDate.Value = txtVoucherDate.Text
         End If

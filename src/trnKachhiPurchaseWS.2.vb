@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Partial Public Class trnKachhiPurchaseWS
     Inherits System.Windows.Forms.Form
 
-    Private Sub trnKachhiPurchaseWS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub trnKachhiPurchaseWS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' When ScreenResOK is not set, the form sizes itself and scrolls instead of being centred.
         If ScreenResOK = True Then
             Center_Form()

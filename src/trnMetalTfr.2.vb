@@ -8,6 +8,7 @@ Partial Public Class trnMetalTfr
     Friend WithEvents txtGross As System.Windows.Forms.TextBox
 
     Dim Flag As Integer
+    Dim x As Integer
     Dim cRow, cCol, i As Integer
     Dim PerPcWt As Double
     Dim tGross, tTax, tDisc As Double
@@ -18,7 +19,7 @@ Partial Public Class trnMetalTfr
     Dim xCp, xPureWt, xAlloy As Double
     Dim xBtId As String
 
-    Private Sub txtCsPhone_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCsPhone_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsPhone.KeyPress
         If e.KeyChar = Chr(13) Then
             If ItemGrid.RowCount = 0 Then
                 ItemGrid.Rows.Add()
@@ -195,14 +196,14 @@ Partial Public Class trnMetalTfr
         End If
     End Sub
 
-    Private Sub ItemGrid_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub ItemGrid_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ItemGrid.CellEnter
         ' cRow and cCol follow the entered cell, and the key handlers act on them rather than on
         ' the grid's current cell.
         EnterKey = False
         cRow = e.RowIndex
         cCol = e.ColumnIndex
     End Sub
-    Private Sub ItemGrid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ItemGrid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ItemGrid.KeyPress
         If e.KeyChar = Chr(13) Then 'Add new row if Enter is pressed in last row' 
             If cCol = 1 Then
                 NotSelected = True
@@ -263,7 +264,7 @@ Partial Public Class trnMetalTfr
             End If
         End If
     End Sub
-    Private Sub ItemGrid_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ItemGrid_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ItemGrid.KeyUp
 
         Try
             ' Delete in the name column clears only name and unit; the batch and rate columns

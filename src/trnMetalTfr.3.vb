@@ -26,7 +26,7 @@ Partial Public Class trnMetalTfr
     ''' balances. Party, header and line writes share one transaction, so a failure rolls them all
     ''' back together.
     ''' </summary>
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim xCs As Integer
         Dim xWeight, xCBQty, xCBWt, xCBPure, xCTp, xTaxPer, xTax, xTotal As Double
         Dim xItCode As String
@@ -237,7 +237,7 @@ xNext:
 
     End Sub
 
-    Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
         ReportName = "METAL TFR"
         ' Single quotes are doubled so a control number containing an apostrophe stays inside the
         ' literal.
@@ -247,13 +247,13 @@ xNext:
         ReportView.Show()
     End Sub
 
-    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
         Flag = 2
         txtCsCode.Focus()
         cmdSave.Enabled = True
     End Sub
 
-    Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Dim xLocn As System.Windows.Forms.DialogResult = MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         If xLocn = Windows.Forms.DialogResult.Yes Then
             DeleteEntries()
@@ -324,7 +324,7 @@ xNext:
         End Try
     End Sub
 
-    Private Sub cmdTop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdTop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTop.Click
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         ' Vouchers are ordered by VchrNo, limited to this voucher type and financial year. With no
         ' rows, the voucher number is left as it was.
@@ -337,7 +337,7 @@ xNext:
         CurrDr.Close() : MoveFields() : txtVoucherNo.Focus()
     End Sub
 
-    Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
         ' The voucher number steps by one and is padded to six digits: "000042" becomes "000041".
         ' Nothing stops at zero: "000000" minus 1 becomes "0000-1".
         txtVoucherNo.Text = (Val(txtVoucherNo.Text) - 1).ToString
@@ -345,14 +345,14 @@ xNext:
         MoveFields()
     End Sub
 
-    Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
         ' Right$ keeps only the last six characters: "999999" plus 1 becomes "000000".
         txtVoucherNo.Text = (Val(txtVoucherNo.Text) + 1).ToString
         txtVoucherNo.Text = Microsoft.VisualBasic.Right$("000000" & Trim$(txtVoucherNo.Text), 6)
         MoveFields()
     End Sub
 
-    Private Sub cmdBottom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdBottom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBottom.Click
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         ' Same filter as Top, in descending order, so the highest VchrNo is loaded.
         CurrCmd = New OleDbCommand("SELECT * FROM Consolidate_Trn WHERE VType= '" & cVType & "' And Fin_Yr='" & FinYear & "' ORDER BY [VchrNo]Desc", CurrConn)
@@ -364,7 +364,7 @@ xNext:
         CurrDr.Close() : MoveFields() : txtVoucherNo.Focus()
     End Sub
 
-    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         Me.Close()
     End Sub
 

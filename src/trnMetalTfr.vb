@@ -1,5 +1,6 @@
 Imports System.Data.OleDb
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class trnMetalTfr
     Inherits System.Windows.Forms.Form
 
@@ -44,7 +45,7 @@ Partial Public Class trnMetalTfr
     Friend WithEvents Column21 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents cmdRemove As System.Windows.Forms.Button
 
-    Private Sub trnMetalTfr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub trnMetalTfr_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' This must be set before cmdAdd_Click runs, because GetVchrNo and the voucher lookups
         ' filter on cVType.
@@ -110,7 +111,7 @@ Partial Public Class trnMetalTfr
             MessageBox.Show(ex.Message & " Error in GetVchrNo.")
         End Try
     End Sub
-    Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
 
         ClearFields()
         ItemGrid.Rows.Clear()
@@ -130,7 +131,7 @@ Partial Public Class trnMetalTfr
         txtCsPhone.Clear()
         txtGross.Clear()
     End Sub
-    Private Sub txtVoucherNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtVoucherNo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherNo.KeyPress
         If e.KeyChar = Chr(13) Then
             Call MoveFields()
             txtVoucherDate.Focus()
@@ -232,13 +233,13 @@ Partial Public Class trnMetalTfr
         Call CalculateTotals()
 
     End Sub
-    Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
         Dim xDate As Date = Me.dtpVoucherDate.Value
         ' Keeps the text box in the same dd/MM/yyyy format used everywhere on this form.
         Me.txtVoucherDate.Text = Format(xDate, "dd/MM/yyyy")
 
     End Sub
-    Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
         If e.KeyChar = Chr(13) Then
             ' ConvertDate sets ReturnDate and xValidDate. On a bad date, focus stays on the date
             ' box.
@@ -257,7 +258,7 @@ Partial Public Class trnMetalTfr
 
     End Sub
 
-    Private Sub txtCsCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCsCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsCode.KeyPress
         If e.KeyChar = Chr(13) Then
             ' A blank code opens the party master as a help list. FilterCode and ProcedureName
             ' must be set before ShowDialog, and the chosen code comes back in LCode.
@@ -307,26 +308,26 @@ Partial Public Class trnMetalTfr
             ItemGrid.Rows(ItemGrid.Rows.Count - 1).Cells(0).Selected = True
         End If
     End Sub
-    Private Sub txtCsName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCsName_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsName.KeyPress
         If e.KeyChar = Chr(13) Then
             ' Enter moves forward through name, address, city, pin and phone.
             txtCsAddress.Focus()
         End If
     End Sub
 
-    Private Sub txtCsAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCsAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsAddress.KeyPress
         If e.KeyChar = Chr(13) Then
             txtCsCity.Focus()
         End If
     End Sub
 
-    Private Sub txtCsCity_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCsCity_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsCity.KeyPress
         If e.KeyChar = Chr(13) Then
             txtCsPin.Focus()
         End If
     End Sub
 
-    Private Sub txtCsPin_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtCsPin_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsPin.KeyPress
         If e.KeyChar = Chr(13) Then
             txtCsPhone.Focus()
         End If

@@ -4,7 +4,7 @@ Imports JalriVia.MainModule
 Partial Public Class trnOldJewPurchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub trnOldJewPurchase_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub trnOldJewPurchase_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ' cVType must be set before cmdAdd_Click, because GetVchrNo filters by it.
         cVType = "OLD PURCHASE"
         If ScreenResOK = True Then

@@ -5,7 +5,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class trnOpeningStock
     Inherits System.Windows.Forms.Form
 
-    Private Sub trnOpeningStock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub trnOpeningStock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cVType = "OPENING STOCK"
         If ScreenResOK = True Then
             Center_Form()

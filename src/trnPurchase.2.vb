@@ -5,7 +5,7 @@ Partial Public Class trnPurchase
     ''' Runs once when the form opens. It reads the company setup, applies its defaults, then either
     ''' reopens a voucher passed in from the ledger or starts a new entry.
     ''' </summary>
-    Private Sub trnPurchase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub trnPurchase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cVType = ProcedureName
         If ScreenResOK = True Then
             Call Center_Form()

@@ -64,7 +64,7 @@ Public Class trnRecvMfgr
         Me.Close()
     End Sub
 
-    Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
         If e.KeyChar = Chr(13) Then
             Call ConvertDate(txtVoucherDate.Text)
             txtVoucherDate.Text = ReturnDate

@@ -39,6 +39,20 @@ Partial Public Class trnSaleBarcode
     Private xLedGold As Double
     Private xLedSilver As Double
     Private xLedOther As Double
+    Private x As Integer
+    Private AllowNegSale As String
+    Private ApplyTounch As String
+    Private PayMd As String
+    Private SaveErrMsg As String
+    Private Unit As String
+    Private xBtId As Integer
+    Private xOldGross, xOldMaking, xOldDisc, xOldTaxable, xOldIgst, xOldSgst, xOldCgst, xOldRO As Double
+    Private tIGSTAmt0, tIgstAmt_25, tIGSTAmt5, tIGSTAmt12, tIGSTAmt18, tIGSTAmt28, tIGSTAmt40 As Double
+    Private tCGSTAmt0, tCGSTAmt_25, tCGSTAmt5, tCGSTAmt12, tCGSTAmt18, tCGSTAmt28, tCGSTAmt40 As Double
+    Private tIgstTax_25, tIGSTTax5, tIGSTTax12, tIGSTTax18, tIGSTTax28 As Double
+    Private tCGSTTax_25, tCGSTTax5, tCGSTTax12, tCGSTTax18, tCGSTTax28 As Double
+    Private tSGSTTax_25, tSGSTTax5, tSGSTTax12, tSGSTTax18, tSGSTTax28 As Double
+    Private tTaxableIGST, tTaxableSGST As Double
 
     Friend WithEvents txtHalmarkChg As System.Windows.Forms.TextBox
     Friend WithEvents txtItemDiscount As System.Windows.Forms.TextBox

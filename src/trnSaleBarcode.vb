@@ -3,6 +3,7 @@ Imports System.IO.TextReader
 Imports System.Object
 
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class trnSaleBarcode
     Inherits System.Windows.Forms.Form
 
@@ -16,7 +17,7 @@ Partial Public Class trnSaleBarcode
     Friend WithEvents cmbState As System.Windows.Forms.ComboBox
     Friend WithEvents txtBalance As System.Windows.Forms.TextBox
 
-    Private Sub trnSaleBarcode_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub trnSaleBarcode_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         cVType = ProcedureName
         xPartyType = "L"
         ' The single-line If gives every colon-separated statement after Else to the Else branch,

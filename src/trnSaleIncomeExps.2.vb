@@ -12,6 +12,187 @@ Partial Public Class trnSaleIncomeExps
     Private WithEvents txtVoucherNo As System.Windows.Forms.TextBox
 
     ''' <summary>
+    ''' ProcedureName picks income (sale taxes, invoice type INC) or expenses (purchase taxes, EXP).
+    ''' Opened from a ledger with BillLedger set, the form shows voucher LedgerCno instead of
+    ''' starting a new one.
+    ''' </summary>
+    Private Sub trnSaleIncomeExps_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim xTax As String = "S"
+        ProcName = ProcedureName
+        If ProcName = "INCOME" Then
+            xInvType = "INC"
+            HeaderText.Text = "Income Invoice"
+        Else
+            xInvType = "EXP"
+            xTax = "P"
+            HeaderText.Text = "Expenses Invoice"
+        End If
+        Me.Text = HeaderText.Text
+        If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+        CurrCmd = New OleDbCommand("SELECT Tax_Name FROM Tax_Mas WHERE Tax_SalePurchase=? ORDER BY Tax_Name", CurrConn)
+        CurrCmd.Parameters.AddWithValue("@Tax_SalePurchase", xTax)
+        CurrDr = CurrCmd.ExecuteReader
+        cboTaxType.Items.Clear()
+        While CurrDr.Read
+            cboTaxType.Items.Add(CurrDr("Tax_Name").ToString)
+        End While
+        CurrDr.Close()
+        If cboTaxType.Items.Count > 0 Then cboTaxType.SelectedIndex = 0
+        Call TaxValue()
+        xBillLedger = BillLedger
+        BillLedger = False
+        If xBillLedger Then
+            Flag = 2
+            xControlNo = LedgerCno
+            Call MoveFields()
+        Else
+            cmdAdd_Click(sender, e)
+        End If
+    End Sub
+
+    Private Sub Clear()
+        txtVoucherNo.Clear()
+        txtVoucherDate.Clear()
+        txtPartyCode.Clear()
+        txtGSTNo.Clear()
+        txtCsName.Clear()
+        txtCsAddress.Clear()
+        txtCsCity.Clear()
+        txtCsPin.Clear()
+        txtCsPhone.Clear()
+        txtPOrdNo.Clear()
+        txtPOrdDt.Clear()
+        txtGrossAmt.Clear()
+        txtDisAmt.Clear()
+        txtOthers.Clear()
+        txtIGST.Clear()
+        txtSGST.Clear()
+        txtCGST.Clear()
+        txtTaxableAmt.Clear()
+    End Sub
+
+    ''' <summary>
+    ''' Income numbers follow ParamFile.IncomeInvNo, which the save advances. Expenses have no
+    ''' counter there, so they follow the highest expense invoice of the year. 41 gives "000042".
+    ''' </summary>
+    Private Sub GetVchrNo()
+        Try
+            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+            If ProcName = "INCOME" Then
+                CurrCmd = New OleDbCommand("SELECT IncomeInvNo FROM ParamFile WHERE Company_Code=? And Financial_Year=?", CurrConn)
+            Else
+                CurrCmd = New OleDbCommand("SELECT Max(Val(VchrNo)) FROM Consolidate_Trn WHERE VType='PURCHASE INVOICE' And Bill_Type='INEX' And Company_Code=? And Fin_Yr=?", CurrConn)
+            End If
+            CurrCmd.Parameters.AddWithValue("@CompCode", CompCode & "")
+            CurrCmd.Parameters.AddWithValue("@FinYr", FinYear & "")
+            x = Val(If(CurrCmd.ExecuteScalar(), "").ToString) + 1
+            txtVoucherNo.Text = Microsoft.VisualBasic.Right("000000" & x.ToString, 6)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & " Error in GetVchrNo.")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Sets TrnCode (saved as Cn_Form) and TaxType ("L" splits GST into SGST and CGST) from the
+    ''' chosen tax.
+    ''' </summary>
+    Private Sub TaxValue()
+        If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+        CurrCmd = New OleDbCommand("SELECT Tax_Code,Tax_Type FROM Tax_Mas WHERE Tax_Name=?", CurrConn)
+        CurrCmd.Parameters.AddWithValue("@Tax_Name", cboTaxType.Text)
+        CurrDr = CurrCmd.ExecuteReader
+        If CurrDr.HasRows Then
+            CurrDr.Read()
+            TrnCode = CurrDr("Tax_Code").ToString
+            TaxType = CurrDr("Tax_Type").ToString
+        End If
+        CurrDr.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Shows voucher xControlNo as the save wrote it: header, cash details, the other-charges
+    ''' ledger line and the grid lines. The saved invoice amount is put back last.
+    ''' </summary>
+    Private Sub MoveFields()
+        Dim xNet As String = ""
+        If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+        CurrCmd = New OleDbCommand("SELECT * FROM Consolidate_Trn WHERE Cno=?", CurrConn)
+        CurrCmd.Parameters.AddWithValue("@Cno", xControlNo & "")
+        CurrDr = CurrCmd.ExecuteReader
+        If CurrDr.HasRows Then
+            CurrDr.Read()
+            txtVoucherNo.Text = CurrDr("VchrNo").ToString
+            dtpVoucherDate.Value = CDate(CurrDr("VchrDt"))
+            txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
+            txtPartyCode.Text = CurrDr("Pr_Code").ToString
+            txtPOrdNo.Text = CurrDr("Cn_POrdNo").ToString
+            ' An empty order date was saved as 01/01/1900.
+            If IsDate(CurrDr("Cn_POrdDt").ToString) AndAlso CDate(CurrDr("Cn_POrdDt")).Year > 1900 Then dtpPOrdDt.Value = CDate(CurrDr("Cn_POrdDt")) : txtPOrdDt.Text = Format(dtpPOrdDt.Value, "dd/MM/yyyy")
+            txtCsPhone.Text = CurrDr("Cn_Doctor").ToString
+            txtCsName.Text = CurrDr("Cn_Person").ToString
+            txtCsAddress.Text = CurrDr("Cn_PAdd").ToString
+            txtDisAmt.Text = CurrDr("Cn_Dis").ToString
+            TrnCode = CurrDr("Cn_Form").ToString
+            xNet = CurrDr("Cn_Net").ToString
+        End If
+        CurrDr.Close()
+        CurrCmd = New OleDbCommand("SELECT Tax_Name FROM Tax_Mas WHERE Tax_Code=?", CurrConn)
+        CurrCmd.Parameters.AddWithValue("@Tax_Code", TrnCode & "")
+        cboTaxType.Text = If(CurrCmd.ExecuteScalar(), "").ToString
+        Call TaxValue()
+        CurrCmd = New OleDbCommand("SELECT City,Pin FROM Cash_Trn WHERE Cno=?", CurrConn)
+        CurrCmd.Parameters.AddWithValue("@Cno", xControlNo & "")
+        CurrDr = CurrCmd.ExecuteReader
+        If CurrDr.Read Then
+            txtCsCity.Text = CurrDr("City").ToString
+            txtCsPin.Text = CurrDr("Pin").ToString
+        End If
+        CurrDr.Close()
+        ' Other charges are credited for income and debited for expenses.
+        CurrCmd = New OleDbCommand("SELECT Sum(Ld_AmtCr-Ld_AmtDr) FROM Ledger_Trn WHERE Cno=? And Pr_Code='OTH'", CurrConn)
+        CurrCmd.Parameters.AddWithValue("@Cno", xControlNo & "")
+        txtOthers.Text = Val(If(CurrCmd.ExecuteScalar(), "").ToString) * IIf(ProcName = "INCOME", 1, -1)
+        Grid.Rows.Clear()
+        CurrCmd = New OleDbCommand("SELECT * FROM Item_Trn WHERE Cno=? ORDER BY SlNo", CurrConn)
+        CurrCmd.Parameters.AddWithValue("@Cno", xControlNo & "")
+        CurrDr = CurrCmd.ExecuteReader
+        While CurrDr.Read
+            Grid.Rows.Add(CurrDr("Itm_Code").ToString, CurrDr("StoneName").ToString, CurrDr("Tr_HsnCode").ToString, CurrDr("Tr_TrdCp").ToString, CurrDr("Tr_Nrr").ToString, CurrDr("Tr_Igst").ToString, CurrDr("Tr_Dis").ToString)
+        End While
+        CurrDr.Close()
+        CalculateTotals()
+        If xNet <> "" Then txtInvAmt.Text = xNet
+    End Sub
+
+    ''' <summary>
+    ''' Removes the voucher's rows from every table the save writes, then corrects the balance of
+    ''' each ledger it had posted to.
+    ''' </summary>
+    Private Sub DeleteLedgerEntries()
+        Dim Codes As New List(Of String)
+        Try
+            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+            CurrCmd = New OleDbCommand("SELECT DISTINCT Pr_Code FROM Ledger_Trn WHERE Cno=?", CurrConn)
+            CurrCmd.Parameters.AddWithValue("@Cno", xControlNo & "")
+            CurrDr = CurrCmd.ExecuteReader
+            While CurrDr.Read
+                Codes.Add(CurrDr("Pr_Code").ToString)
+            End While
+            CurrDr.Close()
+            For Each xTable As String In New String() {"Ledger_Trn", "Item_Trn", "Cash_Trn", "Consolidate_Trn"}
+                CurrCmd = New OleDbCommand("DELETE FROM " & xTable & " WHERE Cno=?", CurrConn)
+                CurrCmd.Parameters.AddWithValue("@Cno", xControlNo & "")
+                CurrCmd.ExecuteNonQuery()
+            Next
+            For Each Pcode As String In Codes
+                CorrectLedgerBalance(Pcode)
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & " Error in Delete Ledger")
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' Every total is rebuilt from the grid each time, so this can be called after any row is
     ''' added, changed or removed.
     ''' </summary>

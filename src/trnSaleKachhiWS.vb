@@ -4,6 +4,7 @@ Imports Crystaldecisions
 Imports Crystaldecisions.CrystalReports
 Imports CrystalDecisions.Shared
 
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class trnSaleKachhiWS
     Inherits System.Windows.Forms.Form
 
@@ -57,7 +58,7 @@ Partial Public Class trnSaleKachhiWS
     Friend WithEvents txtFinalAmt As System.Windows.Forms.TextBox
     Friend WithEvents HeaderText As System.Windows.Forms.Label
 
-    Private Sub trnKachhiSaleWS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub trnKachhiSaleWS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If ScreenResOK = True Then
             Me.Center_Form()
         Else

@@ -53,7 +53,7 @@ Public Class trnSaleWS
         Panel1.Top = (Frm_y - Panel1.Height) / 2
     End Sub
 
-    Private Sub dgvPurchase_RowPostPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs)
+    Private Sub dgvPurchase_RowPostPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles dgvPurchase.RowPostPaint
         Dim strRowNumber As String = (e.RowIndex + 1).ToString()
         Dim size As SizeF = e.Graphics.MeasureString(strRowNumber, Me.Font)
         If dgvPurchase.RowHeadersWidth < Convert.ToInt32(size.Width + 20) Then

@@ -560,7 +560,7 @@ Line2:
             Exit Sub
         End Try
     End Sub
-    Private Sub txtRemark_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRemark_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRemark.KeyPress
         If e.KeyChar = Chr(13) Then
             cmdSave.Focus()
         End If

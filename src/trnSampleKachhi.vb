@@ -486,7 +486,7 @@ Public Class trnSampleKachhi
         End Try
     End Sub
 
-    Private Sub txtRemark_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtRemark_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRemark.KeyPress
         If (e.KeyChar = Chr(13)) Then cmdSave.Focus()
     End Sub
 

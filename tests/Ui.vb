@@ -1,0 +1,97 @@
+Imports System.Collections.Concurrent
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Runs each test's steps on one user-interface thread, as the program runs, and answers the message
+''' boxes and modal forms the program shows there, keeping their texts for the test to check.
+''' </summary>
+Friend Module Ui
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+    Private WithEvents Watcher As System.Windows.Forms.Timer
+
+    ''' <summary>The texts of the message boxes shown so far.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Answers given, in turn, to the message boxes that follow; Yes (or OK) when none is left.</summary>
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    ''' <summary>A test's own handling of a modal form; other modal forms are closed with Cancel.</summary>
+    Public OnModal As Action(Of Form)
+    ''' <summary>The titles of the modal forms closed so far.</summary>
+    Public ReadOnly ModalForms As New List(Of String)
+
+    Public Sub Run(ByVal steps As Action)
+        If UiThread Is Nothing Then
+            UiThread = New Thread(Sub()
+                                      Session.UseCulture()
+                                      For Each a In Work.GetConsumingEnumerable()
+                                          a()
+                                      Next
+                                  End Sub)
+            UiThread.SetApartmentState(ApartmentState.STA)
+            UiThread.IsBackground = True
+            UiThread.Start()
+        End If
+        Dim failure As Exception = Nothing
+        Dim done As New ManualResetEventSlim()
+        Work.Add(Sub()
+                     Try
+                         If Watcher Is Nothing Then
+                             Watcher = New System.Windows.Forms.Timer With {.Interval = 40}
+                             Watcher.Start()
+                         End If
+                         Messages.Clear()
+                         Answers.Clear()
+                         ModalForms.Clear()
+                         OnModal = Nothing
+                         steps()
+                         Application.DoEvents()
+                     Catch ex As Exception
+                         failure = ex
+                     Finally
+                         done.Set()
+                     End Try
+                 End Sub)
+        If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("the user-interface steps did not end")
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Private Sub Watcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watcher.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not (f.Modal AndAlso f.Visible) Then Continue For
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Messages.Add(If(field IsNot Nothing, CStr(field.GetValue(f)), f.Text))
+                Dim offered = f.Controls.OfType(Of Button)().Select(Function(b) b.DialogResult).ToList()
+                Dim answer As DialogResult = If(offered.Contains(DialogResult.Yes), DialogResult.Yes, DialogResult.OK)
+                If Answers.Count > 0 Then answer = Answers.Dequeue()
+                f.DialogResult = answer
+            Else
+                ModalForms.Add(f.Name)
+                If OnModal IsNot Nothing Then
+                    OnModal(f)
+                    If f.Visible Then f.DialogResult = DialogResult.OK
+                Else
+                    f.DialogResult = DialogResult.Cancel
+                End If
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Lets the forms shown so far handle their pending events.</summary>
+    Public Sub Pump()
+        For i As Integer = 1 To 5
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>Closes every open form, so the next test starts with none.</summary>
+    Public Sub CloseAll()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            Try
+                f.Dispose()
+            Catch
+            End Try
+        Next
+    End Sub
+End Module
