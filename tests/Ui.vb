@@ -85,9 +85,23 @@ Friend Module Ui
         Next
     End Sub
 
+    Private Main As MainForm
+
+    ''' <summary>
+    ''' Runs a MainForm menu (or tool-strip) item as the user clicks it, on a MainForm made behind the
+    ''' licence checks, and gives back the newest open form of the type it opens.
+    ''' </summary>
+    Public Function Menu(Of T As Form)(ByVal item As Func(Of MainForm, ToolStripItem)) As T
+        If Main Is Nothing OrElse Main.IsDisposed Then Main = New MainForm()
+        item(Main).PerformClick()
+        Pump()
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
     ''' <summary>Closes every open form, so the next test starts with none.</summary>
     Public Sub CloseAll()
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f Is Main Then Continue For
             Try
                 f.Dispose()
             Catch
