@@ -29,6 +29,9 @@ Public Class StartPathTests
         Ui.Run(Sub()
                    Session.Start()
                    UserStatus = ""
+                   For Each m In Application.OpenForms.OfType(Of MainForm)().ToList()
+                       m.Dispose()
+                   Next
                    Dim f As New LoginForm
                    f.Show()
                    Ui.Pump()

@@ -88,11 +88,16 @@ Friend Module Ui
     Private Main As MainForm
 
     ''' <summary>
-    ''' Runs a MainForm menu (or tool-strip) item as the user clicks it, on a MainForm made behind the
-    ''' licence checks, and gives back the newest open form of the type it opens.
+    ''' Runs a MainForm menu (or tool-strip) item as the user clicks it, and gives back the newest open form
+    ''' of the type it opens. MainForm is the program's own (default) instance, shown as LoginForm shows it:
+    ''' its licence checks run and hide its menus, and the test goes on behind them.
     ''' </summary>
     Public Function Menu(Of T As Form)(ByVal item As Func(Of MainForm, ToolStripItem)) As T
-        If Main Is Nothing OrElse Main.IsDisposed Then Main = New MainForm()
+        If Main Is Nothing OrElse Main.IsDisposed Then
+            Main = JalriVia.My.MyProject.Forms.MainForm
+            Main.Show()
+            Pump()
+        End If
         item(Main).PerformClick()
         Pump()
         Return Application.OpenForms.OfType(Of T)().Last()
