@@ -28,7 +28,7 @@ Partial Public Class trnKachhiPurchaseWS
         i = 0
         For i = 0 To DeleteGrid.RowCount - 1
             Itm_Code = DeleteGrid.Item(11, i).Value
-            xSLNO = Val(DeleteGrid.Item(11, i).Value)
+            xSLNO = Val(DeleteGrid.Item(4, i).Value)
             ' Batch rows are zeroed rather than deleted. The save looks up a batch by Cno and
             ' Itm_Code, so it reuses this row and keeps its BatchId.
             strSQL = "UPDATE Batch_Trn SET Bt_Qrec=" & 0 _
@@ -59,7 +59,7 @@ Partial Public Class trnKachhiPurchaseWS
             xSmallBadla = Val(DeleGridSmall.Item(4, i).Value)
             Itm_Code = DeleGridSmall.Item(6, i).Value
             xBatchId = Val(DeleGridSmall.Item(7, i).Value)
-            xSLNO = Val(DeleGridSmall.Item(11, i).Value)
+            xSLNO = Val(DeleGridSmall.Item(10, i).Value)
             strSQL = "SELECT * FROM Batch_Trn WHERE BatchId=" & xBatchId & " "
             CurrCmd.CommandText = strSQL
             CurrDr = CurrCmd.ExecuteReader

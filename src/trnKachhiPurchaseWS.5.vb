@@ -173,7 +173,7 @@ Partial Public Class trnKachhiPurchaseWS
             Me.DeleteGrid.Item(9, RowNo).Value = CurrDr!Making_Charges
             Me.DeleteGrid.Item(10, RowNo).Value = CurrDr!MakingPer
             Me.DeleteGrid.Item(11, RowNo).Value = CurrDr!Itm_Code
-            Me.DeleteGrid.Item(11, RowNo).Value = CurrDr!SlNo
+            Me.DeleteGrid.Item(4, RowNo).Value = CurrDr!SlNo
             RowNo = RowNo + 1
         Loop
         If CurrDr.IsClosed = False Then CurrDr.Close()
@@ -218,7 +218,7 @@ Partial Public Class trnKachhiPurchaseWS
             DeleGridSmall.Item(4, RowNo).Value = CurrDr!Badla
             DeleGridSmall.Item(6, RowNo).Value = CurrDr!Itm_Code
             DeleGridSmall.Item(7, RowNo).Value = CurrDr!BatchId
-            DeleGridSmall.Item(11, RowNo).Value = CurrDr!SlNo
+            DeleGridSmall.Item(10, RowNo).Value = CurrDr!SlNo
             RowNo = RowNo + 1
         Loop
         If CurrDr.IsClosed = False Then CurrDr.Close()

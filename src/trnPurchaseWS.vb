@@ -381,10 +381,10 @@ Public Class trnPurchaseWS
         txtSGSTAmt.Text = tSGST
         txtIGSTAmt.Text = tIgst
         txtNetValue.Text = Math.Round(tGross + tCGST + tSGST + tIgst, 2)
-        ' Round-off is the net before rounding minus the net rounded to rupees. Example: 1000.65 +
-        ' 15.01 + 15.01 = 1030.67 gives round-off -0.33 and net 1031. A negative value means the
-        ' net was rounded up.
-        txtRoundOff.Text = Math.Round(Val(txtNetValue.Text) - Math.Round(Val(txtNetValue.Text), 0), 2)
+        ' Round-off is the net rounded to rupees minus the net before rounding. Example: 1000.65 +
+        ' 15.01 + 15.01 = 1030.67 gives round-off 0.33 and net 1031. A negative value means the
+        ' net was rounded down.
+        txtRoundOff.Text = Math.Round(Math.Round(Val(txtNetValue.Text), 0) - Val(txtNetValue.Text), 2)
         txtNetValue.Text = Math.Round(tGross + tCGST + tSGST + tIgst, 0)
     End Sub
     Private Sub MoveFields()
@@ -745,7 +745,7 @@ Public Class trnPurchaseWS
         End If
 
         rOff = Val(txtRoundOff.Text)
-        ' A negative round-off (net rounded up) is credited to SHEX by its size; a positive one is
+        ' A negative round-off (net rounded down) is credited to SHEX by its size; a positive one is
         ' debited.
         If rOff < 0 Then
             rType = "DR"

@@ -341,7 +341,11 @@ Partial Public Class trnSaleKachhiWS
                 xTrdCp = Val(dgvSale.Item(8, I).Value)
                 xMakingCh = Val(dgvSale.Item(9, I).Value)
                 xMakingPer = dgvSale.Item(10, I).Value
+                strSQL = "INSERT INTO Tempfile (Company_Name,TFLD0,TFLD1,TFLD2,TFLD3,TFLD4,TFLD5,TN1,TN2,TN3,TN4,TN5,TN6,TN7,TN8,TN9,TN20,TN21,TN22,TN24) VALUES (?,?,?,?,?,?,'SALE',?,?,?,?,?,?,?,?,?,?,?,?,?)"
                 CurrCmd = New OleDbCommand(strSQL, TCn)
+                For Each v As Object In New Object() {CompName, dgvSale.Item(0, I).Value, txtCsName.Text, txtRefNo.Text, txtVoucherDate.Text, If(xMakingPer, ""), xQiss, xQrec, xPkgWt, xBadla, xPcs, xWstg, xClBal, xTrdCp, xMakingCh, Val(txtFinalMetal.Text), Val(txtFinalAmt.Text), Val(txtLabourChg.Text), I}
+                    CurrCmd.Parameters.AddWithValue("?", v)
+                Next
                 CurrCmd.ExecuteNonQuery()
             End If
         Next
@@ -355,7 +359,11 @@ Partial Public Class trnSaleKachhiWS
                 xBadla = Val(dgvRecd.Item(4, J).Value)
                 xClBal = Val(dgvRecd.Item(5, J).Value)
                 xMetal = dgvRecd.Item(6, J).Value
+                strSQL = "INSERT INTO Tempfile (Company_Name,TFLD0,TFLD1,TFLD2,TFLD3,TFLD4,TFLD5,TN1,TN2,TN3,TN4,TN7,TN20,TN21,TN22,TN24) VALUES (?,?,?,?,?,?,'RECEIVED',?,?,?,?,?,?,?,?,?)"
                 CurrCmd = New OleDbCommand(strSQL, TCn)
+                For Each v As Object In New Object() {CompName, dgvRecd.Item(0, J).Value, txtCsName.Text, txtRefNo.Text, txtVoucherDate.Text, If(xMetal, ""), xQiss, xQrec, xPkgWt, xBadla, xClBal, Val(txtFinalMetal.Text), Val(txtFinalAmt.Text), Val(txtLabourChg.Text), I}
+                    CurrCmd.Parameters.AddWithValue("?", v)
+                Next
                 CurrCmd.ExecuteNonQuery()
                 I += 1
             End If

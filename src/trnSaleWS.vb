@@ -336,7 +336,7 @@ Public Class trnSaleWS
         txtSGSTAmt.Text = tSGSTTax
         txtIGSTAmt.Text = tIGSTTax
         txtNetValue.Text = Math.Round(tGross + tCGSTTax + tSGSTTax + tIGSTTax, 2)
-        txtRoundOff.Text = Math.Round(Val(txtNetValue.Text) - Math.Round(Val(txtNetValue.Text), 0), 2)
+        txtRoundOff.Text = Math.Round(Math.Round(Val(txtNetValue.Text), 0) - Val(txtNetValue.Text), 2)
         txtNetValue.Text = Math.Round(tGross + tCGSTTax + tSGSTTax + tIGSTTax, 0)
     End Sub
 

@@ -62,8 +62,9 @@ Friend Module Ui
             If f.GetType().Name = "MessageBoxForm" Then
                 Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Messages.Add(If(field IsNot Nothing, CStr(field.GetValue(f)), f.Text))
-                Dim offered = f.Controls.OfType(Of Button)().Select(Function(b) b.DialogResult).ToList()
-                Dim answer As DialogResult = If(offered.Contains(DialogResult.Yes), DialogResult.Yes, DialogResult.OK)
+                Dim buttons As FieldInfo = f.GetType().GetField("msgbox_buttons", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Dim kind As String = If(buttons IsNot Nothing, buttons.GetValue(f).ToString(), "")
+                Dim answer As DialogResult = If(kind.StartsWith("YesNo"), DialogResult.Yes, DialogResult.OK)
                 If Answers.Count > 0 Then answer = Answers.Dequeue()
                 f.DialogResult = answer
             Else
