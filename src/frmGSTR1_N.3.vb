@@ -133,6 +133,8 @@ Partial Public Class frmGSTR1_N
         ' none stored. This change is written to the table on every run.
         CurrCmd = New OleDbCommand("UPDATE PARTY_MAS SET PR_GSTNO='' WHERE PR_GSTNO IS NULL  ", CurrConn)
         CurrCmd.ExecuteNonQuery()
+        ' Both modes write into ExportedFile beside the program; a fresh installation has none yet.
+        If My.Computer.FileSystem.DirectoryExists(ApplPath & "ExportedFile") = False Then My.Computer.FileSystem.CreateDirectory(ApplPath & "ExportedFile")
 
         ' Any other report name makes no return, but the party update above has already run.
         If rName = "GSTR 1" Then

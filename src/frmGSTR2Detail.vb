@@ -386,7 +386,7 @@ Public Class frmGSTR2Detail
         dgv.Columns(10).Width = 80
         dgv.Columns(11).Width = 150
         dgv.Columns(12).Width = 30
-        dgv.Columns(13).Width = 0
+        dgv.Columns(13).Visible = False
         ' Only column 0 gets a date format; the amount columns show values as stored.
         dgv.Columns(0).DefaultCellStyle.Format = "dd/MM/yyyy"
         dgv.Columns(5).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

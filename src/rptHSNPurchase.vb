@@ -10,6 +10,9 @@ Public Class rptHSNPurchase
     Dim TDate, FDate As String
     Private Sub rptHSNPurchase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call Clear()
+        ' The dates read below start from the year's first day and today, as in rptInExGSTReport.
+        txtFromDate.Text = Format(FinStart, "dd/MM/yyyy")
+        txtToDate.Text = Format(If(Date.Now.Date < FinEnd, Now, FinEnd), "dd/MM/yyyy")
         dgv.Font = New System.Drawing.Font("Verdana", 8, System.Drawing.FontStyle.Bold, Drawing.GraphicsUnit.Point)
 
         d1 = Mid(txtFromDate.Text, 1, 2)
