@@ -245,7 +245,7 @@ Public Class trnAmtDrCr
                 ' xOldVAmt keeps the loaded net amount, which becomes the old amount in the
                 ' ModifyCons log when the edit is saved.
                 xOldVAmt = Val(CurrDr!Cn_Net.ToString)
-                dtpVoucherDate.Text = CurrDr!Vchrdt
+                dtpVoucherDate.Value = CurrDr!Vchrdt
                 txtVoucherDate.Text = Format(CurrDr!Vchrdt, "dd/MM/yyyy")
                 Dim CurrTax As String = CurrDr!Cn_Form.ToString
                 CurrCmd = New OleDbCommand("Select * FROM Party_Mas WHERE Pr_Code=?", CurrConn)

@@ -201,8 +201,8 @@ Partial Public Class trnBankVoucher
                 ' Holds the net amount as saved, before any edit.
                 xOldVAmt = Val(CurrDr.Item("Cn_Net").ToString)
                 txtChqNo.Text = CurrDr.Item("Cn_Chqno").ToString
-                dtpChqDate.Text = CurrDr.Item("Cn_Chqdt").ToString
-                dtpVoucherDate.Text = CurrDr.Item("Vchrdt")
+                dtpChqDate.Value = CurrDr.Item("Cn_Chqdt").ToString
+                dtpVoucherDate.Value = CurrDr.Item("Vchrdt")
                 ' The cheque date text is taken from the picker after it has parsed Cn_Chqdt, so
                 ' it shows the date the picker accepted.
                 txtChqDate.Text = Format(dtpChqDate.Value.Date, "dd/MM/yyyy")

@@ -175,7 +175,7 @@ Partial Public Class trnCashVoucher
                 txtVoucherNo.Text = CurrDr("Vchrno").ToString
                 txtControlNo.Text = CurrDr("Cno").ToString
                 ' This overwrites the global FinYear with the loaded voucher's year.
-                FinYear = CurrDr("Fin_Yr").ToString : dtpVoucherDate.Text = CurrDr("Vchrdt").ToString
+                FinYear = CurrDr("Fin_Yr").ToString : dtpVoucherDate.Value = CurrDr("Vchrdt").ToString
                 txtVoucherDate.Text = Format$(CurrDr("Vchrdt"), "dd/MM/yyyy")
                 txtNarration.Text = CurrDr("Cn_Narr").ToString
                 ' xOldVAmt keeps the amount as loaded, separate from later edits to txtAmount.

@@ -51,7 +51,6 @@ Public Class trnCasshDeno
     Private Sub ClearFields()
         Me.txtVoucherNo.Clear()
         Me.txtVoucherDate.Clear()
-        Me.txtLCode.Clear()
         Me.txtLName.Clear()
         Me.txtLBalance.Clear()
         Me.txtRemark.Clear()

@@ -150,7 +150,7 @@ Public Class trnJournalVoucher
                 Flag = 2
                 While CurrDr.Read
                     txtVoucherNo.Text = CurrDr.Item("Vchrno")
-                    dtpVoucherDate.Text = CurrDr.Item("Vchrdt")
+                    dtpVoucherDate.Value = CurrDr.Item("Vchrdt")
                     txtVoucherDate.Text = Format(CurrDr("Vchrdt"), "dd/MM/yyyy")
                     xControlNo = CurrDr.Item("Cno").ToString
                     txtDebitAmt.Text = Val(txtDebitAmt.Text) + CurrDr.Item("Ld_Amtdr")
@@ -177,7 +177,8 @@ Public Class trnJournalVoucher
 
     Private Sub txtVoucherDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtVoucherDate.TextChanged
         If Len(txtVoucherDate.Text) = 10 Then
-            dtpVoucherDate.Value = txtVoucherDate.Text
+            ConvertDate(txtVoucherDate.Text)
+            dtpVoucherDate.Value = xValidDate
         End If
     End Sub
 

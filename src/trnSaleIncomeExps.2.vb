@@ -534,6 +534,12 @@ Partial Public Class trnSaleIncomeExps
 
     End Sub
 
+    Private Sub Grid_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Grid.CellEnter
+        ' The key handlers below work on the cell entered last.
+        cRow = e.RowIndex
+        cCol = e.ColumnIndex
+    End Sub
+
     Private Sub Grid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Grid.KeyPress
         Try
             If e.KeyChar = Chr(13) Then
