@@ -87,16 +87,16 @@ Public Class frmBackupRestore
 
             Dim MyNewFile As String
 
-            MyNewFile = (txtBackupFileName.Text)
+            ' The copy goes into the backup folder as "<database file> dd-MM-yyyy" and is zipped
+            ' beside itself, as the SQL branch zips its .bak; the unzipped copy is then deleted.
+            MyNewFile = txtBackupPath.Text & "\" & Path.GetFileName(txtBackupFileName.Text)
             FileCopy(MainData, MyNewFile)
 
-            ZipFolderName = FolderName & "\" & BackupName & ".Zip"
+            ZipFolderName = MyNewFile & ".Zip"
             IO.File.Delete(ZipFolderName)
             Try
-                clsZip.ZipIT(txtBackupPath.Text, ZipFolderName)
-                ' This deletes the whole folder named in the backup path box, with everything in
-                ' it.
-                My.Computer.FileSystem.DeleteDirectory(txtBackupPath.Text, FileIO.DeleteDirectoryOption.DeleteAllContents)
+                clsZip.ZipIT(MyNewFile, ZipFolderName)
+                IO.File.Delete(MyNewFile)
             Catch ex As Exception
                 MessageBox.Show(ex.Message)
             End Try

@@ -560,8 +560,8 @@ Public Class frmGroupLedgerPrinting
                     TCmd.Parameters.AddWithValue("@TFLD11", Convert.ToString(Replace(LedName, "'", "")))
                     TCmd.Parameters.AddWithValue("@TFLD12", Convert.ToString(LedCode))
                     TCmd.Parameters.AddWithValue("@TFLD13", Convert.ToString(LedAddress))
-                    TCmd.Parameters.AddWithValue("@TFLD14", Convert.ToString(LedPhone))
-                    TCmd.Parameters.AddWithValue("@TFLD15", Convert.ToString(LedPan))
+                    TCmd.Parameters.AddWithValue("@TFLD14", Convert.ToString(LedPhone & ""))
+                    TCmd.Parameters.AddWithValue("@TFLD15", Convert.ToString(LedPan & ""))
                     ' Stores the grid row index with each TempFile row so each line keeps its
                     ' place in the ledger.
                     TCmd.Parameters.AddWithValue("@TN30", nSno.ToString)

@@ -333,7 +333,6 @@ Partial Class frmInttCalculatorGirvi
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(468, 378)
         Me.Controls.Add(Me.Panel1)
-        Me.KeyPreview = True
         Me.Name = "frmInttCalculatorGirvi"
         Me.Text = "Girvi Interest Calculation"
         Me.Panel1.ResumeLayout(False)

@@ -306,7 +306,7 @@ Public Class rptGridReports
             dgv.Columns(3).Width = 120
             dgv.Columns(4).Width = 120
             dgv.Columns(5).Width = 120
-            dgv.Columns(6).Width = 0
+            dgv.Columns(6).Visible = False
 
         End If
 
@@ -487,9 +487,10 @@ Public Class rptGridReports
     Private Sub CalVal()
         Dim xTotalVal, i As Integer
         Dim Tval As Double
-        ' Val gives 0 for text that doesn't start with a number.
+        ' Val gives 0 for text that doesn't start with a number. The total is of the Net Amount
+        ' column, or of the Balance column in the credit lists.
         For i = 0 To dgv.RowCount - 1
-            Tval = Tval + Val(dgv.Item(8, i).Value)
+            Tval = Tval + Val(dgv.Item(IIf(rName = "CREDITSL REPORT" Or rName = "CREDITPU REPORT", 5, 7), i).Value)
         Next
         txtTotalAmount.Text = Tval
     End Sub

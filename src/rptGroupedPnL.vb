@@ -433,8 +433,8 @@ Public Class rptGroupedPnL
         CurrCmd = New OleDbCommand(strSQL, TCn)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
-            TCrAmount = Math.Round(TCrAmount + CurrDr("TN5"), 2)
-            TdrAmount = Math.Round(TdrAmount + CurrDr("TN6"), 2)
+            TCrAmount = Math.Round(TCrAmount + Val(CurrDr("TN5").ToString), 2)
+            TdrAmount = Math.Round(TdrAmount + Val(CurrDr("TN6").ToString), 2)
         Loop
         CurrDr.Close()
         TnAmount = Math.Round(TdrAmount - TCrAmount, 2)

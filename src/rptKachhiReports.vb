@@ -208,7 +208,7 @@ Public Class rptKachhiReports
         dgv.Columns(7).Width = 100
         ' Column 8 (CNo) stays in the bound data but is hidden by zero width. Column indexes
         ' follow the SELECT list, so reordering fields there shifts every header and width.
-        dgv.Columns(8).Width = 0
+        dgv.Columns(8).Visible = False
     End Sub
    
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -236,7 +236,7 @@ Public Class rptKachhiReports
                 VchrType = cVType
                 ProcedureName = cVType
                 LedgerBillNo = dgv.Item(1, cRow).Value
-                LedgerCno = dgv.Item(9, cRow).Value
+                LedgerCno = dgv.Item(8, cRow).Value
                 If cVType = "KACHHI SALE" Then
                     Dim frm As New trnSaleKachhiWS()
                     frm.MdiParent = My.Forms.MainForm

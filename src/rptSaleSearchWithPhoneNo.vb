@@ -103,7 +103,7 @@ Public Class rptSaleSearchWithPhoneNo
     Private Sub dgv_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv.CellEnter
         EnterKey = False
         ' The Add Money click uses the row stored here.
-        cRow = e.RowIndex : cCol = e.ColumnIndex
+        cRow = e.RowIndex : cCol = e.ColumnIndex : CurrentRow = e.RowIndex
     End Sub
 
     Private Sub dgv_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgv.KeyPress

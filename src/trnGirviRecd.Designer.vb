@@ -541,7 +541,6 @@ Partial Class trnGirviRecd
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(868, 553)
         Me.Controls.Add(Me.Panel1)
-        Me.KeyPreview = True
         Me.Name = "trnGirviRecd"
         Me.Text = "Girvi Account Opening"
         Me.Panel1.ResumeLayout(False)

@@ -504,9 +504,14 @@ Public Class trnGirviRecd
             Call CorrectLedgerBalance(Code)
         Next
 
+        Dim Saved As Integer = Flag
         Flag = 3
         cmdSave.Enabled = False
-        MsgBox("The GIRVI ACCOUNT has been opened.")
+        If Saved = 1 Then
+            MsgBox("The GIRVI ACCOUNT has been opened.")
+        Else
+            MsgBox("The GIRVI ACCOUNT has been saved.")
+        End If
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click

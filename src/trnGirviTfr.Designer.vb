@@ -511,7 +511,6 @@ Partial Class trnGirviTfr
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(868, 538)
         Me.Controls.Add(Me.Panel1)
-        Me.KeyPreview = True
         Me.Name = "trnGirviTfr"
         Me.Text = "Girvi Transfer"
         Me.Panel1.ResumeLayout(False)

@@ -65,10 +65,10 @@ Partial Public Class trnSaleBarcode
             CurrCmd.Parameters.Clear()
             SrNo = SrNo + 1
         End If
-        ' With IGST checked, the tax goes to the IGST ledgers; otherwise it is split into SGST and
-        ' CGST rows. In either branch a zero taxable amount skips every tax row, including the tax
-        ' amount rows.
-        If chkIGST.Checked = True Then
+        ' For an inter-state party (xPartyType "C", as CalculateTotals taxed it) the tax goes to the
+        ' IGST ledgers; otherwise it is split into SGST and CGST rows. In either branch a zero
+        ' taxable amount skips every tax row, including the tax amount rows.
+        If xPartyType = "C" Then
             If Val(txtTaxableAmt.Text) <> 0 Then
                 GotPaPa("##IGSTS3")
 

@@ -213,7 +213,7 @@ Partial Public Class trnSaleBarcode
             txtOldJAmt.Text = CurrDr("PAY_OLDJAMT").ToString
             txtChq.Text = CurrDr("PAY_BANK").ToString
             txtChqNo.Text = CurrDr("Cn_ChqNo").ToString
-            dtpChqDt.Text = CurrDr("Cn_ChqDt").ToString
+            If IsDate(CurrDr("Cn_ChqDt")) Then dtpChqDt.Value = CDate(CurrDr("Cn_ChqDt"))
             txtPolishChg.Text = CurrDr("Cn_PolishChg").ToString
             txtDisPer.Text = CurrDr("Cn_Surper").ToString
             txtPName.Text = CurrDr("Name").ToString

@@ -805,9 +805,9 @@ Public Class utlCheckDatabase
         ' message box.
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         If TCn.State = ConnectionState.Open Then TCn.Close()
-        ' The form closes itself at the end of Load, so no user action is needed once the upgrade
-        ' finishes.
-        Me.Close()
+        ' The form closes itself once Load is over (Mono ignores a Close made during Load), so no
+        ' user action is needed once the upgrade finishes.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
 
     End Sub
 End Class

@@ -108,5 +108,7 @@ Public Class utlWallpaperChanger
         CurrCmd.Parameters.AddWithValue("@ImageFileName", txtWallpaper.Text)
         CurrCmd.Parameters.AddWithValue("@ImageType", iType)
         CurrCmd.ExecuteNonQuery()
+        ' MainForm's Refresh Wallpaper reloads from these, as LoadParameters sets them at start.
+        myImage = txtWallpaper.Text : myImageType = iType
     End Sub
 End Class

@@ -222,7 +222,10 @@ Public Module IniFile
             If Folder Is Nothing Then Folder = Path.GetDirectoryName(Full)
             Target = Path.Combine(Folder, Path.GetFileName(Full))
         End If
-        Using Writer As New StreamWriter(Target, False, Encoding.Default)
+        ' Text as the "A" functions write it: the system code page, with no byte-order mark.
+        Dim FileEncoding As Encoding = Encoding.Default
+        If FileEncoding.GetPreamble.Length > 0 Then FileEncoding = New UTF8Encoding(False)
+        Using Writer As New StreamWriter(Target, False, FileEncoding)
             Writer.NewLine = vbCrLf
             For Each Line As String In Lines
                 Writer.WriteLine(Line)

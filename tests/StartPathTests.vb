@@ -25,6 +25,38 @@ Public Class StartPathTests
     End Sub
 
     <Fact>
+    Public Sub J02_ACompanyWhoseDatabaseCannotBeOpenedIsPointedAtItsFile()
+        Ui.Run(Sub()
+                   Session.MakeDatabases()
+                   Dim real As String = ""
+                   Dim temp = Session.Db("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;data source=" & Session.ProgramFolder() & "Temp.mdb")
+                   temp.Open()
+                   real = Session.Db("OleDbCommand", "Select DatabaseName from MyCompany", temp).ExecuteScalar()
+                   Session.Db("OleDbCommand", "UPDATE MyCompany SET DatabaseName='" & real & ".moved'", temp).ExecuteNonQuery()
+                   temp.Close()
+                   Ui.OnModal = Sub(d)
+                                    Dim locate = CType(d, frmLocate)
+                                    locate.txtPath.Text = real
+                                    locate.cmdOK.PerformClick()
+                                End Sub
+                   Dim f As New frmGetCompanyYear
+                   f.Show()
+                   Ui.Pump()
+                   f.dgvCompany.CurrentCell = f.dgvCompany(0, 0)
+                   f.cmdOk.PerformClick()
+                   Ui.Pump()
+                   Assert.Contains("frmLocate", Ui.ModalForms)
+                   temp.Open()
+                   Assert.Equal(real, Session.Db("OleDbCommand", "Select DatabaseName from MyCompany", temp).ExecuteScalar())
+                   temp.Close()
+                   Assert.Equal(real, GetString("Data 001 2627", "Path", "", Application.StartupPath & "\CONFIG.INI"))
+                   ' The licence's own check follows: no finish date is on record, so it says the AMC is overdue.
+                   Assert.Contains(Ui.Messages, Function(m) m.Contains("A M C is overdue"))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub J04_LoginRefusesAWrongPasswordAndOpensMainFormWithItsLicenceChecksInForce()
         Ui.Run(Sub()
                    Session.Start()

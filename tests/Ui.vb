@@ -19,6 +19,8 @@ Friend Module Ui
     Public OnModal As Action(Of Form)
     ''' <summary>The titles of the modal forms closed so far.</summary>
     Public ReadOnly ModalForms As New List(Of String)
+    Private ModalFailure As Exception
+    Private ReadOnly Handled As New HashSet(Of Form)
 
     Public Sub Run(ByVal steps As Action)
         If UiThread Is Nothing Then
@@ -44,15 +46,17 @@ Friend Module Ui
                          Answers.Clear()
                          ModalForms.Clear()
                          OnModal = Nothing
+                         ModalFailure = Nothing
                          steps()
                          Application.DoEvents()
+                         If ModalFailure IsNot Nothing Then Throw ModalFailure
                      Catch ex As Exception
                          failure = ex
                      Finally
                          done.Set()
                      End Try
                  End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("the user-interface steps did not end")
+        If Not done.Wait(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("the user-interface steps did not end; messages: " & String.Join(" | ", Messages) & "; modal forms: " & String.Join(", ", ModalForms))
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
@@ -68,12 +72,25 @@ Friend Module Ui
                 If Answers.Count > 0 Then answer = Answers.Dequeue()
                 f.DialogResult = answer
             Else
+                If Handled.Contains(f) Then Continue For
+                Handled.Add(f)
                 ModalForms.Add(f.Name)
                 If OnModal IsNot Nothing Then
-                    OnModal(f)
-                    If f.Visible Then f.DialogResult = DialogResult.OK
+                    ' Driven after this tick has ended, so that the message boxes it leads to are
+                    ' answered by the ticks that follow.
+                    Dim drive As Action(Of Form) = OnModal
+                    f.BeginInvoke(New MethodInvoker(Sub()
+                                                        Try
+                                                            drive(f)
+                                                        Catch ex As Exception
+                                                            ModalFailure = ex
+                                                        End Try
+                                                        If f.Visible Then f.DialogResult = DialogResult.OK
+                                                        Handled.Remove(f)
+                                                    End Sub))
                 Else
                     f.DialogResult = DialogResult.Cancel
+                    Handled.Remove(f)
                 End If
             End If
         Next
@@ -94,8 +111,8 @@ Friend Module Ui
     ''' its licence checks run and hide its menus, and the test goes on behind them.
     ''' </summary>
     Public Function Menu(Of T As Form)(ByVal item As Func(Of MainForm, ToolStripItem)) As T
-        If Main Is Nothing OrElse Main.IsDisposed Then
-            Main = JalriVia.My.MyProject.Forms.MainForm
+        If Main Is Nothing OrElse Main.IsDisposed Then Main = JalriVia.My.MyProject.Forms.MainForm
+        If Not Main.Visible Then
             Main.Show()
             Pump()
         End If

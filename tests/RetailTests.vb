@@ -1,0 +1,530 @@
+Imports System.Reflection
+
+''' <summary>Retail Shop menu (J33-J43): sale, purchase, stock, approval, old gold, services, barcodes.</summary>
+Public Class RetailTests
+
+    ''' <summary>Calls one of the form's own event handlers (Enter by default) as the control raises it.</summary>
+    Private Shared Sub Hit(ByVal f As Object, ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
+        If e Is Nothing Then e = New KeyPressEventArgs(ChrW(13))
+        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, e})
+    End Sub
+
+    ''' <summary>An item as masItem writes it, with a stock balance as the opening stock leaves it.</summary>
+    Private Shared Sub AddItem(ByVal code As String, ByVal name As String, ByVal metal As String, ByVal wt As Double)
+        Session.Scalar("INSERT INTO Item_Mas (Company_code,Itm_Code,Itm_Name,Itm_Pack,Itm_IGST,Itm_Mrp,Itm_BarCode,Opr_Dt,Itm_SearchName,Cat_Code,Div_Code,Itm_HSNCode,Metal_Name,Itm_WBal,Itm_PureWt,Itm_QBal,Itm_GemBal) " &
+                       "VALUES ('001',?,?,'GMS',3,0,'','12/15/2026',?,?,'1','7113',?,?,?,0,0)", code, name, name, If(metal = "GOLD", "1", "2"), metal, wt, wt)
+    End Sub
+
+    ''' <summary>A party (ledger) as masParty writes it.</summary>
+    Private Shared Sub AddParty(ByVal code As String, ByVal name As String, ByVal grp As String, ByVal city As String, ByVal gst As String)
+        Session.Scalar("INSERT INTO Party_Mas (Company_Code,PR_CODE,PR_NAME,PR_ADDRESS,City_Name,CITY_PIN,PR_PHONE,Pr_Mobile,Pr_GstNo,GRP_CODE,PR_PS,PR_UNDER,PR_OBALdr,PR_OBALcr,TCSNotApply,City_Code) " &
+                       "VALUES ('001',?,?,'-',?,'','','',?,?,'P','',0,0,'N',(SELECT City_Code FROM City_Mas WHERE City_Name=?))", code, name, city, gst, grp, city)
+    End Sub
+
+    ''' <summary>Fills line r of a voucher grid: the cells given by column number.</summary>
+    Private Shared Sub Cells(ByVal g As DataGridView, ByVal r As Integer, ByVal ParamArray colValue() As Object)
+        For k As Integer = 0 To colValue.Length - 1 Step 2
+            g(CInt(colValue(k)), r).Value = colValue(k + 1)
+        Next
+    End Sub
+
+    ''' <summary>Item help (masItem under IHELP) answered with its first item, as Enter on its list does.</summary>
+    Private Shared Sub PickFirstItem()
+        Ui.OnModal = Sub(m) If TypeOf m Is masItem Then Hit(m, "Grid_KeyDown", New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    ''' <summary>One sale line: item by the help, 22 carat, weight, rate per gram, making 500 a gram.</summary>
+    Private Shared Sub SaleLine(ByVal f As trnSaleBarcode, ByVal wt As String, ByVal rate As String)
+        If f.ItemGrid.Rows.Count = 0 Then f.ItemGrid.Rows.Add()
+        Dim r As Integer = f.ItemGrid.Rows.Count - 1
+        f.ItemGrid.CurrentCell = f.ItemGrid(2, r)
+        PickFirstItem()
+        Hit(f, "ItemGrid_KeyPress")
+        Cells(f.ItemGrid, r, 4, "22", 5, wt, 6, wt, 7, "1", 11, rate, 12, "500", 13, "GM")
+        f.ItemGrid.CurrentCell = f.ItemGrid(16, r)
+        Hit(f, "ItemGrid_KeyPress")
+    End Sub
+
+    ''' <summary>An approval voucher (issue or receive) of 5 g of the first item to party A1, saved.</summary>
+    Private Shared Function Approval(ByVal item As Func(Of MainForm, ToolStripItem)) As trnSampleIssue
+        Dim f = Ui.Menu(Of trnSampleIssue)(item)
+        f.txtCsCode.Text = "A1"
+        Hit(f, "txtCsCode_KeyPress")
+        f.ItemGrid.Rows.Add()
+        f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+        PickFirstItem()
+        Hit(f, "ItemGrid_KeyPress")
+        Cells(f.ItemGrid, 0, 4, "1", 5, "5", 6, "91.6", 7, "0", 8, "7000")
+        f.ItemGrid.CurrentCell = f.ItemGrid(22, 0)
+        Hit(f, "ItemGrid_KeyPress")
+        f.cmdSave.PerformClick()
+        Return f
+    End Function
+
+    ''' <summary>The first row a query gives.</summary>
+    Private Shared Function One(ByVal sql As String, ByVal ParamArray values() As Object) As DataRow
+        Return Session.Rows(sql, values).Rows(0)
+    End Function
+
+    ''' <summary>A new sale invoice from the menu to customer phone/name with one 10 g line at 7500 a gram, not yet saved.</summary>
+    Private Shared Function Sale(ByVal phone As String, ByVal name As String) As trnSaleBarcode
+        Dim f = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSale)
+        f.txtPhone.Text = phone
+        Hit(f, "txtPhone_KeyPress")
+        f.txtPName.Text = name
+        SaleLine(f, "10", "7500")
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub J33_RetailSaleInvoiceIsSavedWithItsRowsTaxAndStock()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   Dim f = Sale("9800000001", "RAM LAL")
+                   Assert.Equal("000001", f.txtVoucherNo.Text)
+                   Assert.Equal("GOLD RING", f.ItemGrid(1, 0).Value)
+                   Assert.Equal("GOLD", f.ItemGrid(3, 0).Value)
+                   Assert.Equal("80000", f.txtTaxableAmt.Text)
+                   Assert.Equal("82400", f.txtInvoiceAmt.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("The SALE has been saved.", Messages)
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("000001", ct("VchrNo"))
+                   Assert.Equal(82400.0, CDbl(ct("Cn_Net")))
+                   Assert.Equal(1200.0, CDbl(ct("Cn_SgstAmt")))
+                   Assert.Equal(0.0, CDbl(ct("Cn_IgstAmt")))
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn WHERE Itm_Code='G001' AND Tr_Wiss=10").Rows.Count)
+                   Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas WHERE Itm_Code='G001'")))
+                   Assert.Equal("RAM LAL", Session.Scalar("SELECT Cust_Name FROM Customer_Mas WHERE Cust_Phone='9800000001'"))
+                   Assert.Equal("RAM LAL", Session.Scalar("SELECT Name FROM Cash_Trn"))
+                   Dim lt = One("SELECT Sum(Ld_AmtDr) AS Dr, Sum(Ld_AmtCr) AS Cr FROM Ledger_Trn")
+                   Assert.Equal(CDbl(lt("Dr")), CDbl(lt("Cr")))
+                   ' Print: the bill's rows go to the free-format viewer.
+                   f.cmdPrint.PerformClick()
+                   Dim v = Application.OpenForms.OfType(Of rptViewerFree)().Single()
+                   Dim ds = CType(v.GetType().GetField("rDs", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(v), DataSet)
+                   Assert.Equal("2627001CS000001JWSALE", ds.Tables("Print_File").Rows(0)("Cno"))
+                   Assert.Equal("SaleBill_1.RPT", PrintFileName)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J38_PurchaseInvoiceFromAnotherStateTakesIgstAndAddsStock()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   AddParty("SUP1", "MUMBAI BULLION", "006", "MUMBAI", "27AAAAA1111A1Z1")
+                   Dim f = Ui.Menu(Of trnPurchase)(Function(m) m.mnuPurchase)
+                   Assert.Equal("000001", f.txtRefNo.Text)
+                   f.txtVoucherNo.Text = "B-77"
+                   f.txtCsCode.Text = "SUP1"
+                   Hit(f, "txtCsCode_KeyPress")
+                   Assert.Equal("GST PURCHASE 3% INTERSTATE", f.cboTaxType.Text)
+                   Hit(f, "txtGSTno_KeyPress")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("G001", f.ItemGrid(17, 0).Value)
+                   Cells(f.ItemGrid, 0, 3, "1", 4, "10", 5, "100", 6, "0", 7, "7000")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(14, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("2100", f.txtIGSTAmt.Text)
+                   Assert.Equal("72100", f.txtInvAmt.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("The PURCHASE has been saved.", Messages)
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("B-77", ct("VchrNo"))
+                   Assert.Equal("000001", ct("Cn_PurRef"))
+                   Assert.Equal(72100.0, CDbl(ct("Cn_Net")))
+                   Assert.Equal(2100.0, CDbl(ct("Cn_IgstAmt")))
+                   Assert.Equal(110.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas WHERE Itm_Code='G001'")))
+                   Assert.Equal(10.0, CDbl(Session.Scalar("SELECT Tr_WRec FROM Item_Trn")))
+                   Dim lt = One("SELECT Sum(Ld_AmtDr) AS Dr, Sum(Ld_AmtCr) AS Cr FROM Ledger_Trn")
+                   Assert.Equal(72100.0, CDbl(lt("Cr")))
+                   Assert.Equal(CDbl(lt("Dr")), CDbl(lt("Cr")))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J33_AnInvoiceOpenedFromALedgerIsShownEditedAndDeleted()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   Sale("9800000001", "RAM LAL").cmdSave.PerformClick()
+                   Ui.CloseAll()
+                   ' As the item and party ledgers open a bill.
+                   BillLedger = True
+                   VchrType = "SALE INVOICE"
+                   LedgerBillNo = "000001"
+                   LedgerCno = "2627001CS000001JWSALE"
+                   Dim g As New trnSaleBarcode
+                   g.Show()
+                   Ui.Pump()
+                   Assert.Equal("000001", g.txtVoucherNo.Text)
+                   Assert.Equal("RAM LAL", g.txtPName.Text)
+                   Assert.Equal("GOLD RING", g.ItemGrid(1, 0).Value)
+                   Assert.Equal("82400", g.txtInvoiceAmt.Text)
+                   Assert.False(g.cmdSave.Enabled)
+                   g.cmdEdit.PerformClick()
+                   g.txtRemark.Text = "GIFT"
+                   g.cmdSave.PerformClick()
+                   Assert.Equal("GIFT", One("SELECT * FROM Consolidate_Trn")("Cn_Narr"))
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                   Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   Ui.Answers.Enqueue(DialogResult.Yes)
+                   g.cmdDelete.PerformClick()
+                   Assert.Contains("Records Delete!", Messages)
+                   Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
+                   Assert.Equal(0, Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count)
+                   Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   BillLedger = False
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaleRefusesALineWithoutMetalADateOutsideTheYearAndASecondSaveThenNumbersOn()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   Dim f = Sale("9800000001", "RAM LAL")
+                   f.ItemGrid(3, 0).Value = Nothing
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("Please select the correct metal..", Messages)
+                   f.ItemGrid(3, 0).Value = "GOLD"
+                   f.dtpVoucherDate.Value = New Date(2027, 4, 1)
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("Crossing Financial Year Limitations. Please Check?", Messages)
+                   Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
+                   f.dtpVoucherDate.Value = New Date(2026, 12, 15)
+                   f.cmdSave.PerformClick()
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("This voucher is already saved.", Messages)
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
+                   f.cmdAdd.PerformClick()
+                   Assert.Equal("000002", f.txtVoucherNo.Text)
+                   f.txtPCode.Text = "NOSUCH"
+                   Hit(f, "txtPCode_KeyPress")
+                   Assert.Contains("No Customer available.", Messages)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseAndApprovalRefuseAnUnknownOrWrongParty()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   AddParty("C1", "MOHAN", "005", "JAIPUR", "")
+                   Dim p = Ui.Menu(Of trnPurchase)(Function(m) m.mnuPurchase)
+                   p.txtCsCode.Text = "NOSUCH"
+                   Hit(p, "txtCsCode_KeyPress")
+                   Assert.Contains("No Customer available.", Messages)
+                   Assert.Equal("", p.txtCsCode.Text)
+                   Ui.CloseAll()
+                   ' Approval goods go only to a party of the approval group (777).
+                   Messages.Clear()
+                   Dim a = Ui.Menu(Of trnSampleIssue)(Function(m) m.mnuSampleIssue)
+                   a.txtCsCode.Text = "C1"
+                   Hit(a, "txtCsCode_KeyPress")
+                   Assert.Contains("This is not a APPROVAL GOODS PARTY. Please Select Correct Party.", Messages)
+                   a.txtCsCode.Text = "C1"
+                   a.cmdSave.PerformClick()
+                   Assert.Equal(2, Messages.Where(Function(m) m.StartsWith("This is not a APPROVAL")).Count)
+                   Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J34_SaleChallanIsSavedAndNumberedApartFromInvoices()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   Dim f = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSaleChallan)
+                   Assert.Equal("Sale Challan", f.Text)
+                   Assert.Equal("000001", f.txtVoucherNo.Text)
+                   f.txtPhone.Text = "9800000002"
+                   Hit(f, "txtPhone_KeyPress")
+                   f.txtPName.Text = "SITA"
+                   SaleLine(f, "5", "7000")
+                   f.cmdSave.PerformClick()
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("SALE CHALLAN", ct("VType"))
+                   Assert.Equal("2627001CS000001JWCHALLAN", ct("Cno"))
+                   Assert.Equal(38625.0, CDbl(ct("Cn_Net")))
+                   Assert.Equal(95.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   Ui.CloseAll()
+                   f = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSale)
+                   Assert.Equal("000001", f.txtVoucherNo.Text)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J39_PurchaseChallanFromALocalSupplierIsSavedWithCgstAndSgst()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 0)
+                   AddParty("SUP2", "JAIPUR GOLD", "006", "JAIPUR", "08AAAAA2222A1Z2")
+                   Dim f = Ui.Menu(Of trnPurchase)(Function(m) m.mnuPurchaseChallan)
+                   Assert.Equal("Purchase Challan", f.Text)
+                   f.txtVoucherNo.Text = "C-1"
+                   f.txtCsCode.Text = "SUP2"
+                   Hit(f, "txtCsCode_KeyPress")
+                   Assert.Equal("GST PURCHASE 3% LOCAL", f.cboTaxType.Text)
+                   Hit(f, "txtGSTno_KeyPress")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Cells(f.ItemGrid, 0, 3, "1", 4, "20", 5, "91.6", 6, "0.32", 7, "7000")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(14, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   f.cmdSave.PerformClick()
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("PURCHASE CHALLAN", ct("VType"))
+                   ' Pure weight 20 x 91.6% = 18.32 g at 7000 (the demo setup applies no purchase wastage).
+                   Assert.Equal(128240.0, CDbl(ct("Cn_Gross")))
+                   Assert.Equal(1923.6, CDbl(ct("Cn_SgstAmt")))
+                   Assert.Equal(1923.6, CDbl(ct("Cn_CgstAmt")))
+                   Assert.Equal(132087.0, CDbl(ct("Cn_Net")))
+                   Assert.Equal(18.32, CDbl(Session.Scalar("SELECT Itm_PureWt FROM Item_Mas")))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J40_OpeningStockAddsToTheItemAndOpensABatch()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 0)
+                   Dim f = Ui.Menu(Of trnOpeningStock)(Function(m) m.mnuOpeninStock)
+                   Assert.Equal("000001", f.txtVoucherNo.Text)
+                   f.ItemGrid.Rows.Add()
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("GOLD", f.ItemGrid(2, 0).Value)
+                   Cells(f.ItemGrid, 0, 3, "2", 4, "50", 5, "91.6", 6, "0", 7, "7000")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(9, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("32060", f.txtGross.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("The STOCK has been saved.", Messages)
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("OPENING STOCK", ct("VType"))
+                   Assert.Equal(32060.0, CDbl(ct("Cn_Net")))
+                   Dim im = One("SELECT * FROM Item_Mas")
+                   Assert.Equal(50.0, CDbl(im("Itm_WBal")))
+                   Assert.Equal(45.8, CDbl(im("Itm_PureWt")))
+                   Assert.Equal(2.0, CDbl(im("Itm_QBal")))
+                   Dim bt = One("SELECT * FROM Batch_Trn")
+                   Assert.Equal(50.0, CDbl(bt("Bt_WBal")))
+                   Assert.Equal("OS", bt("Pr_Code"))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J41_OldJewelleryBoughtFromACustomerGoesIntoStock()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("OG", "OLD GOLD", "GOLD", 0)
+                   AddParty("C1", "MOHAN", "005", "JAIPUR", "")
+                   Dim f = Ui.Menu(Of trnOldJewPurchase)(Function(m) m.mnuOldJewellaryPurchase)
+                   Assert.Equal("000001", f.txtVoucherNo.Text)
+                   f.txtCsCode.Text = "C1"
+                   Hit(f, "txtCsCode_KeyPress")
+                   Assert.Equal("MOHAN", f.txtCsName.Text)
+                   f.ItemGrid.Rows.Add()
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Cells(f.ItemGrid, 0, 2, "GOLD", 3, "1", 4, "10", 5, "80", 6, "0", 7, "70000")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(9, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("56000", f.txtGross.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("The PURCHASE has been saved.", Messages)
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("OLD PURCHASE", ct("VType"))
+                   Assert.Equal("C1", ct("Pr_Code"))
+                   Assert.Equal(56000.0, CDbl(ct("Cn_Net")))
+                   Assert.Equal(8.0, CDbl(Session.Scalar("SELECT Itm_PureWt FROM Item_Mas")))
+                   Assert.Equal(10.0, CDbl(Session.Scalar("SELECT Bt_WBal FROM Batch_Trn WHERE Pr_Code='C1'")))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J35_ApprovalGoodsIssueTakesTheGoodsOutOfStock()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   AddParty("A1", "APPROVAL CUSTOMER", "777", "JAIPUR", "")
+                   Dim f = Approval(Function(m) m.mnuSampleIssue)
+                   Assert.Equal("Approval Goods Issue", f.HeaderText.Text)
+                   Assert.Contains("The SAMPLE RECEVING has been saved.", Messages)
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("SAMPLE ISSUE", ct("VType"))
+                   Assert.Equal("000001", ct("VchrNo"))
+                   Assert.Equal("A1", ct("Pr_Code"))
+                   Assert.Equal(5.0, CDbl(Session.Scalar("SELECT Tr_WIss FROM Item_Trn")))
+                   Dim im = One("SELECT * FROM Item_Mas")
+                   Assert.Equal(95.0, CDbl(im("Itm_WBal")))
+                   Assert.Equal(95.42, CDbl(im("Itm_PureWt")))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J36_ApprovalGoodsReceiveBringsTheGoodsBack()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 95)
+                   AddParty("A1", "APPROVAL CUSTOMER", "777", "JAIPUR", "")
+                   Dim f = Approval(Function(m) m.mnuSampleReceive)
+                   Assert.Equal("Approval Goods Receive", f.HeaderText.Text)
+                   Assert.Equal("SAMPLE RECEIVE", One("SELECT * FROM Consolidate_Trn")("VType"))
+                   Assert.Equal(5.0, CDbl(Session.Scalar("SELECT Tr_WRec FROM Item_Trn")))
+                   Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J37_MetalGivenForOrnamentsIsSavedAsAStockTransfer()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   AddParty("K1", "KARIGAR", "006", "JAIPUR", "")
+                   Dim f = Ui.Menu(Of trnMetalTfr)(Function(m) m.mnuMetalPayment)
+                   Assert.Equal("000001", f.txtVoucherNo.Text)
+                   f.txtCsCode.Text = "K1"
+                   Hit(f, "txtCsCode_KeyPress")
+                   Assert.Equal("KARIGAR", f.txtCsName.Text)
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Contains("SelectBatch", ModalForms)
+                   Cells(f.ItemGrid, 0, 2, "GOLD", 3, "1", 4, "10", 5, "91.6", 6, "0", 8, "7000")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(10, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("6412", f.txtGross.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("The STOCK TRANSFER has been saved.", Messages)
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("STOCK TRANSFER", ct("VType"))
+                   Assert.Equal("K1", ct("Pr_Code"))
+                   Assert.Equal(10.0, CDbl(Session.Scalar("SELECT Tr_WIss FROM Item_Trn")))
+                   Dim im = One("SELECT * FROM Item_Mas")
+                   Assert.Equal(90.0, CDbl(im("Itm_WBal")))
+                   Assert.Equal(90.84, CDbl(im("Itm_PureWt")))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J42_ServicesBillIsSavedPostedAndPrinted()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Session.Scalar("INSERT INTO Service_Mas (Code,Services,Rate) VALUES ('P1','POLISHING',250)")
+                   Dim f = Ui.Menu(Of trnServices)(Function(m) m.mnuServicesBill)
+                   Assert.Equal("000001", f.txtVoucherNo.Text)
+                   f.txtCustName.Text = "RAVI"
+                   Hit(f, "txtCustName_KeyPress")
+                   f.Grid(0, 0).Value = "P1"
+                   f.Grid.CurrentCell = f.Grid(1, 0)
+                   Hit(f, "Grid_KeyPress")
+                   Assert.Equal("POLISHING", f.Grid(1, 0).Value)
+                   f.Grid(3, 0).Value = "2"
+                   f.Grid.CurrentCell = f.Grid(4, 0)
+                   Hit(f, "Grid_KeyPress")
+                   Assert.Equal("500", f.txtTotalAmount.Text)
+                   f.cmdSave.PerformClick()
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal("SERVICES", ct("VType"))
+                   Assert.Equal("000001", ct("VchrNo"))
+                   Assert.Equal(500.0, CDbl(ct("Cn_Net")))
+                   Assert.Equal("RAVI", ct("Cn_Person"))
+                   Assert.Equal("P1", One("SELECT * FROM Item_Trn WHERE VType='SERVICE'")("Itm_Code"))
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Ld_AmtDr FROM Ledger_Trn WHERE Pr_Code='CS'")))
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='S005'")))
+                   Assert.Equal("SERVICE CHARGES", Session.Scalar("SELECT Message2 FROM Sale_Message"))
+                   ' The bill goes to the viewer at once (an MDI child of the program's main window).
+                   Assert.Equal("SERVICE CHARGES", ReportName)
+                   Assert.Equal(ct("Cno"), LedgerCno)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J43_BarcodeIsGeneratedStoredAndItsLabelsPrinted()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("101", "GOLD CHAIN", "GOLD", 100)
+                   Dim f = Ui.Menu(Of frmBarCodePrinting)(Function(m) m.mnuBarCodePrinting)
+                   f.dgv.Rows.Add()
+                   f.dgv.CurrentCell = f.dgv(1, 0)
+                   PickFirstItem()
+                   Hit(f, "dgv_KeyPress")
+                   Assert.Equal("GOLD CHAIN", f.dgv(1, 0).Value)
+                   Cells(f.dgv, 0, 2, "5.5", 3, "5.25", 4, "22", 6, "2")
+                   f.dgv.CurrentCell = f.dgv(5, 0)
+                   Hit(f, "dgv_KeyPress")
+                   Assert.Equal("1015.55.2522", f.dgv(5, 0).Value)
+                   Dim bc = One("SELECT * FROM tblBarCode")
+                   Assert.Equal("101", bc("Itm_Code"))
+                   Assert.Equal(5.25, CDbl(bc("Net_Wt")))
+                   f.cmdPrint.PerformClick()
+                   Assert.Equal("BARCODE", ReportName)
+                   Assert.True(Application.OpenForms.OfType(Of rptViewer2)().Any())
+                   Dim cmd = Session.Db("OleDbCommand", "SELECT Count(*) FROM Tempfile WHERE TFld1='*1015.55.2522*'", TCn)
+                   Assert.Equal(2, CInt(cmd.ExecuteScalar()))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaleTaxIsLocalOrInterStateByTheBuyersStateOrGstin()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   AddParty("D1", "DELHI TRADERS", "005", "NEW DELHI", "")
+                   ' A party of another state: IGST at 3% on the whole taxable value.
+                   Dim f = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSale)
+                   f.txtPCode.Text = "D1"
+                   Hit(f, "txtPCode_KeyPress")
+                   Assert.Equal("GST SALE 3% INTERSTATE", f.cboTaxType.Text)
+                   SaleLine(f, "10", "7500")
+                   Assert.Equal("2400", f.txtIGSTAmt.Text)
+                   Assert.Equal("0", f.txtSGSTAmt.Text)
+                   f.cmdSave.PerformClick()
+                   Dim ct = One("SELECT * FROM Consolidate_Trn")
+                   Assert.Equal(2400.0, CDbl(ct("Cn_IgstAmt")))
+                   Assert.Equal("D1", ct("Pr_Code"))
+                   Dim lt = One("SELECT Sum(Ld_AmtDr) AS Dr, Sum(Ld_AmtCr) AS Cr FROM Ledger_Trn")
+                   Assert.Equal(CDbl(lt("Dr")), CDbl(lt("Cr")))
+                   Assert.Equal(2400.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='##IGSTST3'")))
+                   Ui.CloseAll()
+                   ' A cash customer whose GSTIN is of another state (27): IGST; one of this state (08): SGST and CGST.
+                   f = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSale)
+                   f.txtGSTno.Text = "27AAAAA1111A1Z1"
+                   Hit(f, "txtGSTno_KeyPress")
+                   Assert.True(f.chkIGST.Checked)
+                   SaleLine(f, "10", "7500")
+                   Assert.Equal("2400", f.txtIGSTAmt.Text)
+                   Ui.CloseAll()
+                   f = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSale)
+                   f.txtGSTno.Text = "08AAAAA1111A1Z1"
+                   Hit(f, "txtGSTno_KeyPress")
+                   SaleLine(f, "10", "7500")
+                   Assert.Equal("1200", f.txtCGSTAmt.Text)
+                   Assert.Equal("0", f.txtIGSTAmt.Text)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+End Class
