@@ -16,9 +16,13 @@ Partial Public Class trnKachhiPurchaseWS
         ' cmdAdd_Click runs.
         cVType = ProcedureName
 
+        ' A ledger's request to show a voucher is kept across cmdAdd_Click, which clears it.
+        Dim xBillLedger As Boolean = BillLedger
         cmdAdd_Click(sender, e)
-        If BillLedger = True Then
+        If xBillLedger = True Then
+            BillLedger = True
             MoveFields()
+            BillLedger = False
         End If
     End Sub
 

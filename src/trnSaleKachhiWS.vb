@@ -70,9 +70,13 @@ Partial Public Class trnSaleKachhiWS
         ' copy also matters because ProcedureName is overwritten with "PHELP" when the party pick
         ' list opens.
         cVType = ProcedureName
+        ' A ledger's request to show a voucher is kept across cmdAdd_Click, which clears it.
+        Dim xBillLedger As Boolean = BillLedger
         Call cmdAdd_Click(sender, e)
-        If BillLedger = True Then
+        If xBillLedger = True Then
+            BillLedger = True
             Call MoveFields()
+            BillLedger = False
         End If
     End Sub
     Public Sub Center_Form()

@@ -561,9 +561,9 @@ Public Class ReportsTests
                    s.cmdOk.PerformClick()
                    Assert.Equal("S1|RAM LAL|500|47500|300|10000|37800", String.Join("|", Enumerable.Range(1, 7).Select(Function(c) s.dgv(c, 0).Value)))
                    EnterOnRow(f, f.dgv, 0, "dgv_KeyPress")
-                   ' Enter hands the bill's control number to the kachhi purchase form it opens.
+                   ' Enter opens the bill in the kachhi purchase form.
                    Assert.Equal(FinYear & "RAMK1KACHHI PURCHASE", LedgerCno)
-                   Assert.Single(Application.OpenForms.OfType(Of trnKachhiPurchaseWS)())
+                   Assert.Equal("K1", Application.OpenForms.OfType(Of trnKachhiPurchaseWS)().Single().txtRefNo.Text)
                    Ui.CloseAll()
                End Sub)
     End Sub
