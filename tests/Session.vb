@@ -85,6 +85,10 @@ Friend Module Session
         ReOpenConnection()
         UserName = "ADMIN"
         UserStatus = "Administrator"
+        ' What an earlier test's screens left in the program's shared values goes, as at a new start.
+        DirectPrint = False
+        FormClose = False
+        BillLedger = False
         LoadParameters(CompCode, FinYear)
     End Sub
 

@@ -33,6 +33,7 @@ Friend Module Ui
             UiThread.SetApartmentState(ApartmentState.STA)
             UiThread.IsBackground = True
             UiThread.Start()
+            AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf Finish
         End If
         Dim failure As Exception = Nothing
         Dim done As New ManualResetEventSlim()
@@ -58,6 +59,24 @@ Friend Module Ui
                  End Sub)
         If Not done.Wait(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("the user-interface steps did not end; messages: " & String.Join(" | ", Messages) & "; modal forms: " & String.Join(", ", ModalForms))
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>
+    ''' Disposes the forms left open on the user-interface thread before the tests' domain goes, so Mono
+    ''' does not finalize their controls after that thread has stopped.
+    ''' </summary>
+    Private Sub Finish(ByVal sender As Object, ByVal e As EventArgs)
+        Dim done As New ManualResetEventSlim()
+        Work.Add(Sub()
+                     For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                         Try
+                             f.Dispose()
+                         Catch
+                         End Try
+                     Next
+                     done.Set()
+                 End Sub)
+        done.Wait(TimeSpan.FromSeconds(20))
     End Sub
 
     Private Sub Watcher_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Watcher.Tick
