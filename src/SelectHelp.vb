@@ -107,7 +107,9 @@ Public Class SelectHelp
             End If
             CurrDr = CurrCmd.ExecuteReader
             da.Fill(ds, TblName)
-            Grid.DataSource = ds.Tables(TblName)
+            ' A new view each time: Mono's grid does not follow the bound table being cleared and
+            ' filled again, and would show no rows and no current row.
+            Grid.DataSource = New DataView(ds.Tables(TblName))
             Grid.DefaultCellStyle.WrapMode = DataGridViewTriState.True
             Grid.GridColor = Color.SkyBlue
             Grid.AllowUserToResizeRows = True

@@ -589,6 +589,12 @@ Public Class masItem
                 MessageBox.Show("Record Updated.")
                 Flag = 3
             End If
+            ' The picture turned into imageBuffer above is stored with the item, where GridToText
+            ' reads it back.
+            CurrCmd = New OleDb.OleDbCommand("UPDATE Item_Mas SET Itm_Pic=? WHERE Itm_Code=?", CurrConn)
+            CurrCmd.Parameters.AddWithValue("?", imageBuffer)
+            CurrCmd.Parameters.AddWithValue("?", txtCode.Text)
+            CurrCmd.ExecuteNonQuery()
             strSQL = "Select Itm_Code,ITM_NAME,Itm_Pack,Itm_IGST,Itm_Pic,Itm_PicPath,Itm_Mrp,AutoCode,Cat_Code,Metal_Name,Div_Code,Div_Name,Itm_HSNCode FROM Item_Detail ORDER BY Itm_Name"
             FillDataInGrid()
             GridToText()

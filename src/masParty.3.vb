@@ -288,6 +288,9 @@ Partial Public Class masParty
         txtCode.Clear()
         txtName.Clear()
         cmbGroup.Text = ""
+        ' Mono keeps the old selection behind the cleared text, so a group set again by name
+        ' would not show; the selection is cleared with it.
+        cmbGroup.SelectedIndex = -1
         txtAddress.Clear()
         cmbCity.Text = ""
         txtPin.Clear()

@@ -323,11 +323,11 @@ CREATE TABLE Customer_Mas (
 );
 
 CREATE TABLE DailyRatesMas (
-    GoldGm           DOUBLE,
-    SilverGm         DOUBLE,
     Today_date       DATETIME,
     Today_GoldRate   DOUBLE,
-    Today_SilverRate DOUBLE
+    GoldGm           DOUBLE,
+    Today_SilverRate DOUBLE,
+    SilverGm         DOUBLE
 );
 
 CREATE TABLE Division_Mas (
@@ -1062,6 +1062,9 @@ INSERT INTO Party_Mas (Pr_Id, Pr_Code, Pr_Name, Grp_Code, Pr_Under, Pr_system, P
     (63, 'GP3C', 'GST PURCHASE 3% INTERSTATE', '004', '##IGSTP3', 'Y', 'GSTPURCHASE3%INTERSTATE', '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y');
 
 INSERT INTO Zone_Mas (Zone_Code, Zone_Name) VALUES ('1', 'NORTH'), ('2', 'WEST');
+
+-- masParty reads the mnuCity row of MenuSelection when it loads; enabled, so no menu is hidden.
+INSERT INTO MenuSelection (MenuId, TechName, HeadMenu, MenuUnder, MenuEnable) VALUES (1, 'mnuCity', 'MASTERS', 1, 'Y');
 
 -- State_Code is the GST state code (GSTR-1 shows State_Code-State_Name).
 INSERT INTO State_Mas (State_Id, State_Code, State_Name, Zone_Code, Zone_Name) VALUES
