@@ -62,6 +62,7 @@ Partial Class RptPartyLedger
         Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column12 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column14 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.txtLcode = New System.Windows.Forms.TextBox()
@@ -294,7 +295,7 @@ Partial Class RptPartyLedger
         'Grid
         '
         Me.Grid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.Grid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column2, Me.Column3, Me.Column10, Me.Column5, Me.Column6, Me.Column7, Me.Column13, Me.Column8, Me.Column1, Me.Column4, Me.Column9, Me.Column11, Me.Column12})
+        Me.Grid.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column2, Me.Column3, Me.Column10, Me.Column5, Me.Column6, Me.Column7, Me.Column13, Me.Column8, Me.Column1, Me.Column4, Me.Column9, Me.Column11, Me.Column12, Me.Column14})
         Me.Grid.Location = New System.Drawing.Point(3, 89)
         Me.Grid.Name = "Grid"
         Me.Grid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
@@ -381,6 +382,12 @@ Partial Class RptPartyLedger
         '
         Me.Column12.HeaderText = "InvType"
         Me.Column12.Name = "Column12"
+        '
+        'Column14
+        '
+        Me.Column14.HeaderText = "BookMark"
+        Me.Column14.Name = "Column14"
+        Me.Column14.Visible = False
         '
         'Label2
         '
@@ -574,4 +581,5 @@ Partial Class RptPartyLedger
     Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewTextBoxColumn
 End Class

@@ -280,6 +280,7 @@ Public Class RptPartyLedger
                     Grid.Item(10, CurrentRow).Value = CurrDr!Cno.ToString   '  cno for chq payment received, challan no, 
                     Grid.Item(11, CurrentRow).Value = CurrDr!Ld_Metal.ToString
                     Grid.Item(12, CurrentRow).Value = CurrDr!Invoice_Type.ToString
+                    Grid.Item(13, CurrentRow).Value = CurrDr!Ld_CQ.ToString
                     CurrentRow = CurrentRow + 1
                 End While
                 ' The totals row fills only the debit and credit columns. Its balance cell stays
@@ -594,7 +595,7 @@ Public Class RptPartyLedger
     Private Sub btnBookMarkEntry_Click(sender As Object, e As EventArgs) Handles btnBookMarkEntry.Click
         Dim xCno As String
         Dim xPrCode As String
-        xCno = Grid.Item(11, CurrentRow).Value
+        xCno = Grid.Item(10, CurrentRow).Value
         xCq = Grid.Item(13, CurrentRow).Value
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         ' A blank or "-" flag counts as unchecked, so this click sets it to 'Y'. Any other value

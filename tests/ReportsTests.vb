@@ -132,10 +132,16 @@ Public Class ReportsTests
                    f.txtFromDate.Text = "01/04/2026"
                    f.txtToDate.Text = "31/05/2026"
                    f.cmdOk.PerformClick()
-                   Assert.Equal("||OPENING BALANCE|||1000|DR||||||", Cells(f.Grid, 0))
-                   Assert.Equal("10/04/2026|000001|SALE INVOICE|5000.00|0.00|6000.00|DR|BY CASH|SALES ACCOUNT|RAM|" & FinYear & "001CS000001JWSALE||", Cells(f.Grid, 1))
-                   Assert.Equal("05/05/2026|000001|CASH RECEIVED|0.00|2000.00|4000.00|DR|BY CASH|CASH|RAM|" & FinYear & "001RAM000001CASHREC||", Cells(f.Grid, 2))
-                   Assert.Equal("|||5000.00|2000.00||||||||", Cells(f.Grid, 3))
+                   Assert.Equal("||OPENING BALANCE|||1000|DR|||||||", Cells(f.Grid, 0))
+                   Assert.Equal("10/04/2026|000001|SALE INVOICE|5000.00|0.00|6000.00|DR|BY CASH|SALES ACCOUNT|RAM|" & FinYear & "001CS000001JWSALE|||-", Cells(f.Grid, 1))
+                   Assert.Equal("05/05/2026|000001|CASH RECEIVED|0.00|2000.00|4000.00|DR|BY CASH|CASH|RAM|" & FinYear & "001RAM000001CASHREC|||-", Cells(f.Grid, 2))
+                   Assert.Equal("|||5000.00|2000.00|||||||||", Cells(f.Grid, 3))
+                   ' The bookmark marks the entry of the chosen row, and takes the mark off again.
+                   f.Grid.CurrentCell = f.Grid(0, 2)
+                   Ctl(Of Button)(f, "btnBookMarkEntry").PerformClick()
+                   Assert.Equal("Y", Session.Scalar("SELECT Ld_CQ FROM Ledger_Trn WHERE Pr_Code='RAM' AND Cno=?", FinYear & "001RAM000001CASHREC"))
+                   Ctl(Of Button)(f, "btnBookMarkEntry").PerformClick()
+                   Assert.Equal("-", Session.Scalar("SELECT Ld_CQ FROM Ledger_Trn WHERE Pr_Code='RAM' AND Cno=?", FinYear & "001RAM000001CASHREC"))
                    ' Enter on a row opens the voucher it names.
                    EnterOnRow(f, f.Grid, 1, "Grid_KeyPress")
                    Dim v = Application.OpenForms.OfType(Of trnSaleBarcode)().Single()
