@@ -14,8 +14,9 @@
 '   the first one's transaction (a transaction begun meanwhile on another connection is a SQLite savepoint).
 ' - A reader holds its rows itself, so it stays usable while other commands run, until it is closed or its
 '   connection is closed.
-' The SQL rewriting (dates as ISO text, positional ? binding, Jet forms) is in OleDbSql.vb and the Jet
-' functions (DateValue, Year, Month, Day, Len, Val, IIf) in OleDbFunctions.vb.
+' The SQL rewriting (dates as ISO text, positional ? binding, Jet forms) is in OleDbSql.vb, which is given
+' the file's declared column types (read once per file, again after DDL), and the Jet functions
+' (DateValue, Year, Month, Day, Len, Val, IIf) in OleDbFunctions.vb.
 Namespace Global.System.Data.OleDb
 
     Public NotInheritable Class OleDbSchemaGuid
@@ -48,6 +49,7 @@ Namespace Global.System.Data.OleDb
         Friend ReadOnly Pending As New List(Of OleDbTransaction)
         Friend Identity As String = ""
         Private users As Integer
+        Private columnTypes As OleDbJetSql.ColumnTypes
 
         Private Sub New(path As String)
             Key = path
@@ -195,11 +197,20 @@ Namespace Global.System.Data.OleDb
             End SyncLock
         End Sub
 
+        ''' <summary>The declared column types of the file's tables, read again after DDL the program sends.</summary>
+        Friend Function Columns() As OleDbJetSql.ColumnTypes
+            SyncLock Gate
+                If columnTypes Is Nothing Then columnTypes = OleDbJetSql.ColumnTypes.Read(Sqlite)
+                Return columnTypes
+            End SyncLock
+        End Function
+
         Friend Function Run(st As OleDbJetSql.Statement, params As OleDbParameterCollection, wantRows As Boolean, ByRef affected As Integer) As OleDbDataReader
             SyncLock Gate
+                If st.Ddl Then columnTypes = Nothing
                 Using cmd As New Global.Mono.Data.Sqlite.SqliteCommand(st.Sql, Sqlite)
                     For i As Integer = 0 To st.Markers - 1
-                        Dim v As Object = OleDbJetSql.ParamValue(params(i).Value)
+                        Dim v As Object = OleDbJetSql.ParamValue(params(i).Value, st.KeepText(i))
                         Dim p As New Global.Mono.Data.Sqlite.SqliteParameter(OleDbJetSql.ParamPrefix & i.ToString(Globalization.CultureInfo.InvariantCulture))
                         If TypeOf v Is String Then
                             p.DbType = DbType.String
@@ -760,7 +771,7 @@ Namespace Global.System.Data.OleDb
             End If
             If _commandText.Trim() = "" Then Throw New InvalidOperationException(method & ": CommandText property has not been initialized")
             _connection.ValidateTransaction(_transaction, method)
-            Dim st As OleDbJetSql.Statement = OleDbJetSql.Translate(_commandText)
+            Dim st As OleDbJetSql.Statement = OleDbJetSql.Translate(_commandText, _connection.File.Columns())
             If st.NoOp Then
                 affected = 0
                 Return If(wantRows, New OleDbDataReader(New String() {}, New Type() {}, New List(Of Object())), Nothing)

@@ -3,7 +3,9 @@
 ' program sends into SQL that SQLite reads with the same meaning, and the value rules on both sides:
 ' - dates are stored as ISO text, 'yyyy-MM-dd' at midnight and 'yyyy-MM-dd HH:mm:ss' otherwise; US date texts
 '   ('M/d/yyyy', 'MM/dd/yyyy', with or without a time of day, and #..# literals) in literals and parameters
-'   are turned into that form, so BETWEEN, <, = and ORDER BY on dates work as in Jet;
+'   are turned into that form, so BETWEEN, <, = and ORDER BY on dates work as in Jet; a text stored into or
+'   compared with a column declared as text (INSERT column list, SET col =, col = / < / > / <> / LIKE /
+'   BETWEEN / IN) stays as written, as Jet keeps it (the declared types come from the file, see ColumnTypes);
 ' - ? and @name markers are bound by position, whatever the parameters are called;
 ' - TOP n, DELETE *, a negative number pasted after a minus sign ("--12"), the nested JOIN ... ON ... ON ...
 '   form, & (concatenation) and True/False are rewritten; ALTER TABLE ... ALTER COLUMN is accepted and ignored;
@@ -18,6 +20,46 @@ Namespace Global.System.Data.OleDb
             Public Sql As String
             Public Markers As Integer
             Public NoOp As Boolean
+            Public Ddl As Boolean
+            Public KeepText As Boolean() ' per marker: a text that meets a text column is kept as written
+        End Class
+
+        ''' <summary>The declared column types of one database file's tables and views (read once, again after DDL).</summary>
+        Friend NotInheritable Class ColumnTypes
+            Private Shared lastStamp As Integer
+            Friend ReadOnly Stamp As Integer = Threading.Interlocked.Increment(lastStamp)
+            Friend ReadOnly Tables As New Dictionary(Of String, Dictionary(Of String, ColKind))(StringComparer.OrdinalIgnoreCase)
+
+            Friend Shared Function Read(conn As Global.Mono.Data.Sqlite.SqliteConnection) As ColumnTypes
+                Dim ct As New ColumnTypes()
+                Dim names As New List(Of String)
+                Using c As Global.Mono.Data.Sqlite.SqliteCommand = conn.CreateCommand()
+                    c.CommandText = "SELECT name FROM sqlite_master WHERE type IN ('table','view') AND name NOT LIKE 'sqlite%'"
+                    Using r As Global.Mono.Data.Sqlite.SqliteDataReader = c.ExecuteReader()
+                        While r.Read()
+                            names.Add(r.GetString(0))
+                        End While
+                    End Using
+                End Using
+                For Each nm As String In names
+                    Dim cols As New Dictionary(Of String, ColKind)(StringComparer.OrdinalIgnoreCase)
+                    Try
+                        Using c As Global.Mono.Data.Sqlite.SqliteCommand = conn.CreateCommand()
+                            c.CommandText = "PRAGMA table_info(""" & nm.Replace("""", """""") & """)"
+                            Using r As Global.Mono.Data.Sqlite.SqliteDataReader = c.ExecuteReader()
+                                While r.Read()
+                                    Dim scale As Integer
+                                    cols(Convert.ToString(r.GetValue(1))) = KindOf(Convert.ToString(r.GetValue(2)), scale)
+                                End While
+                            End Using
+                        End Using
+                    Catch ex As Global.Mono.Data.Sqlite.SqliteException
+                        ' A view over a table that is gone: its columns stay unknown.
+                    End Try
+                    ct.Tables(nm) = cols
+                Next
+                Return ct
+            End Function
         End Class
 
         Private Enum TokKind
@@ -46,20 +88,21 @@ Namespace Global.System.Data.OleDb
         Friend Const ParamPrefix As String = "@oledb_p"
 
         ''' <summary>Jet SQL in, SQLite SQL out (cached, the program sends the same texts again and again).</summary>
-        Friend Shared Function Translate(sql As String) As Statement
+        Friend Shared Function Translate(sql As String, cols As ColumnTypes) As Statement
             Dim st As Statement = Nothing
+            Dim key As String = cols.Stamp.ToString(Globalization.CultureInfo.InvariantCulture) & ":" & sql
             SyncLock CacheLock
-                If Cache.TryGetValue(sql, st) Then Return st
+                If Cache.TryGetValue(key, st) Then Return st
             End SyncLock
-            st = TranslateNew(sql)
+            st = TranslateNew(sql, cols)
             SyncLock CacheLock
                 If Cache.Count > 4000 Then Cache.Clear()
-                Cache(sql) = st
+                Cache(key) = st
             End SyncLock
             Return st
         End Function
 
-        Private Shared Function TranslateNew(sql As String) As Statement
+        Private Shared Function TranslateNew(sql As String, cols As ColumnTypes) As Statement
             Dim toks As List(Of Tok) = Tokenize(sql)
             Dim st As New Statement()
 
@@ -73,6 +116,7 @@ Namespace Global.System.Data.OleDb
                     If words.Count < 3 Then Exit For
                 End If
             Next
+            st.Ddl = words.Count >= 1 AndAlso (words(0) = "CREATE" OrElse words(0) = "ALTER" OrElse words(0) = "DROP")
             If words.Count >= 4 AndAlso words(0) = "ALTER" AndAlso words(1) = "TABLE" AndAlso words(3) = "ALTER" Then
                 ' Jet changes the column's type; SQLite cannot, and the declared type stays.
                 st.NoOp = True
@@ -80,18 +124,21 @@ Namespace Global.System.Data.OleDb
                 Return st
             End If
 
-            ' Markers, literals, operators.
+            ' Markers, literals, operators. A date text that meets a text column stays as written.
+            Dim ctx As New ValueContext(toks, cols)
+            Dim keep As New List(Of Boolean)
             Dim n As Integer = 0
             For i As Integer = 0 To toks.Count - 1
                 Dim t As Tok = toks(i)
                 Select Case t.Kind
                     Case TokKind.Param
+                        keep.Add(ctx.MeetsText(i))
                         t.Text = ParamPrefix & n.ToString(Globalization.CultureInfo.InvariantCulture)
                         n += 1
                     Case TokKind.Str
                         Dim inner As String = t.Text.Substring(1, t.Text.Length - 2).Replace("''", "'")
                         Dim iso As String = UsDateToIso(inner)
-                        If iso IsNot Nothing Then t.Text = "'" & iso & "'"
+                        If iso IsNot Nothing AndAlso Not ctx.MeetsText(i) Then t.Text = "'" & iso & "'"
                     Case TokKind.Op
                         If t.Text = "&" Then t.Text = "||"
                     Case TokKind.Word
@@ -102,6 +149,7 @@ Namespace Global.System.Data.OleDb
                 End Select
             Next
             st.Markers = n
+            st.KeepText = keep.ToArray()
 
             If words.Count >= 1 AndAlso words(0) = "DELETE" Then DropDeleteStar(toks)
             FixTop(toks)
@@ -241,6 +289,184 @@ Namespace Global.System.Data.OleDb
             Next
             Return False
         End Function
+
+        Private Shared Function PrevSolid(toks As List(Of Tok), i As Integer) As Integer
+            Dim j As Integer = i - 1
+            While j >= 0 AndAlso toks(j).Kind = TokKind.Space
+                j -= 1
+            End While
+            Return j
+        End Function
+
+        ' Where a value (a literal or a marker) goes: the column it is stored into (INSERT column list, SET col =)
+        ' or compared with (col = / < / > / <= / >= / <> / LIKE / BETWEEN .. AND .., IN (..), either side), and
+        ' whether that column is declared as text in the tables the statement names.
+        Private NotInheritable Class ValueContext
+            Private ReadOnly toks As List(Of Tok)
+            Private ReadOnly cols As ColumnTypes
+            Private ReadOnly aliases As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
+            Private ReadOnly tables As New List(Of String)
+            Private ReadOnly insertCols As New Dictionary(Of Integer, String)
+            Private insertTable As String
+
+            Private Shared ReadOnly Compare As String() = {"=", "<", ">", "<=", ">=", "<>", "!="}
+            Private Shared ReadOnly Keywords As String() = {"WHERE", "ON", "SET", "VALUES", "SELECT", "INNER", "LEFT", "RIGHT", "OUTER", "FULL", "CROSS",
+                "JOIN", "NATURAL", "GROUP", "ORDER", "HAVING", "UNION", "LIMIT", "AS", "AND", "OR", "NOT", "IN", "IS", "NULL", "LIKE", "BETWEEN"}
+
+            Public Sub New(toks As List(Of Tok), cols As ColumnTypes)
+                Me.toks = toks
+                Me.cols = cols
+                ' The tables after FROM, JOIN, INTO and UPDATE (and a FROM list's commas), with their aliases.
+                For i As Integer = 0 To toks.Count - 1
+                    If Not IsWord(toks(i), "FROM", "JOIN", "INTO", "UPDATE") Then Continue For
+                    Dim j As Integer = i
+                    Do
+                        j = NextSolid(toks, j)
+                        While j < toks.Count AndAlso toks(j).Text = "("
+                            j = NextSolid(toks, j)
+                        End While
+                        If j >= toks.Count OrElse Not IsName(toks(j)) Then Exit Do
+                        Dim table As String = Unbracket(toks(j))
+                        tables.Add(table)
+                        If IsWord(toks(i), "INTO") AndAlso insertTable Is Nothing Then insertTable = table
+                        j = NextSolid(toks, j)
+                        If j < toks.Count AndAlso IsWord(toks(j), "AS") Then j = NextSolid(toks, j)
+                        If j < toks.Count AndAlso IsName(toks(j)) Then
+                            aliases(Unbracket(toks(j))) = table
+                            j = NextSolid(toks, j)
+                        End If
+                    Loop While j < toks.Count AndAlso toks(j).Text = ","
+                Next
+                ' INSERT INTO t (c1, c2, ..) VALUES (v1, v2, ..): a value that is a single token goes into its column.
+                Dim first As Integer = NextSolid(toks, -1)
+                If insertTable Is Nothing OrElse first >= toks.Count OrElse Not IsWord(toks(first), "INSERT") Then Return
+                Dim into As Integer = first
+                While into < toks.Count AndAlso Not IsWord(toks(into), "INTO")
+                    into += 1
+                End While
+                Dim close As Integer
+                Dim names As List(Of List(Of Integer)) = Items(NextSolid(toks, NextSolid(toks, into)), close)
+                If names Is Nothing Then Return
+                Dim v As Integer = NextSolid(toks, close)
+                If v >= toks.Count OrElse Not IsWord(toks(v), "VALUES") Then Return
+                Dim values As List(Of List(Of Integer)) = Items(NextSolid(toks, v), close)
+                If values Is Nothing OrElse values.Count <> names.Count Then Return
+                For k As Integer = 0 To values.Count - 1
+                    If values(k).Count = 1 AndAlso names(k).Count = 1 Then insertCols(values(k)(0)) = Unbracket(toks(names(k)(0)))
+                Next
+            End Sub
+
+            ' The solid tokens of each item of the list in parentheses opened at toks(open); close: its ")".
+            Private Function Items(open As Integer, ByRef close As Integer) As List(Of List(Of Integer))
+                If open >= toks.Count OrElse toks(open).Text <> "(" Then Return Nothing
+                Dim list As New List(Of List(Of Integer)) From {New List(Of Integer)}
+                Dim depth As Integer = 0
+                For k As Integer = open + 1 To toks.Count - 1
+                    Dim tx As String = toks(k).Text
+                    If tx = "(" Then depth += 1
+                    If tx = ")" Then
+                        If depth = 0 Then
+                            close = k
+                            Return list
+                        End If
+                        depth -= 1
+                    End If
+                    If depth = 0 AndAlso tx = "," Then
+                        list.Add(New List(Of Integer))
+                    ElseIf toks(k).Kind <> TokKind.Space Then
+                        list(list.Count - 1).Add(k)
+                    End If
+                Next
+                Return Nothing
+            End Function
+
+            ''' <summary>True when the value at toks(i) is stored into or compared with a column declared as text.</summary>
+            Friend Function MeetsText(i As Integer) As Boolean
+                If cols Is Nothing Then Return False
+                Dim col As String = Nothing
+                If insertCols.TryGetValue(i, col) Then Return IsText(insertTable, col)
+                Dim nx As Integer = NextSolid(toks, i)
+                If nx < toks.Count AndAlso IsArith(toks(nx)) Then Return False
+                Dim p As Integer = PrevSolid(toks, i)
+                If p < 0 Then Return False
+                Dim at As Integer = -1
+                If Array.IndexOf(Compare, toks(p).Text) >= 0 OrElse IsWord(toks(p), "LIKE", "BETWEEN") Then
+                    at = p
+                ElseIf IsWord(toks(p), "AND") Then
+                    Dim b As Integer = PrevSolid(toks, PrevSolid(toks, p))
+                    If b >= 0 AndAlso IsWord(toks(b), "BETWEEN") Then at = b
+                ElseIf toks(p).Text = "(" OrElse toks(p).Text = "," Then
+                    ' IN (a, b, ..): back to the list's "(".
+                    Dim depth As Integer = 0
+                    Dim k As Integer = p
+                    While k >= 0
+                        If toks(k).Text = ")" Then depth += 1
+                        If toks(k).Text = "(" Then
+                            If depth = 0 Then Exit While
+                            depth -= 1
+                        End If
+                        k -= 1
+                    End While
+                    If k > 0 AndAlso PrevSolid(toks, k) >= 0 AndAlso IsWord(toks(PrevSolid(toks, k)), "IN") Then at = PrevSolid(toks, k)
+                End If
+                If at >= 0 Then Return ColumnIsText(PrevSolid(toks, at), -1)
+                ' The other way round: value op column.
+                If nx < toks.Count AndAlso Array.IndexOf(Compare, toks(nx).Text) >= 0 Then Return ColumnIsText(NextSolid(toks, nx), 1)
+                Return False
+            End Function
+
+            ' The column [q.]name that ends (dir -1) or starts (dir 1) at toks(c): is it declared as text?
+            Private Function ColumnIsText(c As Integer, dir As Integer) As Boolean
+                If c < 0 OrElse c >= toks.Count OrElse Not IsName(toks(c)) Then Return False
+                Dim first As Integer = c, last As Integer = c
+                If dir < 0 Then
+                    Dim d As Integer = PrevSolid(toks, c)
+                    If d >= 0 AndAlso toks(d).Text = "." Then first = PrevSolid(toks, d)
+                Else
+                    Dim d As Integer = NextSolid(toks, c)
+                    If d < toks.Count AndAlso toks(d).Text = "." Then last = NextSolid(toks, d)
+                End If
+                If first < 0 OrElse last >= toks.Count OrElse Not IsName(toks(first)) OrElse Not IsName(toks(last)) Then Return False
+                ' A part of an expression or a function call is no column.
+                Dim before As Integer = PrevSolid(toks, first), after As Integer = NextSolid(toks, last)
+                If before >= 0 AndAlso IsArith(toks(before)) Then Return False
+                If after < toks.Count AndAlso (IsArith(toks(after)) OrElse toks(after).Text = "(") Then Return False
+                Dim name As String = Unbracket(toks(last))
+                If first < last Then Return IsText(Unbracket(toks(first)), name)
+                Dim found As Boolean = False
+                For Each tb As String In tables
+                    Dim kinds As Dictionary(Of String, ColKind) = Nothing
+                    Dim k As ColKind
+                    If cols.Tables.TryGetValue(tb, kinds) AndAlso kinds.TryGetValue(name, k) Then
+                        If k <> ColKind.Text Then Return False
+                        found = True
+                    End If
+                Next
+                Return found
+            End Function
+
+            Private Function IsText(table As String, col As String) As Boolean
+                Dim tb As String = Nothing
+                If Not aliases.TryGetValue(table, tb) Then tb = table
+                Dim kinds As Dictionary(Of String, ColKind) = Nothing
+                Dim k As ColKind
+                Return cols.Tables.TryGetValue(tb, kinds) AndAlso kinds.TryGetValue(col, k) AndAlso k = ColKind.Text
+            End Function
+
+            Private Shared Function IsName(t As Tok) As Boolean
+                Return (t.Kind = TokKind.Word OrElse t.Kind = TokKind.Brk) AndAlso Not IsWord(t, Keywords)
+            End Function
+
+            Private Shared Function IsArith(t As Tok) As Boolean
+                If t.Kind = TokKind.Op Then Return t.Text = "+" OrElse t.Text = "-" OrElse t.Text = "*" OrElse t.Text = "/" OrElse t.Text = "\" OrElse t.Text = "&" OrElse t.Text = "||"
+                Return IsWord(t, "MOD")
+            End Function
+
+            Private Shared Function Unbracket(t As Tok) As String
+                If t.Kind = TokKind.Brk AndAlso t.Text.Length >= 2 Then Return t.Text.Substring(1, t.Text.Length - 2)
+                Return t.Text
+            End Function
+        End Class
 
         ' DELETE * FROM t  /  DELETE t.* FROM t
         Private Shared Sub DropDeleteStar(toks As List(Of Tok))
@@ -686,10 +912,12 @@ Namespace Global.System.Data.OleDb
 
         ' ---------------------------------------------------------------- parameter values
 
-        ''' <summary>A parameter value as SQLite gets it (Jet's conversions: dates to ISO text, True as -1).</summary>
-        Friend Shared Function ParamValue(v As Object) As Object
+        ''' <summary>A parameter value as SQLite gets it (Jet's conversions: dates to ISO text, True as -1);
+        ''' keepText: it meets a text column, where a date text stays as written.</summary>
+        Friend Shared Function ParamValue(v As Object, keepText As Boolean) As Object
             If v Is Nothing OrElse TypeOf v Is DBNull Then Return DBNull.Value
             If TypeOf v Is DateTime Then Return IsoText(CDate(v))
+            If TypeOf v Is String AndAlso keepText Then Return v
             If TypeOf v Is String Then
                 Dim iso As String = UsDateToIso(CStr(v))
                 If iso IsNot Nothing Then Return iso

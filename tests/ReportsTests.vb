@@ -172,7 +172,7 @@ Public Class ReportsTests
                    Dim t = r.DataSource.Tables("TempFile")
                    Assert.Equal(2, t.Rows.Count)
                    Assert.Equal("OPENING BALANCE|1000|DR", t.Rows(0)("TFLD5") & "|" & t.Rows(0)("TN3") & "|" & t.Rows(0)("TFLD6"))
-                   Assert.Equal(May5, CDate(t.Rows(1)("TFLD3")))
+                   Assert.Equal("05/05/2026", CStr(t.Rows(1)("TFLD3")))
                    Assert.Equal("CASH RECEIVED|0|400|600|DR|RAM LAL", String.Join("|", t.Rows(1)("TFLD5"), t.Rows(1)("TN1"), t.Rows(1)("TN2"), t.Rows(1)("TN3"), t.Rows(1)("TFLD6"), t.Rows(1)("TFLD12")))
                    Dim v = Application.OpenForms.OfType(Of rptViewer)().Last()
                    ' Print: frmPrint again, then the PDF printer.
