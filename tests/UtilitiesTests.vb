@@ -34,6 +34,11 @@ Public Class UtilitiesTests
         Return Sub(d)
                    Dim all = d.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control).Concat({c}))
                    all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                   ' Mono's dialog makes its thumbnails on a thread of its own, which Open waits for: let it end first.
+                   For i As Integer = 1 To 50
+                       Application.DoEvents()
+                       Threading.Thread.Sleep(10)
+                   Next
                    all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
                End Sub
     End Function
