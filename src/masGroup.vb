@@ -158,13 +158,14 @@ Public Class masGroup
         ' If neither radio button is checked, PSFlag keeps its default "P".
         If btnPrimary.Checked = True Then
             PSFlag = "P"
+            cmbMainHead.Text = ""
         End If
 
         If btnSec.Checked = True Then
             PSFlag = "S"
         End If
 
-        ' This runs whenever the combo has text, including while it is hidden for a primary group.
+        ' This runs whenever the combo has text, which a primary group has cleared above.
         If Not (cmbMainHead.Text = "") Then
             CurrCmd = New OleDbCommand("Select Grp_Code FROM Group_Mas WHERE Grp_Name=?", CurrConn)
             CurrCmd.Parameters.AddWithValue("@Grp_Name", cmbMainHead.Text)

@@ -48,10 +48,9 @@ Public Class masItem
         SearchType = ""
         txtCode.Clear()
         txtName.Clear()
-        ' The order of this select list fixes the grid column indices read in GridToText: 0 code,
-        ' 1 name, 2 unit, 3 GST, 5 picture path, 6 MRP, 7 AutoCode, 8 category code, 9 metal, 10
-        ' division code, 11 division name, 12 HSN. The same query is repeated after delete, after
-        ' save and in the search, and all copies must keep this order.
+        ' GridToText reads code, name, unit and GST by position (0 to 3) and the rest by column
+        ' name, as Mono makes no grid column for the picture. The same query is repeated after
+        ' delete, after save and in the search, and all copies must keep this order.
         strSQL = "Select Itm_Code,ITM_NAME,Itm_Pack,Itm_IGST,Itm_Pic,Itm_PicPath,Itm_Mrp,AutoCode,Cat_Code,Metal_Name,Div_Code,Div_Name,Itm_HSNCode FROM Item_Detail ORDER BY Itm_Name"
         FillDataInGrid()
         GridToText()
@@ -156,15 +155,15 @@ Public Class masItem
             txtName.Text = CStr(IIf(Not IsDBNull(Grid.Item(1, i).Value), Grid.Item(1, i).Value, ""))
             txtSalePack.Text = CStr(IIf(Not IsDBNull(Grid.Item(2, i).Value), Grid.Item(2, i).Value, ""))
             txtTax.Text = CStr(IIf(Not IsDBNull(Grid.Item(3, i).Value), Grid.Item(3, i).Value, ""))
-            txtItemId.Text = CStr(IIf(Not IsDBNull(Grid.Item(5, i).Value), Grid.Item(5, i).Value, ""))
-            txtMrp.Text = CStr(IIf(Not IsDBNull(Grid.Item(6, i).Value), Grid.Item(6, i).Value, ""))
+            txtItemId.Text = CStr(IIf(Not IsDBNull(Grid.Rows(i).Cells("Itm_PicPath").Value), Grid.Rows(i).Cells("Itm_PicPath").Value, ""))
+            txtMrp.Text = CStr(IIf(Not IsDBNull(Grid.Rows(i).Cells("Itm_Mrp").Value), Grid.Rows(i).Cells("Itm_Mrp").Value, ""))
             ' A null AutoCode shows as "000000", which Val turns into 0 when deleting.
-            txtAutoCode.Text = CStr(IIf(Not IsDBNull(Grid.Item(7, i).Value), Grid.Item(7, i).Value, "000000"))
-            txtCatCode.Text = CStr(IIf(Not IsDBNull(Grid.Item(8, i).Value), Grid.Item(8, i).Value, ""))
-            cmbMetal.Text = CStr(IIf(Not IsDBNull(Grid.Item(9, i).Value), Grid.Item(9, i).Value, ""))
-            txtDivCode.Text = CStr(IIf(Not IsDBNull(Grid.Item(10, i).Value), Grid.Item(10, i).Value, ""))
-            cmbItemDiv.Text = CStr(IIf(Not IsDBNull(Grid.Item(11, i).Value), Grid.Item(11, i).Value, ""))
-            txtHSNCode.Text = CStr(IIf(Not IsDBNull(Grid.Item(12, i).Value), Grid.Item(12, i).Value, ""))
+            txtAutoCode.Text = CStr(IIf(Not IsDBNull(Grid.Rows(i).Cells("AutoCode").Value), Grid.Rows(i).Cells("AutoCode").Value, "000000"))
+            txtCatCode.Text = CStr(IIf(Not IsDBNull(Grid.Rows(i).Cells("Cat_Code").Value), Grid.Rows(i).Cells("Cat_Code").Value, ""))
+            cmbMetal.Text = CStr(IIf(Not IsDBNull(Grid.Rows(i).Cells("Metal_Name").Value), Grid.Rows(i).Cells("Metal_Name").Value, ""))
+            txtDivCode.Text = CStr(IIf(Not IsDBNull(Grid.Rows(i).Cells("Div_Code").Value), Grid.Rows(i).Cells("Div_Code").Value, ""))
+            cmbItemDiv.Text = CStr(IIf(Not IsDBNull(Grid.Rows(i).Cells("Div_Name").Value), Grid.Rows(i).Cells("Div_Name").Value, ""))
+            txtHSNCode.Text = CStr(IIf(Not IsDBNull(Grid.Rows(i).Cells("Itm_HSNCode").Value), Grid.Rows(i).Cells("Itm_HSNCode").Value, ""))
             Try
                 If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
                 CurrCmd = New OleDb.OleDbCommand("SELECT Itm_Pic From Item_Mas WHERE Itm_Code=? ", CurrConn)
@@ -407,8 +406,8 @@ Public Class masItem
         If CurrDr.HasRows Then
             If MessageBox.Show("This code has transactions. Do you still want to delete this code ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
                 If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-                ' The row is deleted by AutoCode, the hidden key from grid column 7, not by
-                ' Itm_Code.
+                ' The row is deleted by AutoCode, the hidden key from the grid's AutoCode column,
+                ' not by Itm_Code.
                 CurrCmd = New OleDb.OleDbCommand("Delete FROM Item_Mas WHERE AutoCode=" & Val(txtAutoCode.Text) & " ", CurrConn)
                 CurrCmd.ExecuteNonQuery()
                 MessageBox.Show("Record Delete!")

@@ -157,6 +157,33 @@ Public Class MastersTests
     End Sub
 
     <Fact>
+    Public Sub J10_ItemFoundAgainShowsItsOwnValuesAndPictureAndIsModifiedAndDeletedByItsOwnKey()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Dim f = Ui.Menu(Of masItem)(Function(m) m.mnuItemMas)
+                   For Each it In {({"SILVER ANKLET", "SILVER", "1800"}), ({"GOLD RING 22K", "GOLD", "25000"})}
+                       f.cmdAdd.PerformClick()
+                       f.txtName.Text = it(0) : f.cmbMetal.Text = it(1) : f.txtMrp.Text = it(2)
+                       f.cmbItemDiv.Text = "JEWELLERY" : f.txtHSNCode.Text = "7113"
+                       f.picItem.Image = New Drawing.Bitmap(64, 48)
+                       f.cmdSave.PerformClick()
+                   Next
+                   f.txtSearch.Text = "GOLD R"
+                   Assert.Equal({"25000", "GOLD", "JEWELLERY", "64"}, {f.txtMrp.Text, f.cmbMetal.Text, f.cmbItemDiv.Text, CStr(f.picItem.Image.Width)})
+                   f.cmdEdit.PerformClick()
+                   f.cmdSave.PerformClick()
+                   Dim r = Session.Rows("Select Itm_PicPath,Cat_Code,Div_Code,Itm_Mrp from Item_Mas Where Itm_Name='GOLD RING 22K'").Rows(0)
+                   Assert.Equal({"", "1", "1", "25000"}, {r(0) & "", r(1) & "", r(2) & "", r(3) & ""})
+                   f.txtSearch.Text = "GOLD RING"
+                   Assert.Equal(64, f.picItem.Image.Width)
+                   f.txtSearch.Text = "SILVER"
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal("GOLD RING 22K", Session.Scalar("Select Itm_Name from Item_Mas"))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub J11_StateIsSavedWithItsZone()
         Ui.Run(Sub()
                    Session.Start()
@@ -207,6 +234,23 @@ Public Class MastersTests
                    Assert.Equal("S", r("Grp_Ps"))
                    Assert.Equal("005", r("Grp_Under"))
                    Assert.Contains("Record Save", Messages)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J13_PrimaryGroupIsSavedAsPrimaryWhateverRowWasEntered()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Dim f = Ui.Menu(Of masGroup)(Function(m) m.mnuLedgerGroup)
+                   f.cmdAdd.PerformClick()
+                   f.txtCode.Focus()
+                   f.txtName.Text = "STAFF ADVANCES"
+                   f.cmbType.Text = "Assets"
+                   f.btnPrimary.Checked = True
+                   f.cmdSave.PerformClick()
+                   Dim r = Session.Rows("Select Grp_Ps,Grp_Under,Grp_UName from Group_Mas Where Grp_Name='STAFF ADVANCES'").Rows(0)
+                   Assert.Equal({"P", "-", ""}, {CStr(r(0)), CStr(r(1)), CStr(r(2))})
                    Ui.CloseAll()
                End Sub)
     End Sub
