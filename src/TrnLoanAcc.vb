@@ -298,6 +298,9 @@ Public Class trnLoanAcc
 
             Flag = 3
             CurrTrans.Commit()
+            For Each xCode As String In New String() {txtCsCode.Text, "CASH", BankCd, "INTT", "FC"}
+                Call CorrectLedgerBalance(xCode)
+            Next
 
             MsgBox("The NEW ACCOUNT has been opened.")
 
