@@ -444,15 +444,15 @@ Partial Public Class trnBankVoucher
             End If
 
             Dim PCode As String
+            Dim PCodes As New List(Of String)
             CurrCmd.CommandText = "Select * FROM Ledger_Trn WHERE Cno=? "
             CurrDr = CurrCmd.ExecuteReader
             If (CurrDr.HasRows = True) Then
-                ' CorrectLedgerBalance runs once per ledger row, while the rows still exist. A
-                ' party on two rows is passed twice.
+                ' CorrectLedgerBalance runs once per ledger row, after the rows are deleted and the
+                ' deletion committed. A party on two rows is passed twice.
                 Do While CurrDr.Read
 
-                    PCode = CurrDr("Pr_Code")
-                    CorrectLedgerBalance(PCode)
+                    PCodes.Add(CurrDr("Pr_Code"))
                 Loop
                 If Not CurrDr.IsClosed Then CurrDr.Close()
                 CurrCmd.CommandText = "Delete FROM Ledger_Trn WHERE Cno=? "
@@ -507,6 +507,9 @@ Partial Public Class trnBankVoucher
             Next
 
             CurrTrans.Commit()
+            For Each PCode In PCodes
+                CorrectLedgerBalance(PCode)
+            Next
 
             CurrConn.Close()
 

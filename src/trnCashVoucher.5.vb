@@ -130,6 +130,7 @@ Partial Public Class trnCashVoucher
     Private Sub DeleteData()
         Dim xAmount As Double
         Dim xLcode As String
+        Dim xLcodes As New List(Of String)
         Dim xRow As Integer
         Dim iRow As Integer
         ' The connection is closed and reopened so the transaction starts on a fresh connection
@@ -164,11 +165,10 @@ Partial Public Class trnCashVoucher
             CurrCmd.Parameters.AddWithValue("@Cno", txtControlNo.Text)
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
-                ' Ledger balances are corrected for each posted party while the postings still
-                ' exist, before they are deleted below.
+                ' The posted parties are kept, and their ledger balances corrected once the
+                ' postings are deleted and the deletion committed.
                 Do While CurrDr.Read = True
-                    xLcode = CurrDr.Item("Pr_Code")
-                    CorrectLedgerBalance(xLcode)
+                    xLcodes.Add(CurrDr.Item("Pr_Code"))
                 Loop
                 If Not CurrDr.IsClosed Then CurrDr.Close()
                 CurrCmd.CommandText = "Delete FROM Ledger_Trn WHERE Cno=? "
@@ -213,6 +213,9 @@ Partial Public Class trnCashVoucher
 
             '-------------------------------------------
             CurrTrans.Commit()
+            For Each xLcode In xLcodes
+                CorrectLedgerBalance(xLcode)
+            Next
             CurrConn.Close()
             MsgBox("Voucher Deleted.")
 

@@ -471,24 +471,27 @@ Public Class trnJournalVoucher
     End Sub
 
     ''' <summary>
-    ''' Balances are corrected for each stored line of the voucher before those lines are deleted by
+    ''' Balances are corrected for each stored line of the voucher after those lines are deleted by
     ''' Cno. Tagbills_Trn rows with the same Cno are deleted even when no ledger lines exist.
     ''' </summary>
     Private Sub DeleteLedgerEntries()
         Try
             Dim Pcode As String
+            Dim Pcodes As New List(Of String)
             If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             CurrCmd = New OleDbCommand("Select * FROM Ledger_trn Where Cno=? ", CurrConn)
             AddText(CurrCmd, xControlNo)
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
                 While CurrDr.Read
-                    Pcode = CurrDr.Item("Pr_Code").ToString
-                    CorrectLedgerBalance(Pcode)
+                    Pcodes.Add(CurrDr.Item("Pr_Code").ToString)
                 End While
                 CurrCmd = New OleDbCommand("Delete FROM Ledger_Trn Where Cno=?", CurrConn)
                 AddText(CurrCmd, xControlNo)
                 CurrCmd.ExecuteNonQuery()
+                For Each Pcode In Pcodes
+                    CorrectLedgerBalance(Pcode)
+                Next
             End If
             CurrCmd = New OleDbCommand("Delete FROM Tagbills_Trn Where Cno=?", CurrConn)
             AddText(CurrCmd, xControlNo)
