@@ -187,7 +187,7 @@ CREATE TABLE Consolidate_Trn (
     Cash_Card               TEXT(50) COLLATE NOCASE,
     CashDeposit             DOUBLE,
     Cdt                     DATETIME,
-    Cn_Amtpay               DOUBLE,
+    Cn_Amtpay               DOUBLE DEFAULT 0,
     Cn_Canc                 TEXT(50) COLLATE NOCASE DEFAULT 'N',
     Cn_CashRcv              TEXT(50) COLLATE NOCASE,
     Cn_CgstAmt              DOUBLE,
