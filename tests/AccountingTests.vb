@@ -162,6 +162,39 @@ Public Class AccountingTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub DeletedCashChequeAndJournalVouchersLeaveNoBalance()
+        Ui.Run(Sub()
+                   Session.Start()
+                   PartyWithBill("S1", "006", "PURCHASE INVOICE", "PB1", 1000)
+                   Dim Held = Function() CDbl(Session.Scalar("SELECT Sum(Pr_CAmtDr+Pr_CAmtCr) FROM Party_Mas"))
+                   Dim f = Ui.Menu(Of trnCashVoucher)(Function(m) m.mnuCP)
+                   C(f, "txtLCode").Text = "S1"
+                   Key(C(f, "txtLCode"))
+                   C(f, "txtAmount").Text = "600"
+                   f.Grid.Item(6, 0).Value = 600
+                   f.cmdSave.PerformClick()
+                   f.cmdBottom.PerformClick()
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(0.0, Held())
+                   Dim b = Cheque(Function(m) m.mnuQP, "S1", 500)
+                   b.cmdBottom.PerformClick()
+                   b.cmdDelete.PerformClick()
+                   Assert.Equal(0.0, Held())
+                   Dim j = Ui.Menu(Of trnJournalVoucher)(Function(m) m.mnuJV)
+                   j.Grid.Rows.Add("CASH", "CASH", "500", "0", "")
+                   j.Grid.Rows.Add("CAPITAL", "CAPITAL ACCOUNT", "0", "500", "")
+                   Ui.Answers.Enqueue(DialogResult.No)
+                   j.cmdSave.PerformClick()
+                   C(j, "txtVoucherNo").Text = "1"
+                   Key(C(j, "txtVoucherNo"))
+                   j.cmdDelete.PerformClick()
+                   Assert.Equal(0L, Session.Scalar("SELECT Count(*) FROM Ledger_Trn"))
+                   Assert.Equal(0.0, Held())
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
     ''' <summary>Saves an amount voucher of the kind the menu item opens: party, amount, the other ledger by name.</summary>
     Private Shared Sub AmountVoucher(ByVal item As Func(Of MainForm, ToolStripItem), ByVal party As String, ByVal other As String)
         Dim f = Ui.Menu(Of trnVouchers)(item)
@@ -221,6 +254,25 @@ Public Class AccountingTests
                    AmountVoucher(Function(m) m.mnuDrnV, "S1", "PURCHASE ACCOUNT")
                    Assert.Equal("DEBIT NOTE", Session.Scalar("SELECT Vtype FROM Consolidate_Trn WHERE Cno LIKE '%VOURCHERS_DRN'"))
                    Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='S1'")))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaleVoucherBillIsMarkedPaidByACashReceipt()
+        Ui.Run(Sub()
+                   Session.Start()
+                   PartyWithBill("P1", "005", "SALE INVOICE", "INV1", 1000)
+                   AmountVoucher(Function(m) m.mnuSaleV, "P1", "SALES ACCOUNT")
+                   Dim f = Ui.Menu(Of trnCashVoucher)(Function(m) m.mnuCR)
+                   C(f, "txtLCode").Text = "P1"
+                   Key(C(f, "txtLCode"))
+                   Assert.EndsWith("VOURCHERS_SV", f.Grid.Item(12, 1).Value)
+                   C(f, "txtAmount").Text = "250"
+                   f.Grid.Item(6, 1).Value = 250
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Cn_Amtpay FROM Consolidate_Trn WHERE Cno LIKE '%VOURCHERS_SV'")))
+                   Assert.Equal("Y", Session.Scalar("SELECT Tagged FROM Consolidate_Trn WHERE Cno LIKE '%VOURCHERS_SV'"))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -331,6 +383,28 @@ Public Class AccountingTests
                    f.cmdPrint.PerformClick()
                    Assert.Equal("LOAN ACCOUNT", ReportName)
                    Assert.True(Application.OpenForms.OfType(Of rptViewer)().Any())
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoanAccountBalancesAgreeWithItsLedgerRows()
+        Ui.Run(Sub()
+                   Session.Start()
+                   PartyWithBill("P1", "005", "SALE INVOICE", "INV1", 1000)
+                   Dim f = Ui.Menu(Of trnLoanAcc)(Function(m) m.mnuLoanAccount)
+                   C(f, "txtCsCode").Text = "P1"
+                   Key(C(f, "txtCsCode"))
+                   C(f, "txtMoneyPaid").Text = "50000"
+                   C(f, "cmbCB").Text = "Cash"
+                   C(f, "txtInstt").Text = "10"
+                   C(f, "txtInstAmt").Text = "5500"
+                   C(f, "txtFileChg").Text = "500"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(55000.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='P1'")))
+                   Assert.Equal(49500.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='CASH'")))
+                   Assert.Equal(5000.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='INTT'")))
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='FC'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
