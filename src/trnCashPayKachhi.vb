@@ -150,7 +150,7 @@ Public Class trnCashPayKachhi
 
     ''' <summary>
     ''' Loads the voucher, then the purchase it refers to, then the party. If the purchase is found,
-    ''' its date, code and Cno replace the voucher's. The labour and silver shown here are the
+    ''' its date and code replace the voucher's. The labour and silver shown here are the
     ''' purchase's full figures, not net of earlier adjustments as in CheckSale.
     ''' </summary>
     Private Sub MoveFields()
@@ -183,7 +183,6 @@ Public Class trnCashPayKachhi
         If CurrDr.HasRows Then
             CurrDr.Read()
             SaleFound = True
-            xControlno = CurrDr("Cno").ToString
             txtVoucherDate.Text = Format(CurrDr("Vchrdt"), "dd/MM/yyyy")
             txtRefNo.Text = CurrDr("VchrNo").ToString
             txtCsCode.Text = CurrDr("Pr_Code").ToString

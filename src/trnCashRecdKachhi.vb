@@ -14,6 +14,8 @@ Public Class trnCashRecdKachhi
    Dim Flag, x As Integer
    Dim SaleFound As Boolean
    Dim xControlno As String
+   ' The adjustments of the receipt on screen as saved, which an edit takes back from the sale.
+   Dim xOldLabour, xOldSilver As Double
 
    Private Sub trnCashRecdKachhi_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
       If ScreenResOK Then
@@ -137,6 +139,7 @@ Public Class trnCashRecdKachhi
    ''' txtCsCode, then the party row is read. Changing the order breaks the later queries.
    ''' </summary>
    Private Sub MoveFields()
+      If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
       ' A typed "7" must become "000007" to match stored numbers.
       txtVoucherNo.Text = Microsoft.VisualBasic.Right("000000" & Trim(txtVoucherNo.Text), 6)
       strSQL = "Select * FROM Consolidate_Trn WHERE VType=? And FIN_YR=? And VchrNo=? "
@@ -156,6 +159,7 @@ Public Class trnCashRecdKachhi
          txtAmount.Text = CurrDr.Item("CN_NET").ToString
          txtClearLabour.Text = Val(CurrDr.Item("LabourAdjusted").ToString)
          txtClearSilver.Text = Val(CurrDr.Item("FineSilverAdjusted").ToString)
+         xOldLabour = Val(txtClearLabour.Text) : xOldSilver = Val(txtClearSilver.Text)
          txtSilverRate.Text = Val(CurrDr.Item("Bhav").ToString)
 
       End If : CurrDr.Close()
@@ -173,9 +177,9 @@ Public Class trnCashRecdKachhi
          txtRefNo.Text = CurrDr.Item("VchrNo").ToString
          txtCsCode.Text = CurrDr.Item("Pr_Code").ToString
          txtOldBalAmt.Text = CurrDr.Item("CN_NET").ToString
-         ' These are the sale's gross labour and fine silver. CheckSale instead shows them less
-         ' what earlier receipts adjusted.
-         txtOldBalLabour.Text = CurrDr.Item("NetLabour").ToString
+         ' The labour is what was due before this receipt: the sale's labour less what the other
+         ' receipts adjusted. The fine silver is the sale's gross figure.
+         txtOldBalLabour.Text = CurrDr.Item("NetLabour").ToString - Val(CurrDr.Item("LabourAdjusted").ToString) + xOldLabour
          txtOldFineSilver.Text = Val(CurrDr.Item("AdjNetFineSilverforBhav").ToString)
       End If : CurrDr.Close()
 
@@ -358,10 +362,12 @@ Public Class trnCashRecdKachhi
             If CurrDr.HasRows = True Then
                 CurrDr.Read()
                 Dim xLabourAdjusted, xFineSilverAdjusted As Double
-                ' This adds this receipt to the sale's running totals. For example, 800 labour
-                ' already adjusted plus 400 now gives 1200.
+                ' This adds this receipt to the sale's running totals, taking an edited receipt's
+                ' old figures back first. For example, 800 labour already adjusted plus 400 now
+                ' gives 1200.
                 xLabourAdjusted = Val(CurrDr.Item("LabourAdjusted").ToString) + Val(txtClearLabour.Text)
                 xFineSilverAdjusted = Val(CurrDr.Item("FineSilverAdjusted").ToString) + Val(txtClearSilver.Text)
+                If Flag = 2 Then xLabourAdjusted = xLabourAdjusted - xOldLabour : xFineSilverAdjusted = xFineSilverAdjusted - xOldSilver
                 CurrCmd.CommandText = "Update Consolidate_Trn" & " Set LabourAdjusted=" & xLabourAdjusted & ",FineSilverAdjusted=" & xFineSilverAdjusted & " WHERE VType='KACHHI SALE' And FIN_YR=? And VchrNo=? "
                 If CurrDr.IsClosed = False Then CurrDr.Close()
                 CurrCmd.Parameters.Clear()
@@ -375,6 +381,7 @@ Public Class trnCashRecdKachhi
             ' Set only after the commit. If an exception occurs, Flag keeps its value and Save can
             ' be tried again.
             Flag = 3
+            xOldLabour = Val(txtClearLabour.Text) : xOldSilver = Val(txtClearSilver.Text)
             MsgBox("The Voucher has been saved.")
             CurrConn.Close()
 

@@ -74,6 +74,7 @@ Public Class trnCreateJob
             txtWeight.Text = CurrDr.Item("MetalWt").ToString
             txtRemark.Text = CurrDr.Item("Remark").ToString
             txtDate.Text = Format(CurrDr.Item("StartDate"), "dd/MM/yyyy")
+            dtpDate.Value = CurrDr.Item("StartDate")
         End If
         CurrDr.Close()
         ' This closes the connection, so every caller reopens it when it finds it closed.

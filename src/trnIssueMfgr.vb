@@ -263,6 +263,23 @@ Public Class trnIssueMfgr
         cRow = e.RowIndex
         cCol = e.ColumnIndex
     End Sub
+    Private Sub dgvIssue_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgvIssue.KeyPress
+        If e.KeyChar = Chr(Keys.Enter) Then
+            ' An empty item name opens the item list, whose choice comes back through ICode.
+            If cCol = 1 Then
+                If Trim(dgvIssue(0, cRow).Value) = "" Then
+                    ProcedureName = "IHELP"
+                    Using frm As New masItem
+                        frm.ShowDialog()
+                    End Using
+                End If
+                FillItemInGrid(ICode)
+                ProcedureName = ""
+            End If
+            ' Fine metal is the weight times the tunch percent. For example, 250 at 99 gives 247.5.
+            If cCol = 4 Then dgvIssue(4, cRow).Value = Math.Round(Val(dgvIssue(1, cRow).Value) * Val(dgvIssue(3, cRow).Value) / 100, 3)
+        End If
+    End Sub
     Private Sub FillItemInGrid(ByVal ColItemCode As String)
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
@@ -273,7 +290,7 @@ Public Class trnIssueMfgr
         If CurrDr.HasRows Then
             CurrDr.Read()
             dgvIssue(0, cRow).Value = IIf(Not IsDBNull(CurrDr("Itm_Name")), CurrDr("Itm_Name"), "-")
-            dgvIssue(7, cRow).Value = IIf(Not IsDBNull(CurrDr("Itm_Code")), CurrDr("Itm_Code"), "-")
+            dgvIssue(11, cRow).Value = IIf(Not IsDBNull(CurrDr("Itm_Code")), CurrDr("Itm_Code"), "-")
             ' On a match the cursor moves on to the weight column. With no match it stays on the
             ' name column and the current cell is not moved.
             cCol = 1

@@ -156,7 +156,7 @@ Partial Public Class trnKachhiPurchaseWS
                 FillItemInGrid(ICode)
                 ProcedureName = ""
             End If
-            If cIRCol = 11 Then
+            If cIRCol >= 10 Then
                 CalculateTotals()
                 Try
                     If dgvPurchase(0, dgvPurchase.RowCount - 1).Value <> "" Then dgvPurchase.Rows.Add()

@@ -113,7 +113,7 @@ Public Class trnRecvMfgr
                 If CurrDr.HasRows = True Then
                     'Update Closing Balances
 
-                    CurrCmd = New OleDb.OleDbCommand("UPDATE Mfgr_Jobs SET FinishMetalWt=" & dBalance & ",CloseDate='" & dClsDate & "',Closed='Y' WHERE Jobno=" & Val(xProcessNo) & " ", CurrConn)
+                    CurrCmd = New OleDb.OleDbCommand("UPDATE Mfgr_Jobs SET FinishMetalWt=" & dBalance & ",CloseDate='" & dClsDate & "',JobClosed='Y' WHERE Jobno=" & Val(xProcessNo) & " ", CurrConn)
                     CurrCmd.ExecuteNonQuery()
                 End If
                 CurrDr.Close()

@@ -59,7 +59,7 @@ Partial Public Class trnSaleKachhiWS
                 ' LabourChg and NetLabour both take txtLabourChg, and NetTotal and CN_NET both
                 ' take txtFinalAmt. FineMetalR comes from txtMetalIssued, which is where
                 ' MoveFields puts it back.
-                CurrCmd.CommandText = "Update Consolidate_Trn Set Company_Code='" & CompCode & "',Cno=?,Cdt='" & CurrDate & "',VType='" & cVType & "',VchrNo=?,Cn_Purref=?,VchrDt='" & vDate & "',Fin_Yr='" & FinYear & "',Pr_Code=?,FineMetalR=" & Val(txtMetalIssued.Text) & ",LabourChg=" & Val(txtLabourChg.Text) & ",FineMetalG=" & Val(txtMetalReceived.Text) & ",NetFineMetal=" & Val(txtFinalMetal.Text) & ",NetLabour=" & Val(txtLabourChg.Text) & ",NetTotal=" & Val(txtFinalAmt.Text) & ",CN_NET=" & Val(txtFinalAmt.Text) & " WHERE Cno=?"
+                CurrCmd.CommandText = "Update Consolidate_Trn Set Company_Code='" & CompCode & "',Cno=?,Cdt='" & CurrDate & "',VType='" & cVType & "',VchrNo=?,Cn_Purref=?,VchrDt='" & vDate & "',Fin_Yr='" & FinYear & "',Pr_Code=?,FineMetalR=" & Val(txtMetalIssued.Text) & ",LabourChg=" & Val(txtLabourChg.Text) & ",FineMetalG=" & Val(txtMetalReceived.Text) & ",NetFineMetal=" & Val(txtFinalMetal.Text) & ",AdjNetFineSilverforBhav=" & Val(txtFinalMetal.Text) & ",NetLabour=" & Val(txtLabourChg.Text) & ",NetTotal=" & Val(txtFinalAmt.Text) & ",CN_NET=" & Val(txtFinalAmt.Text) & " WHERE Cno=?"
                 ' OLE DB parameters bind by position, not name. The order must stay Cno, VchrNo,
                 ' Cn_Purref, Pr_Code, then the WHERE Cno.
                 CurrCmd.Parameters.AddWithValue("?", xControlno)
@@ -69,7 +69,7 @@ Partial Public Class trnSaleKachhiWS
                 CurrCmd.Parameters.AddWithValue("?", xControlno)
             Else
                 CurrCmd.Parameters.Clear()
-                CurrCmd.CommandText = "INSERT INTO Consolidate_Trn (Company_Code,Cno,Cdt,VType,VchrNo,VchrDt,Fin_Yr,Pr_Code,FineMetalR,LabourChg,FineMetalG,NetFineMetal,NetLabour,NetTotal,CN_NET,Cn_Purref) VALUES ('" & CompCode & "',?,'" & CurrDate & "','" & cVType & "',?,'" & vDate & "','" & FinYear & "',?," & Val(txtMetalIssued.Text) & "," & Val(txtLabourChg.Text) & "," & Val(txtMetalReceived.Text) & "," & Val(txtFinalMetal.Text) & "," & Val(txtLabourChg.Text) & "," & Val(txtFinalAmt.Text) & "," & Val(txtFinalAmt.Text) & ",?) "
+                CurrCmd.CommandText = "INSERT INTO Consolidate_Trn (Company_Code,Cno,Cdt,VType,VchrNo,VchrDt,Fin_Yr,Pr_Code,FineMetalR,LabourChg,FineMetalG,NetFineMetal,AdjNetFineSilverforBhav,NetLabour,NetTotal,CN_NET,Cn_Purref) VALUES ('" & CompCode & "',?,'" & CurrDate & "','" & cVType & "',?,'" & vDate & "','" & FinYear & "',?," & Val(txtMetalIssued.Text) & "," & Val(txtLabourChg.Text) & "," & Val(txtMetalReceived.Text) & "," & Val(txtFinalMetal.Text) & "," & Val(txtFinalMetal.Text) & "," & Val(txtLabourChg.Text) & "," & Val(txtFinalAmt.Text) & "," & Val(txtFinalAmt.Text) & ",?) "
                 ' Positional order here is Cno, VchrNo, Pr_Code, Cn_Purref. The ref no fills both
                 ' VchrNo and Cn_Purref.
                 CurrCmd.Parameters.AddWithValue("?", xControlno)

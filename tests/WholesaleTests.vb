@@ -155,7 +155,7 @@ Public Class WholesaleTests
                    f.txtCsCode.Text = "P1"
                    Press(f, "txtCsCode_KeyPress")
                    Cells(f.dgvPurchase, 0, "SILVER PAYAL", "100", "2", "0.5", Nothing, "60", "5", Nothing, Nothing, "10", "PCS", "SIL1")
-                   EnterAt(f, "dgvPurchase", 11, 0)
+                   EnterAt(f, "dgvPurchase", 10, 0)
                    Assert.Equal("64.35", f.txtFineSilverToRec.Text)
                    Assert.Equal("20", f.txtMakingCharge.Text)
                    f.cmdSave.PerformClick()
@@ -197,7 +197,7 @@ Public Class WholesaleTests
                    f.txtCsCode.Text = "P1"
                    Press(f, "txtCsCode_KeyPress")
                    Cells(f.dgvPurchase, 0, "SILVER 49", "50", "1", "0", Nothing, "100", "0", Nothing, Nothing, "0", "PCS", "SIL2")
-                   EnterAt(f, "dgvPurchase", 11, 0)
+                   EnterAt(f, "dgvPurchase", 10, 0)
                    Ui.OnModal = PickItem("SIL1", "SILVER PAYAL")
                    Cells(f.dgvRecd, 0)
                    EnterAt(f, "dgvRecd", 1, 0)
@@ -257,6 +257,42 @@ Public Class WholesaleTests
     End Sub
 
     <Fact>
+    Public Sub J23_AReceiptAgainstASavedSaleIsFoundAgainAndEditedOnce()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Masters()
+                   KachhiSale().cmdSave.PerformClick()
+                   Dim f = Ui.Menu(Of trnCashRecdKachhi)(Function(m) m.mnuCashDepositKachhi)
+                   f.txtRefNo.Text = "1"
+                   Press(f, "txtRefNo_KeyPress")
+                   Assert.Equal("44.35", f.txtOldFineSilver.Text)
+                   f.txtSilverRate.Text = "50"
+                   f.txtAmount.Text = "10"
+                   f.cmdSave.PerformClick()
+                   ' A second receipt clears the other 10 of labour and 5 g of silver; found again, it is edited to 510.
+                   f.cmdAdd.PerformClick()
+                   f.txtRefNo.Text = "1"
+                   Press(f, "txtRefNo_KeyPress")
+                   f.txtSilverRate.Text = "50"
+                   f.txtAmount.Text = "260"
+                   f.cmdSave.PerformClick()
+                   f.txtVoucherNo.Text = "2"
+                   Press(f, "txtVoucherNo_KeyPress")
+                   Assert.Equal("10", f.txtOldBalLabour.Text)
+                   f.cmdEdit.PerformClick()
+                   f.txtAmount.Text = "510"
+                   f.cmdSave.PerformClick()
+                   Dim sale = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI SALE'").Rows(0)
+                   Assert.Equal(20.0, CDbl(sale("LabourAdjusted")))
+                   Assert.Equal(10.0, CDbl(sale("FineSilverAdjusted")))
+                   f.txtVoucherNo.Text = "1"
+                   Press(f, "txtVoucherNo_KeyPress")
+                   Assert.Equal("10", f.txtAmount.Text)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub J24_CashPaidAgainstAKachhiPurchaseClearsLabourThenSilver()
         Ui.Run(Sub()
                    Session.Start()
@@ -273,6 +309,14 @@ Public Class WholesaleTests
                    Assert.Contains("The Voucher has been saved.", Messages)
                    Assert.Equal(15.0, CDbl(Session.Scalar("SELECT Cn_Net FROM Consolidate_Trn WHERE VType='CASH PAY KACHHI'")))
                    Assert.Equal(15.0, CDbl(Session.Scalar("SELECT LabourAdjusted FROM Consolidate_Trn WHERE VType='KACHHI PURCHASE'")))
+                   ' Found again and edited, the payment replaces itself; the purchase bill stays.
+                   f.txtVoucherNo.Text = "1"
+                   Press(f, "txtVoucherNo_KeyPress")
+                   f.cmdEdit.PerformClick()
+                   f.txtAmount.Text = "10"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI PURCHASE'").Rows.Count)
+                   Assert.Equal(10.0, CDbl(Session.Scalar("SELECT Sum(Cn_Net) FROM Consolidate_Trn WHERE VType='CASH PAY KACHHI'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -436,14 +480,20 @@ Public Class WholesaleTests
                    Assert.Equal("1", f.txtRefNo.Text)
                    f.txtCsCode.Text = "P1"
                    Press(f, "txtCsCode_KeyPress")
-                   Cells(f.dgvIssue, 0, "SILVER PAYAL", "250", "1", "99", "247.5", "100", "PCS", "first")
-                   f.dgvIssue(11, 0).Value = "SIL1"
+                   Ui.OnModal = PickItem("SIL1", "SILVER PAYAL")
+                   Cells(f.dgvIssue, 0, Nothing, "250", "1", "99", Nothing, "100", "PCS", "first")
+                   EnterAt(f, "dgvIssue", 1, 0)
+                   Assert.Contains("masItem", ModalForms)
+                   Assert.Equal("SILVER PAYAL", f.dgvIssue(0, 0).Value)
+                   EnterAt(f, "dgvIssue", 4, 0)
+                   Assert.Equal("247.5", f.dgvIssue(4, 0).Value.ToString)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The Issue has been saved.", Messages)
                    Dim r = Session.Rows("SELECT * FROM Item_Trn WHERE VType='METAL ISSUE'").Rows(0)
                    Assert.Equal(250.0, CDbl(r("TR_QISS")))
                    Assert.Equal(247.5, CDbl(r("Tr_PureWIss")))
                    Assert.Equal("FIRST", r("Tr_Nrr"))
+                   Assert.Equal("SIL1", r("Itm_Code"))
                    f.txtRefNo.Text = "1"
                    Press(f, "txtRefNo_KeyPress")
                    Assert.Equal("SIL1", f.dgvIssue(11, 0).Value)
@@ -466,9 +516,11 @@ Public Class WholesaleTests
                    f.cmdSave.PerformClick()
                    Assert.Contains("Done...", Messages)
                    Dim r = Session.Rows("SELECT * FROM Mfgr_Jobs ORDER BY JobNo")
-                   Assert.Equal("Y", r.Rows(0)("Closed"))
+                   Assert.Equal("Y", r.Rows(0)("JobClosed"))
                    Assert.Equal(490.0, CDbl(r.Rows(0)("FinishMetalWt")))
-                   Assert.True(IsDBNull(r.Rows(1)("Closed")))
+                   Assert.Equal("N", r.Rows(1)("JobClosed"))
+                   f = Ui.Menu(Of trnRecvMfgr)(Function(m) m.mnureceiveMfgr)
+                   Assert.Equal({"RING"}, f.dgvProcess.Rows.Cast(Of DataGridViewRow).Where(Function(x) x.Cells(1).Value IsNot Nothing).Select(Function(x) x.Cells(2).Value.ToString).ToArray())
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -565,9 +617,13 @@ Public Class WholesaleTests
         Ui.Run(Sub()
                    Session.Start()
                    Dim f = Ui.Menu(Of trnCreateJob)(Function(m) m.mnuCreateProcess)
+                   f.txtDate.Text = "12/12/2026"
+                   Press(f, "txtDate_KeyPress")
                    f.txtProcess.Text = "CHAIN"
                    f.txtWeight.Text = "500"
                    f.cmdSave.PerformClick()
+                   ' Found on a new screen, whose date picker shows today, and edited, the job keeps its start date.
+                   f = Ui.Menu(Of trnCreateJob)(Function(m) m.mnuCreateProcess)
                    f.txtRefNo.Text = "1"
                    Press(f, "txtRefNo_KeyPress")
                    Assert.Equal("CHAIN", f.txtProcess.Text)
@@ -576,6 +632,7 @@ Public Class WholesaleTests
                    f.txtProcess.Text = "CHAIN 2MM"
                    f.cmdSave.PerformClick()
                    Assert.Equal("CHAIN 2MM", Session.Scalar("SELECT JobName FROM Mfgr_Jobs"))
+                   Assert.Equal(New Date(2026, 12, 12), CDate(Session.Scalar("SELECT StartDate FROM Mfgr_Jobs")))
                    Assert.Equal(1, Session.Rows("SELECT * FROM Mfgr_Jobs").Rows.Count)
                    Ui.CloseAll()
                End Sub)
