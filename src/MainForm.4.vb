@@ -537,10 +537,12 @@ Partial Public Class MainForm
         ' the end.
         For i As Integer = My.Application.OpenForms.Count - 1 To 0 Step -1
             myForm = My.Application.OpenForms.Item(i)
-            ' Keeps this window and any other MainForm instance open. Everything else in OpenForms
-            ' is closed, including windows that were never made MDI children.
+            ' Keeps this window and any other MainForm instance open, and the hidden company list:
+            ' it is the application's main form, whose closing would end the program. Everything
+            ' else in OpenForms is closed, including windows that were never made MDI children.
             If (Not myForm Is Me) AndAlso _
-               (Not TypeOf myForm Is MainForm) Then
+               (Not TypeOf myForm Is MainForm) AndAlso _
+               (Not TypeOf myForm Is frmGetCompanyYear) Then
                 myForm.Close()
 
                 ''\\ Cleanup
