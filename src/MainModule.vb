@@ -1949,7 +1949,7 @@ Module MainModule
 
     Public Sub EmailSender(ByVal From As String, ByVal DisplayName As String, ByVal SendTo As String, ByVal Message As String, ByVal Subject As String, ByVal Password As String, ByVal cPort As Integer, ByVal Attach As String)
         ' Sends the message to the given addresses through the sender's mail provider.
-        Using mMail As New MailMessage(New MailAddress(SendTo), New MailAddress(SendTo))
+        Using mMail As New MailMessage()
             mMail.Body = Message
             mMail.Subject = Subject
             Try
@@ -2025,7 +2025,7 @@ Module MainModule
                 ' Desne return notification 
                 MailMsg.DeliveryNotificationOptions = DeliveryNotificationOptions.OnFailure
 
-                MailMsg.ReplyTo = New MailAddress(SendTo)
+                MailMsg.ReplyToList.Add(SendTo)
 
                 SmptpMail.Send(MailMsg)
 
