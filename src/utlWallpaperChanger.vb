@@ -29,10 +29,6 @@ Public Class utlWallpaperChanger
     End Sub
     Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
 
-    'Declares the Windows API function SystemParametersInfo
-    Private Declare Auto Function SystemParametersInfo Lib "user32.dll" (ByVal uAction As Integer, ByVal uParam As Integer, _
-    ByVal lpvParam As String, ByVal fuWinIni As Integer) As Integer
-
     Friend Sub SetWallpaper(ByVal img As Image)
         ' A fixed name in My Pictures, so each call overwrites the previous copy.
         Dim wallpaperPath As String = My.Computer.FileSystem.CombinePath(My.Computer.FileSystem.SpecialDirectories.MyPictures, utlWallpaperChanger.WallpaperFile)
