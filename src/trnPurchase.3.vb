@@ -10,11 +10,11 @@ Partial Public Class trnPurchase
             If txtCsCode.Text = "" Then
                 ' A blank code opens the party list. LCode is read only after that dialog closes.
                 ProcedureName = "PHELP"
+                FilterCode = ""
                 Using fHelp As New masParty
                     fHelp.ShowDialog()
                 End Using
                 txtCsCode.Text = LCode
-                FilterCode = ""
             End If
 
             ' GetParty must run first, because GetCityState reads the city that GetParty writes
@@ -45,6 +45,9 @@ Partial Public Class trnPurchase
 
         If CurrDr.HasRows Then
             CurrDr.Read()
+            ' The party's bills (F12) and TCS are looked up by these.
+            FilterCode = "PURCHASE INVOICE"
+            PartysPAN = CurrDr.Item("Pr_PanNo").ToString
             txtCsName.Text = CurrDr.Item("Pr_Name")
             txtCsAddress.Text = CurrDr.Item("Pr_Address").ToString
             txtGSTno.Text = CurrDr.Item("PR_GSTNO").ToString

@@ -268,11 +268,11 @@ Partial Public Class trnSaleBarcode
                 ' An empty code opens the party help form. The chosen code comes back through
                 ' LCode.
                 ProcedureName = "PHELP"
+                FilterCode = ""
                 Using fHelp As New masParty
                     fHelp.ShowDialog()
                 End Using
                 txtPCode.Text = LCode
-                FilterCode = ""
             End If
             If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             CurrCmd = New OleDbCommand("Select * FROM Party_Mas WHERE Pr_Code=?", CurrConn)
@@ -280,6 +280,9 @@ Partial Public Class trnSaleBarcode
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
                 CurrDr.Read()
+                ' The party's bills (F12) and TCS are looked up by these.
+                FilterCode = "SALE INVOICE"
+                PartysPAN = CurrDr.Item("Pr_PanNo").ToString
                 txtPName.Text = CurrDr.Item("Pr_Name")
                 txtAddress.Text = CurrDr.Item("Pr_Address").ToString
                 txtCity.Text = CurrDr.Item("City_Name").ToString
