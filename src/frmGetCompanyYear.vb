@@ -323,13 +323,35 @@ Public Class frmGetCompanyYear
         Return SysDateFormate
     End Function
 
+    ''' <summary>
+    ''' Makes the new company's database beside the demo company's, in Data\, from the shipped
+    ''' schema and data (Data\Company.sql, its comments left out), and opens Company Setup on it
+    ''' for the company code and year of its Paramfile row. Its Save adds the company to the list,
+    ''' which is then read again.
+    ''' </summary>
     Private Sub cmdAddCompany_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddCompany.Click
 
 
         ProcedureName = "ADD NEW COMPANY"
+        DatabaseType = "ACCESS"
+        MainData = DataPath & "Company" & Format(Now, "yyyyMMddHHmmss") & ".mdb"
+        IO.File.Create(MainData).Close()
+        Dim myCn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;data source=" & MainData)
+        myCn.Open()
+        cmd = New OleDbCommand(System.Text.RegularExpressions.Regex.Replace(IO.File.ReadAllText(DataPath & "Company.sql"), "--.*", ""), myCn)
+        cmd.ExecuteNonQuery()
+        cmd = New OleDbCommand("Select * from Paramfile", myCn)
+        CurrDr = cmd.ExecuteReader
+        CurrDr.Read()
+        CompCode = CurrDr("Company_Code").ToString
+        FinYear = CurrDr("Financial_Year").ToString
+        CurrDr.Close()
+        myCn.Close()
+        WriteString("Data " & CompCode & " " & FinYear, "Path", MainData, System.Windows.Forms.Application.StartupPath & "\CONFIG.INI")
         ReOpenConnection()
 
-        utlCompanySetup.Show()
+        utlCompanySetup.ShowDialog()
+        frmGetCompanyYear_Load(sender, e)
 
     End Sub
 

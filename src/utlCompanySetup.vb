@@ -116,8 +116,9 @@ Public Class utlCompanySetup
             Else
                 dtpEndDate.Value = DateValue(CStr(Now))
             End If
-            ' Only "Super User" and "ORGANISER" may change the company name.
-            If UserStatus = "Super User" Or UserStatus = "ORGANISER" Then
+            ' Only "Super User" and "ORGANISER" may change the company name; a new company's is
+            ' typed in.
+            If UserStatus = "Super User" Or UserStatus = "ORGANISER" Or ProcedureName = "ADD NEW COMPANY" Then
                 txtCompany.ReadOnly = False
             Else
                 txtCompany.ReadOnly = True
@@ -243,6 +244,25 @@ Public Class utlCompanySetup
         CurrCmd.Parameters.AddWithValue("@Company_Code", If(CompCode, ""))
         CurrCmd.Parameters.AddWithValue("@OldShortYear", If(FinYear, ""))
         CurrCmd.ExecuteNonQuery()
+        ' A new company (Add Company) gets its row and the path GetData writes to CONFIG.INI. Its
+        ' type, branch and demo values are those of the shipped demo company's row (Data\Temp.sql),
+        ' so every licence check stays in force for it.
+        If ProcedureName = "ADD NEW COMPANY" Then
+            CurrCmd = New OleDbCommand("INSERT INTO MyCompany (Company_Code,Company_Name,CompanyType,Multi_Branch,Financial_Year,ShortYear,DatabaseType,DatabaseName,DemoExpiryDate,TrialCounter) VALUES (?,?,?,?,?,?,?,?,?,?)", nTCn)
+            CurrCmd.Parameters.AddWithValue("@Company_Code", If(CompCode, ""))
+            CurrCmd.Parameters.AddWithValue("@Company_Name", txtCompany.Text)
+            CurrCmd.Parameters.AddWithValue("@CompanyType", "D")
+            CurrCmd.Parameters.AddWithValue("@Multi_Branch", "S")
+            CurrCmd.Parameters.AddWithValue("@Financial_Year", nStr)
+            CurrCmd.Parameters.AddWithValue("@ShortYear", nYFile)
+            CurrCmd.Parameters.AddWithValue("@DatabaseType", DatabaseType)
+            CurrCmd.Parameters.AddWithValue("@DatabaseName", MainData)
+            CurrCmd.Parameters.AddWithValue("@DemoExpiryDate", New Date(2026, 4, 1))
+            CurrCmd.Parameters.AddWithValue("@TrialCounter", 0)
+            CurrCmd.ExecuteNonQuery()
+            WriteString("Data " & CompCode & " " & nYFile, "Path", MainData, System.Windows.Forms.Application.StartupPath & "\CONFIG.INI")
+            ProcedureName = ""
+        End If
         ' The logo is saved only for ACCESS. It is re-encoded as JPEG every time, including when
         ' the noImage default is showing.
         If DatabaseType = "ACCESS" Then

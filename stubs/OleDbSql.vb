@@ -783,6 +783,8 @@ Namespace Global.System.Data.OleDb
             Dim mapped As String = MapDdlType(toks(typeAt).Text, argsText.Replace(" ", ""), isText)
             If mapped Is Nothing Then Return
             Dim restText As String = rest.ToString()
+            ' The shipped schema's own AutoNumber form (INTEGER PRIMARY KEY AUTOINCREMENT) stays as written.
+            If restText.IndexOf("AUTOINCREMENT", StringComparison.OrdinalIgnoreCase) >= 0 Then Return
             If mapped.Contains("PRIMARY KEY") Then
                 restText = Text.RegularExpressions.Regex.Replace(restText, "\bPRIMARY\s+KEY\b", "", Text.RegularExpressions.RegexOptions.IgnoreCase)
             End If
