@@ -57,6 +57,56 @@ Public Class StartPathTests
     End Sub
 
     <Fact>
+    Public Sub J03_AddCompanyOnAnEmptyListMakesTheCompanyAndChoosingItReachesTheLogin()
+        Ui.Run(Sub()
+                   Session.MakeDatabases()
+                   ' The program's folder holds the shipped SQL in Data, as src does.
+                   Dim shipped As String = IO.Path.Combine(Session.ProgramFolder(), "Data", "Company.sql")
+                   IO.File.Copy(IO.Path.Combine(Session.DataDir, "Company.sql"), shipped, True)
+                   Dim temp = Session.Db("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;data source=" & Session.ProgramFolder() & "Temp.mdb")
+                   temp.Open()
+                   Session.Db("OleDbCommand", "DELETE FROM MyCompany", temp).ExecuteNonQuery()
+                   Try
+                       Ui.OnModal = Sub(d)
+                                        Dim s = CType(d, utlCompanySetup)
+                                        Assert.False(s.txtCompany.ReadOnly)
+                                        s.txtCompany.Text = "NEW GEMS"
+                                        s.txtAddress.Text = "7 GEM LANE"
+                                        s.dtpStartDate.Value = New Date(2027, 4, 1)
+                                        s.dtpEndDate.Value = New Date(2028, 3, 31)
+                                        s.cmdSave.PerformClick()
+                                    End Sub
+                       Dim f As New frmGetCompanyYear
+                       f.Show()
+                       Ui.Pump()
+                       f.cmdAddCompany.PerformClick()
+                       Assert.Equal({"NEW GEMS", "20272028"}, {f.dgvCompany(0, 0).Value, f.dgvCompany(1, 0).Value})
+                       f.dgvCompany.CurrentCell = f.dgvCompany(0, 0)
+                       f.cmdOk.PerformClick()
+                       ' The demo's checks stay in force for it.
+                       Assert.Contains(Messages, Function(m) m.StartsWith("Demo Expired!"))
+                       Assert.Equal({"001", "2728"}, {CompCode, FinYear})
+                       Assert.Equal("7 GEM LANE", Session.Scalar("SELECT Company_Address FROM Paramfile WHERE Financial_Year='2728'"))
+                       Assert.EndsWith(".mdb", GetString("Data 001 2728", "Path", "", Application.StartupPath & "\CONFIG.INI"))
+                       Dim wait = Stopwatch.StartNew()
+                       While Not Application.OpenForms.OfType(Of LoginForm)().Any() AndAlso wait.ElapsedMilliseconds < 5000
+                           Ui.Pump()
+                       End While
+                       Assert.True(Application.OpenForms.OfType(Of LoginForm)().Any())
+                   Finally
+                       ' The company list as shipped, for the tests that follow.
+                       Dim seed As String = IO.File.ReadAllText(IO.Path.Combine(Session.DataDir, "Temp.sql"))
+                       If temp.State = ConnectionState.Closed Then temp.Open()
+                       Session.Db("OleDbCommand", "DELETE FROM MyCompany", temp).ExecuteNonQuery()
+                       Session.Db("OleDbCommand", seed.Substring(seed.IndexOf("INSERT INTO MyCompany")), temp).ExecuteNonQuery()
+                       temp.Close()
+                       IO.File.Delete(shipped)
+                       Ui.CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub J04_LoginRefusesAWrongPasswordAndOpensMainFormWithItsLicenceChecksInForce()
         Ui.Run(Sub()
                    Session.Start()

@@ -238,6 +238,11 @@ Public Class UtilitiesTests
                    Assert.NotNull(main.BackgroundImage)
                    Assert.Equal(ImageLayout.Stretch, main.BackgroundImageLayout)
                    main.BackgroundImage = Nothing
+                   ' Set Wallpaper: the picture becomes the user's desktop wallpaper, its bitmap copy in My Pictures.
+                   f.btsetwallpaper.PerformClick()
+                   Assert.Equal({"Wallpaper has been changed"}, Ui.Messages)
+                   Assert.Equal(file, Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Control Panel\Desktop", "Wallpaper", ""))
+                   Assert.True(IO.File.Exists(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyPictures), "abc.bmp")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -411,13 +416,14 @@ Public Class UtilitiesTests
                    s.cmdSave.PerformClick()
                    Dim f = Ui.Menu(Of frmEmail)(Function(m) m.mnuEmail)
                    f.cmdSend.PerformClick()
-                   f.txtTo.Text = "buyer@example.com"
+                   f.txtTo.Text = "buyer@example.com,b@example.com"
                    f.txtSubject.Text = "Rates today"
                    f.txtMessage.Text = "Gold 7000"
                    f.cmdSend.PerformClick()
                    Assert.True(mail.Wait(10000))
                    Assert.Contains("MAIL FROM:<shop@demojewellers.in>", mail.Result)
                    Assert.Contains("RCPT TO:<buyer@example.com>", mail.Result)
+                   Assert.Contains("RCPT TO:<b@example.com>", mail.Result)
                    Assert.Contains("Subject: Rates today", mail.Result)
                    Assert.Equal({"Saved...", "Enter the recipient's e-mail address."}, Ui.Messages)
                    Ui.CloseAll()
@@ -515,22 +521,33 @@ Public Class UtilitiesTests
     Public Sub J125_CloseAllFormsLeavesOnlyTheMainWindow()
         Ui.Run(Sub()
                    Start()
+                   ' As at the program's start: the company list, the program's first form, hides once a company is chosen.
+                   Dim list = JalriVia.My.MyProject.Forms.frmGetCompanyYear
+                   list.Show()
+                   Ui.Pump()
+                   list.cmdOk.PerformClick()
                    Ui.Menu(Of AboutBox)(Function(m) m.mnuAbout)
                    Ui.Menu(Of frmDirecotry)(Function(m) m.mnuTelephoneDiary)
                    Ui.Menu(Of MainForm)(Function(m) m.mnuCloseAllForms)
-                   Assert.Equal({"MainForm"}, Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name))
+                   Assert.False(list.IsDisposed)
+                   Assert.Equal({"MainForm"}, Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible).Select(Function(x) x.Name))
                    Ui.CloseAll()
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub J126_PartyBillListRunsTotalsAndMarksTheTcsThreshold()
+    Public Sub J126_PartyBillListAfterASaleOrPurchaseListsThatPartysBillsOfThatKind()
         Ui.Run(Sub()
                    Start()
                    AccountingTests.PartyWithBill("P1", "005", "SALE INVOICE", "INV1", 3000000)
-                   Session.Scalar("INSERT INTO Consolidate_Trn (Company_Code,Cno,Fin_Yr,Vtype,Pr_Code,Vchrno,Vchrdt,Cn_Net) VALUES ('001','INV2','2627','SALE INVOICE','P1','000008','2026-06-10',2500000)")
-                   Session.Scalar("INSERT INTO Consolidate_Trn (Company_Code,Cno,Fin_Yr,Vtype,Pr_Code,Vchrno,Vchrdt,Cn_Net) VALUES ('001','PB1','2627','PURCHASE INVOICE','P1','000009','2026-06-11',100)")
-                   LCode = "P1" : LName = "P1 NAME" : PartysPAN = "" : FilterCode = "SALE INVOICE"
+                   AccountingTests.PartyWithBill("P2", "005", "PURCHASE INVOICE", "PB1", 100)
+                   Session.Scalar("INSERT INTO Consolidate_Trn (Company_Code,Cno,Fin_Yr,Vtype,Pr_Code,Vchrno,Vchrdt,Cn_Net) VALUES ('001','INV2','2627','SALE INVOICE','P2','000008','2026-06-10',2500000)")
+                   ' P1 and P2 have one PAN, so the bills of both are listed.
+                   Session.Scalar("UPDATE Party_Mas SET Pr_PanNo='AAAPL1234C' WHERE Pr_Code IN ('P1','P2')")
+                   LCode = "P1" : LName = "P1 NAME" : PartysPAN = "" : FilterCode = ""
+                   Dim s = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSale)
+                   s.txtPCode.Text = "P1"
+                   Key(s.txtPCode)
                    Dim f = Ui.Menu(Of frmPartyBillSumms)(Function(m) m.mnuBillList)
                    Assert.Equal(2, f.dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(1).Value IsNot Nothing))
                    Assert.Equal({"000007", "000008"}, {f.dgv.Item(1, 0).Value, f.dgv.Item(1, 1).Value})
@@ -538,6 +555,16 @@ Public Class UtilitiesTests
                    Assert.Null(f.dgv.Item(7, 0).Value)
                    Assert.Equal(2500000.0, CDbl(f.dgv.Item(7, 1).Value))
                    Assert.Equal(Color.Aqua, f.dgv.Rows(1).DefaultCellStyle.BackColor)
+                   f.Close()
+                   ' A purchase: the party help still lists every party; the list is then of purchase bills.
+                   Dim listed As Integer
+                   Ui.OnModal = Sub(m) listed = CType(m, masParty).Grid.Rows.Count
+                   Dim p = Ui.Menu(Of trnPurchase)(Function(m) m.mnuPurchase)
+                   Key(p.txtCsCode)
+                   Assert.True(listed > 2)
+                   f = Ui.Menu(Of frmPartyBillSumms)(Function(m) m.mnuBillList)
+                   Assert.Equal(1, f.dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) r.Cells(1).Value IsNot Nothing))
+                   Assert.Equal(100.0, CDbl(f.dgv.Item(2, 0).Value))
                    Ui.CloseAll()
                End Sub)
     End Sub
