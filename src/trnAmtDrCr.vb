@@ -285,6 +285,7 @@ Public Class trnAmtDrCr
                     ' Enter on an empty code opens the party list with ProcedureName "PHELP" and
                     ' takes the chosen code from LCode.
                     ProcedureName = "PHELP"
+                    FilterCode = ""
                     Using frm2 = New masParty
                         frm2.ShowDialog()
                     End Using

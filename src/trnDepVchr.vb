@@ -128,6 +128,7 @@ Public Class trnDepVchr
             If e.KeyChar = vbCr Then
                 If txtPrCode.Text = "" Then
                     ProcedureName = "PHELP"
+                    FilterCode = ""
                     Using frmParty As New masParty
                         frmParty.ShowDialog()
                     End Using

@@ -214,6 +214,7 @@ Public Class trnIssueMfgr
             ' dialog closes.
             If txtCsCode.Text = "" Then
                 ProcedureName = "PHELP"
+                FilterCode = ""
                 Using masParty As New masParty
                     masParty.ShowDialog()
                 End Using
