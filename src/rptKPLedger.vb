@@ -292,8 +292,8 @@ Public Class rptKPLedger
                 Grid.Item(0, CurrentRow).Value = Format((CurrDr("Vchrdt")), "dd/MM/yyyy")
                 Grid.Item(1, CurrentRow).Value = CurrDr("Vchrno").ToString
 
-                ' Each voucher type fills its own Dr or Cr pair. Sale and purchase add to both
-                ' balances; cash received and cash paid subtract. Any other Vtype still gets a
+                ' Each voucher type fills its own Dr or Cr pair. Dr amounts add to both
+                ' balances; Cr amounts take off from both. Any other Vtype still gets a
                 ' row, with a blank type and unchanged balances.
                 If vType = "KACHHI SALE" Then
                     Grid.Item(2, CurrentRow).Value = "SALE INVOICE"
@@ -315,16 +315,16 @@ Public Class rptKPLedger
                     Grid.Item(2, CurrentRow).Value = "PURCHASE INVOICE"
                     Grid.Item(5, CurrentRow).Value = Val(CurrDr("AdjNetFineSilverforBhav").ToString)
                     Grid.Item(6, CurrentRow).Value = Val(CurrDr("Cn_Net").ToString)
-                    nSilverOpening = nSilverOpening + Val(CurrDr("AdjNetFineSilverforBhav").ToString)
-                    nBalance = nBalance + Val(CurrDr("Cn_Net").ToString)
+                    nSilverOpening = nSilverOpening - Val(CurrDr("AdjNetFineSilverforBhav").ToString)
+                    nBalance = nBalance - Val(CurrDr("Cn_Net").ToString)
                 End If
 
                 If vType = "CASH PAY KACHHI" Then
                     Grid.Item(2, CurrentRow).Value = "CASH PAYMENT"
                     Grid.Item(3, CurrentRow).Value = Val(CurrDr("FineSilverAdjusted").ToString)
                     Grid.Item(4, CurrentRow).Value = Val(CurrDr("Cn_Net").ToString)
-                    nSilverOpening = nSilverOpening - Val(CurrDr("FineSilverAdjusted").ToString)
-                    nBalance = nBalance - Val(CurrDr("Cn_Net").ToString)
+                    nSilverOpening = nSilverOpening + Val(CurrDr("FineSilverAdjusted").ToString)
+                    nBalance = nBalance + Val(CurrDr("Cn_Net").ToString)
                 End If
 
                 Grid.Item(7, CurrentRow).Value = nSilverOpening.ToString

@@ -404,7 +404,7 @@ Public Class rptLWI
 
     ''' <summary>
     ''' Rebuilds Tempfile from the grid, then opens the viewer once every row is inserted. Only rows
-    ''' whose debit Metal cell (column 5) is not empty are written.
+    ''' whose balance cell (column 9) is not empty are written: not the totals row.
     ''' </summary>
     Private Sub cmdPrintRep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintRep.Click
         Dim Vdt As String, Rct1 As String, Rct2 As String, Month1 As String
@@ -416,24 +416,24 @@ Public Class rptLWI
             CurrCmd.ExecuteNonQuery()
             Dim nRow As Integer
             For nRow = 0 To Grid.Rows.Count - 1
-                If Grid.Item(5, nRow).Value <> "" Then
+                If Grid.Item(9, nRow).Value <> "" Then
                     Vdt = Grid.Item(0, nRow).Value
                     Rct1 = Mid(Vdt, 7, 4)
                     Rct2 = Mid(Vdt, 4, 2)
                     Month1 = ReturnMonthName(Val(Rct2))
                     Vdt = Mid(Vdt, 4, 2) & "/" & Mid(Vdt, 1, 2) & "/" & Mid(Vdt, 7, 4)
 
-                    ' TN30 holds the 1-based grid row, and TN1, TN2, TN3 are columns 3, 4, 5
-                    ' passed through Val. The ? marks take, in order: company name, date, type,
-                    ' credit weight with credit metal, voucher number, credit, party code, party
-                    ' name.
-                    CurrCmd = New OleDbCommand("insert Into TempFile (Company_Name,TN30,TFLD3,TFLD5,TFLD8,TFLD4,TN1,TN2,TN3,TFLD6,TFLD11,TFLD12) Values (?,'" & nRow + 1 & "',?,?,?,?," & Val(Grid.Item(3, nRow).Value) & "," & Val(Grid.Item(4, nRow).Value) & "," & Val(Grid.Item(5, nRow).Value) & ",?,?,?)", TCn)
+                    ' TN30 holds the 1-based grid row, and TN1, TN2, TN3 are columns 3, 6, 9
+                    ' (debit, credit, balance) passed through Val. The ? marks take, in order:
+                    ' company name, date, type, narration with the other party, voucher number,
+                    ' DR/CR, party code, party name.
+                    CurrCmd = New OleDbCommand("insert Into TempFile (Company_Name,TN30,TFLD3,TFLD5,TFLD8,TFLD4,TN1,TN2,TN3,TFLD6,TFLD11,TFLD12) Values (?,'" & nRow + 1 & "',?,?,?,?," & Val(Grid.Item(3, nRow).Value) & "," & Val(Grid.Item(6, nRow).Value) & "," & Val(Grid.Item(9, nRow).Value) & ",?,?,?)", TCn)
                     CurrCmd.Parameters.AddWithValue("?", CompName & "")
                     CurrCmd.Parameters.AddWithValue("?", Grid.Item(0, nRow).Value & "")
                     CurrCmd.Parameters.AddWithValue("?", Grid.Item(2, nRow).Value & "")
-                    CurrCmd.Parameters.AddWithValue("?", Grid.Item(7, nRow).Value & "  " & Grid.Item(8, nRow).Value)
+                    CurrCmd.Parameters.AddWithValue("?", Grid.Item(11, nRow).Value & "  " & Grid.Item(12, nRow).Value)
                     CurrCmd.Parameters.AddWithValue("?", Grid.Item(1, nRow).Value & "")
-                    CurrCmd.Parameters.AddWithValue("?", Grid.Item(6, nRow).Value & "")
+                    CurrCmd.Parameters.AddWithValue("?", Grid.Item(10, nRow).Value & "")
                     CurrCmd.Parameters.AddWithValue("?", txtLcode.Text)
                     CurrCmd.Parameters.AddWithValue("?", LblPrName.Text)
                     CurrCmd.ExecuteNonQuery()

@@ -152,9 +152,6 @@ Public Class rptStockAsOnDate
                     Pwt = CurrCmd.ExecuteScalar
                     Pwt = Math.Round(Pwt, 3)
                 Catch ex As Exception
-                    ' Only this sum shows its exception in a message box before falling back to 0,
-                    ' so an item with no received weight raises a message.
-                    MsgBox(ex.Message)
                     Pwt = 0
                 End Try
                 If rbtAll.Checked = True Then

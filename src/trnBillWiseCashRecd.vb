@@ -191,6 +191,13 @@ Public Class trnBillWiseCashRecd
             CurrCmd.Parameters.AddWithValue("?", txtChqNo.Text)
             CurrCmd.Parameters.AddWithValue("?", cmbBank.Text)
             CurrCmd.ExecuteNonQuery()
+            ' A new receipt's number goes back to CASH_RECNO, so the next receipt takes the one after it.
+            CurrCmd.Parameters.Clear()
+            CurrCmd.CommandText = "Update ParamFile Set CASH_RECNO=? WHERE Company_Code=? And Financial_Year=?"
+            CurrCmd.Parameters.AddWithValue("?", txtVchrNo.Text)
+            CurrCmd.Parameters.AddWithValue("?", CompCode)
+            CurrCmd.Parameters.AddWithValue("?", FinYear)
+            CurrCmd.ExecuteNonQuery()
         End If
 
         Try

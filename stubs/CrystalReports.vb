@@ -204,7 +204,29 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
 
         ''' <summary>Prints the report text through System.Drawing.Printing to PrintOptions.PrinterName
         ''' (the default printer when it is empty). Pages startPageN to endPageN; 0 means from the first
-        ''' or to the last page.</summary>
+        ''' or to the last page. A line wider than the page goes on in the lines below it.</summary>
+        ''' <summary>The lines cut, between their tab-separated cells, into lines no wider than nWidth
+        ''' points, with a tab stop every 72 points (a cell wider than nWidth keeps a line of its own).</summary>
+        Private Shared Function Wrapped(ByVal sLines() As String, ByVal g As Graphics, ByVal oFont As Font, ByVal nWidth As Single) As String()
+            Dim oOut As New List(Of String)
+            For Each sLine As String In sLines
+                Dim oCells As New List(Of String), x As Single = 0
+                For Each sCell As String In sLine.Split(ControlChars.Tab)
+                    Dim nStart As Single = If(oCells.Count = 0, 0!, CSng(Math.Floor(x / 72) + 1) * 72)
+                    Dim w As Single = g.MeasureString(sCell, oFont).Width
+                    If oCells.Count > 0 AndAlso nStart + w > nWidth Then
+                        oOut.Add(String.Join(vbTab, oCells))
+                        oCells.Clear()
+                        nStart = 0
+                    End If
+                    oCells.Add(sCell)
+                    x = nStart + w
+                Next
+                oOut.Add(String.Join(vbTab, oCells))
+            Next
+            Return oOut.ToArray()
+        End Function
+
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
             Dim sLines() As String = ReportText().TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
             Using oDoc As New PrintDocument, oFont As New Font(FontFamily.GenericMonospace, 8.0!), oFmt As New StringFormat
@@ -225,6 +247,7 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
                                                ' Drawn in points (the page bounds are in hundredths of an inch).
                                                e.Graphics.PageUnit = GraphicsUnit.Point
                                                Dim nLineH As Single = oFont.GetHeight(72.0!)
+                                               If nPage = 1 Then sLines = Wrapped(sLines, e.Graphics, oFont, e.MarginBounds.Width * 0.72!)
                                                Dim nPerPage As Integer = Math.Max(1, CInt(Math.Floor(e.MarginBounds.Height * 0.72! / nLineH)))
                                                Do While startPageN > nPage AndAlso nLine < sLines.Length
                                                    nLine += nPerPage

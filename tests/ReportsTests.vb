@@ -689,6 +689,130 @@ Public Class ReportsTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub J66_EachBillWiseReceiptGetsItsOwnVoucherNumber()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("RING", "GOLD RING")
+                   Bill("SALE INVOICE", "CS", "000001", Apr10, "RING", 1, 10, 5000, phone:="9800000001")
+                   Bill("SALE INVOICE", "CS", "000002", May5, "RING", 1, 4, 3000, phone:="9800000001")
+                   Dim f = Ui.Menu(Of rptSaleSearchWithPhoneNo)(Function(m) m.mnuCustomerWiseSale)
+                   Ctl(Of TextBox)(f, "txtNo").Text = "98000"
+                   Ctl(Of ComboBox)(f, "cmbNoType").Text = "PHONE NO"
+                   Ctl(Of Button)(f, "cmdOk").PerformClick()
+                   Dim g = Ctl(Of DataGridView)(f, "dgv")
+                   For Each x In {Tuple.Create(0, "3500"), Tuple.Create(1, "800")}
+                       g.CurrentCell = g(0, x.Item1)
+                       f.GetType().GetMethod("dgv_CellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {g, New DataGridViewCellEventArgs(12, x.Item1)})
+                       Ui.Pump()
+                       Dim w = Application.OpenForms.OfType(Of trnBillWiseCashRecd)().Last()
+                       Ctl(Of TextBox)(w, "txtCash").Text = x.Item2
+                       Ctl(Of Button)(w, "cmdSave").PerformClick()
+                   Next
+                   Dim t = Session.Rows("SELECT VchrNo, Cn_Net, (SELECT Count(*) FROM Ledger_Trn l WHERE l.Cno=c.Cno) FROM Consolidate_Trn c WHERE Cno LIKE '%PAYOUT' ORDER BY VchrNo")
+                   Assert.Equal("000001:3500:2|000002:800:2", String.Join("|", t.Rows.Cast(Of DataRow).Select(Function(r) r(0) & ":" & r(1) & ":" & r(2))))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J69_KachhiPartyLedgerTakesPurchasesOffAndAddsCashPayments()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddParty("RAM", "RAM LAL")
+                   Session.Scalar("UPDATE Party_Mas SET Pr_SilverOpenK=1000, Pr_OBalDrK=50000, Pr_OBalCrK=0 WHERE Pr_Code='RAM'")
+                   KachhiBill("KACHHI PURCHASE", "RAM", "K1", May5, 200, 90000, 0, 0)
+                   KachhiBill("CASH PAY KACHHI", "RAM", "P1", May5, 0, 0, 1000, 0)
+                   Dim f = Ui.Menu(Of rptKPLedger)(Function(m) m.mnuPartysLedgerKachhi)
+                   Ctl(Of TextBox)(f, "txtLcode").Text = "RAM"
+                   Press(f, "txtLcode_KeyPress")
+                   Ctl(Of TextBox)(f, "txtFromDate").Text = "01/04/2026"
+                   Ctl(Of TextBox)(f, "txtToDate").Text = "31/05/2026"
+                   Ctl(Of Button)(f, "cmdOk").PerformClick()
+                   Dim g = Ctl(Of DataGridView)(f, "Grid")
+                   Dim row = Function(r As Integer) String.Join("|", Enumerable.Range(1, 8).Select(Function(c) Convert.ToString(g(c, r).Value)))
+                   Assert.Equal("K1|PURCHASE INVOICE|||200|18000|800|32000", row(1))
+                   Assert.Equal("P1|CASH PAYMENT|0|1000|||800|33000", row(2))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J73_LedgerWithItemsPrintsEveryRowWithItsAmountsAndBalance()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddParty("RAM", "RAM LAL")
+                   AddItem("RING", "GOLD RING")
+                   Bill("SALE INVOICE", "RAM", "000001", Apr10, "RING", 1, 10, 5000)
+                   Bill("PURCHASE INVOICE", "RAM", "P1", May5, "RING", 2, 6, 4000)
+                   CashVoucher("CASH RECEIVED", "RAM", "000001", May5, 2000)
+                   Dim f = Ui.Menu(Of rptLWI)(Function(m) m.mnuLedgerWithItems)
+                   Ctl(Of TextBox)(f, "txtLcode").Text = "RAM"
+                   Press(f, "txtLcode_KeyPress")
+                   f.txtFromDate.Text = "01/04/2026"
+                   f.txtToDate.Text = "31/05/2026"
+                   f.cmdOk.PerformClick()
+                   AnswerPrint("cmdScreen")
+                   Ctl(Of Button)(f, "cmdPrintRep").PerformClick()
+                   Dim t = Viewer().DataSource.Tables("TempFile")
+                   Assert.Equal("OPENING BALANCE:0:0:0:CR|SALE INVOICE:5000:0:5000:DR|CASH RECEIVED:0:2000:3000:DR|PURCHASE INVOICE:0:4000:1000:CR",
+                                String.Join("|", t.Rows.Cast(Of DataRow).OrderBy(Function(x) x("TN30")).Select(Function(x) String.Join(":", x("TFLD5"), x("TN1"), x("TN2"), x("TN3"), x("TFLD6")))))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J62_ClosingStockShowsAnItemWithNoVouchersWithoutAMessage()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("CHAIN", "GOLD CHAIN")
+                   Dim f = Ui.Menu(Of rptStockAsOnDate)(Function(m) m.mnuStock)
+                   f.txtToDate.Text = "05/05/2026"
+                   Press(f, "txtToDate_KeyPress")
+                   f.rbtAll.Checked = True
+                   f.cmdOk.PerformClick()
+                   Assert.Empty(Ui.Messages)
+                   Assert.Equal("GOLD CHAIN|GMS|0.00|0.00|0.00|0.000|0.000|0.000|0.000|0.000|0.000", Cells(f.dgv, 0))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Viewer_PrintedPageHoldsEveryColumnOfTheLedger()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddParty("RAM", "RAM LAL", obalDr:=1000)
+                   CashVoucher("CASH RECEIVED", "RAM", "X25", May5, 437)
+                   Dim f = Ui.Menu(Of RptPartyLedger)(Function(m) m.mnuLedger)
+                   Ctl(Of TextBox)(f, "txtLcode").Text = "RAM"
+                   Press(f, "txtLcode_KeyPress")
+                   f.txtFromDate.Text = "01/04/2026"
+                   f.txtToDate.Text = "31/05/2026"
+                   f.cmdOk.PerformClick()
+                   AnswerPrint("cmdScreen")
+                   Ctl(Of Button)(f, "cmdPrintRep").PerformClick()
+                   Dim since As Date = Date.Now.AddSeconds(-2)
+                   AnswerPrint("cmdPrint")
+                   Application.OpenForms.OfType(Of rptViewer)().Last().btnPrint.PerformClick()
+                   ' The PDF cups-pdf wrote for this ledger (it names voucher X25) holds its amounts too.
+                   Dim pdfText = Function(file As String)
+                                     Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+                                     Dim s As String = p.StandardOutput.ReadToEnd()
+                                     p.WaitForExit()
+                                     Return s
+                                 End Function
+                   Dim text As String = ""
+                   For i As Integer = 1 To 60
+                       Threading.Thread.Sleep(500)
+                       text = String.Join("", IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= since).Select(pdfText).Where(Function(x) x.Contains("X25")))
+                       If text <> "" Then Exit For
+                   Next
+                   Assert.Contains("437", text)
+                   Assert.Contains("563", text)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
     ''' <summary>Jobs printed through CUPS so far.</summary>
     Friend Shared Function PdfCount() As Integer
         Dim p As New Process With {.StartInfo = New ProcessStartInfo("lpstat", "-W all -o") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
