@@ -1001,10 +1001,10 @@ INSERT INTO Party_Mas (Pr_Id, Pr_Code, Pr_Name, Grp_Code, Pr_Under, Pr_system, P
     (17, 'PURCHASE',  'PURCHASE ACCOUNT',            '004', NULL,       'Y', 'PURCHASEACCOUNT',        '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
     (18, '##TCSP',    'TCS ON PURCHASE',             '007', NULL,       'Y', '##TCSP',                 '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
     (19, '#GST-P',    'GST ON PURCHASE',             '007', NULL,       'Y', '#GSTP',                  '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
-    (20, '##LGSTP3',  'LOCAL GST PURCHASE 3%',       '007', NULL,       'Y', '##LGSTP3',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
-    (21, '##IGSTP3',  'IGST PURCHASE 3%',            '007', NULL,       'Y', '##IGSTP3',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
-    (22, '##LGSTS3',  'LOCAL GST SALE 3%',           '007', NULL,       'Y', '##LGSTS3',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
-    (23, '##IGSTS3',  'IGST SALE 3%',                '007', NULL,       'Y', '##IGSTS3',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y');
+    (20, '##LGSTP3',  'LOCAL GST PURCHASE 3%',       '004', NULL,       'Y', '##LGSTP3',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
+    (21, '##IGSTP3',  'IGST PURCHASE 3%',            '004', NULL,       'Y', '##IGSTP3',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
+    (22, '##LGSTS3',  'LOCAL GST SALE 3%',           '003', NULL,       'Y', '##LGSTS3',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
+    (23, '##IGSTS3',  'IGST SALE 3%',                '003', NULL,       'Y', '##IGSTS3',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y');
 
 -- The GST ledgers ##{I,S,C}GST{P,S}T{_25,3,5,12,18,28} (e.g. ##CGSTST18 = CGST on sale at 18%).
 INSERT INTO Party_Mas (Pr_Id, Pr_Code, Pr_Name, Grp_Code, Pr_Under, Pr_system, Pr_SearchName, Company_Code, City_Code, City_Name, Pr_Address, BillToBill,
