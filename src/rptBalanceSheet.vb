@@ -362,6 +362,7 @@ Public Class rptBalanceSheet
                     dgvGrid.Item(3, xLeftSide).Value = "H"
                     xLeftSide = xLeftSide + 1
                 ElseIf xGrpType = "Liabilities" And xCheck > 0 Then
+                    xRow = Me.dgvGrid.RowCount - 1
                     If xRightSide <= xRow Then
                         dgvGrid.Rows.Add()
                     End If

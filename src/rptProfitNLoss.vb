@@ -546,14 +546,14 @@ MovToNxtRec:
         CurrCmd.Parameters.AddWithValue("?", PNLVno)
         CurrCmd.ExecuteNonQuery()
 
-        CurrCmd = New OleDbCommand("INSERT INTO Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,FIN_YR,LD_CQ,LD_NRTN,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,User_id,Entry_Type) VALUES (?, ?, '" & System.DateTime.Now.Date & "', 'JOURNAL VOUCHER', 'PNLC', 'PNLC', 'PNLV', '" & dtpToDate.Value & "', " & 0 & ", " & xNp & " ,'-', ?,'-','TRANSFER FROM PROFIT AND LOSS'," & I & ",'0','" & dtpToDate.Value & "','N',?,'STAG')", CurrConn)
+        CurrCmd = New OleDbCommand("INSERT INTO Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,FIN_YR,LD_CQ,LD_NRTN,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,User_id,Entry_Type) VALUES (?, ?, '" & System.DateTime.Now.Date & "', 'JOURNAL VOUCHER', '009', 'PNLC', 'PNLV', '" & dtpToDate.Value & "', " & 0 & ", " & xNp & " ,'-', ?,'-','TRANSFER FROM PROFIT AND LOSS'," & I & ",'0','" & dtpToDate.Value & "','N',?,'STAG')", CurrConn)
         CurrCmd.Parameters.AddWithValue("?", If(CompCode, ""))
         CurrCmd.Parameters.AddWithValue("?", PNLVno)
         CurrCmd.Parameters.AddWithValue("?", If(FinYear, ""))
         CurrCmd.Parameters.AddWithValue("?", If(UserName, ""))
         CurrCmd.ExecuteNonQuery()
 
-        CurrCmd = New OleDbCommand("INSERT INTO Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,FIN_YR,LD_CQ,LD_NRTN,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,User_id,Entry_Type) VALUES (?, ?, '" & System.DateTime.Now.Date & "', 'JOURNAL VOUCHER', '009', 'PNL', 'PNLV', '" & dtpToDate.Value & "', " & xNp & ", " & 0 & " ,'-', ?,'-','TRANSFER FROM PROFIT AND LOSS'," & I & ",'0','" & dtpToDate.Value & "','N',?,'STAG')", CurrConn)
+        CurrCmd = New OleDbCommand("INSERT INTO Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,FIN_YR,LD_CQ,LD_NRTN,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,User_id,Entry_Type) VALUES (?, ?, '" & System.DateTime.Now.Date & "', 'JOURNAL VOUCHER', '102', 'PNL', 'PNLV', '" & dtpToDate.Value & "', " & xNp & ", " & 0 & " ,'-', ?,'-','TRANSFER FROM PROFIT AND LOSS'," & I & ",'0','" & dtpToDate.Value & "','N',?,'STAG')", CurrConn)
         CurrCmd.Parameters.AddWithValue("?", If(CompCode, ""))
         CurrCmd.Parameters.AddWithValue("?", PNLVno)
         CurrCmd.Parameters.AddWithValue("?", If(FinYear, ""))

@@ -975,6 +975,8 @@ INSERT INTO Group_Mas (Grp_Id, Grp_Code, Grp_Name, Grp_Type, Grp_Ps, Grp_Under, 
     (12,  '012', 'INDIRECT INCOMES',      'Income',      'P', '012', 'INDIRECT INCOMES',      'Account', 'Y', 'N', 0, 0, 0, 0),
     (100, '100', 'OPENING STOCK',         'Trading',     'P', '100', 'OPENING STOCK',         'Account', 'Y', 'N', 0, 0, 0, 0),
     (101, '101', 'CLOSING STOCK',         'Trading',     'P', '101', 'CLOSING STOCK',         'Account', 'Y', 'N', 0, 0, 0, 0),
+    -- PNL, the debit side of the P&L's closing pair, stands here, outside every final account.
+    (102, '102', 'PROFIT & LOSS TRANSFER', 'Transfer',   'P', '102', 'PROFIT & LOSS TRANSFER', 'Account', 'Y', 'N', 0, 0, 0, 0),
     (777, '777', 'APPROVAL PARTIES',      'Assets',      'P', '777', 'APPROVAL PARTIES',      'Account', 'Y', 'N', 0, 0, 0, 0);
 
 -- System ledgers the code posts to or looks up by literal Pr_Code (Pr_system 'Y' keeps them
@@ -986,7 +988,7 @@ INSERT INTO Party_Mas (Pr_Id, Pr_Code, Pr_Name, Grp_Code, Pr_Under, Pr_system, P
     (2,  'CS',        'CASH SALE',                   '005', NULL,       'Y', 'CASHSALE',               '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
     (3,  'UB',        'CHEQUE / CARD RECEIPTS',      '002', NULL,       'Y', 'CHEQUECARDRECEIPTS',     '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
     (4,  'OS',        'OPENING STOCK',               '100', NULL,       'Y', 'OPENINGSTOCK',           '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
-    (5,  'PNL',       'PROFIT & LOSS A/C',           '009', NULL,       'Y', 'PROFIT&LOSSA/C',         '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
+    (5,  'PNL',       'PROFIT & LOSS A/C',           '102', NULL,       'Y', 'PROFIT&LOSSA/C',         '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
     (6,  'PNLC',      'PROFIT & LOSS (CURRENT)',     '009', NULL,       'Y', 'PROFIT&LOSS(CURRENT)',   '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
     (7,  'SERVICE',   'SERVICE CHARGES',             '003', NULL,       'Y', 'SERVICECHARGES',         '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
     (8,  'S005',      'SERVICE SALE',                '003', NULL,       'Y', 'SERVICESALE',            '001', '1', 'JAIPUR', '-', 'N', 0,0,0,0,0,0,0,0,0,0,0,0,'Y'),
