@@ -73,12 +73,12 @@ Partial Public Class trnSaleBarcode
                 GotPaPa("##IGSTS3")
 
                 If xLedGold <> 0 Then
-                    ' The sign of the metal figure only picks the side; the amount posted is the
-                    ' taxable amount. A zero figure writes no row for that metal.
+                    ' Each metal's row posts that metal's own taxable figure, its sign picking the
+                    ' side. A zero figure writes no row for that metal.
                     If xLedGold > 0 Then
-                        xCrAmt = Val(txtTaxableAmt.Text) : xDrAmt = 0
+                        xCrAmt = xLedGold : xDrAmt = 0
                     Else
-                        xCrAmt = 0 : xDrAmt = -Val(txtTaxableAmt.Text)
+                        xCrAmt = 0 : xDrAmt = -xLedGold
                     End If
                     CurrCmd.CommandText _
                     = "INSERT INTO Ledger_Trn " _
@@ -97,9 +97,9 @@ Partial Public Class trnSaleBarcode
 
                 If xLedSilver <> 0 Then
                     If xLedSilver > 0 Then
-                        xCrAmt = Val(txtTaxableAmt.Text) : xDrAmt = 0
+                        xCrAmt = xLedSilver : xDrAmt = 0
                     Else
-                        xCrAmt = 0 : xDrAmt = -Val(txtTaxableAmt.Text)
+                        xCrAmt = 0 : xDrAmt = -xLedSilver
                     End If
                     CurrCmd.CommandText _
                     = "INSERT INTO Ledger_Trn " _
@@ -115,9 +115,9 @@ Partial Public Class trnSaleBarcode
 
                 If xLedOther <> 0 Then
                     If xLedOther > 0 Then
-                        xCrAmt = Val(txtTaxableAmt.Text) : xDrAmt = 0
+                        xCrAmt = xLedOther : xDrAmt = 0
                     Else
-                        xCrAmt = 0 : xDrAmt = -Val(txtTaxableAmt.Text)
+                        xCrAmt = 0 : xDrAmt = -xLedOther
                     End If
                     CurrCmd.CommandText _
                     = "INSERT INTO Ledger_Trn " _
@@ -154,9 +154,9 @@ Partial Public Class trnSaleBarcode
                 GotPaPa("##LGSTS3")
                 If xLedGold <> 0 Then
                     If xLedGold > 0 Then
-                        xCrAmt = Val(txtTaxableAmt.Text) : xDrAmt = 0
+                        xCrAmt = xLedGold : xDrAmt = 0
                     Else
-                        xCrAmt = 0 : xDrAmt = -Val(txtTaxableAmt.Text)
+                        xCrAmt = 0 : xDrAmt = -xLedGold
                     End If
                     CurrCmd.CommandText _
                     = "INSERT INTO Ledger_Trn " _
@@ -172,9 +172,9 @@ Partial Public Class trnSaleBarcode
 
                 If xLedSilver <> 0 Then
                     If xLedSilver > 0 Then
-                        xCrAmt = Val(txtTaxableAmt.Text) : xDrAmt = 0
+                        xCrAmt = xLedSilver : xDrAmt = 0
                     Else
-                        xCrAmt = 0 : xDrAmt = -Val(txtTaxableAmt.Text)
+                        xCrAmt = 0 : xDrAmt = -xLedSilver
                     End If
                     CurrCmd.CommandText _
                     = "INSERT INTO Ledger_Trn " _
@@ -190,9 +190,9 @@ Partial Public Class trnSaleBarcode
 
                 If xLedOther <> 0 Then
                     If xLedOther > 0 Then
-                        xCrAmt = Val(txtTaxableAmt.Text) : xDrAmt = 0
+                        xCrAmt = xLedOther : xDrAmt = 0
                     Else
-                        xCrAmt = 0 : xDrAmt = -Val(txtTaxableAmt.Text)
+                        xCrAmt = 0 : xDrAmt = -xLedOther
                     End If
                     CurrCmd.CommandText _
                     = "INSERT INTO Ledger_Trn " _
@@ -382,7 +382,7 @@ Partial Public Class trnSaleBarcode
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
-        ' These three deletes run outside the Try, so a failure here reaches the click handler and
+        ' These four deletes run outside the Try, so a failure here reaches the click handler and
         ' the confirmation message is not shown. Stock is returned from DeleteGrid, not from
         ' Item_Trn, so removing the item rows first loses nothing the loop needs.
         CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn)
@@ -396,6 +396,11 @@ Partial Public Class trnSaleBarcode
         CurrCmd.Parameters.Clear()
 
         CurrCmd = New OleDbCommand("DELETE FROM CONSOLIDATE_TRN WHERE Cno=?", CurrConn)
+        SetParameters(CurrCmd, xControlNo)
+        CurrCmd.ExecuteNonQuery()
+        CurrCmd.Parameters.Clear()
+
+        CurrCmd = New OleDbCommand("DELETE FROM Cash_Trn WHERE Cno=?", CurrConn)
         SetParameters(CurrCmd, xControlNo)
         CurrCmd.ExecuteNonQuery()
         CurrCmd.Parameters.Clear()
