@@ -223,11 +223,13 @@ Public Class trnSampleIssue
 
             ' DeleteGrid keeps each line's quantities as they were loaded, so DeleteEntries
             ' reverses stock by the saved figures even after the user edits rows in ItemGrid.
+            ' The weight is the one column 5 was read from; both saves keep the pure weight in
+            ' Tr_PureWIss.
             DeleteGrid.Rows.Add()
             DeleteGrid.Item(0, i).Value = CurrDr.Item("Itm_Code").ToString
             DeleteGrid.Item(1, i).Value = CurrDr.Item("Tr_QIss").ToString
-            DeleteGrid.Item(2, i).Value = CurrDr.Item("Tr_WIss").ToString
-            DeleteGrid.Item(3, i).Value = CurrDr.Item("Tr_PureWRec").ToString
+            DeleteGrid.Item(2, i).Value = ItemGrid.Item(5, i).Value
+            DeleteGrid.Item(3, i).Value = CurrDr.Item("Tr_PureWIss").ToString
 
             DeleteGrid.Item(4, i).Value = i + 1
             DeleteGrid.Item(5, i).Value = CurrDr.Item("StoneWt").ToString
@@ -530,8 +532,11 @@ Line2:
                     xPcs = Val(DeleteGrid.Item(1, i).Value)
                     Qty = Val(DeleteGrid.Item(2, i).Value)
                     xPureWt = Val(DeleteGrid.Item(3, i).Value)
-                    SlNo = Val(DeleteGrid.Item(5, i).Value)
-                    xStone = Val(DeleteGrid.Item(6, i).Value)
+                    SlNo = Val(DeleteGrid.Item(4, i).Value)
+                    xStone = Val(DeleteGrid.Item(5, i).Value)
+                    ' An issue took its goods out of stock and a receipt brought them in, so the
+                    ' delete puts back or takes out the same figures; neither moved Itm_QBal.
+                    If cVType = "SAMPLE ISSUE" Then Qty = -Qty : xPureWt = -xPureWt : xStone = -xStone : xPcs = 0
 
                     ' Rows with zero loaded weight move no stock.
                     If Not Qty = 0 Then
