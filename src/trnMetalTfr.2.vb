@@ -177,10 +177,10 @@ Partial Public Class trnMetalTfr
             GoldRate = Val(CurrDr("Today_GoldRate").ToString())
             GoldGm = Val(CurrDr("GoldGm").ToString())
             If MetalName = "GOLD" Then
-                ItemGrid.Item(6, cRow).Value = GoldRate.ToString()
+                ItemGrid.Item(8, cRow).Value = GoldRate.ToString()
                 ItemGrid.Item(9, cRow).Value = GoldGm.ToString()
             ElseIf MetalName = "SILVER" Then
-                ItemGrid.Item(6, cRow).Value = SilverRate.ToString()
+                ItemGrid.Item(8, cRow).Value = SilverRate.ToString()
                 ItemGrid.Item(9, cRow).Value = SilverGm.ToString()
             Else
                 ItemGrid.Item(9, cRow).Value = 1

@@ -262,20 +262,21 @@ xNext:
     End Sub
 
     ''' <summary>
-    ''' Deletes the voucher's Item_Trn lines, then adds each DeleteGrid row's quantity, weight and
+    ''' Deletes the voucher's rows, then adds each DeleteGrid row's quantity, weight and
     ''' pure weight back to its item and batch. It is the reverse of the stock step in the save.
     ''' </summary>
     Private Sub DeleteEntries()
-        Dim xItCode As Integer
+        Dim xItCode As String
         Dim xQt, xReStg, xWeight, xAlloy, xCTp As Double
         Dim xBtId As Integer
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn) : CurrCmd.Parameters.AddWithValue("?", If(xControlNo, "")) : CurrCmd.ExecuteNonQuery()
+        CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn) : CurrCmd.Parameters.AddWithValue("?", If(xControlNo, "")) : CurrCmd.ExecuteNonQuery()
         Try
             ' DeleteGrid columns: 0 item code, 1 quantity, 2 weight, 3 pure weight, 4 serial, 5
             ' purity, 6 wastage, 7 restage, 8 batch id.
             For i = 0 To DeleteGrid.Rows.Count - 1
-                xItCode = 0
+                xItCode = ""
                 If ItemGrid.Item(0, i).Value = "" Then
                     GoTo xNext
                 Else
