@@ -132,14 +132,14 @@ Partial Public Class trnOldJewPurchase
             ItemGrid.Item(8, i).Value = CurrDr("Tr_RatePer").ToString
             ItemGrid.Item(9, i).Value = CurrDr("Tr_PureWRec").ToString
             ItemGrid.Item(11, i).Value = CurrDr("Itm_Code").ToString
-            ' DeleteGrid keeps each loaded row's code, pieces, weight, pure weight and SlNo at the
+            ' DeleteGrid keeps each loaded row's code, pieces, weight, pure weight and SrlNo at the
             ' same index as ItemGrid.
             DeleteGrid.Rows.Add()
             DeleteGrid.Item(0, i).Value = CurrDr("Itm_Code").ToString
             DeleteGrid.Item(1, i).Value = CurrDr("Tr_Qrec").ToString
             DeleteGrid.Item(2, i).Value = CurrDr("Tr_Wrec").ToString
             DeleteGrid.Item(3, i).Value = CurrDr("Tr_PureWRec").ToString
-            DeleteGrid.Item(4, i).Value = CurrDr("SlNo").ToString
+            DeleteGrid.Item(4, i).Value = CurrDr("SrlNo").ToString
             i = i + 1
         Loop
         CurrDr.Close()

@@ -13,6 +13,9 @@ Partial Public Class trnOldJewPurchase
         CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno=?", CurrConn)
         CurrCmd.Parameters.AddWithValue("?", xControlNo & "")
         CurrCmd.ExecuteNonQuery()
+        CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn)
+        CurrCmd.Parameters.AddWithValue("?", xControlNo & "")
+        CurrCmd.ExecuteNonQuery()
 
         ' An error on any row ends the loop, and the remaining rows are not taken out of stock.
         Try

@@ -291,7 +291,7 @@ Partial Public Class trnOpeningStock
                             If CurrDr.IsClosed = False Then CurrDr.Close()
                             CurrCmd.CommandText = "UPDATE Batch_Trn SET Bt_QBal=" & p & ", Bt_WBal=" & q & ",Bt_PureWt=" & r & " " & _
                                          "Where Itm_Code='" & SqlText(xCode) & "' And Pr_Code='" & SqlText(txtCsCode.Text) & "' And VchrNo='" & SqlText(txtVoucherNo.Text) & "' " & _
-                                         "And SrlNo=" & SlNo & " "
+                                         "And SlNo=" & SlNo & " "
                             CurrCmd.CommandType = CommandType.Text
                             CurrCmd.ExecuteNonQuery()
                         Else
@@ -349,11 +349,14 @@ Partial Public Class trnOpeningStock
 
     Private Sub DeleteEntries()
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-        ' Item_Trn and Ledger_Trn rows of the control number are removed before the balances are
-        ' reduced.
+        ' Item_Trn, Ledger_Trn and Consolidate_Trn rows of the control number are removed before
+        ' the balances are reduced.
         CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno='" & SqlText(xControlNo) & "'", CurrConn)
         CurrCmd.ExecuteNonQuery()
         CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno='" & SqlText(xControlNo) & "'", CurrConn)
+        CurrCmd.ExecuteNonQuery()
+        CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn)
+        CurrCmd.Parameters.AddWithValue("?", If(xControlNo, ""))
         CurrCmd.ExecuteNonQuery()
         Try
             ' Stops at Count - 2, so the last grid row is never read. Columns are 0 code, 1
@@ -384,7 +387,7 @@ Partial Public Class trnOpeningStock
                         End If
 
                         CurrCmd.CommandText = "Select * FROM Batch_Trn Where Itm_Code='" & SqlText(xCode) & "' And Pr_Code='" & SqlText(txtCsCode.Text) & "' And VchrNo='" & SqlText(txtVoucherNo.Text) & "' " & _
-                                                "And SrlNo=" & SlNo & " "
+                                                "And SlNo=" & SlNo & " "
                         CurrDr = CurrCmd.ExecuteReader()
                         If CurrDr.HasRows = True Then
                             CurrDr.Read()
@@ -394,7 +397,7 @@ Partial Public Class trnOpeningStock
                             If CurrDr.IsClosed = False Then CurrDr.Close()
                             CurrCmd = New OleDb.OleDbCommand("UPDATE Batch_Trn SET Bt_QBal=" & p & ", Bt_WBal=" & q & ",Bt_PureWt=" & r & " " & _
                                  "Where Itm_Code='" & SqlText(xCode) & "' And Pr_Code='" & SqlText(txtCsCode.Text) & "' And VchrNo='" & SqlText(txtVoucherNo.Text) & "' " & _
-                                 "And SrlNo=" & SlNo & " ", CurrConn)
+                                 "And SlNo=" & SlNo & " ", CurrConn)
                             CurrCmd.ExecuteNonQuery()
                         End If
                     End If
