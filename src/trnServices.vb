@@ -285,7 +285,7 @@ Public Class trnServices
                 ' Lines with zero or negative quantity are not stored.
                 If Qty > 0 Then
                     ' Item rows are written with VType 'SERVICE', while the header and ledger use
-                    ' 'SERVICES'. DeleteEntries and GridValue filter item rows on 'SERVICE'.
+                    ' 'SERVICES'.
                     CurrCmd.CommandText = "INSERT INTO Item_Trn (COMPANY_CODE,CNO,CDT,VTYPE,PR_CODE,ITM_PACK,VCHRNO,VCHRDT,ITM_CODE,TR_QISS,TR_TRDCP,Tr_Nrr) VALUES (?, ?, '" & Today & "', 'SERVICE', ?, '1', ?,'" & dtpVoucherDate.Value.Date & "', ?, '" & Qty & "', " & TrdCp & ", ?)"
                     CurrCmd.Parameters.Clear()
                     CurrCmd.Parameters.AddWithValue("@CompCode", CompCode)
@@ -424,7 +424,7 @@ Public Class trnServices
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
-        CurrCmd = New OleDbCommand("Delete from Consolidate_Trn WHERE Cno=? And Vchrno=? And VType='SERVICE' And Fin_Yr=? And Company_Code=?", CurrConn)
+        CurrCmd = New OleDbCommand("Delete from Consolidate_Trn WHERE Cno=? And Vchrno=? And VType='SERVICES' And Fin_Yr=? And Company_Code=?", CurrConn)
         CurrCmd.Parameters.AddWithValue("@Cno", txtCno.Text)
         CurrCmd.Parameters.AddWithValue("@VchrNo", txtVoucherNo.Text)
         CurrCmd.Parameters.AddWithValue("@FinYr", FinYear)
@@ -517,7 +517,7 @@ Public Class trnServices
             CurrConn.Open()
         End If
 
-        CurrCmd = New OleDbCommand("SELECT *  from Print_File WHERE Cno=? And  VType='SERVICE'", CurrConn)
+        CurrCmd = New OleDbCommand("SELECT *  from Print_File WHERE Cno=? And  VType='SERVICES'", CurrConn)
         CurrCmd.Parameters.AddWithValue("@Cno", txtCno.Text)
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
