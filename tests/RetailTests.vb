@@ -28,17 +28,21 @@ Public Class RetailTests
         Next
     End Sub
 
-    ''' <summary>Item help (masItem under IHELP) answered with its first item, as Enter on its list does.</summary>
-    Private Shared Sub PickFirstItem()
-        Ui.OnModal = Sub(m) If TypeOf m Is masItem Then Hit(m, "Grid_KeyDown", New KeyEventArgs(Keys.Enter))
+    ''' <summary>Item help (masItem under IHELP) answered with its first item, or the one named in its search box, as Enter on its list does.</summary>
+    Private Shared Sub PickFirstItem(Optional ByVal name As String = "")
+        Ui.OnModal = Sub(m)
+                         If Not TypeOf m Is masItem Then Return
+                         If name <> "" Then CType(m, masItem).txtSearch.Text = name
+                         Hit(m, "Grid_KeyDown", New KeyEventArgs(Keys.Enter))
+                     End Sub
     End Sub
 
     ''' <summary>One sale line: item by the help, 22 carat, weight, rate per gram, making 500 a gram.</summary>
-    Private Shared Sub SaleLine(ByVal f As trnSaleBarcode, ByVal wt As String, ByVal rate As String)
+    Private Shared Sub SaleLine(ByVal f As trnSaleBarcode, ByVal wt As String, ByVal rate As String, Optional ByVal item As String = "")
         If f.ItemGrid.Rows.Count = 0 Then f.ItemGrid.Rows.Add()
         Dim r As Integer = f.ItemGrid.Rows.Count - 1
         f.ItemGrid.CurrentCell = f.ItemGrid(2, r)
-        PickFirstItem()
+        PickFirstItem(item)
         Hit(f, "ItemGrid_KeyPress")
         Cells(f.ItemGrid, r, 4, "22", 5, wt, 6, wt, 7, "1", 11, rate, 12, "500", 13, "GM")
         f.ItemGrid.CurrentCell = f.ItemGrid(16, r)
@@ -524,6 +528,142 @@ Public Class RetailTests
                    SaleLine(f, "10", "7500")
                    Assert.Equal("1200", f.txtCGSTAmt.Text)
                    Assert.Equal("0", f.txtIGSTAmt.Text)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J33_AGoldAndSilverBillCreditsEachMetalItsShareAndItsDeleteTakesTheBuyerRow()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   AddItem("S001", "SILVER BOWL", "SILVER", 1000)
+                   Dim f = Sale("9800000001", "RAM LAL")
+                   SaleLine(f, "150", "100", "SILVER")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(80000.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='##LGSTS3' AND Ld_Metal='GOLD'")))
+                   Assert.Equal(90000.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='##LGSTS3' AND Ld_Metal='SILVER'")))
+                   Dim lt = One("SELECT Sum(Ld_AmtDr) AS Dr, Sum(Ld_AmtCr) AS Cr FROM Ledger_Trn")
+                   Assert.Equal(CDbl(lt("Dr")), CDbl(lt("Cr")))
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(0, Session.Rows("SELECT * FROM Cash_Trn").Rows.Count)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J36_DeletingAnApprovalIssueOrReceiptTakesBackTheStockItMoved()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 100)
+                   AddParty("A1", "APPROVAL CUSTOMER", "777", "JAIPUR", "")
+                   For Each item In New Func(Of MainForm, ToolStripItem)() {Function(m) m.mnuSampleIssue, Function(m) m.mnuSampleReceive}
+                       Dim f = Approval(item)
+                       f.txtVoucherNo.Text = "1"
+                       Hit(f, "txtRefNo_KeyPress")
+                       f.cmdDelete.PerformClick()
+                       Dim im = One("SELECT * FROM Item_Mas")
+                       Assert.Equal(100.0, CDbl(im("Itm_WBal")))
+                       Assert.Equal(100.0, CDbl(im("Itm_PureWt")))
+                       Assert.Equal(0.0, CDbl(im("Itm_QBal")))
+                       Ui.CloseAll()
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J37_MetalTransferTakesTheDaysRateAndItsDeleteReturnsTheStock()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G101", "GOLD RING", "GOLD", 100)
+                   AddParty("K1", "KARIGAR", "006", "JAIPUR", "")
+                   Dim f = Ui.Menu(Of trnMetalTfr)(Function(m) m.mnuMetalPayment)
+                   f.txtCsCode.Text = "K1"
+                   Hit(f, "txtCsCode_KeyPress")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Cells(f.ItemGrid, 0, 2, "GOLD", 3, "1", 4, "10", 5, "91.6", 6, "0")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(3, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("75000", f.ItemGrid(8, 0).Value)
+                   Assert.Equal("0", f.ItemGrid(6, 0).Value)
+                   f.ItemGrid.CurrentCell = f.ItemGrid(10, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   f.cmdSave.PerformClick()
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
+                   Dim im = One("SELECT * FROM Item_Mas")
+                   Assert.Equal(100.0, CDbl(im("Itm_WBal")))
+                   Assert.Equal(100.0, CDbl(im("Itm_PureWt")))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J40_J41_DeletedOpeningStockAndOldPurchaseLeaveNoRowsAndTakeBackTheirLots()
+        Ui.Run(Sub()
+                   Session.Start()
+                   AddItem("G001", "GOLD RING", "GOLD", 0)
+                   AddParty("C1", "MOHAN", "005", "JAIPUR", "")
+                   Dim run = Sub(g As DataGridView, no As TextBox, save As Button, del As Button)
+                                 g.Rows.Add()
+                                 g.CurrentCell = g(1, 0)
+                                 PickFirstItem()
+                                 Hit(g.FindForm(), "ItemGrid_KeyPress")
+                                 Cells(g, 0, 2, "GOLD", 3, "2", 4, "50", 5, "91.6", 6, "0", 7, "7000")
+                                 g.CurrentCell = g(9, 0)
+                                 Hit(g.FindForm(), "ItemGrid_KeyPress")
+                                 save.PerformClick()
+                                 Assert.Equal(50.0, CDbl(Session.Scalar("SELECT Sum(Bt_WBal) FROM Batch_Trn")))
+                                 no.Text = "1"
+                                 Hit(g.FindForm(), "txtVoucherNo_KeyPress")
+                                 del.PerformClick()
+                                 Assert.Contains("Records Delete!", Messages)
+                                 For Each t In {"Consolidate_Trn", "Item_Trn", "Ledger_Trn"}
+                                     Assert.Equal(0, Session.Rows("SELECT * FROM " & t).Rows.Count)
+                                 Next
+                                 Assert.Equal(0.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                                 Assert.Equal(0.0, CDbl(Session.Scalar("SELECT Sum(Bt_WBal) FROM Batch_Trn")))
+                             End Sub
+                   Dim o = Ui.Menu(Of trnOpeningStock)(Function(m) m.mnuOpeninStock)
+                   run(o.ItemGrid, o.txtVoucherNo, o.cmdSave, o.cmdDelete)
+                   Dim j = Ui.Menu(Of trnOldJewPurchase)(Function(m) m.mnuOldJewellaryPurchase)
+                   j.txtCsCode.Text = "C1"
+                   Hit(j, "txtCsCode_KeyPress")
+                   run(j.ItemGrid, j.txtVoucherNo, j.cmdSave, j.cmdDelete)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J42_ASavedServicesBillOpensWithItsLinesAndIsDeletedWhole()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Session.Scalar("INSERT INTO Service_Mas (Code,Services,Rate) VALUES ('P1','POLISHING',250)")
+                   Dim f = Ui.Menu(Of trnServices)(Function(m) m.mnuServicesBill)
+                   f.txtCustName.Text = "RAVI"
+                   Hit(f, "txtCustName_KeyPress")
+                   f.Grid(0, 0).Value = "P1"
+                   f.Grid.CurrentCell = f.Grid(1, 0)
+                   Hit(f, "Grid_KeyPress")
+                   f.Grid(3, 0).Value = "2"
+                   f.Grid.CurrentCell = f.Grid(4, 0)
+                   Hit(f, "Grid_KeyPress")
+                   f.cmdSave.PerformClick()
+                   Ui.CloseAll()
+                   f = Ui.Menu(Of trnServices)(Function(m) m.mnuServicesBill)
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   Assert.Equal("RAVI", f.txtCustName.Text)
+                   Assert.Equal("P1", f.Grid(0, 0).Value)
+                   Assert.Equal("500", f.Grid(4, 0).Value.ToString)
+                   f.cmdDelete.PerformClick()
+                   For Each t In {"Consolidate_Trn", "Item_Trn", "Ledger_Trn"}
+                       Assert.Equal(0, Session.Rows("SELECT * FROM " & t).Rows.Count)
+                   Next
                    Ui.CloseAll()
                End Sub)
     End Sub
