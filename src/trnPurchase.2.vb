@@ -248,10 +248,10 @@ Partial Public Class trnPurchase
             xOldSgst = Val(CurrDr("Cn_SgstAmt").ToString)
             xOldCgst = Val(CurrDr("Cn_CgstAmt").ToString)
             xTax = Val(txtIGSTAmt.Text) + Val(txtSGSTAmt.Text) + Val(txtCGSTAmt.Text)
-            ' When any GST was charged, the taxable amount is the sum of the three GST taxable
-            ' amounts. With no GST it is the stored TAXABLE0 value.
+            ' When any GST was charged, the taxable amount is the SGST taxable amount (which the
+            ' CGST one repeats) plus the IGST one. With no GST it is the stored TAXABLE0 value.
             If xTax > 0 Then
-                xTaxable = Val(CurrDr("Cn_SgstTaxableAmt").ToString) + Val(CurrDr("Cn_cgstTaxableAmt").ToString) + Val(CurrDr("Cn_IgstTaxableAmt").ToString)
+                xTaxable = Val(CurrDr("Cn_SgstTaxableAmt").ToString) + Val(CurrDr("Cn_IgstTaxableAmt").ToString)
                 txtTaxableAmt.Text = xTaxable
             Else
                 xTaxable = Val(CurrDr("TAXABLE0").ToString)

@@ -93,8 +93,8 @@ Partial Public Class trnPurchase
         xSGSTTaxableAmt = 0
         xSGSTAmt = 0
 
-        ' IGST takes the full taxable amount only when IGST is non-zero. CGST and SGST split it in
-        ' halves only when CGST is non-zero; the SGST figures follow the CGST test, not their own.
+        ' IGST takes the full taxable amount only when IGST is non-zero. CGST and SGST each take
+        ' it whole only when CGST is non-zero; the SGST figures follow the CGST test, not their own.
         If Val(Me.txtIGSTAmt.Text) <> 0 Then
             xIGSTAmt = Val(Me.txtIGSTAmt.Text)
             xIGSTAmt = Math.Round(xIGSTAmt, 2)
@@ -103,12 +103,10 @@ Partial Public Class trnPurchase
         If Val(Me.txtCGSTAmt.Text) <> 0 Then
             xCGSTAmt = Val(Me.txtCGSTAmt.Text)
             xCGSTAmt = Math.Round(xCGSTAmt, 2)
-            ' Each half is rounded on its own. For example, a taxable amount of 1000.01 gives
-            ' 500.00 to CGST and 500.00 to SGST (500.005 rounds to even).
-            xCGSTTaxableAmt = Math.Round(gTTaxable / 2, 2)
+            xCGSTTaxableAmt = Math.Round(gTTaxable, 2)
             xSGSTAmt = Val(Me.txtSGSTAmt.Text)
             xSGSTAmt = Math.Round(xSGSTAmt, 2)
-            xSGSTTaxableAmt = Math.Round(gTTaxable / 2, 2)
+            xSGSTTaxableAmt = Math.Round(gTTaxable, 2)
         End If
         _Taxable0 = Math.Round(tIGSTAmt0 + tCGSTAmt0, 2)
         _Taxable_25 = Math.Round(tIgstAmt_25 + tCGSTAmt_25, 2)

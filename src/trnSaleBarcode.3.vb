@@ -80,13 +80,13 @@ Partial Public Class trnSaleBarcode
             XIGSTAXABLE = Math.Round(XTAXABLE, 2)
         End If
 
-        ' CGST and SGST each take half of the taxable amount. For example, a taxable amount of
-        ' 10000 gives 5000 for CGST and 5000 for SGST. IGST takes the whole amount.
+        ' CGST and SGST are each levied on the whole taxable amount, as IGST is. For example, a
+        ' taxable amount of 10000 gives 10000 for CGST and 10000 for SGST.
         If Val(txtCGSTAmt.Text) <> 0 Then
             xCGSTTAX = Math.Round(Val(txtCGSTAmt.Text), 2)
-            CGSTAXABLE = Math.Round(XTAXABLE / 2, 2)
+            CGSTAXABLE = Math.Round(XTAXABLE, 2)
             xSGSTTAX = Math.Round(Val(txtSGSTAmt.Text), 2)
-            SGSTAXABLE = Math.Round(XTAXABLE / 2, 2)
+            SGSTAXABLE = Math.Round(XTAXABLE, 2)
         End If
 
         ' The slab totals come from the per-rate accumulators, except the 3% slab, which uses the

@@ -231,10 +231,10 @@ Partial Public Class trnSaleBarcode
 
             Dim GSTSum As Double = Val(txtIGSTAmt.Text) + Val(txtSGSTAmt.Text) + Val(txtCGSTAmt.Text)
             Dim Xtaxable As Double
-            ' With any GST amount, the taxable value is the sum of the three GST taxable columns.
-            ' With none, TAXABLE0 is used.
+            ' With any GST amount, the taxable value is the SGST taxable column (which CGST's
+            ' repeats) plus the IGST one. With none, TAXABLE0 is used.
             If GSTSum > 0 Then
-                Xtaxable = Val(CurrDr("Cn_SgstTaxableAmt").ToString) + Val(CurrDr("Cn_cgstTaxableAmt").ToString) + Val(CurrDr("Cn_IgstTaxableAmt").ToString)
+                Xtaxable = Val(CurrDr("Cn_SgstTaxableAmt").ToString) + Val(CurrDr("Cn_IgstTaxableAmt").ToString)
                 txtTaxableAmt.Text = Xtaxable
             Else
                 Xtaxable = Val(CurrDr("TAXABLE0").ToString)
