@@ -93,13 +93,13 @@ Partial Public Class frmGSTR1_N
                 xTaxableAmt = Math.Round(Val(dr1("Tr_TaxableAmt").ToString), 2)
                 xTaxAmt = Math.Round(Val(dr1("Tr_TaxAmt").ToString), 2)
                 BType = dr1("Bill_Type").ToString
-                Qty = Val(dr1("Tr_Qiss").ToString) + Val(dr1("Tr_Qrec").ToString)
+                Qty = Val(dr1("Tr_PureWIss").ToString) + Val(dr1("Tr_PureWREc").ToString)
                 Free = Val(dr1("Tr_IssFree").ToString) + Val(dr1("Tr_RecFree").ToString)
                 ' For RET bills, Tr_Uiss replaces the issued plus received quantity. Free quantity
                 ' is still added below.
                 If BType = "RET" Then Qty = Val(dr1("Tr_Uiss").ToString)
                 TaxType = dr1("Cn_LC").ToString
-                Rate = Val(New String(dr1("Tr_Sp").ToString.ToCharArray))
+                Rate = Val(New String(dr1("Tr_TrdCp").ToString.ToCharArray))
                 cVType = dr1("VType")
                 Dim xCnClConv = dr1("Cn_ClConv").ToString
                 Dim xBillSeries = dr1("Bill_Series").ToString
@@ -257,7 +257,7 @@ Partial Public Class frmGSTR1_N
         Dim OW As StreamWriter = New StreamWriter(ApplPath & "\ExportedFile\" & TextFileName)
         Dim TextLine As String
         Dim xGoldTaxAmt, xSilverTaxAmt As Double
-        Dim xGoldCGST, xSilverCGST, xGoldSGST, xSilverSGST As Double
+        Dim xGoldCGST, xSilverCGST, xGoldSGST, xSilverSGST, xGoldIGST, xSilverIGST As Double
         Dim xGoldQty, xSilverQty As Double
         TextLine = "HSN,Description,UQC,Total Quantity,Total Value,Taxable Value,Rate,Integrated Tax Amount,Central Tax Amount,State/UT Tax Amount,Cess Amount"
         OW.WriteLine(TextLine)
@@ -296,6 +296,8 @@ Partial Public Class frmGSTR1_N
             xGoldTaxAmt = 0
             xGoldCGST = 0
             xGoldSGST = 0
+            xSilverIGST = 0
+            xGoldIGST = 0
             xSilverQty = 0
             xGoldQty = 0
             strSQL = "SELECT * FROM Tax_Calculator WHERE (Vtype='SALE INVOICE' Or Vtype='CREDIT NOTE') " & _
@@ -318,11 +320,9 @@ Partial Public Class frmGSTR1_N
                 xTaxAmt = Math.Round(Val(dr1("Tr_TaxAmt").ToString), 2)
                 BType = dr1("Bill_Type").ToString
                 VchrNo = dr1("VchrNo").ToString
-                ' Quantity here is pure weight issued plus received, not the piece count used for
-                ' the Excel sheet.
+                ' Quantity here is pure weight issued plus received, as for the Excel sheet.
                 Qty = Val(dr1("Tr_PureWIss").ToString) + Val(dr1("Tr_PureWREc").ToString)
                 TaxType = dr1("Cn_LC").ToString
-                ' The value basis here is Tr_TrdCp rather than Tr_Sp.
                 Rate = Val(New String(dr1("Tr_TrdCp").ToString.ToCharArray))
                 cVType = dr1("VType")
                 Dim xCnClConv = dr1("Cn_ClConv").ToString
@@ -340,23 +340,25 @@ Partial Public Class frmGSTR1_N
                         xB2BVal = xTaxableAmt
                         xPartSGST = Math.Round(xTaxAmt / 2, 2)
                         xPartCGST = Math.Round(xTaxAmt / 2, 2)
-                        ' Metal names must be exactly "GOLD" or "SILVER". Any other spelling adds
-                        ' nothing to either CSV line.
-                        If xMetal = "GOLD" Then
-                            xGoldTaxAmt = xGoldTaxAmt + xTaxableAmt
-                            xGoldCGST = xGoldCGST + xPartCGST
-                            xGoldSGST = xGoldSGST + xPartSGST
-                            xGoldQty = xGoldQty + Qty
-                        End If
-                        If xMetal = "SILVER" Then
-                            xSilverTaxAmt = xSilverTaxAmt + xTaxableAmt
-                            xSilverCGST = xSilverCGST + xPartCGST
-                            xSilverSGST = xSilverSGST + xPartSGST
-                            xSilverQty = xSilverQty + Qty
-                        End If
                     Else
                         xB2BNorm = xTaxableAmt
                         xB2BNormTax = xTaxAmt
+                    End If
+                    ' Metal names must be exactly "GOLD" or "SILVER". Any other spelling adds
+                    ' nothing to either CSV line.
+                    If xMetal = "GOLD" Then
+                        xGoldTaxAmt = xGoldTaxAmt + xTaxableAmt
+                        xGoldIGST = xGoldIGST + xB2BNormTax
+                        xGoldCGST = xGoldCGST + xPartCGST
+                        xGoldSGST = xGoldSGST + xPartSGST
+                        xGoldQty = xGoldQty + Qty
+                    End If
+                    If xMetal = "SILVER" Then
+                        xSilverTaxAmt = xSilverTaxAmt + xTaxableAmt
+                        xSilverIGST = xSilverIGST + xB2BNormTax
+                        xSilverCGST = xSilverCGST + xPartCGST
+                        xSilverSGST = xSilverSGST + xPartSGST
+                        xSilverQty = xSilverQty + Qty
                     End If
                 End If
                 ' Only converted credit notes of the SR series reduce the totals, and they do so
@@ -415,11 +417,11 @@ Partial Public Class frmGSTR1_N
             ' A gold line is written only when its taxable total is nonzero. The silver line below
             ' follows the same rule.
             If xGoldTaxAmt <> 0 Then
-                TextLine = xHsnCode & "," & strHsnDesc & "," & xUQC & "," & Str(xGoldQty) & "," & Str(xGoldTaxAmt) & "," & Str(xGoldCGST + xGoldSGST) & "," & xHsnIgstPer.ToString & "," & Str(xxB2BNormTax) & "," & Str(xGoldCGST) & "," & Str(xGoldSGST) & "," & Str(xNonGST)
+                TextLine = xHsnCode & "," & strHsnDesc & "," & xUQC & "," & Str(xGoldQty) & "," & Str(xGoldTaxAmt + xGoldIGST + xGoldCGST + xGoldSGST) & "," & Str(xGoldTaxAmt) & "," & xHsnIgstPer.ToString & "," & Str(xGoldIGST) & "," & Str(xGoldCGST) & "," & Str(xGoldSGST) & "," & Str(xNonGST)
                 OW.WriteLine(TextLine)
             End If
             If xSilverTaxAmt <> 0 Then
-                TextLine = xHsnCode & "," & strHsnDesc & "," & xUQC & "," & Str(xSilverQty) & "," & Str(xSilverTaxAmt) & "," & Str(xSilverCGST + xSilverSGST) & "," & xHsnIgstPer.ToString & "," & Str(xxB2BNormTax) & "," & Str(xSilverCGST) & "," & Str(xSilverSGST) & "," & Str(xNonGST)
+                TextLine = xHsnCode & "," & strHsnDesc & "," & xUQC & "," & Str(xSilverQty) & "," & Str(xSilverTaxAmt + xSilverIGST + xSilverCGST + xSilverSGST) & "," & Str(xSilverTaxAmt) & "," & xHsnIgstPer.ToString & "," & Str(xSilverIGST) & "," & Str(xSilverCGST) & "," & Str(xSilverSGST) & "," & Str(xNonGST)
                 OW.WriteLine(TextLine)
             End If
         Loop
