@@ -84,7 +84,7 @@ Public Class frmGenEwayBill
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         Dim xCno, xDocNo, xDocDt, xToGstin, xToName, xToAddr, xToPlace, xToPin, xToState, TaxType As String
         Dim xInvValue As Double
-        ' HSN|rate -> {quantity, taxable, tax}, in the order first met.
+        ' HSN|rate -> {pieces, taxable, tax, weight}, in the order first met.
         Dim Keys As New List(Of String)
         Dim Lines As New Dictionary(Of String, Double())
         Dim xHsn, xKey, TextLine As String
@@ -112,6 +112,7 @@ Public Class frmGenEwayBill
         ' An unregistered buyer is written as URP.
         If xToGstin = "" Then xToGstin = "URP"
         xToName = CurrDr("Pr_Name").ToString
+        If Trim(CurrDr("Cn_Person").ToString) <> "" Then xToName = CurrDr("Cn_Person").ToString
         xToAddr = CurrDr("Pr_Address").ToString
         If Trim(CurrDr("Cn_PAdd").ToString) <> "" Then xToAddr = CurrDr("Cn_PAdd").ToString
         xToPlace = CurrDr("City_Name").ToString
@@ -122,15 +123,16 @@ Public Class frmGenEwayBill
         CurrDr.Close()
 
         ' The lines, summed by HSN code and rate.
-        CurrCmd = New OleDbCommand("SELECT Tr_HsnCode,Tr_Igst,Tr_Qiss,Tr_Qrec,Tr_TaxableAmt,Tr_TaxAmt FROM Item_Trn WHERE Cno=? And (Tr_Canc<>'Y' Or Tr_Canc Is Null) ORDER BY SlNo", CurrConn)
+        CurrCmd = New OleDbCommand("SELECT Tr_HsnCode,Tr_Igst,Tr_Qiss,Tr_Qrec,Tr_Wiss,Tr_WRec,Tr_TaxableAmt,Tr_TaxAmt FROM Item_Trn WHERE Cno=? And (Tr_Canc<>'Y' Or Tr_Canc Is Null) ORDER BY SlNo", CurrConn)
         CurrCmd.Parameters.AddWithValue("?", xCno)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
             xHsn = Trim(CurrDr("Tr_HsnCode").ToString)
             xRate = Math.Round(Val(CurrDr("Tr_Igst").ToString), 2)
             xKey = xHsn & "|" & xRate.ToString(Globalization.CultureInfo.InvariantCulture)
-            If Not Lines.ContainsKey(xKey) Then Lines.Add(xKey, New Double() {0, 0, 0}) : Keys.Add(xKey)
+            If Not Lines.ContainsKey(xKey) Then Lines.Add(xKey, New Double() {0, 0, 0, 0}) : Keys.Add(xKey)
             Lines(xKey)(0) = Lines(xKey)(0) + Val(CurrDr("Tr_Qiss").ToString) + Val(CurrDr("Tr_Qrec").ToString)
+            Lines(xKey)(3) = Lines(xKey)(3) + Val(CurrDr("Tr_Wiss").ToString) + Val(CurrDr("Tr_WRec").ToString)
             Lines(xKey)(1) = Math.Round(Lines(xKey)(1) + Val(CurrDr("Tr_TaxableAmt").ToString), 2)
             Lines(xKey)(2) = Math.Round(Lines(xKey)(2) + Val(CurrDr("Tr_TaxAmt").ToString), 2)
         Loop
@@ -162,7 +164,7 @@ Public Class frmGenEwayBill
             CurrDr.Close()
             TextLine = "Outward,Supply,Tax Invoice," & CsvText(xDocNo) & "," & xDocDt & "," & CsvText(CompGstNo) & "," & CsvText(Replace(CompName, "''", "'")) & "," & CsvText(Replace(CompAddress, "''", "'")) & "," & CsvText(Replace(CompCity, "''", "'")) & "," & CsvText(CompPin) & "," & CsvText(myState & "") & "," & _
                        CsvText(xToGstin) & "," & CsvText(xToName) & "," & CsvText(xToAddr) & "," & CsvText(xToPlace) & "," & CsvText(xToPin) & "," & CsvText(xToState) & "," & _
-                       CsvText(xHsn) & "," & CsvText(xDesc) & "," & CsvText(xUQC) & "," & Format(Lines(xKey)(0), "0.000") & "," & Format(Lines(xKey)(1), "0.00") & "," & xRate.ToString(Globalization.CultureInfo.InvariantCulture) & "," & _
+                       CsvText(xHsn) & "," & CsvText(xDesc) & "," & CsvText(xUQC) & "," & Format(If(xUQC = "GMS", Lines(xKey)(3), Lines(xKey)(0)), "0.000") & "," & Format(Lines(xKey)(1), "0.00") & "," & xRate.ToString(Globalization.CultureInfo.InvariantCulture) & "," & _
                        Format(xCGST, "0.00") & "," & Format(xSGST, "0.00") & "," & Format(xIGST, "0.00") & "," & Format(xInvValue, "0.00") & ",Road," & Val(txtDistance.Text) & "," & CsvText(UCase(txtVehicleNo.Text))
             sw.WriteLine(TextLine)
         Next
