@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports ClosedXML.Excel
 
 ''' <summary>
@@ -36,7 +37,7 @@ Public Class GstTests
         Exec("INSERT INTO Consolidate_Trn (Cno,Cdt,VType,VchrNo,VchrDt,Fin_Yr,Pr_Code,Cn_Gross,Cn_Net,Cn_Canc,COMPANY_CODE,Bill_Sufix,Bill_Series,Cn_LC,Cn_Form," &
              "Cn_IgstAmt,Cn_SgstAmt,Cn_CgstAmt,CN_IGSTTaxableAmt,CN_SGSTTaxableAmt,CN_CGSTTaxableAmt,Taxable3,Tax3) VALUES (?,?,?,?,?,?,?,?,?,'N','001',?,?,?,?,?,?,?,?,?,?,?,?)",
              cno, dt, vType, vno, dt, FinYear, party, taxable, taxable + tax, If(sale, "JW", CObj(DBNull.Value)), If(sale, "JW", CObj(DBNull.Value)), lc,
-             If(sale, "#GST-S", "GP3" & lc), ig, half, half, If(lc = "C", taxable, 0), If(lc = "L", taxable / 2, 0), If(lc = "L", taxable / 2, 0), taxable, tax)
+             If(sale, "#GST-S", "GP3" & lc), ig, half, half, If(lc = "C", taxable, 0), If(lc = "L", taxable, 0), If(lc = "L", taxable, 0), taxable, tax)
         If sale Then Exec("INSERT INTO Cash_Trn (Cno,FIN_YR,VchrNo,VchrDt,NAME) VALUES (?,?,?,?,?)", cno, FinYear, vno, dt, party)
         Exec("INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Tr_QIss,Tr_QRec,Tr_WIss,Tr_WRec,Tr_TrdCp,Tr_Igst,Tr_Sgst,Tr_Cgst,Tr_TaxableAmt,Tr_TaxAmt,Tr_HsnCode,SlNo) " &
              "VALUES ('001',?,?,?,?,?,?,'1',?,?,?,?,?,3,1.5,1.5,?,?,?,1)",
@@ -75,6 +76,42 @@ Public Class GstTests
         Exec("INSERT INTO Item_Trn (COMPANY_CODE,CNO,CDT,VTYPE,PR_CODE,VCHRNO,VCHRDT,Itm_Code,Tr_TrdCp,Tr_HsnCode,Tr_Nrr,SlNo,Tr_Igst,Tr_Qiss,Tr_Qrec,Tr_Sp,Tr_TaxableAmt,Tr_TaxAmt,Tr_Canc,Tr_Dis,Invoice_Type) " &
              "VALUES ('001',?,'4/22/2026',?,?,?,'4/22/2026',?,?,'9983','-',0,18,?,?,?,?,?,'N',0,?)",
              cno, vType, party, vno, ledger, amount, If(income, 1, 0), If(income, 0, 1), amount, amount, tax, inv)
+    End Sub
+
+    ''' <summary>Calls one of the form's own event handlers (Enter by default) as the control raises it.</summary>
+    Private Shared Sub Hit(ByVal f As Object, ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
+        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, If(e, New KeyPressEventArgs(ChrW(13)))})
+    End Sub
+
+    ''' <summary>
+    ''' A sale of 22 carat gold lines (net weights in grams, at 7500 a gram and 500 a gram making, so
+    ''' 8000 taxable a gram) dated 20 April 2026, saved on Retail Shop > Sale, to a party or, with a
+    ''' name, to a cash customer. The item (HSN 7113) is picked from the item help.
+    ''' </summary>
+    Private Shared Sub ScreenSale(ByVal party As String, ByVal name As String, ByVal ParamArray wts() As String)
+        If Session.Scalar("SELECT Count(*) FROM Item_Mas WHERE Itm_Code='G001'") = 0 Then
+            Exec("INSERT INTO Item_Mas (Company_code,Itm_Code,Itm_Name,Itm_Pack,Itm_IGST,Itm_Mrp,Itm_BarCode,Opr_Dt,Itm_SearchName,Cat_Code,Div_Code,Itm_HSNCode,Metal_Name,Itm_WBal,Itm_PureWt,Itm_QBal,Itm_GemBal) " &
+                 "VALUES ('001','G001','GOLD RING','GMS',3,0,'','4/1/2026','GOLD RING','1','1','7113','GOLD',1000,1000,0,0)")
+        End If
+        Dim f = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSale)
+        f.dtpVoucherDate.Value = New Date(2026, 4, 20)
+        f.txtPCode.Text = party
+        Hit(f, "txtPCode_KeyPress")
+        If name <> "" Then f.txtPName.Text = name
+        Ui.OnModal = Sub(m) If TypeOf m Is masItem Then Hit(m, "Grid_KeyDown", New KeyEventArgs(Keys.Enter))
+        For Each wt In wts
+            If f.ItemGrid.Rows.Count = 0 Then f.ItemGrid.Rows.Add()
+            Dim r As Integer = f.ItemGrid.Rows.Count - 1
+            f.ItemGrid.CurrentCell = f.ItemGrid(2, r)
+            Hit(f, "ItemGrid_KeyPress")
+            For Each cv In {({4, "22"}), ({5, wt}), ({6, wt}), ({7, "1"}), ({11, "7500"}), ({12, "500"}), ({13, "GM"})}
+                f.ItemGrid(CInt(cv(0)), r).Value = cv(1)
+            Next
+            f.ItemGrid.CurrentCell = f.ItemGrid(16, r)
+            Hit(f, "ItemGrid_KeyPress")
+        Next
+        f.cmdSave.PerformClick()
+        Ui.CloseAll()
     End Sub
 
     ''' <summary>Opens a report from its menu item, puts in April 2026 and presses OK.</summary>
@@ -171,7 +208,7 @@ Public Class GstTests
                    Dim f = Report(Of frmGSTR2Detail)(Function(m) m.mnuDetailGSTR3B)
                    Assert.Equal(2, f.dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                    Assert.Equal("|P-2|DELHI GEMS|07CCCCC2222C1Z2|12360|12000|360|0|0|0", GridRow(f.dgv, 0, 11).Substring(22))
-                   Assert.Equal("|P-1|RAJ TRADERS|08BBBBB1111B1Z1|8240|0|0|4000|120|120", GridRow(f.dgv, 1, 11).Substring(22))
+                   Assert.Equal("|P-1|RAJ TRADERS|08BBBBB1111B1Z1|8240|0|0|8000|120|120", GridRow(f.dgv, 1, 11).Substring(22))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -185,7 +222,7 @@ Public Class GstTests
                    Invoice("PURCHASE INVOICE", "P-3", "4/14/2026", "P2", "C", 1000, "7108")
                    Dim f = Report(Of frmGSTR2)(Function(m) m.mnuSummaryGSTR3B)
                    Assert.Equal("DELHI GEMS|07CCCCC2222C1Z2|2|13390|13000|390|0|0|0|P2", GridRow(f.dgv, 0, 10))
-                   Assert.Equal("RAJ TRADERS|08BBBBB1111B1Z1|1|8240|0|0|4000|120|120|P1", GridRow(f.dgv, 1, 10))
+                   Assert.Equal("RAJ TRADERS|08BBBBB1111B1Z1|1|8240|0|0|8000|120|120|P1", GridRow(f.dgv, 1, 10))
                    Assert.Equal(2, f.dgv.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow))
                    Ui.CloseAll()
                End Sub)
@@ -200,8 +237,7 @@ Public Class GstTests
                    Purchases()
                    Dim g = Report(Of frmGSTR3B)(Function(m) m.mnuGSTR3B).dgvGSTR
                    Dim rows = Enumerable.Range(0, g.RowCount).Select(Function(r) GridRow(g, r, 7)).ToList()
-                   ' Local sales carry half their taxable value in CN_SGSTTaxableAmt, as the sale form saves it.
-                   Assert.Contains("|( a) Outward taxable supplies (other than zero rated, nil rated and exempted)|328500|9630|225|225|0", rows)
+                   Assert.Contains("|( a) Outward taxable supplies (other than zero rated, nil rated and exempted)|336000|9630|225|225|0", rows)
                    Assert.Contains("|Supplies made to Unregistered Persons|MAHARASHTRA|301000|9030||", rows)
                    Assert.Contains("|(5) All other ITC|360|120|120|0|", rows)
                    Assert.Contains("|Integrated Tax|9630|360|||", rows)
@@ -223,9 +259,9 @@ Public Class GstTests
                        Dim f = Report(Of rptGSTVchrWise)(item)
                        shown.Add(f.lblVchr.Text & ": " & String.Join(" / ", Enumerable.Range(0, f.dgv.RowCount - 1).Select(Function(r) GridRow(f.dgv, r, 13).Substring(22))))
                    Next
-                   Assert.Equal({"SALE INVOICE: JW|000001|RAJ TRADERS|08BBBBB1111B1Z1|10300|0|0|5000|150|150|RAJASTHAN|08 / JW|000002|DELHI GEMS|07CCCCC2222C1Z2|20600|20000|600|0|0|0|DELHI|07 / " &
-                                 "JW|000003|MUMBAI BUYER||309000|300000|9000|0|0|0|MAHARASHTRA|27 / JW|000004|CASH SALE||5150|0|0|2500|75|75|RAJASTHAN|08 / JW|000005|MUMBAI BUYER||1030|1000|30|0|0|0|MAHARASHTRA|27",
-                                 "PURCHASE INVOICE: |P-1|RAJ TRADERS|08BBBBB1111B1Z1|8240|0|0|4000|120|120|RAJASTHAN|08 / |P-2|DELHI GEMS|07CCCCC2222C1Z2|12360|12000|360|0|0|0|DELHI|07",
+                   Assert.Equal({"SALE INVOICE: JW|000001|RAJ TRADERS|08BBBBB1111B1Z1|10300|0|0|10000|150|150|RAJASTHAN|08 / JW|000002|DELHI GEMS|07CCCCC2222C1Z2|20600|20000|600|0|0|0|DELHI|07 / " &
+                                 "JW|000003|MUMBAI BUYER||309000|300000|9000|0|0|0|MAHARASHTRA|27 / JW|000004|CASH SALE||5150|0|0|5000|75|75|RAJASTHAN|08 / JW|000005|MUMBAI BUYER||1030|1000|30|0|0|0|MAHARASHTRA|27",
+                                 "PURCHASE INVOICE: |P-1|RAJ TRADERS|08BBBBB1111B1Z1|8240|0|0|8000|120|120|RAJASTHAN|08 / |P-2|DELHI GEMS|07CCCCC2222C1Z2|12360|12000|360|0|0|0|DELHI|07",
                                  "DEBIT NOTE: |1|MUMBAI BUYER||309||||||MAHARASHTRA|27",
                                  "CREDIT NOTE: |1|RAJ TRADERS|08BBBBB1111B1Z1|515||||||RAJASTHAN|08"}, shown)
                    Ui.CloseAll()
@@ -258,7 +294,7 @@ Public Class GstTests
                    f.txtVehicleNo.Text = "rj14 ab 1234"
                    f.cmdOk.PerformClick()
                    Assert.Equal("Outward,Supply,Tax Invoice,000002,12/04/2026,08AAAAA0000A1Z5,DEMO JEWELLERS,12 MAIN BAZAAR,JAIPUR,302001,RAJASTHAN,07CCCCC2222C1Z2,DELHI GEMS,,NEW DELHI,,DELHI," &
-                                "7113,ARTICLES OF JEWELLERY OF PRECIOUS METAL,GMS,1.000,20000.00,3,0.00,0.00,600.00,20600.00,Road,280,RJ14 AB 1234",
+                                "7113,ARTICLES OF JEWELLERY OF PRECIOUS METAL,GMS,10.000,20000.00,3,0.00,0.00,600.00,20600.00,Road,280,RJ14 AB 1234",
                                 File.ReadAllLines(Exported("DEMO JEWELLERS_000002_EWayBill.csv"))(1))
                    Ui.CloseAll()
                End Sub)
@@ -345,6 +381,96 @@ Public Class GstTests
                    Assert.Equal("000003 MUMBAI BUYER,000004 CASH SALE,000005 MUMBAI BUYER", names(Report(Of rptGSTVchrWise)(Function(m) m.mnuGSTSale, Sub(x) x.RadioButton2.Checked = True)))
                    ' Ticked "GST effective", only sale returns (series SR) converted into the return count: none here.
                    Assert.Equal("", names(Report(Of rptGSTVchrWise)(Function(m) m.mnuGSTCRN, Sub(x) x.chkGSTEff.Checked = True)))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J79_J83_GstReportsShowTheWholeTaxableValueOfLocalVouchersFromTheScreens()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Parties()
+                   ScreenSale("CS", "RAM LAL", "10")
+                   ' A local purchase (taxable 70000) saved on Retail Shop > Purchase.
+                   Dim p = Ui.Menu(Of trnPurchase)(Function(m) m.mnuPurchase)
+                   p.dtpVoucherDate.Value = New Date(2026, 4, 20)
+                   p.txtVoucherNo.Text = "MB-501"
+                   p.txtCsCode.Text = "P1"
+                   Hit(p, "txtCsCode_KeyPress")
+                   Hit(p, "txtGSTno_KeyPress")
+                   p.ItemGrid.CurrentCell = p.ItemGrid(1, 0)
+                   Hit(p, "ItemGrid_KeyPress")
+                   For Each cv In {({3, "1"}), ({4, "10"}), ({5, "100"}), ({6, "0"}), ({7, "7000"})}
+                       p.ItemGrid(CInt(cv(0)), 0).Value = cv(1)
+                   Next
+                   p.ItemGrid.CurrentCell = p.ItemGrid(14, 0)
+                   Hit(p, "ItemGrid_KeyPress")
+                   p.cmdSave.PerformClick()
+                   Ui.CloseAll()
+                   Assert.Equal("|MB-501|RAJ TRADERS|08BBBBB1111B1Z1|72100|0|0|70000|1050|1050", GridRow(Report(Of frmGSTR2Detail)(Function(m) m.mnuDetailGSTR3B).dgv, 0, 11).Substring(22))
+                   Assert.Equal("RAJ TRADERS|08BBBBB1111B1Z1|1|72100|0|0|70000|1050|1050|P1", GridRow(Report(Of frmGSTR2)(Function(m) m.mnuSummaryGSTR3B).dgv, 0, 10))
+                   Assert.Equal("JW|000001|CASH SALE||82400|0|0|80000|1200|1200|RAJASTHAN|08", GridRow(Report(Of rptGSTVchrWise)(Function(m) m.mnuGSTSale).dgv, 0, 13).Substring(22))
+                   Dim g = Report(Of frmGSTR3B)(Function(m) m.mnuGSTR3B).dgvGSTR
+                   Assert.Contains("|( a) Outward taxable supplies (other than zero rated, nil rated and exempted)|80000|0|1200|1200|0", Enumerable.Range(0, g.RowCount).Select(Function(r) GridRow(g, r, 7)))
+                   Assert.Contains("Taxable : 80000.00", Report(Of rptGSTVchrWiseTaxWise)(Function(m) m.mnuGSTSaleWTax).lblTotal.Text)
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J78_Gstr1HsnSummaryTotalsTheSoldWeightValueAndTaxInBothFiles()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Parties()
+                   ScreenSale("P2", "", "10", "2")
+                   ScreenSale("CS", "RAM LAL", "5")
+                   Gstr1(True)
+                   Using wb As New XLWorkbook(Exported("DEMO JEWELLERS_GSTR 1_01042026_30042026.xlsx"))
+                       Assert.Equal("7113|ARTICLES OF JEWELLERY OF PRECIOUS METAL|GMS|17|140080|3|136000|2880|600|600|0", RowText(wb.Worksheet("hsn"), 5, 11))
+                   End Using
+                   Gstr1(False)
+                   Assert.Equal({"7113,ARTICLES OF JEWELLERY OF PRECIOUS METAL,GMS, 17, 140080, 136000,3, 2880, 600, 600, 0"},
+                                File.ReadAllLines(Exported("DEMO JEWELLERS_01042026_30042026_GSTR1_HSN.csv")).Skip(1))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J84_EwayBillGivesTheWeightSoldAndTheCashCustomer()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Parties()
+                   ScreenSale("CS", "RAM LAL", "10", "5")
+                   Dim f = Ui.Menu(Of frmGenEwayBill)(Function(m) m.mnuEwayBill)
+                   f.txtVchrNo.Text = "1"
+                   f.cmdOk.PerformClick()
+                   Dim line = File.ReadAllLines(Exported("DEMO JEWELLERS_000001_EWayBill.csv"))(1).Split(","c)
+                   Assert.Equal("RAM LAL", line(12))
+                   Assert.Equal("GMS|15.000|120000.00", String.Join("|", line.Skip(19).Take(3)))
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J86_IncomeInvoiceLinesKeepTheirOwnTaxableAmount()
+        Ui.Run(Sub()
+                   Session.Start()
+                   Parties()
+                   Dim s = Ui.Menu(Of trnSaleIncomeExps)(Function(m) m.ToolStripMenuItem13)
+                   s.dtpVoucherDate.Value = New Date(2026, 4, 22)
+                   s.cboTaxType.Text = "GST SALE 3% LOCAL"
+                   AccountingTests.Key(s.cboTaxType)
+                   s.txtPartyCode.Text = "P1"
+                   s.Grid.Rows.Add("SERVICE", "", "9983", "2500", "service", "18", "0")
+                   s.Grid.Rows.Add("OTH", "", "9983", "1000", "file charges", "18", "0")
+                   s.Grid.Focus()
+                   s.Grid.CurrentCell = s.Grid.Item(7, 1)
+                   AccountingTests.Key(s.Grid)
+                   s.cmdSave.PerformClick()
+                   Ui.CloseAll()
+                   Dim f = Report(Of rptInExGSTReport)(Function(m) m.mnuInExGSTReport, Sub(x) x.RadioButton1.Checked = True)
+                   Assert.Equal("SERVICE CHARGES|18|2500|450|2950|9983", GridRow(f.dgv, 0, 9).Substring(30))
+                   Assert.Equal("OTHER CHARGES|18|1000|180|1180|9983", GridRow(f.dgv, 1, 9).Substring(30))
                    Ui.CloseAll()
                End Sub)
     End Sub
