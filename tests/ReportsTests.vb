@@ -156,7 +156,7 @@ Public Class ReportsTests
         Ui.Run(Sub()
                    Session.Start()
                    AddParty("RAM", "RAM LAL", obalDr:=1000)
-                   CashVoucher("CASH RECEIVED", "RAM", "000001", May5, 400)
+                   CashVoucher("CASH RECEIVED", "RAM", "X25", May5, 400)
                    Dim f = Ui.Menu(Of RptPartyLedger)(Function(m) m.mnuLedger)
                    Ctl(Of TextBox)(f, "txtLcode").Text = "RAM"
                    Press(f, "txtLcode_KeyPress")
@@ -177,9 +177,25 @@ Public Class ReportsTests
                    Dim v = Application.OpenForms.OfType(Of rptViewer)().Last()
                    ' Print: frmPrint again, then the PDF printer.
                    Dim before As Integer = PdfCount()
+                   Dim since As Date = Date.Now.AddSeconds(-2)
                    AnswerPrint("cmdPrint")
                    v.btnPrint.PerformClick()
                    Assert.True(PdfCount() > before, String.Join(";", Ui.Messages))
+                   ' The PDF cups-pdf wrote for this ledger (it names voucher X25) holds its amounts too.
+                   Dim pdfText = Function(pdf As String)
+                                     Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & pdf & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+                                     Dim s As String = p.StandardOutput.ReadToEnd()
+                                     p.WaitForExit()
+                                     Return s
+                                 End Function
+                   Dim text As String = ""
+                   For i As Integer = 1 To 60
+                       Threading.Thread.Sleep(500)
+                       text = String.Join("", IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= since).Select(pdfText).Where(Function(x) x.Contains("X25")))
+                       If text <> "" Then Exit For
+                   Next
+                   Assert.Contains("400", text)
+                   Assert.Contains("600", text)
                    ' Export: the file named in the input box, in the export folder.
                    AnswerPrint("", "ledger1")
                    v.btxExcel.PerformClick()
@@ -773,42 +789,6 @@ Public Class ReportsTests
                    f.cmdOk.PerformClick()
                    Assert.Empty(Ui.Messages)
                    Assert.Equal("GOLD CHAIN|GMS|0.00|0.00|0.00|0.000|0.000|0.000|0.000|0.000|0.000", Cells(f.dgv, 0))
-                   Ui.CloseAll()
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Viewer_PrintedPageHoldsEveryColumnOfTheLedger()
-        Ui.Run(Sub()
-                   Session.Start()
-                   AddParty("RAM", "RAM LAL", obalDr:=1000)
-                   CashVoucher("CASH RECEIVED", "RAM", "X25", May5, 437)
-                   Dim f = Ui.Menu(Of RptPartyLedger)(Function(m) m.mnuLedger)
-                   Ctl(Of TextBox)(f, "txtLcode").Text = "RAM"
-                   Press(f, "txtLcode_KeyPress")
-                   f.txtFromDate.Text = "01/04/2026"
-                   f.txtToDate.Text = "31/05/2026"
-                   f.cmdOk.PerformClick()
-                   AnswerPrint("cmdScreen")
-                   Ctl(Of Button)(f, "cmdPrintRep").PerformClick()
-                   Dim since As Date = Date.Now.AddSeconds(-2)
-                   AnswerPrint("cmdPrint")
-                   Application.OpenForms.OfType(Of rptViewer)().Last().btnPrint.PerformClick()
-                   ' The PDF cups-pdf wrote for this ledger (it names voucher X25) holds its amounts too.
-                   Dim pdfText = Function(file As String)
-                                     Dim p = Process.Start(New ProcessStartInfo("pdftotext", """" & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-                                     Dim s As String = p.StandardOutput.ReadToEnd()
-                                     p.WaitForExit()
-                                     Return s
-                                 End Function
-                   Dim text As String = ""
-                   For i As Integer = 1 To 60
-                       Threading.Thread.Sleep(500)
-                       text = String.Join("", IO.Directory.GetFiles(IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF"), "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= since).Select(pdfText).Where(Function(x) x.Contains("X25")))
-                       If text <> "" Then Exit For
-                   Next
-                   Assert.Contains("437", text)
-                   Assert.Contains("563", text)
                    Ui.CloseAll()
                End Sub)
     End Sub
