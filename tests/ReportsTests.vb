@@ -557,6 +557,11 @@ Public Class ReportsTests
                    Assert.Equal("000001|CASH RECEIVED|0.00|||2000.00|||3000.00|DR", row(2))
                    Assert.Equal("P1|PURCHASE INVOICE|0.00|6||4000.00|||1000.00|CR", row(3))
                    Assert.Equal("||5000.00|6.000||6000.00|10.000|||", row(4))
+                   AnswerPrint("cmdScreen")
+                   Ctl(Of Button)(f, "cmdPrintRep").PerformClick()
+                   Dim t = Viewer().DataSource.Tables("TempFile")
+                   Assert.Equal("OPENING BALANCE:0:0:0:CR|SALE INVOICE:5000:0:5000:DR|CASH RECEIVED:0:2000:3000:DR|PURCHASE INVOICE:0:4000:1000:CR",
+                                String.Join("|", t.Rows.Cast(Of DataRow).OrderBy(Function(x) x("TN30")).Select(Function(x) String.Join(":", x("TFLD5"), x("TN1"), x("TN2"), x("TN3"), x("TFLD6")))))
                    EnterOnRow(f, f.Grid, 1, "Grid_KeyPress")
                    Assert.Equal("000001", Ctl(Of TextBox)(Application.OpenForms.OfType(Of trnSaleBarcode)().Single(), "txtVoucherNo").Text)
                    Ui.CloseAll()
@@ -749,30 +754,6 @@ Public Class ReportsTests
                    Dim row = Function(r As Integer) String.Join("|", Enumerable.Range(1, 8).Select(Function(c) Convert.ToString(g(c, r).Value)))
                    Assert.Equal("K1|PURCHASE INVOICE|||200|18000|800|32000", row(1))
                    Assert.Equal("P1|CASH PAYMENT|0|1000|||800|33000", row(2))
-                   Ui.CloseAll()
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub J73_LedgerWithItemsPrintsEveryRowWithItsAmountsAndBalance()
-        Ui.Run(Sub()
-                   Session.Start()
-                   AddParty("RAM", "RAM LAL")
-                   AddItem("RING", "GOLD RING")
-                   Bill("SALE INVOICE", "RAM", "000001", Apr10, "RING", 1, 10, 5000)
-                   Bill("PURCHASE INVOICE", "RAM", "P1", May5, "RING", 2, 6, 4000)
-                   CashVoucher("CASH RECEIVED", "RAM", "000001", May5, 2000)
-                   Dim f = Ui.Menu(Of rptLWI)(Function(m) m.mnuLedgerWithItems)
-                   Ctl(Of TextBox)(f, "txtLcode").Text = "RAM"
-                   Press(f, "txtLcode_KeyPress")
-                   f.txtFromDate.Text = "01/04/2026"
-                   f.txtToDate.Text = "31/05/2026"
-                   f.cmdOk.PerformClick()
-                   AnswerPrint("cmdScreen")
-                   Ctl(Of Button)(f, "cmdPrintRep").PerformClick()
-                   Dim t = Viewer().DataSource.Tables("TempFile")
-                   Assert.Equal("OPENING BALANCE:0:0:0:CR|SALE INVOICE:5000:0:5000:DR|CASH RECEIVED:0:2000:3000:DR|PURCHASE INVOICE:0:4000:1000:CR",
-                                String.Join("|", t.Rows.Cast(Of DataRow).OrderBy(Function(x) x("TN30")).Select(Function(x) String.Join(":", x("TFLD5"), x("TN1"), x("TN2"), x("TN3"), x("TFLD6")))))
                    Ui.CloseAll()
                End Sub)
     End Sub
