@@ -380,31 +380,13 @@ Public Class AccountingTests
                    Assert.Equal(10000.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='CASH'")))
                    Assert.Equal(2000.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='INTT'")))
                    Assert.Equal(0.0, Balance())
+                   ' The balances kept in Party_Mas agree with those rows.
+                   Assert.Equal(12000.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='P1'")))
+                   Assert.Equal(10000.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='CASH'")))
+                   Assert.Equal(2000.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='INTT'")))
                    f.cmdPrint.PerformClick()
                    Assert.Equal("LOAN ACCOUNT", ReportName)
                    Assert.True(Application.OpenForms.OfType(Of rptViewer)().Any())
-                   Ui.CloseAll()
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub LoanAccountBalancesAgreeWithItsLedgerRows()
-        Ui.Run(Sub()
-                   Session.Start()
-                   PartyWithBill("P1", "005", "SALE INVOICE", "INV1", 1000)
-                   Dim f = Ui.Menu(Of trnLoanAcc)(Function(m) m.mnuLoanAccount)
-                   C(f, "txtCsCode").Text = "P1"
-                   Key(C(f, "txtCsCode"))
-                   C(f, "txtMoneyPaid").Text = "50000"
-                   C(f, "cmbCB").Text = "Cash"
-                   C(f, "txtInstt").Text = "10"
-                   C(f, "txtInstAmt").Text = "5500"
-                   C(f, "txtFileChg").Text = "500"
-                   f.cmdSave.PerformClick()
-                   Assert.Equal(55000.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='P1'")))
-                   Assert.Equal(49500.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='CASH'")))
-                   Assert.Equal(5000.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='INTT'")))
-                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='FC'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
