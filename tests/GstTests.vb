@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 Imports ClosedXML.Excel
 
 ''' <summary>
@@ -78,11 +77,6 @@ Public Class GstTests
              cno, vType, party, vno, ledger, amount, If(income, 1, 0), If(income, 0, 1), amount, amount, tax, inv)
     End Sub
 
-    ''' <summary>Calls one of the form's own event handlers (Enter by default) as the control raises it.</summary>
-    Private Shared Sub Hit(ByVal f As Object, ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
-        f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, If(e, New KeyPressEventArgs(ChrW(13)))})
-    End Sub
-
     ''' <summary>
     ''' A sale of 22 carat gold lines (net weights in grams, at 7500 a gram and 500 a gram making, so
     ''' 8000 taxable a gram) dated 20 April 2026, saved on Retail Shop > Sale, to a party or, with a
@@ -96,19 +90,10 @@ Public Class GstTests
         Dim f = Ui.Menu(Of trnSaleBarcode)(Function(m) m.mnuSale)
         f.dtpVoucherDate.Value = New Date(2026, 4, 20)
         f.txtPCode.Text = party
-        Hit(f, "txtPCode_KeyPress")
+        RetailTests.Hit(f, "txtPCode_KeyPress")
         If name <> "" Then f.txtPName.Text = name
-        Ui.OnModal = Sub(m) If TypeOf m Is masItem Then Hit(m, "Grid_KeyDown", New KeyEventArgs(Keys.Enter))
         For Each wt In wts
-            If f.ItemGrid.Rows.Count = 0 Then f.ItemGrid.Rows.Add()
-            Dim r As Integer = f.ItemGrid.Rows.Count - 1
-            f.ItemGrid.CurrentCell = f.ItemGrid(2, r)
-            Hit(f, "ItemGrid_KeyPress")
-            For Each cv In {({4, "22"}), ({5, wt}), ({6, wt}), ({7, "1"}), ({11, "7500"}), ({12, "500"}), ({13, "GM"})}
-                f.ItemGrid(CInt(cv(0)), r).Value = cv(1)
-            Next
-            f.ItemGrid.CurrentCell = f.ItemGrid(16, r)
-            Hit(f, "ItemGrid_KeyPress")
+            RetailTests.SaleLine(f, wt, "7500")
         Next
         f.cmdSave.PerformClick()
         Ui.CloseAll()
@@ -396,15 +381,15 @@ Public Class GstTests
                    p.dtpVoucherDate.Value = New Date(2026, 4, 20)
                    p.txtVoucherNo.Text = "MB-501"
                    p.txtCsCode.Text = "P1"
-                   Hit(p, "txtCsCode_KeyPress")
-                   Hit(p, "txtGSTno_KeyPress")
+                   RetailTests.Hit(p, "txtCsCode_KeyPress")
+                   RetailTests.Hit(p, "txtGSTno_KeyPress")
                    p.ItemGrid.CurrentCell = p.ItemGrid(1, 0)
-                   Hit(p, "ItemGrid_KeyPress")
+                   RetailTests.Hit(p, "ItemGrid_KeyPress")
                    For Each cv In {({3, "1"}), ({4, "10"}), ({5, "100"}), ({6, "0"}), ({7, "7000"})}
                        p.ItemGrid(CInt(cv(0)), 0).Value = cv(1)
                    Next
                    p.ItemGrid.CurrentCell = p.ItemGrid(14, 0)
-                   Hit(p, "ItemGrid_KeyPress")
+                   RetailTests.Hit(p, "ItemGrid_KeyPress")
                    p.cmdSave.PerformClick()
                    Ui.CloseAll()
                    Assert.Equal("|MB-501|RAJ TRADERS|08BBBBB1111B1Z1|72100|0|0|70000|1050|1050", GridRow(Report(Of frmGSTR2Detail)(Function(m) m.mnuDetailGSTR3B).dgv, 0, 11).Substring(22))

@@ -4,7 +4,7 @@ Imports System.Reflection
 Public Class RetailTests
 
     ''' <summary>Calls one of the form's own event handlers (Enter by default) as the control raises it.</summary>
-    Private Shared Sub Hit(ByVal f As Object, ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
+    Friend Shared Sub Hit(ByVal f As Object, ByVal handler As String, Optional ByVal e As EventArgs = Nothing)
         If e Is Nothing Then e = New KeyPressEventArgs(ChrW(13))
         f.GetType().GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {f, e})
     End Sub
@@ -38,7 +38,7 @@ Public Class RetailTests
     End Sub
 
     ''' <summary>One sale line: item by the help, 22 carat, weight, rate per gram, making 500 a gram.</summary>
-    Private Shared Sub SaleLine(ByVal f As trnSaleBarcode, ByVal wt As String, ByVal rate As String, Optional ByVal item As String = "")
+    Friend Shared Sub SaleLine(ByVal f As trnSaleBarcode, ByVal wt As String, ByVal rate As String, Optional ByVal item As String = "")
         If f.ItemGrid.Rows.Count = 0 Then f.ItemGrid.Rows.Add()
         Dim r As Integer = f.ItemGrid.Rows.Count - 1
         f.ItemGrid.CurrentCell = f.ItemGrid(2, r)
