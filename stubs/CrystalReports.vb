@@ -202,9 +202,6 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             IO.File.WriteAllText(fileName, ReportText())
         End Sub
 
-        ''' <summary>Prints the report text through System.Drawing.Printing to PrintOptions.PrinterName
-        ''' (the default printer when it is empty). Pages startPageN to endPageN; 0 means from the first
-        ''' or to the last page. A line wider than the page goes on in the lines below it.</summary>
         ''' <summary>The lines cut, between their tab-separated cells, into lines no wider than nWidth
         ''' points, with a tab stop every 72 points (a cell wider than nWidth keeps a line of its own).</summary>
         Private Shared Function Wrapped(ByVal sLines() As String, ByVal g As Graphics, ByVal oFont As Font, ByVal nWidth As Single) As String()
@@ -227,6 +224,9 @@ Namespace Global.CrystalDecisions.CrystalReports.Engine
             Return oOut.ToArray()
         End Function
 
+        ''' <summary>Prints the report text through System.Drawing.Printing to PrintOptions.PrinterName
+        ''' (the default printer when it is empty). Pages startPageN to endPageN; 0 means from the first
+        ''' or to the last page. A line wider than the page goes on in the lines below it.</summary>
         Public Sub PrintToPrinter(ByVal nCopies As Integer, ByVal collated As Boolean, ByVal startPageN As Integer, ByVal endPageN As Integer)
             Dim sLines() As String = ReportText().TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(New String() {vbCrLf, vbLf}, StringSplitOptions.None)
             Using oDoc As New PrintDocument, oFont As New Font(FontFamily.GenericMonospace, 8.0!), oFmt As New StringFormat
