@@ -10,6 +10,8 @@ Public Class trnCashPayKachhi
     Dim x As Integer
     Dim SaleFound As Boolean
     Dim xControlno As String
+    ' The adjustments of the payment on screen as saved, which an edit takes back from the purchase.
+    Dim xOldLabour, xOldSilver As Double
 
     ''' <summary>
     ''' When BillLedger is set, the form opens the existing voucher LedgerBillNo; otherwise it
@@ -150,8 +152,8 @@ Public Class trnCashPayKachhi
 
     ''' <summary>
     ''' Loads the voucher, then the purchase it refers to, then the party. If the purchase is found,
-    ''' its date and code replace the voucher's. The labour and silver shown here are the
-    ''' purchase's full figures, not net of earlier adjustments as in CheckSale.
+    ''' its date and code replace the voucher's. The labour shown is what was due before this
+    ''' payment; the silver is the purchase's full figure.
     ''' </summary>
     Private Sub MoveFields()
         If CurrConn.State = ConnectionState.Closed Then
@@ -172,6 +174,7 @@ Public Class trnCashPayKachhi
             txtAmount.Text = CurrDr("CN_NET").ToString
             txtClearLabour.Text = Val(CurrDr("LabourAdjusted").ToString)
             txtClearSilver.Text = Val(CurrDr("FineSilverAdjusted").ToString)
+            xOldLabour = Val(txtClearLabour.Text) : xOldSilver = Val(txtClearSilver.Text)
             txtSilverRate.Text = Val(CurrDr("Bhav").ToString)
         End If
         CurrDr.Close()
@@ -187,7 +190,7 @@ Public Class trnCashPayKachhi
             txtRefNo.Text = CurrDr("VchrNo").ToString
             txtCsCode.Text = CurrDr("Pr_Code").ToString
             txtOldBalAmt.Text = CurrDr("CN_NET").ToString
-            txtOldBalLabour.Text = CurrDr("NetLabour").ToString
+            txtOldBalLabour.Text = CurrDr("NetLabour").ToString - Val(CurrDr("LabourAdjusted").ToString) + xOldLabour
             txtOldFineSilver.Text = Val(CurrDr("AdjNetFineSilverforBhav").ToString)
         End If
         CurrDr.Close()
@@ -245,15 +248,15 @@ Public Class trnCashPayKachhi
         If CurrDr.HasRows Then
             CurrDr.Read()
             SaleFound = True
-            xControlno = CurrDr("Cno").ToString
             txtVoucherDate.Text = Format(CurrDr("Vchrdt"), "dd/MM/yyyy")
             txtRefNo.Text = CurrDr("VchrNo").ToString
             txtCsCode.Text = CurrDr("Pr_Code").ToString
             txtOldBalAmt.Text = CurrDr("CN_NET").ToString
             ' The balance shown is what is still open on the purchase: the totals less what
             ' earlier vouchers already adjusted. Example: NetLabour 2500 with LabourAdjusted 500
-            ' shows 2000. The split in txtAmount_TextChanged caps labour at this figure.
-            txtOldBalLabour.Text = ((CurrDr("NetLabour").ToString) - Val(CurrDr("LabourAdjusted").ToString))
+            ' shows 2000; a payment being edited adds its own back. The split in
+            ' txtAmount_TextChanged caps labour at this figure.
+            txtOldBalLabour.Text = ((CurrDr("NetLabour").ToString) - Val(CurrDr("LabourAdjusted").ToString)) + IIf(Flag = 2, xOldLabour, 0)
             txtOldFineSilver.Text = (Val(CurrDr("AdjNetFineSilverforBhav").ToString) - Val(CurrDr("FineSilverAdjusted").ToString))
         End If
         CurrDr.Close()
@@ -407,12 +410,13 @@ Public Class trnCashPayKachhi
                 CurrDr.Read()
                 Dim Inp As Double
                 ' Adds this voucher's labour and fine silver to the purchase's running adjusted
-                ' totals. CheckSale subtracts those totals to show the remaining balance. If no
-                ' purchase matches the reference number, the voucher is still saved and no
-                ' purchase row changes.
+                ' totals, taking an edited voucher's old figures back first. CheckSale subtracts
+                ' those totals to show the remaining balance. If no purchase matches the reference
+                ' number, the voucher is still saved and no purchase row changes.
                 Inp = Val(CurrDr("LabourAdjusted").ToString) + Val(txtClearLabour.Text)
                 Dim Ins As Double
                 Ins = Val(CurrDr("FineSilverAdjusted").ToString) + Val(txtClearSilver.Text)
+                If Flag = 2 Then Inp = Inp - xOldLabour : Ins = Ins - xOldSilver
 
                 ' The reader is closed before this update runs, for the same one-reader rule.
                 CurrCmd.CommandText = "Update Consolidate_Trn Set LabourAdjusted=" & Inp & ",FineSilverAdjusted=" & Ins & " WHERE VType='KACHHI PURCHASE' And FIN_YR='" & FinYear & "' And VchrNo=? "
@@ -428,6 +432,7 @@ Public Class trnCashPayKachhi
             CurrTrans.Commit()
 
             Flag = 3
+            xOldLabour = Val(txtClearLabour.Text) : xOldSilver = Val(txtClearSilver.Text)
 
             MsgBox("The Voucher has been saved.")
             CurrConn.Close()

@@ -303,20 +303,30 @@ Public Class WholesaleTests
                    Press(f, "txtRefNo_KeyPress")
                    Assert.Equal("44.35", f.txtOldFineSilver.Text)
                    f.txtSilverRate.Text = "40"
-                   f.txtAmount.Text = "15"
-                   Assert.Equal("15", f.txtClearLabour.Text)
+                   f.txtAmount.Text = "60"
+                   Assert.Equal("20", f.txtClearLabour.Text)
+                   Assert.Equal("1", f.txtClearSilver.Text)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The Voucher has been saved.", Messages)
-                   Assert.Equal(15.0, CDbl(Session.Scalar("SELECT Cn_Net FROM Consolidate_Trn WHERE VType='CASH PAY KACHHI'")))
-                   Assert.Equal(15.0, CDbl(Session.Scalar("SELECT LabourAdjusted FROM Consolidate_Trn WHERE VType='KACHHI PURCHASE'")))
-                   ' Found again and edited, the payment replaces itself; the purchase bill stays.
-                   f.txtVoucherNo.Text = "1"
-                   Press(f, "txtVoucherNo_KeyPress")
-                   f.cmdEdit.PerformClick()
-                   f.txtAmount.Text = "10"
+                   ' A second payment clears 2 g; found again, with Enter on its bill number, it is edited to 160 (4 g).
+                   f.cmdAdd.PerformClick()
+                   f.txtRefNo.Text = "1"
+                   Press(f, "txtRefNo_KeyPress")
+                   f.txtSilverRate.Text = "40"
+                   f.txtAmount.Text = "80"
                    f.cmdSave.PerformClick()
-                   Assert.Equal(1, Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI PURCHASE'").Rows.Count)
-                   Assert.Equal(10.0, CDbl(Session.Scalar("SELECT Sum(Cn_Net) FROM Consolidate_Trn WHERE VType='CASH PAY KACHHI'")))
+                   f.txtVoucherNo.Text = "2"
+                   Press(f, "txtVoucherNo_KeyPress")
+                   Assert.Equal("0", f.txtOldBalLabour.Text)
+                   f.cmdEdit.PerformClick()
+                   Press(f, "txtRefNo_KeyPress")
+                   f.txtAmount.Text = "160"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='CASH PAY KACHHI'").Rows.Count)
+                   Assert.Equal(160.0, CDbl(Session.Scalar("SELECT Cn_Net FROM Consolidate_Trn WHERE VType='CASH PAY KACHHI' And VchrNo='000002'")))
+                   Dim bill = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI PURCHASE'").Rows(0)
+                   Assert.Equal(20.0, CDbl(bill("LabourAdjusted")))
+                   Assert.Equal(5.0, CDbl(bill("FineSilverAdjusted")))
                    Ui.CloseAll()
                End Sub)
     End Sub
