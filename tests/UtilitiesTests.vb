@@ -633,6 +633,18 @@ Public Class UtilitiesTests
     End Sub
 
     <Fact>
+    Public Sub J132_CalculatorStartsTheCalculator()
+        Ui.Run(Sub()
+                   Start()
+                   Dim before = Diagnostics.Process.GetProcesses().Select(Function(p) p.Id).ToList()
+                   Ui.Menu(Of MainForm)(Function(m) m.btnCalculator)
+                   Dim calc = Diagnostics.Process.GetProcesses().Single(Function(p) Not before.Contains(p.Id) AndAlso IO.Path.GetFileName(p.MainModule.FileName) = "xcalc")
+                   Diagnostics.Process.GetProcessById(calc.Id).Kill()
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub J133_OnlineSupportSaysWhenItsProgramIsMissing()
         Ui.Run(Sub()
                    Start()
