@@ -227,14 +227,13 @@ Public Class trnCashRecdKachhi
       If CurrDr.HasRows = True Then
          CurrDr.Read()
          SaleFound = True
-         xControlno = CurrDr.Item("Cno").ToString
          txtVoucherDate.Text = Format(CurrDr.Item("Vchrdt"), "dd/MM/yyyy")
          txtRefNo.Text = CurrDr.Item("VchrNo").ToString
          txtCsCode.Text = CurrDr.Item("Pr_Code").ToString
          txtOldBalAmt.Text = CurrDr.Item("CN_NET").ToString
          ' This is the remaining labour. For example, NetLabour 2000 with 800 already adjusted
-         ' leaves 1200.
-         txtOldBalLabour.Text = CurrDr.Item("NetLabour").ToString - Val(CurrDr.Item("LabourAdjusted").ToString)
+         ' leaves 1200; a receipt being edited adds its own back.
+         txtOldBalLabour.Text = CurrDr.Item("NetLabour").ToString - Val(CurrDr.Item("LabourAdjusted").ToString) + IIf(Flag = 2, xOldLabour, 0)
          txtOldFineSilver.Text = Val(CurrDr.Item("AdjNetFineSilverforBhav").ToString) - Val(CurrDr.Item("FineSilverAdjusted").ToString)
       End If : CurrDr.Close()
 

@@ -269,7 +269,7 @@ Public Class WholesaleTests
                    f.txtSilverRate.Text = "50"
                    f.txtAmount.Text = "10"
                    f.cmdSave.PerformClick()
-                   ' A second receipt clears the other 10 of labour and 5 g of silver; found again, it is edited to 510.
+                   ' A second receipt clears the other 10 of labour and 5 g of silver; found again, with Enter on its sale number, it is edited to 510.
                    f.cmdAdd.PerformClick()
                    f.txtRefNo.Text = "1"
                    Press(f, "txtRefNo_KeyPress")
@@ -280,8 +280,12 @@ Public Class WholesaleTests
                    Press(f, "txtVoucherNo_KeyPress")
                    Assert.Equal("10", f.txtOldBalLabour.Text)
                    f.cmdEdit.PerformClick()
+                   Press(f, "txtRefNo_KeyPress")
+                   Assert.Equal("10", f.txtOldBalLabour.Text)
                    f.txtAmount.Text = "510"
                    f.cmdSave.PerformClick()
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI'").Rows.Count)
+                   Assert.Equal(510.0, CDbl(Session.Scalar("SELECT Cn_Net FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000002'")))
                    Dim sale = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI SALE'").Rows(0)
                    Assert.Equal(20.0, CDbl(sale("LabourAdjusted")))
                    Assert.Equal(10.0, CDbl(sale("FineSilverAdjusted")))
