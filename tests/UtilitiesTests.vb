@@ -33,13 +33,18 @@ Public Class UtilitiesTests
     Private Shared Function Pick(ByVal file As String) As Action(Of Form)
         Return Sub(d)
                    Dim all = d.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control).Concat({c}))
-                   all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                   Dim name = all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   Dim open = all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open")
+                   ' The user goes to the picture's folder first: Mono's dialog opens no typed path from a virtual folder such as Desktop://.
+                   name.Text = IO.Path.GetDirectoryName(file)
+                   open.PerformClick()
+                   name.Text = IO.Path.GetFileName(file)
                    ' Mono's dialog makes its thumbnails on a thread of its own, which Open waits for: let it end first.
                    For i As Integer = 1 To 50
                        Application.DoEvents()
                        Threading.Thread.Sleep(10)
                    Next
-                   all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
+                   open.PerformClick()
                End Sub
     End Function
 
