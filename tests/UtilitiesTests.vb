@@ -35,16 +35,19 @@ Public Class UtilitiesTests
                    Dim all = d.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control).Concat({c}))
                    Dim name = all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                    Dim open = all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open")
+                   ' Mono's dialog makes the thumbnails of the folder it shows on a thread of its own, which Open waits for: let it end first.
+                   Dim press = Sub()
+                                   For i As Integer = 1 To 50
+                                       Application.DoEvents()
+                                       Threading.Thread.Sleep(10)
+                                   Next
+                                   open.PerformClick()
+                               End Sub
                    ' The user goes to the picture's folder first: Mono's dialog opens no typed path from a virtual folder such as Desktop://.
                    name.Text = IO.Path.GetDirectoryName(file)
-                   open.PerformClick()
+                   press()
                    name.Text = IO.Path.GetFileName(file)
-                   ' Mono's dialog makes its thumbnails on a thread of its own, which Open waits for: let it end first.
-                   For i As Integer = 1 To 50
-                       Application.DoEvents()
-                       Threading.Thread.Sleep(10)
-                   Next
-                   open.PerformClick()
+                   press()
                End Sub
     End Function
 
