@@ -54,7 +54,7 @@ Public Class ExcelConnection
             End If
 
         Catch ex As System.Exception
-            ExcelCon.Close()
+            If ExcelCon IsNot Nothing Then ExcelCon.Close()
         End Try
     End Function
 
@@ -74,7 +74,7 @@ Public Class ExcelConnection
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-            Excel_Con.Close()
+            If Excel_Con IsNot Nothing Then Excel_Con.Close()
         End Try
     End Function
 
@@ -127,9 +127,9 @@ Public Class ExcelConnection
                 xlWorkSheet = CType(xlaApplication.ActiveWorkbook.ActiveSheet(), Microsoft.Office.Interop.Excel.Worksheet)
                 Dim ls_sFirstRange As String = "A1"
                 'COLUMN COUNT
-                Dim ls_sSecondRange As String = "E"
-                ' The target range is always columns A to E, with one extra row for the headers.
-                ' For example, 10 data rows give A1:E11.
+                Dim ls_sSecondRange As String = GetColumnLetter(ta.Tables(0).Columns.Count)
+                ' The target range spans one column per table column, with one extra row for the headers.
+                ' For example, 10 data rows and 5 columns give A1:E11.
                 Dim ls_sLastCell As String = ls_sSecondRange & (ta.Tables(0).Rows.Count + 1).ToString
 
                 ls_rgTopLeft = xlWorkSheet.Range(ls_sFirstRange, ls_sLastCell)
@@ -220,6 +220,15 @@ Public Class ExcelConnection
         End Try
 
         Return ls_bRetVal
+    End Function
+
+    Private Function GetColumnLetter(ByVal a_iColumn As Integer) As String
+        Dim ls_sLetters As String = String.Empty
+        While a_iColumn > 0
+            ls_sLetters = Chr(65 + ((a_iColumn - 1) Mod 26)) & ls_sLetters
+            a_iColumn = (a_iColumn - 1) \ 26
+        End While
+        Return ls_sLetters
     End Function
 
     ''' <summary>
