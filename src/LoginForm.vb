@@ -38,6 +38,7 @@ Public Class LoginForm
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
         Try
             CurrCmd = New OleDbCommand("Alter Table Paramfile Add VerNo VarChar(10)", CurrConn)
@@ -50,7 +51,9 @@ Public Class LoginForm
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then
             CurrDr.Read()
-            If strVerNo <> CurrDr.Item("VerNo").ToString Then
+            Dim strDbVerNo As String = CurrDr.Item("VerNo").ToString
+            CurrDr.Close()
+            If strVerNo <> strDbVerNo Then
                 If CurrConn.State = ConnectionState.Closed Then
                     CurrConn.Open()
                 End If
@@ -60,6 +63,7 @@ Public Class LoginForm
                 CurrCmd.ExecuteNonQuery()
             End If
         End If
+        If Not CurrDr.IsClosed Then CurrDr.Close()
         cboUser.Items.Clear()
 
         Try
@@ -70,6 +74,7 @@ Public Class LoginForm
             CurrDr = CurrCmd.ExecuteReader
             CurrDr.Read()
             totRecs = IIf(IsDBNull(CurrDr.Item("ID")) = False, CurrDr.Item("ID"), 0)
+            CurrDr.Close()
             If totRecs > 0 Then
                 Dim Da As New OleDbDataAdapter("Select * FROM USER_LOGIN Order By User_Name", CurrConn)
                 Dim Ds As New DataSet
