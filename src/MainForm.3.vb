@@ -331,6 +331,7 @@ Partial Public Class MainForm
                 SqlCon.Open()
             Catch ex As Exception
                 SqlString = "Data Source=" + myServerName + ";Initial Catalog=" + myDataBaseName + ";User ID=" + myUserId + ";Password=" + myPassword + ";Timeout=30" + ";MultipleActiveResultSets=True"
+                SqlCon.ConnectionString = SqlString
                 SqlCon.Open()
             End Try
 
@@ -345,6 +346,7 @@ Partial Public Class MainForm
 
             SqlCon.Close()
         Catch ex As Exception
+            If SqlCon IsNot Nothing Then SqlCon.Close()
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
