@@ -424,8 +424,9 @@ Partial Public Class MainForm
 
         Dim frmPNL As New rptGPCalc
 
-        ' Made an MDI child without checking ScreenResOK, unlike the sibling handlers.
-        frmPNL.MdiParent = Me
+        If ScreenResOK Then
+            frmPNL.MdiParent = Me
+        End If
         frmPNL.Show()
     End Sub
 
