@@ -292,7 +292,14 @@ Partial Public Class MainForm
         ' Any exception, such as a missing or unreadable file, is caught and ignored, so the form
         ' keeps whatever background it already had.
         Try
-            BackgroundImage = Image.FromFile(myImage)
+            ' Only the copy made here last time is disposed: the wallpaper changer shows its own
+            ' picture as this background too, and still paints it.
+            Static oldImage As Image
+            Using img As Image = Image.FromFile(myImage)
+                BackgroundImage = New Bitmap(img)
+            End Using
+            If oldImage IsNot Nothing Then oldImage.Dispose()
+            oldImage = BackgroundImage
             ' A type outside 1 to 3 loads the image but leaves the previous layout in place.
             If myImageType = 1 Then
                 BackgroundImageLayout = ImageLayout.Tile
