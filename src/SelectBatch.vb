@@ -23,7 +23,7 @@ Public Class SelectBatch
         ChangeBatch = True
         xVType = VchrType
         xFlag = 0
-        batchGrid.Font = New Font("Verdna", 10, FontStyle.Bold, GraphicsUnit.Point)
+        batchGrid.Font = New Font("Verdana", 10, FontStyle.Bold, GraphicsUnit.Point)
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         Try
             Dim NoOfRow As Integer = 0
@@ -96,6 +96,7 @@ Public Class SelectBatch
         Try
             ' F9 marks the lot held both in the grid and in Batch_Trn, and paints the row red. F10
             ' undoes both and paints it white.
+            If (e.KeyCode = Keys.F9 Or e.KeyCode = Keys.F10) AndAlso CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             If e.KeyCode = Keys.F9 Then
                 batchGrid.Item(10, bRow).Value = "Y"
                 CurrCmd = New OleDbCommand("Update Batch_Trn Set Bt_Hold='Y' Where BatchId=" & Val(batchGrid.Item(12, bRow).Value) & "", CurrConn)
@@ -151,7 +152,7 @@ Public Class SelectBatch
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message & " frmSelectBatch. KeyUp.")
         End Try
     End Sub
 
@@ -190,6 +191,7 @@ Public Class SelectBatch
 
     Private Sub batchGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles batchGrid.KeyDown
         Try
+            If (e.KeyCode = Keys.F9 Or e.KeyCode = Keys.F10) AndAlso CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             If e.KeyCode = Keys.F9 Then
                 batchGrid.Item(10, bRow).Value = "Y"
                 CurrCmd = New OleDbCommand("Update Batch_Trn Set Bt_Hold='Y' Where BatchId=" & Val(batchGrid.Item(12, bRow).Value) & "", CurrConn)
@@ -240,7 +242,7 @@ Public Class SelectBatch
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message & " frmSelectBatch. KeyDown.")
         End Try
     End Sub
 
