@@ -39,10 +39,9 @@ Public Class SelectHelp
             strSQL = "SELECT GRP_CODE,GRP_Name FROM GROUP_Mas ORDER BY GRP_Name"
             TblName = "GROUP_Mas"
         End If
-        GridWidth()
-
         txtSearch.Clear()
         Search(Party)
+        GridWidth()
         txtSearch.Focus()
     End Sub
 
@@ -106,6 +105,7 @@ Public Class SelectHelp
                 CurrCmd.Parameters.AddWithValue("@Search", SearchString & key)
             End If
             CurrDr = CurrCmd.ExecuteReader
+            CurrDr.Close()
             da.Fill(ds, TblName)
             ' A new view each time: Mono's grid does not follow the bound table being cleared and
             ' filled again, and would show no rows and no current row.
@@ -159,8 +159,9 @@ Public Class SelectHelp
                 ' list.
                 If ds.Tables(0).Rows.Count > 0 Then
                     i = Me.Grid.CurrentRow.Index
-                    ' Only ccCode is set here; ccName keeps whatever value it had before.
+                    ' Both ccCode and ccName are set from the current row.
                     ccCode = Me.Grid(0, i).Value
+                    ccName = Me.Grid(1, i).Value
                     FilterCode = ""
                     Me.Close()
                 Else
@@ -194,11 +195,19 @@ Public Class SelectHelp
             MessageBox.Show(ex.Message & " frmSelectParty")
         End Try
     End Sub
+    Private Sub Grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Grid.KeyDown
+        ' Enter picks the current row. It is taken here, before the grid acts on the key: Mono's
+        ' grid still moves to the next row although the key is marked handled.
+        If e.KeyCode = Keys.Enter Then
+            i = -1
+            If Me.Grid.CurrentRow IsNot Nothing Then i = Me.Grid.CurrentRow.Index
+            e.Handled = True
+        End If
+    End Sub
     Private Sub Grid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Grid.KeyPress
         If e.KeyChar = Chr(13) Then
             Try
                 If ds.Tables(0).Rows.Count > 0 Then
-                    i = Me.Grid.CurrentRow.Index - 1
                     ccCode = Me.Grid(0, i).Value
                     ccName = Me.Grid(1, i).Value
                     FilterCode = ""
