@@ -130,9 +130,12 @@ Public Class trnLoanAcc
         Call GetAccNo()
 
         txtOpenDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
+        dtpOpenDate.Value = Date.Now.Date
+        dtpChqDt.Value = Date.Now.Date
         txtCsCode.Focus()
 
         Flag = 1
+        cmdSave.Enabled = True
     End Sub
 
     Private Sub ClearFields()
@@ -242,10 +245,6 @@ Public Class trnLoanAcc
             Exit Sub
         End If
 
-        If Flag = 2 Then
-            Call DeleteEntries()
-        End If
-
         CurrDate = Format(Date.Now.Date, "MM/dd/yyyy")
 
         If Flag = 1 Then
@@ -270,6 +269,10 @@ Public Class trnLoanAcc
         CurrCmd.Transaction = CurrTrans
 
         Try
+            If Flag = 2 Then
+                Call DeleteEntries()
+            End If
+
             CurrCmd.CommandText = "Select AccountNo FROM  BankAccountMas_Detail Where AccountNo=? "
             CurrCmd.CommandType = CommandType.Text
             Call SetParams(txtAcNo.Text)
@@ -283,7 +286,7 @@ Public Class trnLoanAcc
                 ",Status='OPEN',FirstVNo='" & VchrNo & "',ChqNo=?,ChqDate='" & dtpChqDt.Value & "',BankName=?,FileCharges=" & Val(txtFileChg.Text) & ",Remark=? WHERE AccountNo=?"
                 AccValues = New Object() {txtAcNo.Text, txtCsCode.Text, txtItemId.Text, txtChqNo.Text, cboBankName.Text, txtRemark.Text, txtAcNo.Text}
             Else
-                CurrCmd.CommandText = "INSERT INTO BankAccountMas_Detail (AccountNo,AccountDate,Pr_Code,MoneyPaid,InttAmount,NoOfInst,PicPath,Company_Code,Trn_Type,FirstVNo,Status,ChqNo,ChqDate,BankName,Remark,FileCharges) VALUES (?,'" & dtpOpenDate.Value.Date & "',?" & "," & Val(txtMoneyPaid.Text) & "," & Val(txtInstAmt.Text) & "," & Val(txtInstt.Text) & ",? ,'" & CompCode & "','LOAN ACCOUNT','" & VchrNo & "','OPEN',?,'" & dtpChqDt.Value.Date & "',?,?," & Val(txtFileChg.Text) & ") "
+                CurrCmd.CommandText = "INSERT INTO BankAccountMas_Detail (AccountNo,AccountDate,Pr_Code,MoneyPaid,InttAmount,NoOfInst,PicPath,Company_Code,Trn_Type,FirstVNo,Status,ChqNo,ChqDate,BankName,Remark,FileCharges) VALUES (?,'" & vDate & "',?" & "," & Val(txtMoneyPaid.Text) & "," & Val(txtInstAmt.Text) & "," & Val(txtInstt.Text) & ",? ,'" & CompCode & "','LOAN ACCOUNT','" & VchrNo & "','OPEN',?,'" & dtpChqDt.Value.Date & "',?,?," & Val(txtFileChg.Text) & ") "
                 AccValues = New Object() {txtAcNo.Text, txtCsCode.Text, txtItemId.Text, txtChqNo.Text, cboBankName.Text, txtRemark.Text}
             End If
 
@@ -304,8 +307,12 @@ Public Class trnLoanAcc
 
             MsgBox("The NEW ACCOUNT has been opened.")
 
+            Dim SavedAcNo As String = txtAcNo.Text
             strSQL = "Select AccountNo,AccountDate,Pr_Name,Pr_Address,MoneyPaid,Trn_Type,Pr_Phone,City_Name,City_Pin,Pr_Code,NoOfPcs,Weight,ValueOfMetal From BankAccountMas_Detail Order By Pr_Name"
             Call FillDataInGrid()
+            txtAcNo.Text = SavedAcNo
+            Call MoveFields()
+            Flag = 3
 
             CurrConn.Close()
             cmdPrint.Focus()
@@ -409,9 +416,9 @@ Public Class trnLoanAcc
                 Amt2 = txtMoneyPaid.Text
 
                 Call CorrectLedgerBalance(BankCd)
-                CurrCmd.CommandText = "INSERT INTO Ledger_Trn (COMPANY_CODE,Cno,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,Sr_No,Ld_From,LD_NRTN,AccNo,Ld_ChqNo,Ld_ChqDt) VALUES ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVType & "', '" & GroupCode & "', 'CASH', '" & VchrNo & "', '" & vDate & "', " & Amt1 & ", " & Amt2 & "," & RowSr & ", ?,?,?,?,'" & dtpChqDt.Value & "')"
+                CurrCmd.CommandText = "INSERT INTO Ledger_Trn (COMPANY_CODE,Cno,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,Sr_No,Ld_From,LD_NRTN,AccNo,Ld_ChqNo,Ld_ChqDt) VALUES ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVType & "', '" & GroupCode & "', ?, '" & VchrNo & "', '" & vDate & "', " & Amt1 & ", " & Amt2 & "," & RowSr & ", ?,?,?,?,'" & dtpChqDt.Value & "')"
                 CurrCmd.CommandType = CommandType.Text
-                Call ExecuteWith(xControlNo, txtCsCode.Text, Narr, txtAcNo.Text, txtChqNo.Text)
+                Call ExecuteWith(xControlNo, BankCd, txtCsCode.Text, Narr, txtAcNo.Text, txtChqNo.Text)
                 RowSr = RowSr + 1
 
                 Amt1 = 0
@@ -430,7 +437,7 @@ Public Class trnLoanAcc
             CurrCmd.CommandType = CommandType.Text
 
             Narr = "File Charges Received of Rupees " & txtFileChg.Text & " by ACCOUNT NO " & txtAcNo.Text
-            RowSr = 1
+            If RowSr = 0 Then RowSr = 1
             Amt1 = 0
             Amt2 = 0
 
@@ -494,10 +501,10 @@ Public Class trnLoanAcc
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
-        CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno=? And VType='" & cVType & "' ", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno=? And VType='" & cVType & "' ", CurrConn, CurrTrans)
         Call SetParams(xControlNo)
         CurrCmd.ExecuteNonQuery()
-        CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn, CurrTrans)
         Call SetParams(xControlNo)
         CurrCmd.ExecuteNonQuery()
     End Sub
@@ -520,6 +527,7 @@ Public Class trnLoanAcc
 
             txtAcNo.Text = CurrDr("AccountNo").ToString
             txtOpenDate.Text = Format(CurrDr("AccountDate"), "dd/MM/yyyy")
+            dtpOpenDate.Value = CDate(CurrDr("AccountDate"))
             txtCsCode.Text = CurrDr("Pr_Code").ToString
 
 
@@ -535,6 +543,7 @@ Public Class trnLoanAcc
             txtRemark.Text = CurrDr("Remark").ToString
             txtChqNo.Text = CurrDr("ChqNo").ToString
             txtChqDt.Text = Format(CurrDr("ChqDate"), "dd/MM/yyyy")
+            If Not IsDBNull(CurrDr("ChqDate")) Then dtpChqDt.Value = CDate(CurrDr("ChqDate"))
 
             txtFileChg.Text = CurrDr("FileCharges").ToString
 
@@ -555,13 +564,14 @@ Public Class trnLoanAcc
         If CurrDr.HasRows = True Then
             CurrDr.Read()
 
-            txtCsName.Text = CurrDr("Pr_Name")
-            txtCsAddress.Text = CurrDr("Pr_Address")
-            txtCsCity.Text = CurrDr("City_Name")
-            txtCsPin.Text = CurrDr("City_Pin")
+            txtCsName.Text = CurrDr("Pr_Name").ToString
+            txtCsAddress.Text = CurrDr("Pr_Address").ToString
+            txtCsCity.Text = CurrDr("City_Name").ToString
+            txtCsPin.Text = CurrDr("City_Pin").ToString
 
-            txtCsPhone.Text = CurrDr("Pr_Phone")
+            txtCsPhone.Text = CurrDr("Pr_Phone").ToString
         Else
+            CurrDr.Close()
             MsgBox("No Customer available.")
             txtCsCode.Focus()
             Exit Sub
@@ -659,7 +669,11 @@ Public Class trnLoanAcc
         End If
         inFileName = openFile.FileName
         txtItemId.Text = openFile.FileName
-        picItem.Image = Image.FromFile(openFile.FileName)
+        Dim OldImage As Image = picItem.Image
+        Using fs As New FileStream(openFile.FileName, FileMode.Open, FileAccess.Read), img As Image = Image.FromStream(fs)
+            picItem.Image = New Bitmap(img)
+        End Using
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
 
     Private Sub txtCsCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsCode.KeyPress
@@ -695,6 +709,7 @@ Public Class trnLoanAcc
                 txtMoneyPaid.Focus()
 
             Else
+                CurrDr.Close()
                 MsgBox("No Customer available.")
                 txtCsCode.Focus()
                 Exit Sub
@@ -757,8 +772,8 @@ Public Class trnLoanAcc
             Do While CurrDr.Read
                 cboBankName.Items.Add(CurrDr("Pr_Name"))
             Loop
-            CurrDr.Close()
         End If
+        CurrDr.Close()
     End Sub
 
 
@@ -821,7 +836,7 @@ Public Class trnLoanAcc
                 dtpChqDt.Value = xValidDate
             Else
                 MsgBox("Eh? Error in date.")
-                txtOpenDate.Focus()
+                txtChqDt.Focus()
                 Exit Sub
             End If
 
