@@ -44,11 +44,14 @@ Public Class frmBankDetail
             CurrCmd.Parameters.AddWithValue("@AcNumber", Me.txtAcno.Text)
             CurrCmd.Parameters.AddWithValue("@IFSC", Me.txtIFSC.Text)
             CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode)
-            ' When no Branch row has CompCode, nothing is updated and "Saved..." is still shown.
-            CurrCmd.ExecuteNonQuery()
-
-            CurrTrans.Commit()
-            MsgBox("Saved...")
+            ' When no Branch row has CompCode, nothing is updated and the user is told so.
+            If CurrCmd.ExecuteNonQuery() = 0 Then
+                CurrTrans.Rollback()
+                MsgBox("No branch record found for this company. Details not saved.")
+            Else
+                CurrTrans.Commit()
+                MsgBox("Saved...")
+            End If
 
         Catch ex As Exception
             CurrTrans.Rollback()
