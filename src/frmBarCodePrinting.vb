@@ -9,7 +9,9 @@ Public Class frmBarCodePrinting
     End Sub
 
     Private Sub cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemove.Click
-        dgv.Rows.Remove(dgv.CurrentRow)
+        If dgv.CurrentRow IsNot Nothing AndAlso Not dgv.CurrentRow.IsNewRow Then
+            dgv.Rows.Remove(dgv.CurrentRow)
+        End If
     End Sub
 
     Private Sub dgv_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgv.KeyPress
