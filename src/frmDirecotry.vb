@@ -3,6 +3,7 @@ Public Class frmDirecotry
     Private WithEvents bnd As BindingSource
     Private Sub frmDirecotry_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Center_Form()
+        strSQL = "Select ID,Name,Add_Phone FROM Telephone_Diary Order By Name"
         FillDataInGrid()
     End Sub
 
@@ -30,7 +31,7 @@ Public Class frmDirecotry
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
-        Dim da As New OleDb.OleDbDataAdapter("Select ID,Name,Add_Phone FROM Telephone_Diary ORDER BY Name", CurrConn)
+        Dim da As New OleDb.OleDbDataAdapter(strSQL, CurrConn)
         Dim ds As New DataSet
         Dim cmdBuilder As New OleDb.OleDbCommandBuilder(da)
         ds.Clear()  'clear the datasets
@@ -131,7 +132,7 @@ Public Class frmDirecotry
                 ' Rows are in name order and the loop stops at the first hit, so the first name
                 ' alphabetically with this prefix is chosen.
                 For intI = 0 To Grid.RowCount - 1
-                    strTemp = UCase(Me.Grid.Item(1, intI).Value)
+                    strTemp = UCase(Convert.ToString(Me.Grid.Item(1, intI).Value))
                     strTemp = Microsoft.VisualBasic.Left(strTemp, intTextLen)
                     If strTemp = strTempA Then
                         objCurrency = BindingContext(Me.Grid.DataSource)
@@ -143,7 +144,7 @@ Public Class frmDirecotry
                 Next
             ElseIf txtSearch.Text <> "" And chkGlobal.Checked = True Then
                 strSQL = "Select ID,Name,Add_Phone FROM Telephone_Diary" & _
-                " Where Itm_Name Like '" & str_Search & Replace(txtSearch.Text, "'", "''") & str_Search & "' Order By Name"
+                " Where Name Like '" & str_Search & Replace(txtSearch.Text, "'", "''") & str_Search & "' Order By Name"
                 FillDataInGrid()
             End If
             GridToText()
