@@ -22,6 +22,9 @@ Partial Public Class frmGSTR1_N
         ' is written.
         i = 5
         xlApp = New Excel.Application
+        xlWorkBook = Nothing
+        xlWorkSheet = Nothing
+        Try
         xlWorkBook = xlApp.Workbooks.Open(strFileName)
         xlWorkSheet = xlWorkBook.Sheets("exp")
         xlApp.Calculation = Excel.XlCalculation.xlCalculationManual
@@ -279,10 +282,12 @@ Partial Public Class frmGSTR1_N
         xlWorkSheet.EnableCalculation = True
         xlApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
         xlWorkBook.Save()
-        xlWorkBook.Close()
-        xlApp.Quit()
-        releaseObject(xlApp)
-        releaseObject(xlWorkBook)
-        releaseObject(xlWorkSheet)
+        Finally
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+            xlApp.Quit()
+            releaseObject(xlApp)
+            If xlWorkBook IsNot Nothing Then releaseObject(xlWorkBook)
+            If xlWorkSheet IsNot Nothing Then releaseObject(xlWorkSheet)
+        End Try
     End Sub
 End Class
