@@ -71,7 +71,8 @@ Partial Public Class frmGSTR1_N
             ' The main query selects only 'CREDIT NOTE' rows, so VType is always "C" here.
             If xVTyp = "DEBIT NOTE" Then VType = "D" Else VType = "C"
             Dim ReasonForIssuCreditDebitNote As String = CurrDr!Cn_Doctor.ToString
-            ' The original invoice number is prefixed with "GST" as it is written to the sheet.
+            ' The original invoice's number and date are read but not written: the sheet's columns
+            ' 3 and 4 take the note's own number and date.
             Dim OrgGstInvNo As String = "GST" & CurrDr!CN_AgnstInv.ToString
             Dim OrgGstinvDt As String = Format(CurrDr!CN_AgnstInvDt, "dd/MM/yyyy")
             d1 = Mid(OrgGstinvDt, 1, 2)
@@ -121,6 +122,7 @@ Partial Public Class frmGSTR1_N
             tCGSTTax18 = 0
             tCGSTTax28 = 0
 
+            If dr1.IsClosed = False Then dr1.Close()
             CurrCmd = New OleDb.OleDbCommand("SELECT Tr_TaxableAmt,Tr_TaxAmt,Tr_Igst FROM Tax_Calculator WHERE Cno=? And Tr_Canc<>'Y' ", CurrConn)
             CurrCmd.Parameters.AddWithValue("@Cno", xCno)
             dr1 = CurrCmd.ExecuteReader
@@ -331,14 +333,13 @@ Partial Public Class frmGSTR1_N
                 ' fills three consecutive rows.
                 i = i + 1
             End If
-            ' The 0% row above writes the note's own number and date in columns 3 and 4. This row
-            ' and the rows below write the original invoice's number and date there.
+            ' Every rate row of a note writes the note's own number and date in columns 3 and 4.
             If tIgstAmt_25 + tSGSTAmt_25 <> 0 Then
                 xTaxableValue = Str((tSGSTAmt_25 + tIgstAmt_25))
                 xlWorkSheet.Cells(i, 1).Value = pGstNo
                 xlWorkSheet.Cells(i, 2).Value = ptyName
-                xlWorkSheet.Cells(i, 3).Value = OrgGstInvNo
-                xlWorkSheet.Cells(i, 4).Value = OrgGstinvDt
+                xlWorkSheet.Cells(i, 3).Value = xVNo
+                xlWorkSheet.Cells(i, 4).Value = xVdt
                 xlWorkSheet.Cells(i, 5).Value = VType
                 xlWorkSheet.Cells(i, 6).Value = xState
                 xlWorkSheet.Cells(i, 7).Value = "N"
@@ -353,8 +354,8 @@ Partial Public Class frmGSTR1_N
                 xTaxableValue = Str((tSGSTAmt3 + tIgstAmt3))
                 xlWorkSheet.Cells(i, 1).Value = pGstNo
                 xlWorkSheet.Cells(i, 2).Value = ptyName
-                xlWorkSheet.Cells(i, 3).Value = OrgGstInvNo
-                xlWorkSheet.Cells(i, 4).Value = OrgGstinvDt
+                xlWorkSheet.Cells(i, 3).Value = xVNo
+                xlWorkSheet.Cells(i, 4).Value = xVdt
                 xlWorkSheet.Cells(i, 5).Value = VType
                 xlWorkSheet.Cells(i, 6).Value = xState
                 xlWorkSheet.Cells(i, 7).Value = "N"
@@ -370,8 +371,8 @@ Partial Public Class frmGSTR1_N
                 xTaxableValue = Str((tSGSTAmt5 + tIGSTAmt5))
                 xlWorkSheet.Cells(i, 1).Value = pGstNo
                 xlWorkSheet.Cells(i, 2).Value = ptyName
-                xlWorkSheet.Cells(i, 3).Value = OrgGstInvNo
-                xlWorkSheet.Cells(i, 4).Value = OrgGstinvDt
+                xlWorkSheet.Cells(i, 3).Value = xVNo
+                xlWorkSheet.Cells(i, 4).Value = xVdt
                 xlWorkSheet.Cells(i, 5).Value = VType
                 xlWorkSheet.Cells(i, 6).Value = xState
                 xlWorkSheet.Cells(i, 7).Value = "N"
@@ -386,8 +387,8 @@ Partial Public Class frmGSTR1_N
                 xTaxableValue = Str((tSGSTAmt12 + tIGSTAmt12))
                 xlWorkSheet.Cells(i, 1).Value = pGstNo
                 xlWorkSheet.Cells(i, 2).Value = ptyName
-                xlWorkSheet.Cells(i, 3).Value = OrgGstInvNo
-                xlWorkSheet.Cells(i, 4).Value = OrgGstinvDt
+                xlWorkSheet.Cells(i, 3).Value = xVNo
+                xlWorkSheet.Cells(i, 4).Value = xVdt
                 xlWorkSheet.Cells(i, 5).Value = VType
                 xlWorkSheet.Cells(i, 6).Value = xState
                 xlWorkSheet.Cells(i, 7).Value = "N"
@@ -402,8 +403,8 @@ Partial Public Class frmGSTR1_N
                 xTaxableValue = Str((tSGSTAmt18 + tIGSTAmt18))
                 xlWorkSheet.Cells(i, 1).Value = pGstNo
                 xlWorkSheet.Cells(i, 2).Value = ptyName
-                xlWorkSheet.Cells(i, 3).Value = OrgGstInvNo
-                xlWorkSheet.Cells(i, 4).Value = OrgGstinvDt
+                xlWorkSheet.Cells(i, 3).Value = xVNo
+                xlWorkSheet.Cells(i, 4).Value = xVdt
                 xlWorkSheet.Cells(i, 5).Value = VType
                 xlWorkSheet.Cells(i, 6).Value = xState
                 xlWorkSheet.Cells(i, 7).Value = "N"
@@ -418,8 +419,8 @@ Partial Public Class frmGSTR1_N
                 xTaxableValue = Str((tSGSTAmt28 + tIGSTAmt28))
                 xlWorkSheet.Cells(i, 1).Value = pGstNo
                 xlWorkSheet.Cells(i, 2).Value = ptyName
-                xlWorkSheet.Cells(i, 3).Value = OrgGstInvNo
-                xlWorkSheet.Cells(i, 4).Value = OrgGstinvDt
+                xlWorkSheet.Cells(i, 3).Value = xVNo
+                xlWorkSheet.Cells(i, 4).Value = xVdt
                 xlWorkSheet.Cells(i, 5).Value = VType
                 xlWorkSheet.Cells(i, 6).Value = xState
                 xlWorkSheet.Cells(i, 7).Value = "N"
@@ -440,6 +441,7 @@ Partial Public Class frmGSTR1_N
             End Try
 
         End While
+        If CurrDr.IsClosed = False Then CurrDr.Close()
 
         ' Automatic calculation is restored before saving, so the saved workbook keeps that mode.
         xlWorkSheet.EnableCalculation = True
