@@ -10,6 +10,8 @@ Partial Public Class frmGSTR1_N
         ' rows between notes.
         i = 5
         xlApp = New Excel.Application
+        xlWorkBook = Nothing
+        Try
         xlWorkBook = xlApp.Workbooks.Open(strFileName)
         xlWorkSheet = xlWorkBook.Sheets("cdnur")
         ' Calculation is off while cells are written so Excel does not recalculate after each
@@ -21,7 +23,7 @@ Partial Public Class frmGSTR1_N
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
 
         CurrCmd = New OleDbCommand("SELECT COUNT(*) As ID FROM Cons_Party WHERE VType='CREDIT NOTE' " & _
-                                   " And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Pr_GSTNo='' ", CurrConn)
+                                   " And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Pr_GSTNo='' And Bill_Series='SR' And Cn_Clconv='Y' ", CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         CurrDr.Read()
         ' A null count is treated as 0 so the progress bar maximum is always a number.
@@ -39,6 +41,7 @@ Partial Public Class frmGSTR1_N
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
+            If ProgressBar1.Value < ProgressBar1.Maximum Then ProgressBar1.Value += 1
             pGstNo = CurrDr!Pr_GstNo.ToString
             pGstNo = UCase(pGstNo)
             xVNo = CurrDr!VchrNo.ToString
@@ -84,6 +87,7 @@ Partial Public Class frmGSTR1_N
                                       " And Tr_Canc<>'Y' ", CurrConn)
             CurrCmd.Parameters.AddWithValue("@Cno", xCno)
             dr1 = CurrCmd.ExecuteReader
+            dr1.Close()
             ' Reset the per-note totals so one note's amounts do not carry into the next note's
             ' rows.
             tIGSTAmt0 = 0
@@ -132,6 +136,8 @@ Partial Public Class frmGSTR1_N
                 ' its amount when the totals below are summed.
                 xIGSTAmt0 = 0
                 xIgstAmt_25 = 0
+                xIgstTax_25 = 0
+                xIgstTax3 = 0
                 xIGSTAmt3 = 0
                 xIGSTAmt5 = 0
                 xIGSTAmt12 = 0
@@ -144,6 +150,8 @@ Partial Public Class frmGSTR1_N
 
                 xSGSTAmt0 = 0
                 xSGSTAmt_25 = 0
+                xSGSTTax_25 = 0
+                xSGSTTax3 = 0
                 xSGSTAmt3 = 0
                 xSGSTAmt5 = 0
                 xSGSTAmt12 = 0
@@ -156,6 +164,8 @@ Partial Public Class frmGSTR1_N
 
                 xCGSTAmt0 = 0
                 xCGSTAmt_25 = 0
+                xCGSTTax_25 = 0
+                xCGSTTax3 = 0
                 xCGSTAmt3 = 0
                 xCGSTAmt5 = 0
                 xCGSTAmt12 = 0
@@ -205,7 +215,7 @@ Partial Public Class frmGSTR1_N
                         xCGSTAmt5 = xTaxable
 
                         xSGSTTax5 = Math.Round(xTax / 2, 2)
-                        xCGSTAmt5 = Math.Round(xTax / 2, 2)
+                        xCGSTTax5 = Math.Round(xTax / 2, 2)
                     End If
                     If xIgstPer = 12 Then
                         xSGSTAmt12 = xTaxable
@@ -411,17 +421,20 @@ Partial Public Class frmGSTR1_N
                 i = i + 1
             End If
         Loop
+        CurrDr.Close()
         ' Calculation is restored before the save so the saved workbook keeps automatic
         ' recalculation.
         xlWorkSheet.EnableCalculation = True
         xlApp.Calculation = Excel.XlCalculation.xlCalculationAutomatic
         xlWorkBook.Save()
-        xlWorkBook.Close()
+        Finally
+        If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
         xlApp.Quit()
 
         ' Release the COM references so the Excel instance started here can exit after Quit.
         releaseObject(xlApp)
         releaseObject(xlWorkBook)
         releaseObject(xlWorkSheet)
+        End Try
     End Sub
 End Class
