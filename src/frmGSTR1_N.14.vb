@@ -31,7 +31,7 @@ Partial Public Class frmGSTR1_N
 
 
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-        CurrCmd = New OleDb.OleDbCommand("SELECT COUNT(*) As ID FROM Cons_Party WHERE (VType='CREDIT NOTE')  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Pr_GSTNo='' ", CurrConn)
+        CurrCmd = New OleDb.OleDbCommand("SELECT COUNT(*) As ID FROM Cons_Party WHERE (VType='CREDIT NOTE')  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Pr_GSTNo='' And Bill_Series='SR' And Cn_ClConv='Y' ", CurrConn)
         CurrDr = CurrCmd.ExecuteReader()
         CurrDr.Read()
         totRecs = IIf(IsDBNull(CurrDr("ID")) = False, CurrDr("ID"), 0)
@@ -99,6 +99,7 @@ Partial Public Class frmGSTR1_N
             CurrCmd = New OleDb.OleDbCommand("SELECT Tr_TaxableAmt,Tr_TaxAmt,Tr_Igst FROM Tax_Calculator WHERE Cno=? And Tr_Canc<>'Y' ", CurrConn)
             CurrCmd.Parameters.AddWithValue("@Cno", xCno)
             dr1 = CurrCmd.ExecuteReader()
+            dr1.Close()
             ' Totals are reset for each note so that its lines carry only its own tax rows.
             tIGSTAmt0 = 0
             tIgstAmt_25 = 0 : tIgstAmt3 = 0 : tIGSTAmt5 = 0 : tIGSTAmt12 = 0 : tIGSTAmt18 = 0 : tIGSTAmt28 = 0
@@ -213,38 +214,38 @@ Partial Public Class frmGSTR1_N
                 ' Str always uses "." as the decimal separator, whatever the culture, and puts a
                 ' leading space before non-negative numbers, so Str(1180) gives " 1180". The note
                 ' value repeats on every rate line of the same note.
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & ",," & Str(xInvAmt) & ",0," & xTaxableValue & ","
+                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",,0," & xTaxableValue & ","
                 Filewrite.WriteLine(strVSQL)
             End If
             If tIgstAmt_25 + tSGSTAmt_25 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt_25 + tIgstAmt_25)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & ",," & Str(xInvAmt) & "," & ".25" & "," & xTaxableValue & ","
+                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & ".25" & "," & xTaxableValue & ","
 
                 Filewrite.WriteLine(strVSQL)
             End If
             If tIgstAmt3 + tSGSTAmt3 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt3 + tIgstAmt3)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & ",," & Str(xInvAmt) & "," & "3" & "," & xTaxableValue & ","
+                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "3" & "," & xTaxableValue & ","
                 Filewrite.WriteLine(strVSQL)
             End If
             If tIGSTAmt5 + tSGSTAmt5 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt5 + tIGSTAmt5)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & ",," & Str(xInvAmt) & "," & "5" & "," & xTaxableValue & ","
+                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "5" & "," & xTaxableValue & ","
                 Filewrite.WriteLine(strVSQL)
             End If
             If tIGSTAmt12 + tSGSTAmt12 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt12 + tIGSTAmt12)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & ",," & Str(xInvAmt) & "," & "12" & "," & xTaxableValue & ","
+                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "12" & "," & xTaxableValue & ","
                 Filewrite.WriteLine(strVSQL)
             End If
             If tIGSTAmt18 + tSGSTAmt18 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt18 + tIGSTAmt18)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & ",," & Str(xInvAmt) & "," & "18" & "," & xTaxableValue & ","
+                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "18" & "," & xTaxableValue & ","
                 Filewrite.WriteLine(strVSQL)
             End If
             If tIGSTAmt28 + tSGSTAmt28 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt28 + tIGSTAmt28)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & ",," & Str(xInvAmt) & "," & "28" & "," & xTaxableValue & ","
+                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "28" & "," & xTaxableValue & ","
                 Filewrite.WriteLine(strVSQL)
             End If
 
