@@ -23,13 +23,13 @@ Partial Public Class frmGSTR1_N
         If System.IO.File.Exists(ApplPath & "\ExportedFile\" & TextFileName) = True Then
             System.IO.File.Delete(ApplPath & "\ExportedFile\" & TextFileName)
         End If
-        ' CancCnt starts at 0 and is not reset anywhere later in this method.
+        ' CancCnt starts at 0 and is reset after each section that counts cancellations.
         Dim CancCnt As Integer
         Dim oWrite As System.IO.StreamWriter
         oWrite = New System.IO.StreamWriter(ApplPath & "\ExportedFile\" & TextFileName)
 
 
-        strData = "Nature of Document," & vbTab & "Sr. No. From,Sr. No. To,Total Number,Cancelled"
+        strData = "Nature of Document," & vbTab & "Sr. No. From,Sr. No. To,State,Total Number,Cancelled"
         oWrite.WriteLine(strData)
 
 
@@ -41,8 +41,8 @@ Partial Public Class frmGSTR1_N
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
             ' Rows come ordered by VchrNo, so the first row read gives the lowest number and the
-            ' last gives the highest. When a section returns no rows, MinNo and MaxNo keep the
-            ' previous section's values.
+            ' last gives the highest. When a section returns no rows, MinNo and MaxNo stay
+            ' empty.
             If cnt1 = 0 Then MinNo = CurrDr("Vchrno").ToString
             If CurrDr("Cn_Canc").ToString = "Y" Then CancCnt = CancCnt + 1
             MaxNo = CurrDr("Vchrno").ToString
@@ -53,6 +53,7 @@ Partial Public Class frmGSTR1_N
         strData = "Invoices for outward supply" & "," & MinNo & "," & MaxNo & "," & xState & "," & cnt1.ToString & "," & CancCnt.ToString
         oWrite.WriteLine(strData)
         cnt1 = 0
+        CancCnt = 0
 
 
         '2
@@ -70,8 +71,10 @@ Partial Public Class frmGSTR1_N
         i = i + 1
 
         cnt1 = 0
+        MinNo = ""
+        MaxNo = ""
         '3
-        strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Bill_Sufix='PR' ORDER BY VchrNo "
+        strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Bill_Sufix='PR' ORDER BY VchrNo "
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
@@ -86,8 +89,11 @@ Partial Public Class frmGSTR1_N
         oWrite.WriteLine(strData)
 
         cnt1 = 0
+        CancCnt = 0
+        MinNo = ""
+        MaxNo = ""
         '4
-        strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Bill_Sufix='PRWS' ORDER BY VchrNo "
+        strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Bill_Sufix='PRWS' ORDER BY VchrNo "
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
@@ -101,8 +107,11 @@ Partial Public Class frmGSTR1_N
         oWrite.WriteLine(strData)
 
         cnt1 = 0
+        CancCnt = 0
+        MinNo = ""
+        MaxNo = ""
         '5
-        strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Bill_Sufix='PRA' ORDER BY VchrNo "
+        strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Bill_Sufix='PRA' ORDER BY VchrNo "
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
@@ -116,8 +125,11 @@ Partial Public Class frmGSTR1_N
         oWrite.WriteLine(strData)
 
         cnt1 = 0
+        CancCnt = 0
+        MinNo = ""
+        MaxNo = ""
         '6
-        strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Bill_Sufix='SRA' ORDER BY VchrNo "
+        strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Bill_Sufix='SRA' ORDER BY VchrNo "
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
@@ -131,8 +143,11 @@ Partial Public Class frmGSTR1_N
         oWrite.WriteLine(strData)
 
         cnt1 = 0
+        CancCnt = 0
+        MinNo = ""
+        MaxNo = ""
         '7
-        strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Bill_Sufix='SR' ORDER BY VchrNo "
+        strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Bill_Sufix='SR' ORDER BY VchrNo "
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
@@ -146,8 +161,11 @@ Partial Public Class frmGSTR1_N
         oWrite.WriteLine(strData)
 
         cnt1 = 0
+        CancCnt = 0
+        MinNo = ""
+        MaxNo = ""
         '8
-        strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' And Bill_Sufix='SRWS' ORDER BY VchrNo "
+        strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Bill_Sufix='SRWS' ORDER BY VchrNo "
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
@@ -289,6 +307,9 @@ Partial Public Class frmGSTR1_N
 
 
             xAcName = CurrDr("Pr_Name").ToString
+            ' A name holding a comma or a quote is quoted, with inner quotes doubled, so it stays
+            ' in one CSV field.
+            If xAcName.IndexOfAny(New Char() {","c, """"c}) >= 0 Then xAcName = """" & xAcName.Replace("""", """""") & """"
             xInvValue = Val(CurrDr("Cn_Net").ToString)
             xState = CurrDr("State_Code").ToString & "-" & CurrDr("State_Name").ToString
             xRevChg = "N"
