@@ -19,6 +19,10 @@ Partial Public Class frmGSTR1_N
         stFDoc1 = ""
         stTDoc1 = ""
         stFDoc2 = ""
+        xlApp = Nothing
+        xlWorkBook = Nothing
+        xlWorkSheet = Nothing
+        Try
         xlApp = New Excel.Application
         xlWorkBook = xlApp.Workbooks.Open(strFileName)
         ' A sheet named "docs" must exist in the opened workbook, or this line fails.
@@ -82,7 +86,7 @@ Partial Public Class frmGSTR1_N
         'Debit Note based on BILL
         strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' " & _
                   "And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                  "And Cn_Canc<>'Y' And Bill_Sufix='PR' ORDER BY VchrNo "
+                  "And Bill_Sufix='PR' ORDER BY VchrNo "
         CurrCmd = New System.Data.OleDb.OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader()
         While CurrDr.Read
@@ -106,7 +110,7 @@ Partial Public Class frmGSTR1_N
         'Debit Note PRWS
         strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' " & _
                   "And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                  "And Cn_Canc<>'Y' And Bill_Sufix='PRWS' ORDER BY VchrNo "
+                  "And Bill_Sufix='PRWS' ORDER BY VchrNo "
         CurrCmd = New System.Data.OleDb.OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader()
         While CurrDr.Read
@@ -129,7 +133,7 @@ Partial Public Class frmGSTR1_N
         'Debit Note PRA
         strSQL = "SELECT * FROM Cons_Party WHERE VType='DEBIT NOTE' " & _
                   "And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                  "And Cn_Canc<>'Y' And Bill_Sufix='PRA' ORDER BY VchrNo "
+                  "And Bill_Sufix='PRA' ORDER BY VchrNo "
         CurrCmd = New System.Data.OleDb.OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader()
         While CurrDr.Read
@@ -152,7 +156,7 @@ Partial Public Class frmGSTR1_N
         'Credit Note SRA
         strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' " & _
                   "And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                  "And Cn_Canc<>'Y' And Bill_Sufix='SRA' ORDER BY VchrNo "
+                  "And Bill_Sufix='SRA' ORDER BY VchrNo "
         CurrCmd = New System.Data.OleDb.OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader()
         While CurrDr.Read
@@ -175,7 +179,7 @@ Partial Public Class frmGSTR1_N
         'Credit Note SR
         strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' " & _
                   "And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                  "And Cn_Canc<>'Y' And Bill_Sufix='SR' ORDER BY VchrNo "
+                  "And Bill_Sufix='SR' ORDER BY VchrNo "
         CurrCmd = New System.Data.OleDb.OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader()
         While CurrDr.Read
@@ -198,7 +202,7 @@ Partial Public Class frmGSTR1_N
         'Credit Note SRWS
         strSQL = "SELECT * FROM Cons_Party WHERE VType='CREDIT NOTE' " & _
                   "And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                  "And Cn_Canc<>'Y' And Bill_Sufix='SRWS' ORDER BY VchrNo "
+                  "And Bill_Sufix='SRWS' ORDER BY VchrNo "
         CurrCmd = New System.Data.OleDb.OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader()
         While CurrDr.Read
@@ -217,12 +221,15 @@ Partial Public Class frmGSTR1_N
         'Save the File 
         xlWorkSheet.EnableCalculation = True
         xlWorkBook.Save()
-        xlWorkBook.Close()
-        xlApp.Quit()
-        ' The COM references are released after Quit so the Excel process can end.
-        releaseObject(xlApp)
-        releaseObject(xlWorkBook)
-        releaseObject(xlWorkSheet)
+        Finally
+            If CurrDr IsNot Nothing AndAlso Not CurrDr.IsClosed Then CurrDr.Close()
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+            If xlApp IsNot Nothing Then xlApp.Quit()
+            ' The COM references are released after Quit so the Excel process can end.
+            If xlApp IsNot Nothing Then releaseObject(xlApp)
+            If xlWorkBook IsNot Nothing Then releaseObject(xlWorkBook)
+            If xlWorkSheet IsNot Nothing Then releaseObject(xlWorkSheet)
+        End Try
     End Sub
 #End Region
 
