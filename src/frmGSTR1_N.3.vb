@@ -66,7 +66,7 @@ Partial Public Class frmGSTR1_N
         strSQL = ""
 
         ' This checks only the length, which matches the ten characters of dd/MM/yyyy. The digits
-        ' themselves are checked later by DateValue.
+        ' themselves are checked later, before DateValue parses them.
         If txtFromDate.Text.Length <> 10 Then
             MsgBox("Please Enter the Correct Date.")
             txtFromDate.Focus()
@@ -88,6 +88,11 @@ Partial Public Class frmGSTR1_N
         If SysDateFormate = "A" Then
             NewDt = d2 + "/" + d1 + "/" + d3
         End If
+        If Not IsDate(NewDt) Then
+            MsgBox("Please Enter the Correct Date.")
+            txtFromDate.Focus()
+            Exit Sub
+        End If
         dtpFromDate.Value = DateValue(NewDt)
 
         ' Keeps the day, month and year digits with no separators, in ddMMyyyy order, for use in
@@ -101,6 +106,11 @@ Partial Public Class frmGSTR1_N
         NewDt = d1 + "/" + d2 + "/" + d3
         If SysDateFormate = "A" Then
             NewDt = d2 + "/" + d1 + "/" + d3
+        End If
+        If Not IsDate(NewDt) Then
+            MsgBox("Please Enter the Correct Date.")
+            txtToDate.Focus()
+            Exit Sub
         End If
         dtpToDate.Value = DateValue(NewDt)
 
