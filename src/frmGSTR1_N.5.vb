@@ -50,6 +50,9 @@ Partial Public Class frmGSTR1_N
         Do While CurrDr.Read
 
             xPrName = CurrDr.Item("Pr_Name").ToString
+            ' A name holding a comma or a quote is quoted, with inner quotes doubled, so it stays
+            ' in one CSV field.
+            If xPrName.IndexOfAny(New Char() {","c, """"c}) >= 0 Then xPrName = """" & xPrName.Replace("""", """""") & """"
             pGstNo = CurrDr.Item("Pr_GstNo").ToString
             ' The GSTIN is upper-cased so letter case matches throughout the sheet.
             pGstNo = UCase(pGstNo)
@@ -61,9 +64,6 @@ Partial Public Class frmGSTR1_N
             xVdt = Format(CurrDr.Item("Vchrdt"), "dd/MM/yyyy")
 
 
-            If xVNo = "4708" Then
-                MsgBox("Wait..")
-            End If
             ' The Mid positions depend on the fixed dd/MM/yyyy layout. The date is rebuilt as
             ' dd-Mon-yyyy, using the first three letters of the month name returned by
             ' ReturnMonthName.
