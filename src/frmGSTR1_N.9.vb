@@ -181,7 +181,7 @@ Partial Public Class frmGSTR1_N
             Try
                 CurrCmd = New OleDbCommand("SELECT Sum(Tr_TaxableAmt) " & _
                       "FROM Tax_Calculator WHERE Tr_IGST=.25 And VType='SALE INVOICE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                      "And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
+                      "And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIgstAmt_25 = CurrCmd.ExecuteScalar
                 tIgstAmt_25 = Math.Round(tIgstAmt_25, 2)
@@ -193,7 +193,7 @@ Partial Public Class frmGSTR1_N
             Try
                 CurrCmd = New OleDbCommand("SELECT Sum(Tr_TaxableAmt) " & _
                       "FROM Tax_Calculator WHERE Tr_IGST=3 And VType='SALE INVOICE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                      "And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
+                      "And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIgstAmt3 = CurrCmd.ExecuteScalar
                 tIgstAmt3 = Math.Round(tIgstAmt3, 2)
@@ -205,7 +205,7 @@ Partial Public Class frmGSTR1_N
             Try
                 CurrCmd = New OleDbCommand("SELECT Sum(Tr_TaxableAmt) " & _
                     "FROM Tax_Calculator WHERE Tr_IGST=5 And VType='SALE INVOICE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                    "And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
+                    "And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt5 = CurrCmd.ExecuteScalar
                 tIGSTAmt5 = Math.Round(tIGSTAmt5, 2)
@@ -217,7 +217,7 @@ Partial Public Class frmGSTR1_N
             Try
                 CurrCmd = New OleDbCommand("SELECT Sum(Tr_TaxableAmt) " & _
                     "FROM Tax_Calculator WHERE Tr_IGST=12 And VType='SALE INVOICE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                    "And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
+                    "And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt12 = CurrCmd.ExecuteScalar
                 tIGSTAmt12 = Math.Round(tIGSTAmt12, 2)
@@ -229,7 +229,7 @@ Partial Public Class frmGSTR1_N
             Try
                 CurrCmd = New OleDbCommand("SELECT Sum(Tr_TaxableAmt) " & _
                     "FROM Tax_Calculator WHERE Tr_IGST=18 And VType='SALE INVOICE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                    "And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
+                    "And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt18 = CurrCmd.ExecuteScalar
                 tIGSTAmt18 = Math.Round(tIGSTAmt18, 2)
@@ -241,7 +241,7 @@ Partial Public Class frmGSTR1_N
             Try
                 CurrCmd = New OleDbCommand("SELECT Sum(Tr_TaxableAmt) " & _
                     "FROM Tax_Calculator WHERE Tr_IGST=28 And VType='SALE INVOICE' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") " & _
-                    "And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
+                    "And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ? ", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt28 = CurrCmd.ExecuteScalar
                 tIGSTAmt28 = Math.Round(tIGSTAmt28, 2)
@@ -268,7 +268,7 @@ Partial Public Class frmGSTR1_N
             ' uses "." as the decimal separator.
             If tIGSTAmt0 + tSGSTAmt0 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt0 + tIGSTAmt0)
-                S = "OE," & StateName & ",0," & xTaxableValue & ",0,"
+                S = "OE," & StateName & ",,0," & xTaxableValue & ",0,"
                 sw.WriteLine(S)
             End If
 
