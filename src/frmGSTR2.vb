@@ -151,6 +151,8 @@ Public Class frmGSTR2
         Dim recs As Integer = 1
         While CurrDr.Read
             xPrCode = CurrDr.Item("Pr_Code").ToString
+            xParty = ""
+            xGstNo = ""
             ' Totals restart for each party.
             xNet = 0
             xTaxableIS = 0
@@ -253,7 +255,7 @@ Public Class frmGSTR2
         sheet.Range("H" & rowIndex + 3).Formula = "=SUM(H1:H" & rowIndex + 2 & ")"
         sheet.Range("I" & rowIndex + 3).Formula = "=SUM(I1:I" & rowIndex + 2 & ")"
         sheet.Columns.AutoFit() 'Setting column width automatically
-        Fname = "gstr2.xls"
+        Fname = System.IO.Path.Combine(ExcelApp.DefaultFilePath, "gstr2.xls")
         Dim NotFound As Boolean = False
         Try
             Dim Fs As System.IO.FileStream = System.IO.File.OpenWrite(Fname)
@@ -262,15 +264,17 @@ Public Class frmGSTR2
             NotFound = False
         End Try
 
-        ' An existing copy is removed first so SaveAs does not meet an existing file.
-        If System.IO.File.Exists(Fname) Then
-            System.IO.File.Delete(Fname)
-        End If
+        ' An existing copy is removed first so SaveAs does not meet an existing file. If that copy
+        ' is open elsewhere, Delete throws and the Catch asks for a new name.
         Try
+            If System.IO.File.Exists(Fname) Then
+                System.IO.File.Delete(Fname)
+            End If
             wb.SaveAs(FileName:=Fname)
         Catch
             MsgBox("The file name : " & Fname & " is already open. Please enter new name.")
             Fname = InputBox("Enter File Name")
+            wb.SaveAs(FileName:=Fname)
         End Try
         ExcelApp.Workbooks.Open(FileName:=Fname)
         ExcelApp.Visible = True

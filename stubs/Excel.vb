@@ -64,6 +64,13 @@ Namespace Global.Microsoft.Office.Interop.Excel
         Public Property AlertBeforeOverwriting As Boolean = True
         Public Property Caption As String = "Microsoft Excel"
 
+        ''' <summary>The folder that relative workbook names are taken from: the current directory.</summary>
+        Public ReadOnly Property DefaultFilePath As String
+            Get
+                Return Environment.CurrentDirectory
+            End Get
+        End Property
+
         ''' <summary>Showing Excel saves the active workbook to the folder Excel beside the program.</summary>
         Public Property Visible As Boolean
             Get
