@@ -269,8 +269,8 @@ Public Class frmGSTR2Detail
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
-        ' Only the length is checked, and "dd/MM/yyyy" is exactly 10 characters. Any other
-        ' 10-character text reaches DateValue below.
+        ' Here only the length is checked, and "dd/MM/yyyy" is exactly 10 characters. Any other
+        ' 10-character text is tested with IsDate before DateValue below.
         If Len(txtFromDate.Text) <> "10" Then
             MsgBox("Enter correct date.")
             txtFromDate.Focus()
@@ -290,6 +290,7 @@ Public Class frmGSTR2Detail
         If SysDateFormate = "A" Then
             NewDt = d2 & "/" & d1 & "/" & d3
         End If
+        If Not IsDate(NewDt) Then MsgBox("Enter correct date.") : txtFromDate.Focus() : Exit Sub
         dtpFromDate.Value = DateValue(NewDt)
 
         d1 = Mid$(txtToDate.Text, 1, 2) : d2 = Mid$(txtToDate.Text, 4, 2) : d3 = Mid$(txtToDate.Text, 7, 4)
@@ -297,6 +298,7 @@ Public Class frmGSTR2Detail
         If SysDateFormate = "A" Then
             NewDt = d2 & "/" & d1 & "/" & d3
         End If
+        If Not IsDate(NewDt) Then MsgBox("Enter correct date.") : txtToDate.Focus() : Exit Sub
         dtpToDate.Value = DateValue(NewDt)
 
         ' SQL Server gets a quoted MM/dd/yyyy literal. Any other database type gets the text
@@ -485,8 +487,9 @@ Public Class frmGSTR2Detail
 
         ' Save the sheet and Excel file
         Dim SaveFileName As String
-        ' A relative name, so the file is written to the process's current directory.
-        SaveFileName = "SPGSTRegister.xls"
+        ' The file goes to Excel's default folder, where Excel saves a bare name, so the checks
+        ' below look at the file that SaveAs writes.
+        SaveFileName = Path.Combine(xlApp.DefaultFilePath, "SPGSTRegister.xls")
 
         Dim FileName1 As String = SaveFileName
         Dim filstream As FileStream
@@ -502,16 +505,16 @@ Public Class frmGSTR2Detail
         End Try
 
         ' The old file is removed so that SaveAs does not stop at an overwrite prompt. If the file
-        ' is open elsewhere, Delete throws here, outside any Try.
-        If (File.Exists(SaveFileName)) Then
-            File.Delete(SaveFileName)
-        End If
-
+        ' is open elsewhere, Delete throws and the Catch asks for a new name.
         Try
+            If (File.Exists(SaveFileName)) Then
+                File.Delete(SaveFileName)
+            End If
             xlBook.SaveAs(SaveFileName)
         Catch ex As Exception
             MsgBox("The file name : " + SaveFileName + " is already open. Please enter new name.")
             SaveFileName = InputBox("Enter File Name")
+            xlBook.SaveAs(SaveFileName)
         End Try
 
         ' The saved file is opened again and Excel is shown to the user.
@@ -554,11 +557,11 @@ Public Class frmGSTR2Detail
 
             '******************** For PURCHASE **************
             tIGSTAmt0 = 0 : tIgstAmt_25 = 0 : tIgstAmt3 = 0 : tIGSTAmt5 = 0 : tIGSTAmt12 = 0 : tIGSTAmt18 = 0 : tIGSTAmt28 = 0
-            tIGSTTax5 = 0 : tIGSTTax12 = 0 : tIGSTTax18 = 0 : tIGSTTax28 = 0
+            tIGSTTax5 = 0 : tIGSTTax12 = 0 : tIGSTTax18 = 0 : tIGSTTax28 = 0 : tIgstTax_25 = 0 : tIgstTax3 = 0
             tSGSTAmt0 = 0 : tSGSTAmt_25 = 0 : tSGSTAmt3 = 0 : tSGSTAmt5 = 0 : tSGSTAmt12 = 0 : tSGSTAmt18 = 0 : tSGSTAmt28 = 0
-            tSGSTTax5 = 0 : tSGSTTax12 = 0 : tSGSTTax18 = 0 : tSGSTTax28 = 0
+            tSGSTTax5 = 0 : tSGSTTax12 = 0 : tSGSTTax18 = 0 : tSGSTTax28 = 0 : tSGSTTax_25 = 0 : tSGSTTax3 = 0
             tCGSTAmt0 = 0 : tCGSTAmt_25 = 0 : tCGSTAmt3 = 0 : tCGSTAmt5 = 0 : tCGSTAmt12 = 0 : tCGSTAmt18 = 0 : tCGSTAmt28 = 0
-            tCGSTTax5 = 0 : tCGSTTax12 = 0 : tCGSTTax18 = 0 : tCGSTTax28 = 0
+            tCGSTTax5 = 0 : tCGSTTax12 = 0 : tCGSTTax18 = 0 : tCGSTTax28 = 0 : tCGSTTax_25 = 0 : tCGSTTax3 = 0
             tGross = 0 : GrandTotal = 0 : tDisc = 0
             GTotal = 0
             CurrCmd = New OleDbCommand("SELECT * FROM Item_Trn WHERE VType='" & cVType & "'" _
@@ -571,11 +574,11 @@ Public Class frmGSTR2Detail
                     xDis1 = 0 : xDis2 = 0
                     xItems += 1
                     xIGSTAmt0 = 0 : xIgstAmt_25 = 0 : xIgstAmt3 = 0 : xIGSTAmt5 = 0 : xIGSTAmt12 = 0 : xIGSTAmt18 = 0 : xIGSTAmt28 = 0
-                    xIGSTTax5 = 0 : xIGSTTax12 = 0 : xIGSTTax18 = 0 : xIGSTTax28 = 0
+                    xIGSTTax5 = 0 : xIGSTTax12 = 0 : xIGSTTax18 = 0 : xIGSTTax28 = 0 : xIgstTax_25 = 0 : xIgstTax3 = 0
                     xSGSTAmt0 = 0 : xSGSTAmt_25 = 0 : xSGSTAmt3 = 0 : xSGSTAmt5 = 0 : xSGSTAmt12 = 0 : xSGSTAmt18 = 0 : xSGSTAmt28 = 0
-                    xSGSTTax5 = 0 : xSGSTTax12 = 0 : xSGSTTax18 = 0 : xSGSTTax28 = 0
+                    xSGSTTax5 = 0 : xSGSTTax12 = 0 : xSGSTTax18 = 0 : xSGSTTax28 = 0 : xSGSTTax_25 = 0 : xSGSTTax3 = 0
                     xCGSTAmt0 = 0 : xCGSTAmt_25 = 0 : xCGSTAmt3 = 0 : xCGSTAmt5 = 0 : xCGSTAmt12 = 0 : xCGSTAmt18 = 0 : xCGSTAmt28 = 0
-                    xCGSTTax5 = 0 : xCGSTTax12 = 0 : xCGSTTax18 = 0 : xCGSTTax28 = 0
+                    xCGSTTax5 = 0 : xCGSTTax12 = 0 : xCGSTTax18 = 0 : xCGSTTax28 = 0 : xCGSTTax_25 = 0 : xCGSTTax3 = 0
                     ' Issued and received quantities are added together, since a line uses one or
                     ' the other. For "RET" bills the quantity is replaced by Tr_Uiss.
                     Qty = Val(dr1("Tr_Qiss").ToString) + Val(dr1("Tr_Qrec").ToString)
@@ -596,13 +599,13 @@ Public Class frmGSTR2Detail
                     xDis1 = Math.Round(Rate * Dis1 / 100, 4)
 
                     NetValue = Math.Round(Rate - xDis1, 4)
+                    xIgstPer = Val(dr1("Tr_Igst").ToString)
                     If xIncl = "Y" Then
                         xSp0 = Math.Round(NetValue * 100 / (xIgstPer + 100), 4)
                     Else
                         xSp0 = NetValue
                     End If
                     xGross = (xSp0 * Qty)
-                    xIgstPer = Val(dr1("Tr_Igst").ToString)
 
                     ' The rate is split in half for SGST and CGST. 18 gives 9 and 9, and 3 gives
                     ' 1.5.
@@ -623,8 +626,8 @@ Public Class frmGSTR2Detail
                     End If
                     If TaxType = "L" Then
                         If xIgstPer = 0 Then xSGSTAmt0 = xGross
-                        If xIgstPer = 0.25 Then xSGSTAmt_25 = xGross : xSGSTAmt_25 = Math.Round(xSGSTAmt_25 * xIgstPer / 100, 2)
-                        If xIgstPer = 3 Then xSGSTAmt3 = xGross : xSGSTAmt3 = Math.Round(xSGSTAmt3 * xIgstPer / 100, 2)
+                        If xIgstPer = 0.25 Then xSGSTAmt_25 = xGross : xSGSTTax_25 = Math.Round(xSGSTAmt_25 * xSgstPer / 100, 2)
+                        If xIgstPer = 3 Then xSGSTAmt3 = xGross : xSGSTTax3 = Math.Round(xSGSTAmt3 * xSgstPer / 100, 2)
                         ' Local 5% on 1000 gives SGST of 2.5% = 25, and CGST below gives another
                         ' 25.
                         If xIgstPer = 5 Then xSGSTAmt5 = xGross : xSGSTTax5 = Math.Round(xSGSTAmt5 * xSgstPer / 100, 2)
@@ -633,8 +636,8 @@ Public Class frmGSTR2Detail
                         If xIgstPer = 28 Then xSGSTAmt28 = xGross : xSGSTTax28 = Math.Round(xSGSTAmt28 * xSgstPer / 100, 2)
 
                         If xIgstPer = 0 Then xCGSTAmt0 = xGross
-                        If xIgstPer = 0.25 Then xCGSTAmt_25 = xGross : xCGSTAmt_25 = Math.Round(xCGSTAmt_25 * xIgstPer / 100, 2)
-                        If xIgstPer = 3 Then xCGSTAmt3 = xGross : xCGSTAmt3 = Math.Round(xCGSTAmt3 * xIgstPer / 100, 2)
+                        If xIgstPer = 0.25 Then xCGSTAmt_25 = xGross : xCGSTTax_25 = Math.Round(xCGSTAmt_25 * xCgstPer / 100, 2)
+                        If xIgstPer = 3 Then xCGSTAmt3 = xGross : xCGSTTax3 = Math.Round(xCGSTAmt3 * xCgstPer / 100, 2)
                         If xIgstPer = 5 Then xCGSTAmt5 = xGross : xCGSTTax5 = Math.Round(xCGSTAmt5 * xCgstPer / 100, 2)
                         If xIgstPer = 12 Then xCGSTAmt12 = xGross : xCGSTTax12 = Math.Round(xCGSTAmt12 * xCgstPer / 100, 2)
                         If xIgstPer = 18 Then xCGSTAmt18 = xGross : xCGSTTax18 = Math.Round(xCGSTAmt18 * xCgstPer / 100, 2)
@@ -678,6 +681,7 @@ Public Class frmGSTR2Detail
                 End Try
 
             End While
+            dr1.Close()
             GrandTotal = Math.Round(tGross - tDisc - tScmDis + tIGSTTax5 + tIGSTTax12 + tIGSTTax18 + tIGSTTax28 _
                                     + tSGSTTax5 + tSGSTTax12 + tSGSTTax18 + tSGSTTax28 + tCGSTTax5 + tCGSTTax12 + tCGSTTax18 + tCGSTTax28, 2)
             GrandTotal = Math.Round(GrandTotal - DrCrAmt + tSe, 2)
@@ -701,6 +705,7 @@ Public Class frmGSTR2Detail
             CurrCmd.Parameters.AddWithValue("@Cno", xCno)
             CurrCmd.ExecuteNonQuery()
         End While
+        CurrDr.Close()
     End Sub
 
     Private Sub dgv_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles dgv.KeyPress
