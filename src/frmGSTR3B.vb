@@ -480,9 +480,9 @@ Public Class frmGSTR3B
         dgvGSTR.Rows.Add()
         Rno = Rno + 1
         dgvGSTR.Item(1, Rno).Value = "(C) Net ITC Available (A) – (B)"
-        ' Net ITC per tax head is (A)(5) minus (B): input IGST 5000 with 800 reversed gives 4200.
-        ' The import tax in row (1) is not part of this difference.
-        dgvGSTR.Item(2, Rno).Value = tInputIGST - tIgstRev
+        ' Net ITC per tax head is (A) minus (B): import IGST 1000 and input IGST 5000 with 800
+        ' reversed gives 5200. The import tax in row (1) is part of the IGST difference.
+        dgvGSTR.Item(2, Rno).Value = tImportTax + tInputIGST - tIgstRev
         dgvGSTR.Item(3, Rno).Value = tInputCGST - tCgstRev
         dgvGSTR.Item(4, Rno).Value = tInputSGST - tSgstRev
         dgvGSTR.Item(5, Rno).Value = 0
@@ -576,7 +576,7 @@ Public Class frmGSTR3B
         ' The payable column comes from the outward totals. Each head's net ITC goes in its own
         ' column (IGST in 3, CGST in 4, SGST in 5), matching the header row above.
         dgvGSTR.Item(2, Rno).Value = tIgst
-        dgvGSTR.Item(3, Rno).Value = tInputIGST - tIgstRev
+        dgvGSTR.Item(3, Rno).Value = tImportTax + tInputIGST - tIgstRev
 
         dgvGSTR.Rows.Add()
         Rno = Rno + 1
@@ -877,7 +877,7 @@ Public Class frmGSTR3B
         Do While CurrDr.Read = True
             cLC = CurrDr.Item("Cn_LC").ToString
             If cLC = "L" Then
-                tNonGSTLocal = tNonGSTLocal + Val(CurrDr.Item("Cn_SgstTaxableAmt").ToString) + Val(CurrDr.Item("Cn_CgstAmt").ToString)
+                tNonGSTLocal = tNonGSTLocal + Val(CurrDr.Item("Cn_SgstTaxableAmt").ToString)
             End If
             If cLC = "C" Then
                 tNonGSTCentral = tNonGSTCentral + Val(CurrDr.Item("Cn_IgstTaxableAmt").ToString)
@@ -1035,7 +1035,7 @@ Public Class frmGSTR3B
         Next
         ExcelWorkSheet.Columns.AutoFit()
 
-        Dim cExcelFileName As String = "Gstr3B.xls"
+        Dim cExcelFileName As String = System.IO.Path.Combine(ExcelApp.DefaultFilePath, "Gstr3B.xls")
 
         Dim blnFileOpen As Boolean = False
         Try
@@ -1045,17 +1045,18 @@ Public Class frmGSTR3B
             blnFileOpen = False
         End Try
 
-        ' File.Exists and File.Delete resolve the bare file name against the process's current
-        ' directory. Excel's SaveAs resolves the same name on its own side.
-        If System.IO.File.Exists(cExcelFileName) = True Then
-            System.IO.File.Delete(cExcelFileName)
-        End If
-
+        ' The file sits in Excel's default folder, where Excel saves a bare name, so the old copy
+        ' is removed before SaveAs. If it is open elsewhere, Delete throws and the Catch asks for
+        ' a new name.
         Try
+            If System.IO.File.Exists(cExcelFileName) = True Then
+                System.IO.File.Delete(cExcelFileName)
+            End If
             ExcelWorkBook.SaveAs(cExcelFileName)
         Catch ex As Exception
             MsgBox("The file name : " & cExcelFileName & " is already open. Please enter new name.")
             cExcelFileName = InputBox("Enter File Name")
+            ExcelWorkBook.SaveAs(cExcelFileName)
         End Try
 
         ExcelApp.Workbooks.Open(cExcelFileName)
@@ -1105,14 +1106,14 @@ Public Class frmGSTR3B
             Try
 
                 Dim nColIndex As Integer = Me.ColumnIndex - m_nLeftColumn
-                Dim CellPen As Pen = New Pen(Brushes.Black)
+                Dim CellPen As Pen = Pens.Black
 
                 'Paint the cell background and its border. 
-                graphics.FillRectangle(New SolidBrush(SystemColors.Control), cellBounds)
-                graphics.DrawLine(New Pen(New SolidBrush(SystemColors.ControlDark)), cellBounds.Left, cellBounds.Bottom - 1, cellBounds.Right, cellBounds.Bottom - 1)
+                graphics.FillRectangle(SystemBrushes.Control, cellBounds)
+                graphics.DrawLine(SystemPens.ControlDark, cellBounds.Left, cellBounds.Bottom - 1, cellBounds.Right, cellBounds.Bottom - 1)
                 ' Only the rightmost cell of the span gets a right border, so the span reads as a
                 ' single cell.
-                If Me.ColumnIndex = m_nRightColumn Then graphics.DrawLine(New Pen(New SolidBrush(SystemColors.ControlDark)), cellBounds.Right - 1, cellBounds.Top, cellBounds.Right - 1, cellBounds.Bottom)
+                If Me.ColumnIndex = m_nRightColumn Then graphics.DrawLine(SystemPens.ControlDark, cellBounds.Right - 1, cellBounds.Top, cellBounds.Right - 1, cellBounds.Bottom)
 
                 'Variables for string Format. 
                 Dim rectNameF As RectangleF = RectangleF.Empty
@@ -1141,7 +1142,10 @@ Public Class frmGSTR3B
                 ' widths 50, 200 and 120, LeftColumn 0 and RightColumn 2, the third cell's
                 ' rectangle starts 250 px left of its own edge and is 370 px wide.
                 rectNameF = New RectangleF(cellBounds.Left - nCurCellWidth, cellBounds.Top, nMergedCellWidth, cellBounds.Height)
-                graphics.DrawString(NameStrCell, New Font("Arial", 10, FontStyle.Regular), Brushes.Black, rectNameF, stringFormatName)
+                Using NameFont As Font = New Font("Arial", 10, FontStyle.Regular)
+                    graphics.DrawString(NameStrCell, NameFont, Brushes.Black, rectNameF, stringFormatName)
+                End Using
+                stringFormatName.Dispose()
 
             Catch ex As Exception
                 Trace.WriteLine(ex.ToString())
