@@ -40,7 +40,7 @@ Public Class frmGetCompanyYear
         Me.BringToFront()
         GetSystemDateFormate()
         GetApplPath()
-        dgvCompany.Font = New Font("Verdna", 10, FontStyle.Regular, GraphicsUnit.Point)
+        dgvCompany.Font = New Font("Verdana", 10, FontStyle.Regular, GraphicsUnit.Point)
         ' SoftwarePath is set by GetApplPath just above, so Temp.mdb can only be located after
         ' that call.
         TempData = SoftwarePath & "Temp.mdb"
@@ -65,10 +65,14 @@ Public Class frmGetCompanyYear
             ' Only the first row in Financial_Year, Company_Name order is tested. A Null GstMsg
             ' reads as "" and so also sets every row to 'Y'.
             If CurrDr("GSTMsg").ToString <> "N" Then
+                CurrDr.Close()
                 cmd = New OleDbCommand("UPDATE MyCompany SET GSTMSG='Y' ", TCn)
                 cmd.ExecuteNonQuery()
             End If
 
+        End If
+        If Not CurrDr.IsClosed Then
+            CurrDr.Close()
         End If
 
 
@@ -257,8 +261,8 @@ Public Class frmGetCompanyYear
         ' If the Access file cannot be opened or has no User_Login table, frmLocate is shown
         ' instead.
         If DatabaseType = "ACCESS" Then
+            Dim myCn As OleDbConnection = Nothing
             Try
-                Dim myCn As OleDbConnection
                 MainDataString = "Provider=Microsoft.Jet.OLEDB.4.0" & ";Persist Security Info=False;Jet OLEDB:Database Password=YOUR_DB_PASSWORD" & ";data source=" & xDbase
                 MainData = xDbase
                 myCn = New OleDbConnection(MainDataString)
@@ -280,6 +284,12 @@ Public Class frmGetCompanyYear
                 TDr.Close()
                 myCn.Close()
             Catch exp As Exception
+                If TDr IsNot Nothing AndAlso Not TDr.IsClosed Then
+                    TDr.Close()
+                End If
+                If myCn IsNot Nothing Then
+                    myCn.Close()
+                End If
                 frmLocate.ShowDialog()
             End Try
         End If
@@ -357,6 +367,7 @@ Public Class frmGetCompanyYear
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
 
+        If dgvCompany.CurrentRow Is Nothing Then Exit Sub
         CRow = dgvCompany.CurrentRow.Index
         GetData()
 
@@ -371,6 +382,7 @@ Public Class frmGetCompanyYear
     End Sub
     Private Sub dgvCompany_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgvCompany.DoubleClick
         Dim bComYr As Boolean
+        If dgvCompany.CurrentRow Is Nothing Then Exit Sub
         CRow = dgvCompany.CurrentRow.Index
         GetData()
     End Sub
@@ -378,6 +390,7 @@ Public Class frmGetCompanyYear
     Private Sub dgvCompany_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgvCompany.KeyPress
 
         If e.KeyChar = ChrW(Keys.Enter) Then
+            If dgvCompany.CurrentRow Is Nothing Then Exit Sub
             CRow = dgvCompany.CurrentRow.Index
             GetData()
         End If
