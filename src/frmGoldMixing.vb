@@ -73,8 +73,8 @@ Public Class frmGoldMixing
             ' With no current row this throws, and the empty Catch leaves the fields unchanged.
             rNo = Grid.CurrentRow.Index
             txtKarat.Text = Grid(0, rNo).Value
-            txtGoldWt.Text = Grid(1, rNo).Value
-            txtAlloyWt.Text = Grid(2, rNo).Value
+            txtGoldWt.Text = Convert.ToString(Grid(1, rNo).Value)
+            txtAlloyWt.Text = Convert.ToString(Grid(2, rNo).Value)
         Catch ex As Exception
         End Try
     End Sub
