@@ -174,6 +174,7 @@ Public Class frmGroupLedgerPrinting
                 Label5.Text = CurrDr.Item("Pr_Name").ToString
                 txtToCode.Focus()
             End If
+            If CurrDr.IsClosed = False Then CurrDr.Close()
         End If
     End Sub
 
@@ -199,6 +200,7 @@ Public Class frmGroupLedgerPrinting
                 Label6.Text = CurrDr.Item("Pr_Name").ToString
                 cmdView.Focus()
             End If
+            If CurrDr.IsClosed = False Then CurrDr.Close()
         End If
     End Sub
 
@@ -252,10 +254,12 @@ Public Class frmGroupLedgerPrinting
             ' Stop after the row that matched the To party, so that party is the last one listed.
             ' An empty To code lets every following party in the group through.
             If loopno > 9 Then
+                If CurrDr.IsClosed = False Then CurrDr.Close()
                 cmdOk.Focus()
                 Exit Sub
             End If
         End While
+        If CurrDr.IsClosed = False Then CurrDr.Close()
         cmdOk.Focus()
     End Sub
 
@@ -416,6 +420,7 @@ Public Class frmGroupLedgerPrinting
                     nBalance = 0.0 - nBalance
                 End If
             End If
+            If CurrDr.IsClosed = False Then CurrDr.Close()
             'Note:- Fetching Data
             strSQL = "Select * from Party_Ledger Where Pr_Code =?" & _
                 " " & " And Vchrdt < " & FromDateString & ""
@@ -444,9 +449,9 @@ Public Class frmGroupLedgerPrinting
                     TtlCr = TtlCr + nBalance
                 End If
             End If
-            ' The opening row is added only when Non Zeros is selected and the opening balance is
-            ' not zero. In All mode no opening row is written.
-            If rbtNonZero.Checked And nBalance <> 0.0 Then
+            If CurrDr.IsClosed = False Then CurrDr.Close()
+            ' The opening row is added only when the opening balance is not zero.
+            If nBalance <> 0.0 Then
                 dgv.Rows.Add()
                 dgv(2, k).Value = "OPENING BALANCE"
                 dgv(5, k).Value = nBalance.ToString
@@ -524,6 +529,7 @@ Public Class frmGroupLedgerPrinting
                 dgv(3, k).Value = Format(TtlDr, "0.00")
                 dgv(4, k).Value = Format(TtlCr, "0.00")
             End If
+            If CurrDr.IsClosed = False Then CurrDr.Close()
 
             'Note :- Updation In History
             For nSno = 0 To dgv.Rows.Count - 1
