@@ -152,6 +152,7 @@ Public Class frmInterestCalculator
                 txtLCode.Clear()
                 txtLCode.Focus()
             End If
+            CurrDr.Close()
         Else
 
         End If
@@ -331,6 +332,8 @@ Public Class frmInterestCalculator
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            If CurrDr IsNot Nothing AndAlso Not CurrDr.IsClosed Then CurrDr.Close()
         End Try
         ' This runs even after a failure above, using whatever rows reached the grid.
         Call CalculateInterest()
@@ -426,13 +429,15 @@ Public Class frmInterestCalculator
             CrAmt = Val(dgv.Item(4, i).Value)
 
             ' Interest accrues only when the date moves on. Later rows with the same date as the
-            ' previous accrual are not counted.
+            ' previous accrual add no interest but still change the balance.
             If mDate <> MDate1 Then
+                newInterest = 0
                 If nOpening > 0 Then
                     d_Days = DateDiff(DateInterval.Day, mDate, MDate1)
                     ToallowDays = d_Days
-                    ' The last row adds one day, so the to-date itself earns interest.
-                    If i = j - 1 Then
+                    ' The last row, or a row dated on the to-date, adds one day, so the to-date
+                    ' itself earns interest.
+                    If i = j - 1 Or MDate1 = EDate Then
                         ToallowDays = ToallowDays + 1
                     End If
                     ' Interest is balance times rate / 100 / 365 per day. For example, 10000 at 12
@@ -440,8 +445,6 @@ Public Class frmInterestCalculator
                     AmtInterest = nOpening * Val(txtInttRate.Text) / 100
                     xDaysRate = AmtInterest / 365
                     newInterest = xDaysRate * ToallowDays
-                    ' Debits reduce the balance that earns interest, and credits increase it.
-                    nOpening = nOpening - DrAmt + CrAmt
                 End If
 
                 ' The running total is rounded to two places at every step, so the result can
@@ -454,6 +457,8 @@ Public Class frmInterestCalculator
                     GoTo Display_Amount
                 End If
             End If
+            ' Debits reduce the balance that earns interest, and credits increase it.
+            nOpening = nOpening - DrAmt + CrAmt
         Next
 Display_Amount:
         txtInttAmt.Text = Accumulate
