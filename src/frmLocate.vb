@@ -67,9 +67,10 @@ Partial Public Class frmLocate
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        FolderBrowserDialog1.ShowDialog()
-        txtReportPath.Text = FolderBrowserDialog1.SelectedPath.ToString()
-        xReportPath = txtReportPath.Text
+        If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            txtReportPath.Text = FolderBrowserDialog1.SelectedPath.ToString()
+            xReportPath = txtReportPath.Text
+        End If
     End Sub
     ''' <summary>
     ''' Loads the Paramfile row for CompCode and FinYear into the shared company values, then checks
@@ -213,7 +214,9 @@ Partial Public Class frmLocate
                         comm.Parameters.AddWithValue("@file1", myMDFFileName)
                         comm.Parameters.AddWithValue("@file2", myLogFileName)
                         comm.Connection = conn
+                        If conn.State = ConnectionState.Closed Then conn.Open()
                         comm.ExecuteNonQuery()
+                        conn.Close()
                         ReOpenConnection()
                         LoadParameters()
                     Catch ex2 As Exception
