@@ -75,8 +75,12 @@ Public Class frmPrint
         ' after a pick.
         comboPaperSize.DisplayMember = "PaperName"
         Dim pkCustomSize As New PaperSize()
-        ' PrintDoc's printer is never changed here, so these are the default printer's sizes, not
-        ' the combo's. Each click appends the whole list again.
+        ' PrintDoc is pointed at the printer named in the combo, so these are that printer's
+        ' sizes. Each click replaces the whole list.
+        If comboInstalledPrinters.Text <> "" Then
+            PrintDoc.PrinterSettings.PrinterName = comboInstalledPrinters.Text
+        End If
+        comboPaperSize.Items.Clear()
         For i = 0 To PrintDoc.PrinterSettings.PaperSizes.Count - 1
             pkCustomSize = PrintDoc.PrinterSettings.PaperSizes(i)
             comboPaperSize.Items.Add(pkCustomSize)
@@ -120,7 +124,7 @@ Public Class frmPrint
         sPgSize = comboPaperSize.Text
         sPrinterName = comboInstalledPrinters.Text
         sPgResloution = comboPrintResolution.Text
-        sPgSource = comboPaperSource.SelectedText
+        sPgSource = comboPaperSource.Text
         DirectPrint = True
         If CollateChkBox.Checked = False Then
             bCollate = False
