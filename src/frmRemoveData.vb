@@ -27,6 +27,7 @@ Public Class frmRemoveData
         CurrConn.ConnectionString = CurrString
         CurrConn.Open()
         CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
+        Try
         If strTempPwd = "abc@123" Then
             'update consolidate trn table to remove all records - as ordered..
 
@@ -136,6 +137,14 @@ Public Class frmRemoveData
         End If
 
         CurrTrans.Commit()
+        Catch
+            Try
+                CurrTrans.Rollback()
+            Finally
+                CurrConn.Close()
+            End Try
+            Throw
+        End Try
 
         CurrConn.Close()
 
