@@ -14,8 +14,9 @@ Public Class frmSaleMessage
             txtJurisdiction.Text = CurrDr.Item("JURISDICTION").ToString
         End If
         CurrDr.Close()
-        ' The first row Branch returns fills the bank boxes, with no filter on company.
-        CurrCmd = New OleDb.OleDbCommand("SELECT * FROM Branch ", CurrConn)
+        ' The Branch row whose Company_Code matches CompCode fills the bank boxes.
+        CurrCmd = New OleDb.OleDbCommand("SELECT * FROM Branch Where Company_Code=?", CurrConn)
+        CurrCmd.Parameters.AddWithValue("@Company_Code", CStr(CompCode))
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then
             CurrDr.Read()
@@ -77,7 +78,10 @@ Public Class frmSaleMessage
         CurrCmd.Parameters.AddWithValue("@BankName", txtBankName.Text)
         CurrCmd.Parameters.AddWithValue("@AcNumber", txtAcno.Text)
         CurrCmd.Parameters.AddWithValue("@IFSC", txtIFSC.Text)
-        CurrCmd.ExecuteNonQuery()
+        If CurrCmd.ExecuteNonQuery() = 0 Then
+            CurrCmd.CommandText = "INSERT INTO Sale_Message (BoldMessage,Message1,Message2,Jurisdiction,AcHolderName,BankName,AcNumber,IFSC) VALUES (?,?,?,?,?,?,?,?)"
+            CurrCmd.ExecuteNonQuery()
+        End If
         ' Bank details are written again here, but only to the Branch row whose Company_Code
         ' matches CompCode.
         CurrCmd = New OleDb.OleDbCommand("UPDATE Branch Set AcHolderName=?,BankName=?,AcNumber=?,IFSC=? Where Company_Code=?", CurrConn)
