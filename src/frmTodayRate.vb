@@ -147,11 +147,11 @@ Public Class frmTodayRate
             xDate = Grid(0, iRow).Value
             txtDate.Text = Format(DateValue(xDate), "dd/MM/yyyy")
 
-            txtGoldRate.Text = Grid(1, iRow).Value
-            txtGoldGm.Text = Grid(2, iRow).Value
+            txtGoldRate.Text = Convert.ToString(Grid(1, iRow).Value)
+            txtGoldGm.Text = Convert.ToString(Grid(2, iRow).Value)
 
-            txtSilverRate.Text = Grid(3, iRow).Value
-            txtSilverGm.Text = Grid(4, iRow).Value
+            txtSilverRate.Text = Convert.ToString(Grid(3, iRow).Value)
+            txtSilverGm.Text = Convert.ToString(Grid(4, iRow).Value)
 
 
         Catch ex As Exception
