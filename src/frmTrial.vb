@@ -102,6 +102,7 @@ Public Class frmTrial
         Do While CurrDr.Read
             cmbGroup.Items.Add(CurrDr.Item("Grp_Name"))
         Loop
+        CurrDr.Close()
     End Sub
 
     Private Sub cmbGroup_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbGroup.KeyPress
@@ -140,6 +141,9 @@ Public Class frmTrial
         Dim Vchdat As String
 
         ' Date process
+        ConvertDate(txtFromDate.Text)
+        If Not IsDate(xValidDate) Then MsgBox("Eh? Error in date.") : txtFromDate.Focus() : Exit Sub
+        txtFromDate.Text = Format(CDate(xValidDate), "dd/MM/yyyy")
         d1 = Mid(txtFromDate.Text, 1, 2)
         d2 = Mid(txtFromDate.Text, 4, 2)
         d3 = Mid(txtFromDate.Text, 7, 4)
@@ -147,6 +151,9 @@ Public Class frmTrial
         If SysDateFormate = "A" Then NewDt = d2 + "/" + d1 + "/" + d3
         dtpFromDate.Value = DateValue(NewDt)
 
+        ConvertDate(txtToDate.Text)
+        If Not IsDate(xValidDate) Then MsgBox("Eh? Error in date.") : txtToDate.Focus() : Exit Sub
+        txtToDate.Text = Format(CDate(xValidDate), "dd/MM/yyyy")
         d1 = Mid(txtToDate.Text, 1, 2)
         d2 = Mid(txtToDate.Text, 4, 2)
         d3 = Mid(txtToDate.Text, 7, 4)
@@ -250,6 +257,7 @@ Public Class frmTrial
                 If Lcl < 0 Then TotDr = 0 : TotCr = -Lcl Else TotDr = Lcl : TotCr = 0
 
                 ' Only these five type codes are mapped to a name.
+                GrName = ""
                 If GrType = "A" Then GrName = "Assets"
                 If GrType = "E" Then GrName = "Expenses"
                 If GrType = "I" Then GrName = "Income"
