@@ -10,15 +10,16 @@ Public Class hotChangeFirmYear
     CurrDr = CurrCmd.ExecuteReader
     If CurrDr.HasRows = True Then
       i = 0 : Dim CompCode As String, CompName As String, FinYear As String
-      While CurrDr.Read : CompCode = CurrDr("Company_Code").ToString : CompName = CurrDr("Company_Name").ToString : FinYear = CurrDr("Financial_Year").ToString : JalriVia.FinYear = CurrDr("ShortYear").ToString
+      While CurrDr.Read : CompCode = CurrDr("Company_Code").ToString : CompName = CurrDr("Company_Name").ToString : FinYear = CurrDr("Financial_Year").ToString
         dgvCompany.Rows.Add() : dgvCompany.Item(0, i).Value = CompName : dgvCompany.Item(1, i).Value = FinYear : i = i + 1
       End While
       CurrDr.Close() : Dim ThisRow As Int32 = dgvCompany.RowCount - 2 : dgvCompany.Focus() : dgvCompany.CurrentCell = dgvCompany.Item(0, ThisRow)
     Else
-      MsgBox("No company is added here. Please add the company first.")
+      CurrDr.Close() : MsgBox("No company is added here. Please add the company first.")
     End If
   End Sub
   Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
+    If dgvCompany.CurrentRow Is Nothing Then Exit Sub
     cRow = dgvCompany.CurrentRow.Index : GetData()
   End Sub
 
