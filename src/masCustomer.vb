@@ -137,11 +137,11 @@ Public Class masCustomer
             txtDPer.Text = IIf(Not IsDBNull(Grid.Item(3, tempRow).Value), Grid.Item(3, tempRow).Value, "0")
             txtId.Text = IIf(Not IsDBNull(Grid.Item(4, tempRow).Value), Grid.Item(4, tempRow).Value, "-")
 
-            dtpDOB.Value = IIf(Not IsDBNull(Grid.Item(5, tempRow).Value), Grid.Item(5, tempRow).Value, "-")
+            dtpDOB.Value = IIf(Not IsDBNull(Grid.Item(5, tempRow).Value), Grid.Item(5, tempRow).Value, Date.Today)
 
-            dtpAniv.Value = IIf(Not IsDBNull(Grid.Item(6, tempRow).Value), Grid.Item(6, tempRow).Value, "-")
+            dtpAniv.Value = IIf(Not IsDBNull(Grid.Item(6, tempRow).Value), Grid.Item(6, tempRow).Value, Date.Today)
 
-            dtpEngagem.Value = IIf(Not IsDBNull(Grid.Item(7, tempRow).Value), Grid.Item(7, tempRow).Value, "-")
+            dtpEngagem.Value = IIf(Not IsDBNull(Grid.Item(7, tempRow).Value), Grid.Item(7, tempRow).Value, Date.Today)
         Catch ex As Exception
 
         End Try
@@ -335,11 +335,11 @@ Public Class masCustomer
             CurrTrans.Commit()
             CurrConn.Close()
 
-            Flag = 3
             ' The grid query is reset to the full CUS list, so any search filter in use is dropped
             ' after a save.
             strSQL = "Select Cust_Name,Cust_Phone,Cust_Address,Cust_Discount,Cust_Id,Dob,Anniv,Engage FROM Customer_Mas WHERE Cust_Type='" & "CUS" & "' ORDER BY Cust_Name"
             FillDataInGrid()
+            Flag = 3
 
             txtSearch.Focus()
 
