@@ -104,8 +104,8 @@ Public Class masHSNCode
 
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-        ' Eight matches the box's MaxLength; an empty or blank code still passes this check.
-        If Len(txtHSNCode.Text) > 8 Then
+        ' Eight matches the box's MaxLength; an empty or blank code is rejected as well.
+        If Len(txtHSNCode.Text) > 8 OrElse Trim(txtHSNCode.Text) = "" Then
             MsgBox("Wrong HSN Code. Correct it! ")
             txtHSNCode.Focus()
         Else
