@@ -181,7 +181,8 @@ Public Class masItem
                 CurrDr.Close()
                 CurrConn.Close()
             Catch ex As Exception
-
+                If CurrDr.IsClosed = False Then CurrDr.Close()
+                CurrConn.Close()
             End Try
             cmdSave.Enabled = False
         Catch ex As Exception
@@ -263,6 +264,8 @@ Public Class masItem
             Else
                 txtName.Focus()
             End If
+            CurrDr.Close()
+            CurrConn.Close()
         End If
     End Sub
 
@@ -454,6 +457,7 @@ Public Class masItem
         Else
             MsgBox("Please Select the Metal Type...")
             cmbMetal.Focus()
+            CurrDr.Close()
             Exit Sub
         End If
         CurrDr.Close()
@@ -520,6 +524,7 @@ Public Class masItem
                     CurrDr.Read()
                     MsgBox("This Item Code is already assigned to : " & CurrDr("Itm_Name").ToString & ". Change the CODE.")
                     txtCode.Focus()
+                    CurrDr.Close()
                     Exit Sub
                 Else
                     If CurrDr.IsClosed = False Then CurrDr.Close()
