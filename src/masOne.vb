@@ -247,9 +247,10 @@ Public Class masOne
                 txtName.Clear()
             Else
                 If Not CurrDr.IsClosed Then CurrDr.Close()
-                CurrCmd = New OleDbCommand("INSERT INTO " + TblName + " (" + FieldCode + "," + FieldName + ") VALUES (?,?)", CurrConn)
+                CurrCmd = New OleDbCommand("INSERT INTO " + TblName + " (" + FieldCode + "," + FieldName + "," + SplFld + ") VALUES (?,?,?)", CurrConn)
                 CurrCmd.Parameters.AddWithValue("?", txtCode.Text)
                 CurrCmd.Parameters.AddWithValue("?", txtName.Text)
+                CurrCmd.Parameters.AddWithValue("?", SplFldValue)
                 CurrCmd.ExecuteNonQuery()
                 MessageBox.Show("Record Saved..")
                 txtCode.Clear()
