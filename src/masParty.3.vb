@@ -5,8 +5,8 @@ Partial Public Class masParty
 #Region "Function Part "
     ''' <summary>
     ''' Copies the current grid row into the edit boxes and puts the form in edit mode (Flag = 2).
-    ''' If no row is current, or any column or lookup fails, the empty Catch leaves the boxes only
-    ''' partly refilled and shows no message.
+    ''' If no row is current, or any column or lookup fails, the Catch turns Save off and, when a
+    ''' row is current, shows the error; the boxes may be only partly refilled.
     ''' </summary>
     Private Sub GridToText()
         Try
@@ -92,6 +92,8 @@ Partial Public Class masParty
             If CurrDr.HasRows Then
                 CurrDr.Read()
                 lblUnderName.Text = CurrDr("Pr_Name").ToString
+            Else
+                lblUnderName.Text = ""
             End If
             CurrDr.Close()
             CurrCmd = New OleDbCommand("SELECT Grp_name FROM Group_Mas WHERE Grp_code=?", CurrConn)
@@ -117,7 +119,8 @@ Partial Public Class masParty
             ' Save stays off until Edit or Add turns it back on.
             cmdSave.Enabled = False
         Catch ex As Exception
-
+            cmdSave.Enabled = False
+            If Me.Grid.CurrentRow IsNot Nothing Then MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -154,14 +157,15 @@ Partial Public Class masParty
             CurrDr.Close()
             txtCode.Focus()
         Else
+            CurrDr.Close()
             ' Button1 (Yes) is the default, so pressing Enter confirms the delete.
             Dim result As Integer = MessageBox.Show("Do U Want to Delete the Record", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
             If result = DialogResult.Yes Then
                 If CurrConn.State = ConnectionState.Closed Then
                     CurrConn.Open()
                 End If
-                ' The reader from the transaction check is still open here. It has to be closed
-                ' before another command runs on the same OleDb connection.
+                ' The reader from the transaction check has to be closed before another command
+                ' runs on the same OleDb connection.
                 If CurrDr.IsClosed = False Then
                     CurrDr.Close()
                 End If
@@ -306,6 +310,14 @@ Partial Public Class masParty
         txtPanNo.Clear()
         txtSilverOpen.Clear()
         txtGoldOpen.Clear()
+        txtSilverOpenK.Clear()
+        txtGoldOpenK.Clear()
+        txtObalK.Clear()
+        txtCbalDr.Clear()
+        txtCbalCr.Clear()
+        txtUnder.Clear()
+        lblUnderName.Text = ""
+        chkTCS.Checked = True
         ' Resetting xSystem lets a new record pass the system-ledger check in cmdDelete_Click.
         xSystem = "N"
     End Sub
@@ -403,8 +415,8 @@ Partial Public Class masParty
     End Sub
 
     Private Sub cmbODbCr_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbODbCr.KeyPress
-        ' Enter moves through a fixed order: amount, DR/CR, silver, then silver K, then address.
-        ' Gold is reached from txtGoldOpen only by other means.
+        ' Enter moves through a fixed order: amount, DR/CR, silver, gold, the second balance and
+        ' its DR/CR, then silver K, then address.
         If e.KeyChar = Chr(13) Then
             txtSilverOpen.Focus()
         End If
@@ -412,7 +424,7 @@ Partial Public Class masParty
 
     Private Sub txtSilverOpen_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSilverOpen.KeyPress
         If e.KeyChar = Chr(13) Then
-            txtSilverOpenK.Focus()
+            txtGoldOpen.Focus()
         End If
     End Sub
     Private Sub txtGoldOpen_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtGoldOpen.KeyPress
@@ -485,11 +497,13 @@ Partial Public Class masParty
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
+        Dim xCity As String = cmbCity.Text
         Dim da As New OleDbDataAdapter("SELECT City_Name FROM City_Mas ORDER BY City_Name", CurrConn)
         Dim ds As New DataSet
         da.Fill(ds, "City_Mas")
         Me.cmbCity.DataSource = ds.Tables("City_Mas").DefaultView
         Me.cmbCity.DisplayMember = "City_Name"
+        cmbCity.Text = xCity
 
     End Sub
 
