@@ -24,7 +24,7 @@ Partial Public Class masParty
                     ' The match is an upper-case prefix test on SearchColumn, and the first
                     ' matching row wins. For example, "RA" matches "RAMESH" but not "KARAN". If
                     ' the text is only spaces, Str2 is empty and the first row matches.
-                    str1 = UCase(Grid.Item(SearchColumn, i).Value)
+                    str1 = UCase(Grid.Item(SearchColumn, i).Value & "")
                     str1 = Strings.Left(str1, mLen)
 
                     If str1 = str2 Then
@@ -71,6 +71,7 @@ Partial Public Class masParty
                 GridToText()
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
