@@ -4,7 +4,7 @@ Imports System.Data.OleDb
 Imports System.Data.SqlClient
 ''' <summary>
 ''' Flag drives Save: 1 means a new row is being added, 2 means the row whose Serv_Id is in txtId is
-''' updated, and 3 means the last entry was already saved.
+''' updated, and 3 means the last Save has finished and its fields were cleared.
 ''' </summary>
 Public Class masServices
     Dim ds As New DataSet
@@ -203,7 +203,7 @@ Public Class masServices
             Dim row As Integer = Grid.RowCount
             Dim c As DataGridViewCell = Grid.CurrentCell
             ' Enter steps to the next cell, wrapping to column 0 of the next row. It stays put on
-            ' the last cell, and unlike the KeyPress handlers it closes the form in every mode.
+            ' the last cell, and like the KeyPress handlers it closes the form only in pick-list mode.
             If c.ColumnIndex = col - 1 Then
                 If c.RowIndex < row - 1 Then
                     Grid.CurrentCell = Grid.Item(0, c.RowIndex + 1)
@@ -212,9 +212,11 @@ Public Class masServices
                 Grid.CurrentCell = Grid.Item(c.ColumnIndex + 1, c.RowIndex)
             End If
             e.Handled = True
-            ccCode = txtCode.Text
-            ccName = txtName.Text
-            Me.Close()
+            If ProcedureName = "SHELP" Then
+                ccCode = txtCode.Text
+                ccName = txtName.Text
+                Me.Close()
+            End If
         End If
     End Sub
     Private Sub Grid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Grid.KeyPress
@@ -394,6 +396,7 @@ Public Class masServices
         End Try
         ' This runs after both success and failure, so a failed entry is cleared too.
         Call ClearFields()
+        Flag = 3
         txtSearch.Focus()
         ' The grid is reset to the full list, whatever the search box shows.
         strSQL = "Select Code,Services,Rate,Serv_Id FROM Service_Mas ORDER BY Services"
