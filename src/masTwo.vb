@@ -120,7 +120,7 @@ Public Class masTwo
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         ' The columns are selected as code, name, parent name, parent code. GridToText reads the
         ' grid by these positions, so this order must not change.
-        Dim da As New OleDbDataAdapter("Select " & Field1 & "," & Field2 & "," & Field4 & "," & Field3 & " FROM " & TblName & " ORDER BY " & Field2 & " ", CurrConn)
+        Dim da As New OleDbDataAdapter("Select " & Field1 & "," & Field2 & "," & Field4 & "," & Field3 & " FROM " & TblName & IIf(ProcName = "MR", " WHERE " & Field3 & "='MR'", "") & " ORDER BY " & Field2 & " ", CurrConn)
         Dim ds As New DataSet
         Dim cb As New OleDbCommandBuilder(da)
         ds.Clear()
@@ -150,14 +150,14 @@ Public Class masTwo
     End Sub
     Private Sub GridToText()
         Dim CurrRow As Integer
-        ' If a cell read below is DBNull, or there is no current row, assigning it throws. The
-        ' empty Catch then leaves the remaining boxes as they were.
+        ' If the code or name cell is DBNull, or there is no current row, assigning it throws.
+        ' The empty Catch then leaves the remaining boxes as they were.
         Try
             CurrRow = Grid.CurrentRow.Index
             txtCode.Text = Grid.Item(0, CurrRow).Value
             txtName.Text = Grid.Item(1, CurrRow).Value
-            cmbRelation.Text = Grid.Item(2, CurrRow).Value
-            ParentCode = Grid.Item(3, CurrRow).Value
+            cmbRelation.Text = Grid.Item(2, CurrRow).Value & ""
+            ParentCode = Grid.Item(3, CurrRow).Value & ""
 
             ' For masters with a parent table, the parent name is looked up again by code from
             ' that table. If nothing is found, the name stored in the row is kept.
