@@ -234,6 +234,7 @@ Public Class rptGPCalc
             End While
             If Not dr1.IsClosed Then dr1.Close()
         End While
+        CurrDr.Close()
         txtOS.Text = Math.Round(nOS, 2).ToString
     End Sub
 
@@ -285,6 +286,7 @@ Public Class rptGPCalc
             End While
             If Not dr1.IsClosed Then dr1.Close()
         End While
+        CurrDr.Close()
         txtCS.Text = Math.Round(nCS, 2).ToString
     End Sub
 
@@ -434,13 +436,20 @@ Public Class rptGPCalc
                 PartyDr = 0.0
                 PartyCr = 0.0
                 Profit = 0.0
-                CurrCmd = New OleDbCommand("Select * From Party_Ledger Where Pr_Code=? And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ")", CurrConn)
-                CurrCmd.Parameters.AddWithValue("?", Pr_Code)
+                If CompCode = "000" Then
+                    CurrCmd = New OleDbCommand("Select * From Party_Ledger Where Pr_Code=? And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ")", CurrConn)
+                    CurrCmd.Parameters.AddWithValue("?", Pr_Code)
+                Else
+                    CurrCmd = New OleDbCommand("Select * From Party_Ledger Where Pr_Code=? And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Company_Code=?", CurrConn)
+                    CurrCmd.Parameters.AddWithValue("?", Pr_Code)
+                    CurrCmd.Parameters.AddWithValue("?", If(CompCode, ""))
+                End If
                 dr1 = CurrCmd.ExecuteReader
                 While dr1.Read()
                     PartyDr += Val(dr1("Ld_AmtDr"))
                     PartyCr += Val(dr1("Ld_AmtCr"))
                 End While
+                dr1.Close()
                 Profit = PartyCr - PartyDr
                 GrsProfit += Profit
             End While
@@ -450,6 +459,7 @@ Public Class rptGPCalc
             ' Trading parties gross profit stays 0 and the stock values are ignored.
             GrsProfit = GrsProfit + Val(txtCS.Text) - Val(txtOS.Text)
         End If
+        CurrDr.Close()
         If TCn.State = ConnectionState.Closed Then TCn.Open()
         ' A positive gross profit goes to the credit columns. Zero or a loss goes to the debit
         ' amount column with its sign flipped, so the stored amount is never negative.
@@ -519,12 +529,14 @@ Public Class rptGPCalc
             Dim BalExpenses As Double = (BalExpDr - BalExpCr) - (BalIncCr - BalIncDr)
             Dim PLDiff As Double = (GrsProfit - BalExpenses)
         End If
+        CurrDr.Close()
     End Sub
 
     ''' <summary>
     ''' Rebuilds Tempfile with the balance sheet and clears the table itself first. Gross profit and
-    ''' the income and expense totals are worked out the same way as in Cal_PnL. Here, though, the
-    ''' stock adjustment applies even when there are no Trading parties.
+    ''' the income and expense totals are worked out the same way as in Cal_PnL. Here, though, gross
+    ''' profit takes the ledger rows of every company, and the stock adjustment applies even when
+    ''' there are no Trading parties.
     ''' </summary>
     Public Sub Bal_Sh()
         Dim PLAmount As Double = 0.0
@@ -559,10 +571,12 @@ Public Class rptGPCalc
                     PartyDr += Val(dr1("Ld_AmtDr"))
                     PartyCr += Val(dr1("Ld_AmtCr"))
                 End While
+                dr1.Close()
                 Profit = PartyCr - PartyDr
                 GrsProfit += Profit
             End While
         End If
+        CurrDr.Close()
         GrsProfit = GrsProfit + Val(txtCS.Text) - Val(txtOS.Text)
         'Calculate P&L Amount
         IncDr = 0
@@ -601,6 +615,7 @@ Public Class rptGPCalc
                 dr1.Close()
             End While
         End If
+        CurrDr.Close()
         ' BalExpenses is net expenses minus net income, and the net result is gross profit less
         ' BalExpenses. Example: gross profit 12000, expenses 5000 Dr and income 2000 Cr give
         ' BalExpenses 3000 and a net profit of 9000.
@@ -696,6 +711,7 @@ Public Class rptGPCalc
             End If
             CurrCmd.ExecuteNonQuery()
         End While
+        CurrDr.Close()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
