@@ -255,10 +255,11 @@ Public Class rptGroupedPnL
             Loop
         End If
 
+        CurrDr.Close()
         Dim xKey As String
         '=== Calculate Average Sale And Average Purchase Rate
-        xGoldAvPurcRt = Math.Round((nPurcValGoldGST + nPurcValGoldNonGST + nOSgold + GoldExps) / (nPurcQtyGoldGST + nPurcQtyGoldNonGST + nOsGoldWt), 2)
-        xSilverAvPurcRt = Math.Round((nPurcValSilverGST + nPurcValSilverNonGST + nOSsilver + SilverExps) / (nPurcQtySilverGST + nPurcQtySilverNonGST + nOsSilverWt), 2)
+        xGoldAvPurcRt = If((nPurcQtyGoldGST + nPurcQtyGoldNonGST + nOsGoldWt) <> 0, Math.Round((nPurcValGoldGST + nPurcValGoldNonGST + nOSgold + GoldExps) / (nPurcQtyGoldGST + nPurcQtyGoldNonGST + nOsGoldWt), 2), 0)
+        xSilverAvPurcRt = If((nPurcQtySilverGST + nPurcQtySilverNonGST + nOsSilverWt) <> 0, Math.Round((nPurcValSilverGST + nPurcValSilverNonGST + nOSsilver + SilverExps) / (nPurcQtySilverGST + nPurcQtySilverNonGST + nOsSilverWt), 2), 0)
         xKey = "Gold - Sale " & Str(xGoldAvSaleRt) & ",    Purchase : " & Str(xGoldAvPurcRt)
 
         Dim xKeySilver As String
@@ -400,6 +401,7 @@ Public Class rptGroupedPnL
                 End If
             Loop
         End If
+        CurrDr.Close()
         If TCn.State = ConnectionState.Closed Then
             TCn.Open()
         End If
@@ -1004,14 +1006,27 @@ Public Class rptGroupedPnL
 
                 Loop
                 dr1.Close()
+                If grptype = "Expenses" And Total_Exps <> 0 Then
+                    TCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD0,TFLD1,TFLD2,Tn1,Tn2,Tn3,tfld7,TN10) Values (?,'" & grptype & "','-',?," & CStr(iPrevAmt + oPrevAmt) & "," & CStr(iPrevAmt) & "," & CStr(oPrevAmt) & ",'" & lgName & "'," & CStr(SrNo) & ")", TCn)
+                    TCmd.Parameters.AddWithValue("@Company_Name", If(CompName, ""))
+                    TCmd.Parameters.AddWithValue("@Pr_Name", "          " & PrevName)
+                    TCmd.ExecuteNonQuery()
+                    SrNo = SrNo + 1
+                ElseIf grptype = "Income" And Total_Income <> 0 Then
+                    TCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD3,TFLD4,TFLD2,Tn4,TN5,Tn6,tfld8,TN10) Values (?,'" & grptype & "','-',?," & CStr(iPrevAmt + oPrevAmt) & "," & CStr(iPrevAmt) & "," & CStr(oPrevAmt) & ",'" & lgName & "'," & CStr(SrNo) & ")", TCn)
+                    TCmd.Parameters.AddWithValue("@Company_Name", If(CompName, ""))
+                    TCmd.Parameters.AddWithValue("@Pr_Name", "          " & PrevName)
+                    TCmd.ExecuteNonQuery()
+                    SrNo = SrNo + 1
+                End If
                 If grptype = "Expenses" Then
                     ' The header row carries the group name in TFLD1 (TFLD4 for income), so it is
                     ' the row that receives the group total in Tn8. lgName has the same quote
                     ' doubling here as in the header insert, so the match holds.
-                    TCmd = New OleDbCommand("UPDATE TempFile SET Tn8=" & CStr(iPrevAmt + oPrevAmt) & " WHERE TFLD1='" & lgName & "' ", TCn)
+                    TCmd = New OleDbCommand("UPDATE TempFile SET Tn8=" & CStr(Total_Exps) & " WHERE TFLD1='" & lgName & "' ", TCn)
                     TCmd.ExecuteNonQuery()
                 ElseIf grptype = "Income" Then
-                    TCmd = New OleDbCommand("UPDATE TempFile SET Tn8=" & CStr(iPrevAmt + oPrevAmt) & " WHERE TFLD4='" & lgName & "' ", TCn)
+                    TCmd = New OleDbCommand("UPDATE TempFile SET Tn8=" & CStr(Total_Income) & " WHERE TFLD4='" & lgName & "' ", TCn)
                     TCmd.ExecuteNonQuery()
                 End If
 
