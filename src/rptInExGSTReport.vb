@@ -161,6 +161,7 @@ Public Class rptInExGSTReport
         dgv.Rows.Clear()
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
+        Try
         CurrDr = CurrCmd.ExecuteReader
         While CurrDr.Read
             ser_Date = Format(CurrDr("VchrDt"), "dd/MM/yyyy")
@@ -197,8 +198,11 @@ Public Class rptInExGSTReport
             dgv.Item(8, r).Value = ser_SAC
             r = r + 1
         End While
-        CurrDr.Close()
-        CurrConn.Close()
+        Finally
+            If dr1 IsNot Nothing Then dr1.Close()
+            If CurrDr IsNot Nothing Then CurrDr.Close()
+            CurrConn.Close()
+        End Try
 
     End Sub
 
