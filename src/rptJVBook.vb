@@ -22,6 +22,7 @@ Public Class rptJVBook
             txtToDate.Text = Format(Now, "dd/MM/yyyy")
         Else
             txtToDate.Text = Format(FinEnd, "dd/MM/yyyy")
+            dtpToDate.Value = FinEnd
         End If
         dtpFromDate.Format = DateTimePickerFormat.Custom
         dtpFromDate.CustomFormat = "dd/MM/yyyy"
@@ -197,6 +198,8 @@ Public Class rptJVBook
                     Me.jvControlGrid.CurrentCell = jvControlGrid.Item(c.ColumnIndex, c.RowIndex)
                 End Try
             End If
+            ' Enter opens the voucher of the row it was pressed on, not of the row moved to.
+            cRow = c.RowIndex
             ' Marks the key handled so the grid skips its own Enter move down a row.
             e.Handled = True
         End If
@@ -204,7 +207,8 @@ Public Class rptJVBook
 
 
     ''' <summary>
-    ''' The row comes from cRow, which CellEnter records and cmdOk_Click resets to 0.
+    ''' The row comes from cRow, which CellEnter and the Enter KeyDown record and cmdOk_Click resets
+    ''' to 0.
     ''' </summary>
     Private Sub jvControlGrid_KeyPress(sender As Object, e As KeyPressEventArgs) Handles jvControlGrid.KeyPress
         Try
