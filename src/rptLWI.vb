@@ -161,6 +161,7 @@ Public Class rptLWI
                     CurrDr.Read()
                     txtLcode.Text = CurrDr!Pr_Code.ToString
                     LblPrName.Text = CurrDr!Pr_Name.ToString
+                    CurrDr.Close()
 
                     If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
                     Dim AccNodapt As OleDbDataAdapter = New OleDbDataAdapter("SELECT Distinct AccNo FROM Ledger_Trn Where Pr_Code=? ORDER BY AccNo", CurrConn)
@@ -170,6 +171,7 @@ Public Class rptLWI
 
                     txtFromDate.Focus()
                 Else
+                    CurrDr.Close()
                     MessageBox.Show("No Code Exist")
                     txtLcode.Clear()
                     txtLcode.Focus()
@@ -352,8 +354,8 @@ Public Class rptLWI
                         Grid(8, CurrentRow).Value = CurrDr!Ld_Metal.ToString
                     End If
                     Grid(10, CurrentRow).Value = clType
-                    Grid(11, CurrentRow).Value = Replace(CurrDr!Ld_Nrtn.ToString, "'", "''")
-                    Grid(12, CurrentRow).Value = Replace(CurrDr!FromParty.ToString, "'", "''")
+                    Grid(11, CurrentRow).Value = CurrDr!Ld_Nrtn.ToString
+                    Grid(12, CurrentRow).Value = CurrDr!FromParty.ToString
                     If CurrDr!VType = "CHEQUE RECEIVED" Or CurrDr!VType = "CASH RECEIVED" Then
                         Grid.Rows(CurrentRow).DefaultCellStyle.ForeColor = Color.DarkGreen
                     ElseIf CurrDr!Vtype = "CHEQUE PAYMENT" Or CurrDr!VType = "CASH PAYMENT" Then
@@ -595,6 +597,11 @@ Public Class rptLWI
         If SysDateFormate = "A" Then
             NewDt = d2 & "/" & d1 & "/" & d3
         End If
+        If Not IsDate(NewDt) Then
+            MsgBox("Enter correct date.")
+            txtFromDate.Focus()
+            Exit Sub
+        End If
         dtpFromDate.Value = DateValue(NewDt)
 
         d1 = Mid(txtToDate.Text, 1, 2)
@@ -603,6 +610,11 @@ Public Class rptLWI
         NewDt = d1 & "/" & d2 & "/" & d3
         If SysDateFormate = "A" Then
             NewDt = d2 & "/" & d1 & "/" & d3
+        End If
+        If Not IsDate(NewDt) Then
+            MsgBox("Enter correct date.")
+            txtToDate.Focus()
+            Exit Sub
         End If
         dtpToDate.Value = DateValue(NewDt)
 
