@@ -107,6 +107,7 @@ Public Class rptLoanedCustomers
                 i = i + 1
             End If
         Loop
+        CurrDr.Close()
     End Sub
 
     Private Sub cmdPrintRep_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrintRep.Click
