@@ -126,7 +126,7 @@ Public Class rptProfitFineSilverWise
         Dim FineMettal As Double
         Dim NetMetalTunch As Double
 
-        ' Only the length is checked here. Any 10-character text passes and is left to DateValue
+        ' Only the length is checked here. Any 10-character text passes and is checked as a date
         ' below.
         If Len(txtFromDate.Text) <> "10" Then
             MsgBox("Enter correct date.")
@@ -148,6 +148,11 @@ Public Class rptProfitFineSilverWise
         If SysDateFormate = "A" Then
             NewDt = d2 & "/" & d1 & "/" & d3
         End If
+        If Not IsDate(NewDt) Then
+            MsgBox("Enter correct date.")
+            txtFromDate.Focus()
+            Exit Sub
+        End If
         dtpFromDate.Value = DateValue(NewDt)
 
         d1 = Mid(txtToDate.Text, 1, 2)
@@ -156,6 +161,11 @@ Public Class rptProfitFineSilverWise
         NewDt = d1 & "/" & d2 & "/" & d3
         If SysDateFormate = "A" Then
             NewDt = d2 & "/" & d1 & "/" & d3
+        End If
+        If Not IsDate(NewDt) Then
+            MsgBox("Enter correct date.")
+            txtToDate.Focus()
+            Exit Sub
         End If
         dtpToDate.Value = DateValue(NewDt)
 
