@@ -234,7 +234,7 @@ MovToNxtRec:
             xRow = dgvGrid.RowCount - 1
             ' Both branches write the same cells; the only difference is whether a row is appended
             ' first. The same pattern repeats for every line written below.
-            If xLeftSide <= xRow Then
+            If xLeftSide >= xRow Then
                 dgvGrid.Rows.Add()
                 dgvGrid.Item(0, xLeftSide).Value = "GROSS LOSS"
                 dgvGrid.Item(2, xLeftSide).Value = xGl
@@ -251,7 +251,7 @@ MovToNxtRec:
         'Net Profit 
 
         If xGp > 0 Then
-            If xRightSide <= xRow Then
+            If xRightSide >= xRow Then
                 dgvGrid.Rows.Add()
                 dgvGrid.Item(5, xRightSide).Value = "GROSS PROFIT"
                 dgvGrid.Item(7, xRightSide).Value = xGp
@@ -306,7 +306,7 @@ MovToNxtRec:
                 If GrpType = "Expenses" Then
                     If SubTotal <> 0 Then
                         xRow = dgvGrid.RowCount - 1
-                        If xLeftSide <= xRow Then
+                        If xLeftSide >= xRow Then
                             dgvGrid.Rows.Add()
                             dgvGrid.Item(0, xLeftSide).Value = GrpName
                             dgvGrid.Item(3, xLeftSide).Value = "H"
@@ -320,7 +320,7 @@ MovToNxtRec:
                 ElseIf GrpType = "Income" Then
                     If SubTotal <> 0 Then
                         xRow = dgvGrid.RowCount - 1
-                        If xRightSide <= xRow Then
+                        If xRightSide >= xRow Then
                             dgvGrid.Rows.Add()
                             dgvGrid.Item(5, xRightSide).Value = GrpName
                             dgvGrid.Item(8, xRightSide).Value = "H"
@@ -390,7 +390,7 @@ MovToNxtRec:
                         If NewVal <> 0 Then
 
                             xRow = dgvGrid.RowCount - 1
-                            If xLeftSide <= xRow Then
+                            If xLeftSide >= xRow Then
                                 dgvGrid.Rows.Add()
                                 dgvGrid.Item(0, xLeftSide).Value = Space(10) & PartyName
                                 dgvGrid.Item(1, xLeftSide).Value = NewVal
@@ -411,7 +411,7 @@ MovToNxtRec:
                         If NewVal <> 0 Then
 
                             xRow = dgvGrid.RowCount - 1
-                            If xRightSide <= xRow Then
+                            If xRightSide >= xRow Then
                                 dgvGrid.Rows.Add()
                                 dgvGrid.Item(5, xRightSide).Value = Space(10) & PartyName
                                 ' Income balances are normally credit, so NewVal is negative and
@@ -635,6 +635,7 @@ MovToNxtRec:
                 End If
             End While
         End If
+        CurrDr.Close()
 
         ' Average purchase rate per unit of weight, to 4 places: purchase values plus opening
         ' stock value plus metal-named expenses, over purchase weights plus opening weight.
@@ -933,10 +934,10 @@ MovToNxtRec:
             End While
             dr1.Close()
             xBalance = xDebit - xCredit
-            ' Assigned, not added: with several gold parties, the last one in Pr_Name order sets
-            ' the value. Sales sit as credits, so the value is credit minus debit.
-            If xPMetal = "GOLD" Then SaleGold = System.Math.Round(xCredit - xDebit, 2)
-            If xPMetal = "SILVER" Then SaleSilver = System.Math.Round(xCredit - xDebit, 2)
+            ' Added across parties: every gold or silver party in the group contributes to the
+            ' value. Sales sit as credits, so the value is credit minus debit.
+            If xPMetal = "GOLD" Then SaleGold = System.Math.Round(SaleGold + xCredit - xDebit, 2)
+            If xPMetal = "SILVER" Then SaleSilver = System.Math.Round(SaleSilver + xCredit - xDebit, 2)
         End While
 
         CurrDr.Close()
@@ -1235,8 +1236,8 @@ MovToNxtRec:
                     CurrCmd.Parameters.AddWithValue("?", If(CompName, ""))
                     CurrCmd.Parameters.AddWithValue("?", xCheckExps)
                     CurrCmd.Parameters.AddWithValue("?", xGrpName1)
-                    xGp = xGp - xIncome
-                    xGl = xGl + xIncome
+                    xGp = xGp + xIncome
+                    xGl = xGl - xIncome
                     xInc = xInc + xIncome
                 End If
                 CurrCmd.ExecuteNonQuery()
