@@ -475,6 +475,7 @@ Public Class rptSampleReportLedger
     Private Sub dgv_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgv.KeyDown
         If e.KeyCode = Keys.Enter Then
             Dim totalColumn As Integer = dgv.ColumnCount
+            Do While Not dgv.Columns(totalColumn - 1).Visible : totalColumn -= 1 : Loop
             Dim totalRow As Integer = dgv.RowCount
             Dim currCell As DataGridViewCell = dgv.CurrentCell
             If currCell.ColumnIndex = totalColumn - 1 Then
@@ -521,8 +522,12 @@ Public Class rptSampleReportLedger
                     CurrDr.Read()
                     txtLCode.Text = CurrDr("Pr_Code").ToString
                     lblPartyName.Text = CurrDr("Pr_Name").ToString
+                    CurrDr.Close()
+                    CurrConn.Close()
                     txtFromDate.Focus()
                 Else
+                    CurrDr.Close()
+                    CurrConn.Close()
                     MessageBox.Show("No Code Exist")
                     txtLCode.Clear()
                     txtLCode.Focus()
