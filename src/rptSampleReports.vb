@@ -406,6 +406,7 @@ Public Class rptSampleReports
             dgv(6, Irow).Value = tWrec
             dgv.Rows(Irow).DefaultCellStyle.BackColor = Color.Yellow
             Irow += 1
+            dgv.Rows.Add()
         End If
 
         dgv(3, Irow).Value = "Balance Gold"
@@ -515,14 +516,16 @@ Public Class rptSampleReports
             Dim cCount As Integer = dgv.ColumnCount
             Dim rCount As Integer = dgv.RowCount
             Dim cCell As DataGridViewCell = dgv.CurrentCell
-            ' Enter moves one cell right and wraps to the first cell of the next row. It stops on
+            ' Enter moves one visible cell right and wraps to the first cell of the next row. It stops on
             ' the last cell of the last row.
             If cCell.ColumnIndex = (cCount - 1) Then
                 If cCell.RowIndex < (rCount - 1) Then
                     dgv.CurrentCell = dgv(0, (cCell.RowIndex + 1))
                 End If
             Else
-                dgv.CurrentCell = dgv((cCell.ColumnIndex + 1), cCell.RowIndex)
+                Dim nCol As Integer = cCell.ColumnIndex + 1
+                Do While Not dgv.Columns(nCol).Visible : nCol += 1 : Loop
+                dgv.CurrentCell = dgv(nCol, cCell.RowIndex)
             End If
             ' Marking the key handled stops the grid from moving down a row on Enter.
             e.Handled = True
@@ -562,8 +565,10 @@ Public Class rptSampleReports
                 CurrDr = CurrCmd.ExecuteReader
                 If CurrDr.HasRows Then
                     CurrDr.Read() : txtLCode.Text = CurrDr("Pr_Code").ToString : lblPartyName.Text = CurrDr("Pr_Name").ToString
+                    CurrDr.Close()
                     txtFromDate.Focus()
                 Else
+                    CurrDr.Close()
                     ' An unknown code clears the box and leaves focus there.
                     System.Windows.Forms.MessageBox.Show("No Code Exist") : txtLCode.Clear() : txtLCode.Focus() : Exit Sub
                 End If
