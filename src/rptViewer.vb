@@ -76,6 +76,7 @@ Public Class rptViewer
             ' taken.
             myPrinter = IIf(IsDBNull(CurrDr.Item("PrinterType")) = False, CurrDr.Item("PrinterType"), "Laser/InkJet")
         End If
+        If CurrDr.IsClosed = False Then CurrDr.Close()
         ' FormClose is reset here so that a value left over from earlier does not stop this load.
         ' If it is True after the dialog, the report is never loaded.
         FormClose = False
@@ -488,14 +489,15 @@ Public Class rptViewer
                 CRName.SetDataSource(myDS)
             End If
 
-            ' When tData is set, the TempFile table from TCn is filled into ds only after the
-            ' first SetDataSource call. That is why ds is bound a second time below: the report
+            ' When tData is set and no branch above filled it, the TempFile table from TCn is
+            ' filled into ds only after the first SetDataSource call. That is why ds is bound a
+            ' second time below: the report
             ' has to see the added table. TempData then becomes the database name instead of
             ' myDataBaseName.
             With crConnectionInfo
                 If tData Then
                     Dim da As New OleDb.OleDbDataAdapter("Select * From TempFile", TCn)
-                    da.Fill(ds, "TempFile")
+                    If Not ds.Tables.Contains("TempFile") Then da.Fill(ds, "TempFile")
                     ReportWithDs = True
                     .DatabaseName = TempData
                     xData = TempData
@@ -575,7 +577,7 @@ Public Class rptViewer
         crConnectionInfo.ServerName = myServerName
         crConnectionInfo.DatabaseName = myDataBaseName
         crConnectionInfo.UserID = myUserId
-        crConnectionInfo.Password = myDataBaseName
+        crConnectionInfo.Password = myPassword
         Dim CrTables As Tables
         CrTables = rpt.Database.Tables
         ' Each report table carries its own logon information, so the connection is applied to
@@ -688,6 +690,7 @@ Public Class rptViewer
             CRName.Export()
         Catch ex As Exception
             MsgBox("Please select the correct file saving path.")
+            Exit Sub
         End Try
 
         If CurrConn.State = 0 Then CurrConn.Open()
@@ -843,6 +846,7 @@ Public Class rptViewer
         mailerBGW.WorkerReportsProgress = True
         ' RunWorkerAsync throws InvalidOperationException if a mail send started earlier is still
         ' running.
+        If mailerBGW.IsBusy Then Exit Sub
         mailerBGW.RunWorkerAsync()
     End Sub
 
@@ -850,8 +854,10 @@ Public Class rptViewer
         Dim dlg As FolderBrowserDialog = New FolderBrowserDialog()
 
 
-        dlg.ShowDialog()
-        txtFilePath.Text = dlg.SelectedPath.ToString()
+        If dlg.ShowDialog() = DialogResult.OK Then
+            txtFilePath.Text = dlg.SelectedPath.ToString()
+            If Not txtFilePath.Text.EndsWith("\") Then txtFilePath.Text = txtFilePath.Text & "\"
+        End If
         txtFilePath.Text = txtFilePath.Text
     End Sub
 End Class
