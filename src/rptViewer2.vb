@@ -303,6 +303,9 @@ Public Class rptViewer2
             PrintProcess.Dispose()
             PrintProcess = Nothing
         Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            If PrintProcess IsNot Nothing Then PrintProcess.Dispose()
         End Try
     End Sub
 
@@ -310,7 +313,7 @@ Public Class rptViewer2
                         ByVal PaperOrientation As Integer)
         Try
             Dim ps As New Printing.PrinterSettings
-            Dim paperSize As New Printing.PaperSize
+            Dim paperSize As Printing.PaperSize = Nothing
             'Set your Printer Name here
             ps.PrinterName = "TSC TTP-244 Pro"
             For i As Integer = 0 To ps.PaperSizes.Count() - 1
