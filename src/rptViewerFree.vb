@@ -34,6 +34,7 @@ Public Class rptViewerFree
             ' DataSet by table name.
             rDa1.Fill(rDs, "Print_File")
             rDa2.Fill(rDs, "Sale_Message")
+            rCon.Close()
 
             RptName = xReportPath & PrintFileName
             CRName.Load(RptName)
