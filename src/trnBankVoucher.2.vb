@@ -37,11 +37,12 @@ Partial Public Class trnBankVoucher
             CanModify = CurrDr.Item("VouModi").ToString
             CanDelete = CurrDr.Item("VouDele").ToString
         End If
+        If Not CurrDr.IsClosed Then CurrDr.Close()
 
         If CanAdd <> "Y" Then
             MsgBox("You do not have the rights to enter the new one. Call Administrator")
         Else
-            Grid.Font = New Font("Verdna", 9, FontStyle.Bold, GraphicsUnit.Point)
+            Grid.Font = New Font("Verdana", 9, FontStyle.Bold, GraphicsUnit.Point)
             xBillLedger = BillLedger
             PartyType = ""
             FilterCode = ""
@@ -90,8 +91,8 @@ Partial Public Class trnBankVoucher
                 Me.cboBankName.Items.Add(CurrDr("Pr_Name"))
             End While
 
-            If Not CurrDr.IsClosed() Then CurrDr.Close()
         End If
+        If Not CurrDr.IsClosed() Then CurrDr.Close()
         Try
             ' Items(0) throws when no bank exists, and the combo is then left blank.
             cboBankName.Text = cboBankName.Items(0)
