@@ -86,8 +86,8 @@ Partial Public Class trnBankVoucher
 
                                 Grid.Item(6, cRow).Value = Val(dr1.Item("Tag_Amount").ToString)
                                 Grid.Item(7, cRow).Value = Val(dr1.Item("Tag_Discount").ToString)
-                                Grid.Item(5, cRow).Value = Math.Round(Val(Grid.Item(3, cRow).Value) - (Val(Grid.Item(6, cRow).Value) + Val(Grid.Item(7, cRow).Value)), 2)
-                                Grid.Item(4, cRow).Value = Math.Round(Val(Grid.Item(3, cRow).Value) - (Val(Grid.Item(5, cRow).Value) + Val(Grid.Item(6, cRow).Value) + Val(Grid.Item(7, cRow).Value)), 2)
+                                Grid.Item(5, cRow).Value = Math.Round(OldTagAmt + Val(Grid.Item(7, cRow).Value), 2)
+                                Grid.Item(4, cRow).Value = Math.Round(Val(Grid.Item(3, cRow).Value) - Val(Grid.Item(5, cRow).Value), 2)
                                 Grid.Item(8, cRow).Value = Math.Round(SBal, 2)
                                 Grid.Item(10, cRow).Value = CurrDr.Item("Fin_yr").ToString
                                 ' Column 11 keeps what this voucher already settled on the bill:
@@ -122,6 +122,9 @@ Partial Public Class trnBankVoucher
             End If
         Catch Ex As Exception
             MessageBox.Show(Ex.Message)
+        Finally
+            If dr1 IsNot Nothing AndAlso Not dr1.IsClosed Then dr1.Close()
+            If CurrDr IsNot Nothing AndAlso Not CurrDr.IsClosed Then CurrDr.Close()
         End Try
     End Sub
 
@@ -172,7 +175,8 @@ Partial Public Class trnBankVoucher
             CrBal = Math.Round(Val(CurrDr("Pr_CAmtCr").ToString), 2)
             GrpCode = CurrDr("Grp_Code").ToString
             ' When both balances are positive, CR wins because it is set last. When neither is
-            ' positive, pCbal keeps the previous party's text.
+            ' positive, pCbal is blank.
+            pCbal = ""
             If drBal > 0 Then pCbal = drBal.ToString + " DR"
             If CrBal > 0 Then pCbal = CrBal.ToString + " CR"
 
@@ -183,6 +187,7 @@ Partial Public Class trnBankVoucher
             If Not CurrDr.IsClosed Then CurrDr.Close()
 
         Else
+            If Not CurrDr.IsClosed Then CurrDr.Close()
             MessageBox.Show("No Code Exist")
             SaveFlag = "NO"
             txtLCode.Clear()
@@ -263,8 +268,8 @@ Partial Public Class trnBankVoucher
                     txtBankCode.Text = CurrDr("Pr_Code").ToString
                     txtBankName.Text = CurrDr("Pr_Name").ToString
                     OldBank = CurrDr("Pr_Name").ToString
-                    If Not CurrDr.IsClosed Then CurrDr.Close()
                 End If
+                If Not CurrDr.IsClosed Then CurrDr.Close()
                 txtPBank.Focus()
             End If
             If Asc(e.KeyChar) = 27 Then
