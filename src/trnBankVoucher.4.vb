@@ -108,6 +108,7 @@ Partial Public Class trnBankVoucher
 
                         End If
                     End If
+                    dr1.Close()
                 End If
             Next
 
@@ -130,6 +131,7 @@ Partial Public Class trnBankVoucher
                         SaveFlag = "NO"
                         txtChqNo.Focus()
                         ' Leaving here skips AmountAdjustment and the length trimming below.
+                        CurrDr.Close()
                         Exit Sub
                     End If
 
@@ -150,6 +152,9 @@ Partial Public Class trnBankVoucher
 
 
         Catch ex As Exception
+            If CurrDr IsNot Nothing AndAlso Not CurrDr.IsClosed Then CurrDr.Close()
+            If dr1 IsNot Nothing AndAlso Not dr1.IsClosed Then dr1.Close()
+            MsgBox(ex.Message)
             SaveFlag = "NO"
         End Try
 
