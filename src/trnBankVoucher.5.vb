@@ -39,6 +39,8 @@ Partial Public Class trnBankVoucher
         Dim xParty As String, xBill As String, xBnoType As String
         Dim CurrBalance As Double
         Dim xBnoDate As String, xRecoDate As Date
+        xRecoDate = dtpVoucherDate.Value.Date
+        Dim Committed As Boolean = False
 
         Try
             If Flag = 2 Then
@@ -138,19 +140,19 @@ Partial Public Class trnBankVoucher
             If CurrDr.HasRows Then
                 If Not CurrDr.IsClosed Then CurrDr.Close()
                 If cVtype = "CHEQUE PAYMENT" Then
-                    CurrCmd.CommandText = "Update Consolidate_Trn Set COMPANY_CODE='" & CompCode & "',CDT='" & CurrDate & "',FIN_YR='" & FinYear & "',Vtype='" & cVtype & "',PR_CODE='" & txtLCode.Text & "',VCHRDT='" & VoucherDate & "',CN_FORM='" & txtBankCode.Text & "',CN_NET='" & txtAmount.Text & "',Cn_Canc='N',CN_AMTPAY='" & Val(txtAdjustedAmt.Text) & "',CN_NARR='" & txtNarration.Text & "',CN_PERSON='" & txtPBank.Text & "',CN_CHQNO='" & txtChqNo.Text & "',Cn_Chqdt='" & ChequeDate & "',AuthorisedYN='" & ConsoAutho & "',cn_dbcr='DR',Cn_CashRcv='N' Where Cno='" & txtControlNo.Text & "' And Vchrno='" & txtVoucherNo.Text & "' And Fin_Yr='" & FinYear & "'"
+                    CurrCmd.CommandText = "Update Consolidate_Trn Set COMPANY_CODE='" & CompCode & "',CDT='" & CurrDate & "',FIN_YR='" & FinYear & "',Vtype='" & cVtype & "',PR_CODE='" & txtLCode.Text & "',VCHRDT='" & VoucherDate & "',CN_FORM='" & txtBankCode.Text & "',CN_NET='" & SqlText(txtAmount.Text) & "',Cn_Canc='N',CN_AMTPAY='" & Val(txtAdjustedAmt.Text) & "',CN_NARR='" & txtNarration.Text & "',CN_PERSON='" & SqlText(txtPBank.Text) & "',CN_CHQNO='" & SqlText(txtChqNo.Text) & "',Cn_Chqdt='" & ChequeDate & "',AuthorisedYN='" & ConsoAutho & "',cn_dbcr='DR',Cn_CashRcv='N' Where Cno='" & txtControlNo.Text & "' And Vchrno='" & txtVoucherNo.Text & "' And Fin_Yr='" & FinYear & "'"
                     CurrCmd.ExecuteNonQuery()
                 ElseIf cVtype = "CHEQUE RECEIVED" Then
-                    CurrCmd.CommandText = "Update Consolidate_Trn Set COMPANY_CODE='" & CompCode & "',CDT='" & CurrDate & "',FIN_YR='" & FinYear & "',Vtype='" & cVtype & "',PR_CODE='" & txtLCode.Text & "',VCHRDT='" & VoucherDate & "',CN_FORM='" & txtBankCode.Text & "',CN_NET='" & txtAmount.Text & "',Cn_Canc='N',CN_AMTPAY='" & Val(txtAdjustedAmt.Text) & "',CN_NARR='" & txtNarration.Text & "',CN_PERSON='" & txtPBank.Text & "',CN_CHQNO='" & txtChqNo.Text & "',Cn_Chqdt='" & ChequeDate & "',AuthorisedYN='" & ConsoAutho & "',cn_dbcr='CR',Cn_CashRcv='N' Where Cno='" & txtControlNo.Text & "' And Vchrno='" & txtVoucherNo.Text & "' And Fin_Yr='" & FinYear & "'"
+                    CurrCmd.CommandText = "Update Consolidate_Trn Set COMPANY_CODE='" & CompCode & "',CDT='" & CurrDate & "',FIN_YR='" & FinYear & "',Vtype='" & cVtype & "',PR_CODE='" & txtLCode.Text & "',VCHRDT='" & VoucherDate & "',CN_FORM='" & txtBankCode.Text & "',CN_NET='" & SqlText(txtAmount.Text) & "',Cn_Canc='N',CN_AMTPAY='" & Val(txtAdjustedAmt.Text) & "',CN_NARR='" & txtNarration.Text & "',CN_PERSON='" & SqlText(txtPBank.Text) & "',CN_CHQNO='" & SqlText(txtChqNo.Text) & "',Cn_Chqdt='" & ChequeDate & "',AuthorisedYN='" & ConsoAutho & "',cn_dbcr='CR',Cn_CashRcv='N' Where Cno='" & txtControlNo.Text & "' And Vchrno='" & txtVoucherNo.Text & "' And Fin_Yr='" & FinYear & "'"
                     CurrCmd.ExecuteNonQuery()
                 End If
             Else
                 If Not CurrDr.IsClosed Then CurrDr.Close()
                 If cVtype = "CHEQUE PAYMENT" Then
-                    CurrCmd.CommandText = "insert Into Consolidate_Trn(COMPANY_CODE,CNO,CDT,FIN_YR,VTYPE,PR_CODE,VCHRNO,VCHRDT,CN_FORM,CN_NET,CN_DBCR,CN_CANC,CN_AMTPAY,CN_NARR,CN_CHQNO,CN_CHQDT,CN_PERSON,User_Id,AuthorisedYN,Cn_CashRcv) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & FinYear & "', '" & cVtype & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtBankCode.Text & "', '" & txtAmount.Text & "', 'DR','N', '" & Val(txtAdjustedAmt.Text) & "', '" & txtNarration.Text & "', '" & txtChqNo.Text & "', '" & ChequeDate & "', '" & txtPBank.Text & "','" & UserName & "','" & ConsoAutho & "','N')"
+                    CurrCmd.CommandText = "insert Into Consolidate_Trn(COMPANY_CODE,CNO,CDT,FIN_YR,VTYPE,PR_CODE,VCHRNO,VCHRDT,CN_FORM,CN_NET,CN_DBCR,CN_CANC,CN_AMTPAY,CN_NARR,CN_CHQNO,CN_CHQDT,CN_PERSON,User_Id,AuthorisedYN,Cn_CashRcv) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & FinYear & "', '" & cVtype & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtBankCode.Text & "', '" & SqlText(txtAmount.Text) & "', 'DR','N', '" & Val(txtAdjustedAmt.Text) & "', '" & txtNarration.Text & "', '" & SqlText(txtChqNo.Text) & "', '" & ChequeDate & "', '" & SqlText(txtPBank.Text) & "','" & UserName & "','" & ConsoAutho & "','N')"
                     CurrCmd.ExecuteNonQuery()
                 ElseIf cVtype = "CHEQUE RECEIVED" Then
-                    CurrCmd.CommandText = "insert Into Consolidate_Trn(COMPANY_CODE,CNO,CDT,FIN_YR,VTYPE,PR_CODE,VCHRNO,VCHRDT,CN_FORM,CN_NET,CN_DBCR,CN_CANC,CN_AMTPAY,CN_NARR,CN_CHQNO,CN_CHQDT,CN_PERSON,User_Id,AuthorisedYN,Cn_CashRcv) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & FinYear & "', '" & cVtype & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtBankCode.Text & "', '" & txtAmount.Text & "', 'CR','N', '" & Val(txtAdjustedAmt.Text) & "', '" & txtNarration.Text & "', '" & txtChqNo.Text & "', '" & ChequeDate & "', '" & txtPBank.Text & "','" & UserName & "','" & ConsoAutho & "','N')"
+                    CurrCmd.CommandText = "insert Into Consolidate_Trn(COMPANY_CODE,CNO,CDT,FIN_YR,VTYPE,PR_CODE,VCHRNO,VCHRDT,CN_FORM,CN_NET,CN_DBCR,CN_CANC,CN_AMTPAY,CN_NARR,CN_CHQNO,CN_CHQDT,CN_PERSON,User_Id,AuthorisedYN,Cn_CashRcv) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & FinYear & "', '" & cVtype & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtBankCode.Text & "', '" & SqlText(txtAmount.Text) & "', 'CR','N', '" & Val(txtAdjustedAmt.Text) & "', '" & txtNarration.Text & "', '" & SqlText(txtChqNo.Text) & "', '" & ChequeDate & "', '" & SqlText(txtPBank.Text) & "','" & UserName & "','" & ConsoAutho & "','N')"
                     CurrCmd.ExecuteNonQuery()
                 End If
             End If
@@ -160,7 +162,7 @@ Partial Public Class trnBankVoucher
 
             DAmount = Val(txtAmount.Text)
 
-            CurrCmd.CommandText = "Select * FROM Party_Detail WHERE Pr_Name='" & cboBankName.Text & "'"
+            CurrCmd.CommandText = "Select * FROM Party_Detail WHERE Pr_Name='" & SqlText(cboBankName.Text) & "'"
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
                 CurrDr.Read()
@@ -184,11 +186,11 @@ Partial Public Class trnBankVoucher
 
             If cVtype = "CHEQUE RECEIVED" Then
                 GotPaPa(txtBankCode.Text)
-                CurrCmd.CommandText = "insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', '" & txtBankCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & DAmount.ToString & "', '0', '" & txtLCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','" & txtChqNo.Text & "','" & ChequeDate & "','0','0','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'2','" & UserName & "','STAG')"
+                CurrCmd.CommandText = "insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', '" & txtBankCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & DAmount.ToString & "', '0', '" & txtLCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','" & SqlText(txtChqNo.Text) & "','" & ChequeDate & "','0','0','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'2','" & UserName & "','STAG')"
                 CurrCmd.ExecuteNonQuery()
             ElseIf cVtype = "CHEQUE PAYMENT" Then
                 GotPaPa(txtBankCode.Text)
-                CurrCmd.CommandText = "insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', '" & txtBankCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '0', '" & DAmount.ToString & "', '" & txtLCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','" & txtChqNo.Text & "','" & ChequeDate & "','0','0','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'2','" & UserName & "','STAG')"
+                CurrCmd.CommandText = "insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', '" & txtBankCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '0', '" & DAmount.ToString & "', '" & txtLCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','" & SqlText(txtChqNo.Text) & "','" & ChequeDate & "','0','0','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'2','" & UserName & "','STAG')"
                 CurrCmd.ExecuteNonQuery()
             End If
 
@@ -206,11 +208,11 @@ Partial Public Class trnBankVoucher
 
             If cVtype = "CHEQUE RECEIVED" Then
                 GotPaPa(txtLCode.Text)
-                CurrCmd.CommandText = "insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '0', '" & DAmount.ToString & "', '" & txtBankCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','" & txtChqNo.Text & "','" & ChequeDate & "','0','0','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'1','" & UserName & "','STAG')"
+                CurrCmd.CommandText = "insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '0', '" & DAmount.ToString & "', '" & txtBankCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','" & SqlText(txtChqNo.Text) & "','" & ChequeDate & "','0','0','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'1','" & UserName & "','STAG')"
                 CurrCmd.ExecuteNonQuery()
             ElseIf cVtype = "CHEQUE PAYMENT" Then
                 GotPaPa(txtLCode.Text)
-                CurrCmd.CommandText = "insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & DAmount.ToString & "', '0', '" & txtBankCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','" & txtChqNo.Text & "','" & ChequeDate & "','0','0','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'1','" & UserName & "','STAG')"
+                CurrCmd.CommandText = "insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & DAmount.ToString & "', '0', '" & txtBankCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','" & SqlText(txtChqNo.Text) & "','" & ChequeDate & "','0','0','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'1','" & UserName & "','STAG')"
                 CurrCmd.ExecuteNonQuery()
             End If
 
@@ -226,12 +228,12 @@ Partial Public Class trnBankVoucher
                         DAmount = 0
                     End If
                     GotPaPa("TRDDIS")
-                    CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', 'TRDDIS', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & CrAmount & "', '" & DAmount & "', '" & txtLCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','-','" & VoucherDate & "','" & txtChqNo.Text & "','" & ChequeDate & "','0','0','" & xRecoDate & "','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'3','" & UserName & "')"
+                    CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', 'TRDDIS', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & CrAmount & "', '" & DAmount & "', '" & txtLCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','-','" & VoucherDate & "','" & SqlText(txtChqNo.Text) & "','" & ChequeDate & "','0','0','" & xRecoDate & "','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'3','" & UserName & "')"
 
                     CurrCmd.ExecuteNonQuery()
 
                     GotPaPa(txtLCode.Text)
-                    CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "','" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & DAmount & "', '" & CrAmount & "', 'TRDDIS', '" & txtNarration.Text & "', '" & FinYear & "','-','-','" & VoucherDate & "','" & txtChqNo.Text & "','" & ChequeDate & "','0','0','" & xRecoDate & "','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'3','" & UserName & "')"
+                    CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "','" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & DAmount & "', '" & CrAmount & "', 'TRDDIS', '" & txtNarration.Text & "', '" & FinYear & "','-','-','" & VoucherDate & "','" & SqlText(txtChqNo.Text) & "','" & ChequeDate & "','0','0','" & xRecoDate & "','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'3','" & UserName & "')"
                     CurrCmd.ExecuteNonQuery()
                 ElseIf cVtype = "CHEQUE PAYMENT" Then
                     If DAmount < 0 Then
@@ -241,11 +243,11 @@ Partial Public Class trnBankVoucher
                         CrAmount = 0
                     End If
                     GotPaPa("TRDDIS")
-                    CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', 'TRDDIS', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & CrAmount & "', '" & DAmount & "', '" & txtLCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','-','" & VoucherDate & "','" & txtChqNo.Text & "','" & ChequeDate & "','0','0','" & VoucherDate & "','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'3','" & UserName & "')"
+                    CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "', 'TRDDIS', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & CrAmount & "', '" & DAmount & "', '" & txtLCode.Text & "', '" & txtNarration.Text & "', '" & FinYear & "','-','-','" & VoucherDate & "','" & SqlText(txtChqNo.Text) & "','" & ChequeDate & "','0','0','" & VoucherDate & "','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'3','" & UserName & "')"
                     CurrCmd.ExecuteNonQuery()
 
                     GotPaPa(txtLCode.Text)
-                    CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "','" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & DAmount & "', '" & CrAmount & "', 'TRDDIS', '" & txtNarration.Text & "', '" & FinYear & "','-','-','" & VoucherDate & "','" & txtChqNo.Text & "','" & ChequeDate & "','0','0','" & VoucherDate & "','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'3','" & UserName & "')"
+                    CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Sr_No,User_Id) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & cVtype & "', '" & GroupCode & "','" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & DAmount & "', '" & CrAmount & "', 'TRDDIS', '" & txtNarration.Text & "', '" & FinYear & "','-','-','" & VoucherDate & "','" & SqlText(txtChqNo.Text) & "','" & ChequeDate & "','0','0','" & VoucherDate & "','N','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'3','" & UserName & "')"
                     CurrCmd.ExecuteNonQuery()
                 End If
             End If
@@ -293,7 +295,7 @@ Partial Public Class trnBankVoucher
                         End If
                         dr1.Close()
 
-                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+" & xPartyAdj & " Where Cno='" & xBnoType & "' "
+                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+" & xPartyAdj + CAmt & " Where Cno='" & xBnoType & "' "
                         CurrCmd.ExecuteNonQuery()
                     End If
 
@@ -324,6 +326,7 @@ Partial Public Class trnBankVoucher
             If Not CurrDr.IsClosed Then CurrDr.Close()
 
             CurrTrans.Commit()
+            Committed = True
             CurrConn.Close()
 
             Flag = 3
@@ -338,10 +341,14 @@ Partial Public Class trnBankVoucher
             MsgBox("Voucher Saved.", MsgBoxStyle.OkOnly)
             cmdPrint.Focus()
         Catch ex As Exception
-            CurrTrans.Rollback()
+            If Not Committed Then CurrTrans.Rollback()
             CurrConn.Close()
             MessageBox.Show(ex.Message & "  " & Dmode)
         End Try
     End Sub
+
+    Private Function SqlText(ByVal s As String) As String
+        Return Replace(s, "'", "''")
+    End Function
 
 End Class
