@@ -20,16 +20,17 @@ Partial Public Class trnBankVoucher
             If cRow > 0 Then cRow = cRow - 1
             ' Column 6 is the amount adjusted against the bill, and only rows with a value in
             ' column 2 take one. An entry that pushes the adjusted total past the voucher amount
-            ' is reset to 0.
+            ' is reset to 0 and the cursor stays on that cell.
             If cCol = 6 And Grid.Item(2, cRow).Value <> "" Then
                 Call AmountChecking()
-                If Val(txtAdjustedAmt.Text) > Val(txtAmount.Text) Then
+                Dim xOver As Boolean = Val(txtAdjustedAmt.Text) > Val(txtAmount.Text)
+                If xOver Then
                     Grid.Item(6, cRow).Value = 0
                     Grid.CurrentCell = Grid.Item(6, cRow)
                 End If
                 Call AmountAdjustment()
                 Call GenerateNarration()
-                Grid.CurrentCell = Grid.Item(6, cRow + 1)
+                If Not xOver And cRow + 1 < Grid.RowCount Then Grid.CurrentCell = Grid.Item(6, cRow + 1)
             Else
                 txtNarration.Focus()
             End If
@@ -89,6 +90,7 @@ Partial Public Class trnBankVoucher
             Else
                 CurrentBal = OBalDr
             End If
+            CurrDr.Close()
             ' This reset has to come before the loop below. Without it, every tagged amount would
             ' be added on top of the old paid amount.
             strSQL = "UPDATE Consolidate_Trn SET Cn_Amtpay=0 WHERE (VType='SALE INVOICE' OR VType='PURCHASE INVOICE') And Pr_Code=?"                 'Correct Received/paid amount
@@ -129,6 +131,7 @@ Partial Public Class trnBankVoucher
             Catch ex As Exception
             End Try
         Catch ex As Exception
+            If Not CurrDr.IsClosed Then CurrDr.Close()
             MessageBox.Show(ex.Message & "  " & YrCode & "  " & YrName & "  " & Str(qRow))
         End Try
     End Sub
@@ -226,6 +229,7 @@ Partial Public Class trnBankVoucher
             If xBillLedger = True Then
                 xBillLedger = False
                 Me.Close()
+                Exit Sub
             End If
             If Flag = 3 Then
                 cmdAdd_Click(sender, e)
@@ -425,6 +429,7 @@ Partial Public Class trnBankVoucher
             ' DR". When both are positive, the CR text is the one shown.
             Dim xDrBal As Double = Math.Round(Val(CurrDr.Item("Pr_CAmtDr").ToString), 2)
             Dim xCrBal As Double = Math.Round(Val(CurrDr.Item("Pr_CAmtCr").ToString), 2)
+            pCbal = ""
             If xDrBal > 0 Then pCbal = xDrBal.ToString + " DR"
             If xCrBal > 0 Then pCbal = xCrBal.ToString + " CR"
             lblCashBal.Text = pCbal
