@@ -160,6 +160,7 @@ Public Class trnBillWiseCashRecd
         CurrConn.ConnectionString = CurrString
         CurrConn.Open()
         CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
+        Try
         CurrCmd.Connection = CurrConn
         ' With a transaction pending on the connection, ADO.NET rejects commands whose Transaction
         ' is not set, so every later statement runs through this one command.
@@ -200,7 +201,6 @@ Public Class trnBillWiseCashRecd
             CurrCmd.ExecuteNonQuery()
         End If
 
-        Try
             'Cash
             If Val(txtCash.Text) > 0 Then
                 xDbAmount = 0
@@ -279,6 +279,7 @@ Public Class trnBillWiseCashRecd
             ' The voucher header, ledger rows and the invoice's paid amount are committed
             ' together. Any exception inside this Try rolls all of them back.
             CurrTrans.Commit()
+            cmdSave.Enabled = False
             MsgBox("The Cash Recd has been saved.")
             CurrConn.Close()
         Catch ex As Exception
