@@ -80,8 +80,8 @@ Partial Public Class trnCashVoucher
             While CurrDr.Read()
                 cboCashName.Items.Add(CurrDr!Pr_Name)
             End While
-            If Not CurrDr.IsClosed Then CurrDr.Close()
         End If
+        If Not CurrDr.IsClosed Then CurrDr.Close()
         ' Preselect the first cash account. With an empty list, Item(0) throws and the box is left
         ' blank.
         Try : cboCashName.Text = cboCashName.Items.Item(0) : Catch ex As Exception : End Try
@@ -349,8 +349,8 @@ Partial Public Class trnCashVoucher
         CurrDr = CurrCmd.ExecuteReader()
         If CurrDr.HasRows Then
             CurrDr.Read() : txtCashCode.Text = CurrDr("Pr_Code") : txtCashName.Text = CurrDr("Pr_Name")
-            If Not CurrDr.IsClosed Then CurrDr.Close()
         End If
+        If Not CurrDr.IsClosed Then CurrDr.Close()
     End Sub
 
     Private Sub txtVoucherDate_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
