@@ -95,8 +95,8 @@ Partial Public Class trnCashVoucher
                             Grid.Item(3, cRow).Value = CurrDr("Cn_net").ToString
                             Grid.Item(6, cRow).Value = Val(dr1("Tag_Amount").ToString)
                             Grid.Item(7, cRow).Value = Val(dr1("Tag_Discount").ToString)
-                            Grid.Item(5, cRow).Value = Math.Round(Val(Grid.Item(3, cRow).Value) - (Val(Grid.Item(6, cRow).Value) + Val(Grid.Item(7, cRow).Value)), 2)
-                            Grid.Item(4, cRow).Value = Math.Round(Val(Grid.Item(3, cRow).Value) - (Val(Grid.Item(5, cRow).Value) + Val(Grid.Item(6, cRow).Value) + Val(Grid.Item(7, cRow).Value)), 2)
+                            Grid.Item(5, cRow).Value = Math.Round(CurBalAmt + (Val(Grid.Item(6, cRow).Value) + Val(Grid.Item(7, cRow).Value)), 2)
+                            Grid.Item(4, cRow).Value = Math.Round(Val(Grid.Item(3, cRow).Value) - Val(Grid.Item(5, cRow).Value), 2)
                             Grid.Item(8, cRow).Value = Math.Round(CumulBal, 2)
                             Grid.Item(10, cRow).Value = CurrDr("Fin_yr")                         'Fin_year
                             ' Column 11 keeps the amount plus discount as first tagged, apart from
@@ -147,6 +147,9 @@ Partial Public Class trnCashVoucher
         Catch ex As Exception
             MessageBox.Show(ex.Message)
 
+        Finally
+            If CurrDr IsNot Nothing AndAlso CurrDr.IsClosed = False Then CurrDr.Close()
+            If dr1 IsNot Nothing AndAlso dr1.IsClosed = False Then dr1.Close()
         End Try
 
     End Sub
@@ -328,6 +331,7 @@ Partial Public Class trnCashVoucher
             If xBillLedger = True Then
                 xBillLedger = False
                 Me.Close()
+                Exit Sub
             End If
 
             ' After a save a fresh voucher is started at once.
@@ -443,6 +447,7 @@ Partial Public Class trnCashVoucher
                             SaveFlag = "NO"
                         End If
                     End If
+                    dr1.Close()
                 End If
             Next
 
@@ -455,7 +460,8 @@ Partial Public Class trnCashVoucher
             End If
 
         Catch ex As Exception
-            ' Any error during the checks blocks the save without a message.
+            ' Any error during the checks blocks the save and its message is shown.
+            MessageBox.Show(ex.Message)
             SaveFlag = "NO"
 
         End Try
