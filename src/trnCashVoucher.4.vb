@@ -5,6 +5,7 @@ Partial Public Class trnCashVoucher
         Dim TgAmt, Net, Adj, Disc, cAmt, cDisc As Double
         Dim Tagbillno As String
         Dim trans As String = ""
+        Dim committed As Boolean = False
         VoucherDate = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
         CurrDate = Format(Date.Now.Date, "MM/dd/yyyy")
         xTagedAmount = Val(txtAmount.Text) - Val(txtAdjustedAmt.Text)
@@ -48,8 +49,19 @@ Partial Public Class trnCashVoucher
                 Modifiedtime12 = DateTime.Now.TimeOfDay.ToString
                 ModifiedTime = Modifiedtime12.Substring(0, 5)
 
-                CurrCmd.CommandText = "INSERT INTO ModifyCons (Cno,Vtype,VDate,VchrNo,OldAmount,NewAmount,Modification_Date,Modification_Time,Modified_By) VALUES (" & "'" & txtControlNo.Text & "'," & "'" & cVtype & "'," & "'" & VoucherDate & "'," & "'" & txtVoucherNo.Text & "'," & "'" & xOldVAmt & "'," & "'" & txtAmount.Text & "'," & "'" & ModifiedDate & "'," & "'" & ModifiedTime & "'," & "'" & UserName & "'" & ")"
+                CurrCmd.CommandText = "INSERT INTO ModifyCons (Cno,Vtype,VDate,VchrNo,OldAmount,NewAmount,Modification_Date,Modification_Time,Modified_By) VALUES (?,?,?,?,?,?,?,?,?)"
+                CurrCmd.Parameters.Clear()
+                CurrCmd.Parameters.AddWithValue("@Cno", txtControlNo.Text)
+                CurrCmd.Parameters.AddWithValue("@Vtype", cVtype)
+                CurrCmd.Parameters.AddWithValue("@VDate", CStr(VoucherDate))
+                CurrCmd.Parameters.AddWithValue("@VchrNo", txtVoucherNo.Text)
+                CurrCmd.Parameters.AddWithValue("@OldAmount", CStr(xOldVAmt))
+                CurrCmd.Parameters.AddWithValue("@NewAmount", txtAmount.Text)
+                CurrCmd.Parameters.AddWithValue("@ModDate", ModifiedDate)
+                CurrCmd.Parameters.AddWithValue("@ModTime", ModifiedTime)
+                CurrCmd.Parameters.AddWithValue("@ModBy", CStr(UserName))
                 CurrCmd.ExecuteNonQuery()
+                CurrCmd.Parameters.Clear()
 
                 CurrCmd.CommandText = "Select * FROM Ledger_Trn WHERE Cno='" & txtControlNo.Text & "' "
 
@@ -310,7 +322,7 @@ Partial Public Class trnCashVoucher
             CurrDr = CurrCmd.ExecuteReader()
             If CurrDr.HasRows Then
                 CurrDr.Read()
-                If Val(CurrDr("Cn_Net").ToString) - Val(CurrDr("Cn_Amtpay").ToString) > 0 Then
+                If Val(CurrDr("Cn_Net").ToString) - Val(CurrDr("Cn_Amtpay").ToString) = 0 Then
                     If CurrDr.IsClosed = False Then
                         CurrDr.Close()
                     End If
@@ -322,6 +334,7 @@ Partial Public Class trnCashVoucher
                 CurrDr.Close()
             End If
             CurrTrans.Commit()
+            committed = True
             CurrConn.Close()
 
             Flag = 3
@@ -339,7 +352,9 @@ Partial Public Class trnCashVoucher
             CurrDr.Close()
             MsgBox("Voucher Saved.")
         Catch ex As Exception
-            CurrTrans.Rollback()
+            If Not committed Then
+                CurrTrans.Rollback()
+            End If
             CurrConn.Close()
             MessageBox.Show(ex.Message & "  " & trans)
         End Try
