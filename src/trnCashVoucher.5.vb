@@ -261,13 +261,14 @@ Partial Public Class trnCashVoucher
                 AmountChecking()
                 ' A settlement that pushes the adjusted total above the voucher amount is reset to
                 ' 0 and the cursor stays on that cell.
-                If Val(txtAdjustedAmt.Text) > Val(txtAmount.Text) Then
+                Dim xOver As Boolean = Val(txtAdjustedAmt.Text) > Val(txtAmount.Text)
+                If xOver Then
                     Grid.Item(6, cRow).Value = 0
                     Grid.CurrentCell = Grid.Item(6, cRow)
                 End If
                 AmountAdjustment()
                 GenerateNarration()
-                Grid.CurrentCell = Grid.Item(6, cRow + 1)
+                If Not xOver And cRow + 1 < Grid.RowCount Then Grid.CurrentCell = Grid.Item(6, cRow + 1)
             Else
                 txtNarration.Focus()
             End If
@@ -320,6 +321,7 @@ Partial Public Class trnCashVoucher
             CurrDr.Read()
             Dim OBalDr As Double = Val(CurrDr.Item("Pr_ObalDr").ToString)
             Dim OBalCr As Double = Val(CurrDr.Item("Pr_ObalCr").ToString)
+            If Not CurrDr.IsClosed Then CurrDr.Close()
             If OBalDr = 0 Then
                 xR = OBalCr
             Else
@@ -363,8 +365,10 @@ Partial Public Class trnCashVoucher
                     CurrCmd.ExecuteNonQuery()
                 Next
             Catch ex As Exception
+                Throw
             End Try
         Catch ex As Exception
+            If Not CurrDr.IsClosed Then CurrDr.Close()
             MessageBox.Show(ex.Message & "  " & cCode & "  " & PName & "  " & Str(td))
         End Try
     End Sub
@@ -405,8 +409,9 @@ Partial Public Class trnCashVoucher
             txtCashCode.Text = CurrDr.Item("Pr_Code").ToString
             xDrAmt = Math.Round(Val(CurrDr.Item("Pr_CAmtDr").ToString), 2)
             xCrAmt = Math.Round(Val(CurrDr.Item("Pr_CAmtCr").ToString), 2)
-            ' If both amounts are positive, CR wins. If both are 0, PCbal keeps its previous
-            ' value. For example, Dr 1234.567 shows as "1234.57 DR".
+            ' If both amounts are positive, CR wins. If both are 0, PCbal shows 0. For example,
+            ' Dr 1234.567 shows as "1234.57 DR".
+            PCbal = "0"
             If xDrAmt > 0 Then PCbal = xDrAmt.ToString & " DR"
             If xCrAmt > 0 Then PCbal = xCrAmt.ToString & " CR"
             lblCashBal.Text = PCbal
