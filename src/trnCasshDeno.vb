@@ -122,6 +122,10 @@ Public Class trnCasshDeno
             Me.txtRemark.Text = CurrDr.Item("CashDetail").ToString
             Me.txtOldBal.Text = CurrDr.Item("CashBalance").ToString
             Me.lblOldDrCr.Text = CurrDr.Item("CashType").ToString
+        Else
+            Me.txtRemark.Clear()
+            Me.txtOldBal.Clear()
+            Me.lblOldDrCr.Text = ""
         End If
 
         If Not CurrDr.IsClosed Then CurrDr.Close()
@@ -159,7 +163,7 @@ Public Class trnCasshDeno
     Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
 
         ' The number is drawn again as Max + 1 at save time. On an update, the date's existing
-        ' record takes this new number.
+        ' record keeps its own number.
         Call GetVchrNo()
         xVDate = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
 
@@ -174,7 +178,7 @@ Public Class trnCasshDeno
         ' single closing.
         If CurrDr.HasRows Then
 
-            strSQL = "UPDATE Cash_Book_Closing SET CashDenoNo=" & Me.txtVoucherNo.Text & ",CashDt='" & xVDate & "',CashDetail=?,CashBalance=" & Val(Me.txtLBalance.Text) & ",CashType='" & Me.lblBalType.Text & "' WHERE CashDt=DateValue('" & xVDate & "') "
+            strSQL = "UPDATE Cash_Book_Closing SET CashDt='" & xVDate & "',CashDetail=?,CashBalance=" & Val(Me.txtLBalance.Text) & ",CashType='" & Me.lblBalType.Text & "' WHERE CashDt=DateValue('" & xVDate & "') "
         Else
             strSQL = "INSERT INTO Cash_Book_Closing (CashDenoNo,CashDt,CashDetail,CashBalance,CashType) VALUES (" & txtVoucherNo.Text & ",'" & xVDate & "',?," & Val(Me.txtLBalance.Text) & ",'" & Me.lblBalType.Text & "') "
         End If
@@ -226,6 +230,7 @@ Public Class trnCasshDeno
             nCrAmt = 0
             amtdr = 0
             amtcr = 0
+            clType = "CR"
             CurrCmd = New OleDbCommand("Select * from Party_mas Where  Pr_Code=?", CurrConn)
             CurrCmd.Parameters.AddWithValue("@Pr_Code", Me.txtLCode.Text)
             CurrDr = CurrCmd.ExecuteReader
@@ -274,6 +279,8 @@ Public Class trnCasshDeno
                     nBalance = -nBalance
                 End If
             End If
+            If Not CurrDr.IsClosed Then CurrDr.Close()
+            CurrConn.Close()
             ' lblBalType is saved as CashType and txtLBalance as CashBalance.
             txtLBalance.Text = nBalance
             lblBalType.Text = clType
