@@ -146,8 +146,10 @@ Public Class trnDepVchr
                     LCode = txtPrCode.Text
                     txtPrCode.Text = CurrDr!Pr_Code.ToString
                     txtPrName.Text = CurrDr!Pr_Name.ToString
+                    If CurrDr.IsClosed = False Then CurrDr.Close()
                     cmdOk.Focus()
                 Else
+                    If CurrDr.IsClosed = False Then CurrDr.Close()
                     MessageBox.Show("No Code Exist")
                     txtPrCode.Clear() : txtPrCode.Focus() : Exit Sub
                 End If
@@ -222,6 +224,7 @@ Public Class trnDepVchr
             dgv(4, ind).Value = "30"
             ind = ind + 1
         End While
+        If CurrDr.IsClosed = False Then CurrDr.Close()
     End Sub
     ''' <summary>
     ''' Paints 1-based row numbers and widens the row header to the text width plus 20 pixels.
@@ -303,7 +306,7 @@ Public Class trnDepVchr
             For i = 0 To dgv.RowCount - 1
                 Amt = dgv(5, i).Value
                 AmtCr = Amt : AmtDr = 0 : PrCode = dgv(1, i).Value
-                TotAmt = TotAmt + AmtCr
+                If AmtCr > 0 Then TotAmt = TotAmt + AmtCr
                 'For Savings...
                 If AmtCr > 0 Then
                     ' Only rows with a positive amount are credited, and each row's index is
