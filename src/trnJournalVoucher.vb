@@ -169,6 +169,7 @@ Public Class trnJournalVoucher
             Else
                 txtVoucherDate.Focus()
             End If
+            If CurrDr.IsClosed = False Then CurrDr.Close()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
@@ -278,13 +279,14 @@ Public Class trnJournalVoucher
             Dim n As Integer
             Dim DbAmt, CrAmt As Double
             Dim VoucherDate As String
+            Dim OldCodes As New System.Collections.Generic.List(Of String)
 
             ''Checking Debit and Credit Amount And also fianncial year limitations
             CheckAmount()
             SaveFlag = "YES"
-            ' Both texts come from Double.ToString in CheckAmount, so the sums must be exactly
-            ' equal. With Double, 0.1 + 0.2 on one side does not match 0.3 on the other.
-            If txtDebitAmt.Text <> txtCreditAmt.Text Then
+            ' Both texts come from Double.ToString in CheckAmount. They are compared as Decimal
+            ' values, so tiny Double differences such as 0.1 + 0.2 against 0.3 do not count.
+            If CDec(CDbl(txtDebitAmt.Text)) <> CDec(CDbl(txtCreditAmt.Text)) Then
                 MsgBox("Debit Amount And Credit Amount Not Matched. Please Check..")
                 SaveFlag = "NO"
             End If
@@ -303,6 +305,7 @@ Public Class trnJournalVoucher
 
             ' Dates go into the SQL text as MM/dd/yyyy literals, not as parameters.
             VoucherDate = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
+            Me.VoucherDate = VoucherDate
             Dim TDate As String = Format(DateTime.Now, "MM/dd/yyyy")
             ' A new voucher number is read again at save time. GetVchrNo closes CurrConn, which is
             ' why the connection is reopened below.
@@ -318,6 +321,17 @@ Public Class trnJournalVoucher
             ' Old lines are deleted before every grid row is inserted again, so rows removed from
             ' the grid drop out of Ledger_Trn.
             If Flag = 2 Then
+                CurrCmd.CommandText = "SELECT Pr_Code FROM Ledger_Trn WHERE Vchrno=? And VType='JOURNAL VOUCHER' And  Company_Code=? And Fin_Yr=? "
+                CurrCmd.CommandType = CommandType.Text
+                CurrCmd.Parameters.Clear()
+                AddText(CurrCmd, txtVoucherNo.Text)
+                AddText(CurrCmd, CompCode)
+                AddText(CurrCmd, FinYear)
+                CurrDr = CurrCmd.ExecuteReader
+                While CurrDr.Read()
+                    OldCodes.Add(CurrDr.Item("Pr_Code").ToString)
+                End While
+                CurrDr.Close()
                 'Deleting Old Voucher Details entry
                 CurrCmd.CommandText = "Delete from  Ledger_Trn WHERE Vchrno=? And VType='JOURNAL VOUCHER' And  Company_Code=? And Fin_Yr=? "
                 CurrCmd.CommandType = CommandType.Text
@@ -382,8 +396,8 @@ Public Class trnJournalVoucher
                     CurrCmd.ExecuteNonQuery()
                 End If
             Next
-            ' Balances are corrected after the commit, once per stored line. A party on two lines
-            ' is corrected twice.
+            ' Balances are corrected after the commit, once per stored line and once per line the
+            ' voucher held before. A party on two lines is corrected twice.
             CurrTrans.Commit()
             Console.WriteLine("The records has been saved.")
             CurrConn.Close()
@@ -395,6 +409,9 @@ Public Class trnJournalVoucher
                 CorrectLedgerBalance(CurrDr.Item("Pr_Code").ToString)
             End While
             CurrDr.Close()
+            For Each OldCode As String In OldCodes
+                CorrectLedgerBalance(OldCode)
+            Next
             MsgBox("Record Save")
             ' In bill-ledger mode the form closes after saving. Otherwise a new voucher is
             ' started.
@@ -407,7 +424,7 @@ Public Class trnJournalVoucher
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message)
-            CurrTrans.Rollback()
+            If CurrTrans IsNot Nothing AndAlso CurrTrans.Connection IsNot Nothing Then CurrTrans.Rollback()
             CurrConn.Close()
         End Try
     End Sub
@@ -424,7 +441,7 @@ Public Class trnJournalVoucher
         CurrCmd.CommandText = strSQL
         CurrCmd.CommandType = CommandType.Text
         CurrCmd.Parameters.Clear()
-        AddText(CurrCmd, txtControlNo.Text)
+        AddText(CurrCmd, xControlNo)
         AddText(CurrCmd, cVtype)
         AddText(CurrCmd, txtVoucherNo.Text)
         AddText(CurrCmd, UserName)
@@ -444,10 +461,11 @@ Public Class trnJournalVoucher
                 Time = Date.Now.TimeOfDay.ToString
 
                 ModificationTime = Time.Substring(0, 5)
+                VoucherDate = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
                 strSQL = "INSERT INTO ModifyCons (Cno,Vtype,VDate,VchrNo,Modification_Date,Modification_Time,Modified_By,Reason,DelReason) " & _
                          "VALUES (?,?,'" & VoucherDate & "',?,'" & ModificationDate & "','" & ModificationTime & "',?,'" & "DELETE" & "',?)"
                 CurrCmd = New OleDbCommand(strSQL, CurrConn)
-                AddText(CurrCmd, txtControlNo.Text)
+                AddText(CurrCmd, xControlNo)
                 AddText(CurrCmd, cVtype)
                 AddText(CurrCmd, txtVoucherNo.Text)
                 AddText(CurrCmd, UserName)
@@ -455,6 +473,8 @@ Public Class trnJournalVoucher
                 CurrCmd.ExecuteNonQuery()
 
                 DeleteLedgerEntries()
+            Else
+                Exit Sub
             End If
             If xBillLedger = False Then
                 cmdAdd_Click(sender, e)
@@ -464,7 +484,8 @@ Public Class trnJournalVoucher
                 Exit Sub
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            Exit Sub
         End Try
         Clear()
         cmdAdd_Click(sender, e)
@@ -706,6 +727,7 @@ Public Class trnJournalVoucher
                 xGrpCode = CurrDr.Item("Grp_Code").ToString
             Else
                 Grid.CurrentCell = Grid.Item(0, cRow)
+                CurrDr.Close()
                 Exit Sub
             End If
             Grid.Item(1, cRow).Value = LName
