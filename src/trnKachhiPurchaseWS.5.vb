@@ -13,16 +13,15 @@ Partial Public Class trnKachhiPurchaseWS
         Dim xAdjMF As Double
         Dim xNCF As Double
 
-        ' Uses the silver-to-adjust and net-labour values the boxes hold on entry, before the
-        ' lines below refresh them. For example, 2.5 × 60000 + 1200 gives 151200, rounded to whole
-        ' units.
-        xNCF = System.Math.Round((Val(Me.txtTotalSilverToAdjust.Text) * Val(Me.txtSilverRate.Text)) + Val(Me.txtNetLabour.Text), 0)
         ' Net silver due is what was to be received, minus what was received, plus the old
         ' balance, to 4 places. For example, 10 − 4 + 1.5 gives 7.5.
         Me.txtTotalFineSilver.Text = System.Math.Round(Val(Me.txtFineSilverToRec.Text) - Val(txtFineSilverRecd.Text) + Val(Me.txtOldFineSilver.Text), 4)
 
         Me.txtTotalSilverToAdjust.Text = Val(Me.txtTotalFineSilver.Text) + Val(txtSilverWtforLabour.Text)
         Me.txtNetLabour.Text = Val(Me.txtMakingCharge.Text) + Val(txtOldLabour.Text)
+        ' Uses the silver-to-adjust and net-labour values just refreshed above. For example,
+        ' 2.5 × 60000 + 1200 gives 151200, rounded to whole units.
+        xNCF = System.Math.Round((Val(Me.txtTotalSilverToAdjust.Text) * Val(Me.txtSilverRate.Text)) + Val(Me.txtNetLabour.Text), 0)
 
         Me.txtTotalAmt.Text = System.Math.Round(Val(txtNetLabour.Text), 0)
         Me.txtFinalTotal.Text = xNCF - Val(Me.txtCashDep.Text)
@@ -36,9 +35,11 @@ Partial Public Class trnKachhiPurchaseWS
         End If
 
         ' Only cash above labour goes to silver, so 5000 − 3000 leaves 2000. When cash does not
-        ' exceed labour, this box keeps its earlier text.
+        ' exceed labour, this box is set to 0.
         If Val(Me.txtCashDep.Text) > Val(Me.txtNetLabour.Text) Then
             Me.txtLessSilver.Text = Val(Me.txtCashDep.Text) - Val(Me.txtLessLabour.Text)
+        Else
+            Me.txtLessSilver.Text = "0"
         End If
 
         ' No cash deposited means nothing is set against either labour or silver.
@@ -242,8 +243,8 @@ Partial Public Class trnKachhiPurchaseWS
         xAdjMf = System.Math.Round(Val(Me.txtMakingCharge.Text) / Val(Me.txtSilverRate.Text), 4)
         ' By the time Click fires, Checked already holds the new state.
         If Not Me.chkAdjustLabour.Checked = True Then
-            ' txtTotalSilverToAdjust is set before recalculating because CalculateFinalBalances
-            ' reads its value at entry.
+            ' txtTotalSilverToAdjust is set before recalculating, and CalculateFinalBalances
+            ' then refreshes it.
             Me.txtTotalSilverToAdjust.Text = Me.txtTotalFineSilver.Text
             Me.txtMakingCharge.Text = System.Math.Round(Val(Me.txtSilverWtforLabour.Text) * Val(Me.txtSilverRate.Text), 2)
             Me.txtMakingCharge.Text = Me.txtLabourAmt.Text
