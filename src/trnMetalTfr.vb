@@ -119,6 +119,7 @@ Partial Public Class trnMetalTfr
         txtVoucherDate.Text = Format(System.DateTime.Now.Date, "dd/MM/yyyy")
         txtVoucherNo.Focus()
         Flag = 1
+        cmdSave.Enabled = True
     End Sub
     Private Sub ClearFields()
         txtVoucherNo.Clear()
@@ -282,6 +283,7 @@ Partial Public Class trnMetalTfr
                 txtCsPin.Text = CurrDr!City_Pin.ToString
                 txtCsPhone.Text = CurrDr!Pr_Phone.ToString
             Else
+                CurrDr.Close()
                 ' An unknown code leaves focus on the code box and the grid untouched.
                 MsgBox("No Customer available.")
                 txtCsCode.Focus()
