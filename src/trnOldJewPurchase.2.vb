@@ -35,6 +35,7 @@ Partial Public Class trnOldJewPurchase
         txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
         txtVoucherNo.Focus()
         Flag = 1
+        cmdSave.Enabled = True
     End Sub
     Private Sub ClearFields()
         txtVoucherNo.Clear()
@@ -114,9 +115,10 @@ Partial Public Class trnOldJewPurchase
         ItemGrid.Rows.Clear()
         DeleteGrid.Rows.Clear()
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-        CurrCmd = New OleDbCommand("SELECT * FROM Print_File WHERE Vchrno=? And Vtype=? ORDER BY SLNO", CurrConn)
+        CurrCmd = New OleDbCommand("SELECT * FROM Print_File WHERE Vchrno=? And Vtype=? And Fin_Yr=? ORDER BY SLNO", CurrConn)
         CurrCmd.Parameters.AddWithValue("Vchrno", txtVoucherNo.Text)
         CurrCmd.Parameters.AddWithValue("Vtype", "" & cVType)
+        CurrCmd.Parameters.AddWithValue("Fin_Yr", "" & FinYear)
         CurrDr = CurrCmd.ExecuteReader
 
         Do While CurrDr.Read()
@@ -205,6 +207,7 @@ Partial Public Class trnOldJewPurchase
             ' Focus then moves to the metal column. When no item matches, cCol is reset to 0 and
             ' the row is left as typed.
             cCol = 2
+            CurrDr.Close()
         Else
             CurrDr.Close()
             cCol = 0
