@@ -32,6 +32,7 @@ Partial Public Class trnOldJewPurchase
                 ItemGrid.Item(8, cRow).Value = 1
             End If
         End If
+        CurrDr.Close()
     End Sub
     ''' <summary>
     ''' Must run after GetMetalRate, because it writes the GoldRate that GetMetalRate loaded. If no
@@ -72,7 +73,7 @@ Partial Public Class trnOldJewPurchase
                         F.ShowDialog()
                     End Using
                     ItemGrid.Item(0, cRow).Value = IName
-                    ItemGrid.Item(7, cRow).Value = ICode
+                    ItemGrid.Item(11, cRow).Value = ICode
                 End If
                 FillItemInGrid(ICode)
                 ProcedureName = ""  ' Pass Procedure Name to load in Master 
@@ -159,7 +160,7 @@ Partial Public Class trnOldJewPurchase
                     ItemGrid.Item(8, cRow).Value = 1
                 End If
             End If
-            If cCol >= 9 Then
+            If cCol >= 9 AndAlso e.KeyCode = Keys.Enter Then
                 MetalName = ItemGrid.Item(2, cRow).Value
                 If MetalName = "GOLD" Then
                     ItemGrid.Item(8, cRow).Value = 10
@@ -296,9 +297,9 @@ Partial Public Class trnOldJewPurchase
                 End If
                 If Not CurrDr.IsClosed Then CurrDr.Close()
             Next
-            ' Flag is set to 3 before the commit, so a further click is refused.
-            Flag = 3
+            ' Flag is set to 3 after the commit, so a further click is refused.
             CurrTrans.Commit()
+            Flag = 3
             MsgBox("The PURCHASE has been saved.")
             CurrConn.Close()
             cmdPrint.Focus()
