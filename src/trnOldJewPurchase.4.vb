@@ -51,6 +51,7 @@ Partial Public Class trnOldJewPurchase
                     CurrCmd.Parameters.AddWithValue("?", xCode & "")
                     CurrCmd.ExecuteNonQuery()
                 End If
+                If CurrDr.IsClosed = False Then CurrDr.Close()
                 ' CurrCmd may still hold the Item_Mas UPDATE or SELECT here, so its text is
                 ' replaced and its parameters cleared before the new ones are bound.
                 CurrCmd.CommandText = "Select * FROM Batch_Trn Where Itm_Code=? And Pr_Code=? And VchrNo=? And SrlNo=? "
@@ -82,6 +83,7 @@ GoNextI:
                 If CurrDr.IsClosed = False Then CurrDr.Close()
             Next
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -159,6 +161,7 @@ GoNextI:
                 txtCsPhone.Text = CurrDr.Item("Pr_Phone").ToString
             Else
                 MsgBox("No Customer available.")
+                CurrDr.Close()
                 txtCsCode.Focus()
                 Exit Sub
             End If
