@@ -49,6 +49,7 @@ Partial Public Class trnOpeningStock
         GetVchrNo()
         ItemGrid.Rows.Clear()
         txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
+        cmdSave.Enabled = True
         txtVoucherNo.Focus()
         Flag = 1
     End Sub
@@ -205,7 +206,7 @@ Partial Public Class trnOpeningStock
                 FillItemInGrid(ICode)
             End If
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message & " Error in ItemDetail.")
         End Try
     End Sub
 
@@ -225,6 +226,7 @@ Partial Public Class trnOpeningStock
             ' Rate-per defaults to 1, so formula 1 divides by 1 until a metal rate sets it.
             ItemGrid.Item(8, cRow).Value = 1
             ItemGrid.Item(11, cRow).Value = IIf(IsDBNull(CurrDr("Itm_Code")) = False, CurrDr("Itm_Code"), "-")
+            CurrDr.Close()
             cCol = 2
         Else
             CurrDr.Close()
@@ -355,6 +357,7 @@ Partial Public Class trnOpeningStock
                 ItemGrid.Item(8, cRow).Value = 1
             End If
         End If
+        CurrDr.Close()
     End Sub
     Private Sub GetKaratRate()
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
