@@ -300,7 +300,7 @@ Public Class trnOpeningStockKachhi
                 dgvOpenStock.Item(0, cIRRow).Value = IName
                 dgvOpenStock.Item(10, cIRRow).Value = ICode
             End If
-            Call FillItemInGrid(ICode)
+            Call FillItemInGrid(dgvOpenStock.Item(10, cIRRow).Value)
             ProcedureName = ""
         End If
         ' Enter in column 11 recalculates totals and adds a row only if the last row already holds
@@ -314,7 +314,9 @@ Public Class trnOpeningStockKachhi
             Catch EX As Exception
                 dgvOpenStock.Rows.Add()
             End Try
-            dgvOpenStock.CurrentCell = dgvOpenStock.Item(0, cIRRow + 1)
+            If cIRRow + 1 < dgvOpenStock.RowCount Then
+                dgvOpenStock.CurrentCell = dgvOpenStock.Item(0, cIRRow + 1)
+            End If
 
         End If
 
@@ -378,6 +380,7 @@ Public Class trnOpeningStockKachhi
                 Unit = dgvOpenStock.Item(9, i).Value
                 ' Labour is rate × pieces for PCS, rate × Weight (not gross) for KG, and the rate
                 ' itself for Total.
+                Amount = 0
                 If Unit = "PCS" Then
                     Amount = Lbr * tPcs
                 ElseIf Unit = "KG" Then
