@@ -20,6 +20,7 @@ Partial Public Class trnPurchase
             ' GetParty must run first, because GetCityState reads the city that GetParty writes
             ' into txtCsCity.
             GetParty()
+            If txtCsCode.Text = "" Then Exit Sub
 
             GetCityState(txtCsCity.Text)
             ' A supplier in the shop's own state is "L" and gets CGST plus SGST. Any other is "C"
@@ -57,6 +58,7 @@ Partial Public Class trnPurchase
             xGrpCode = CurrDr.Item("Grp_Code").ToString
 
         Else
+            CurrDr.Close()
             MsgBox("No Customer available.")
             txtCsCode.Text = ""
             txtCsCode.Focus()
@@ -160,6 +162,7 @@ Partial Public Class trnPurchase
                 ItemGrid(14, cRow).Value = "0"
             End If
 
+            CurrDr.Close()
             ' On a hit the cursor moves to column 2. On a miss cCol is reset to 0 and the
             ' selection does not move.
             cCol = 2
@@ -174,7 +177,7 @@ Partial Public Class trnPurchase
         ItemGrid.Rows(cRow).Cells(cCol).Selected = True
     End Sub
     Private Sub CalculateTotals()
-        tGross = 0 : tVat = 0 : tMaking = 0
+        tGross = 0 : tVat = 0 : tMaking = 0 : tVatable = 0
         Dim xGrWt, xRate, xTotal, xVatPer, xMCDisc As Double
         Dim xItems As Integer, xPcs As Integer, xPcs1 As Integer, xFTotal As Double, xTot As Double
         Dim xTotValue1 As Double
@@ -183,6 +186,9 @@ Partial Public Class trnPurchase
         Dim xNet, xMCTunch As Double
         Dim xTotPureWt As Double = 0
         Dim xTotGrWt As Double = 0
+        ' The discount the percentage gave on the last run, so that clearing the percentage
+        ' clears that amount too.
+        Dim xLastDisc As Double = tDisc
         tDisc = 0
         tLTaxable3 = 0
         tIgstAmt3 = 0
@@ -204,6 +210,8 @@ Partial Public Class trnPurchase
                 ' the item count.
                 If ItemGrid(0, i).Value = "" Then Continue For
                 xIgstAmt3 = 0
+                xIGSTAmt0 = 0
+                xCGSTAmt0 = 0
                 xIgstTax3 = 0
                 xSGSTTax3 = 0
                 xCGSTTax3 = 0
@@ -342,6 +350,9 @@ Partial Public Class trnPurchase
             txtGross.Text = tGross
             If tDisc > 0 Then
                 txtDisAmt.Text = tDisc
+            ElseIf xLastDisc > 0 Then
+                ' An amount typed with no percentage stays.
+                txtDisAmt.Text = tDisc
             End If
 
             txtTaxableAmt.Text = Math.Round((Val(txtGross.Text) + Val(txtMakingCharge.Text)) - Val(txtDisAmt.Text), 2)
@@ -407,6 +418,7 @@ Partial Public Class trnPurchase
                 ItemGrid(8, cRow).Value = 1
             End If
         End If
+        CurrDr.Close()
     End Sub
 
     Private Sub GetKaratRate()
