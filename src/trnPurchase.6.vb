@@ -61,7 +61,7 @@ Partial Public Class trnPurchase
                 If CurrDr.IsClosed = False Then CurrDr.Close()
             Next
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 #End Region
@@ -77,7 +77,14 @@ Partial Public Class trnPurchase
 #Region " Delete Code "
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         If MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
-            DeleteEntries()
+            If xControlNo & "" = "" Then Exit Sub
+            Try
+                DeleteEntries()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+                Exit Sub
+            End Try
+            xControlNo = ""
             MessageBox.Show("Records Delete!")
         End If
     End Sub
@@ -134,7 +141,7 @@ Partial Public Class trnPurchase
             txtVoucherNo.Text = CurrDr.Item("VchrNo").ToString
             txtCsCode.Text = CurrDr.Item("Pr_Code").ToString
         Else
-            ' xControlNo is not cleared here and still holds the Cno of the last bill found.
+            xControlNo = ""
             txtVoucherNo.Text = ""
             txtCsCode.Text = ""
         End If
@@ -159,6 +166,7 @@ Partial Public Class trnPurchase
             txtVoucherNo.Text = CurrDr.Item("VchrNo").ToString
             txtCsCode.Text = CurrDr.Item("Pr_Code").ToString
         Else
+            xControlNo = ""
             txtVoucherNo.Text = ""
             txtCsCode.Text = ""
         End If
@@ -206,6 +214,7 @@ Partial Public Class trnPurchase
     Private Sub cmdRemove_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdRemove.Click
 
         ' Totals are recalculated after removing the row so the figures follow the grid.
+        If ItemGrid.CurrentRow Is Nothing OrElse ItemGrid.CurrentRow.IsNewRow Then Exit Sub
         ItemGrid.Rows.Remove(ItemGrid.CurrentRow)
         CalculateTotals()
     End Sub
