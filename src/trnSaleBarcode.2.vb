@@ -135,7 +135,13 @@ Partial Public Class trnSaleBarcode
                 Karat = Val(ItemGrid.Item(4, i).Value)
                 ' If Karat_Mas has no row for this karat, PurityPer keeps the value from the
                 ' previous call.
-                GetGoldPurity(Karat)
+                Dim FocusRow As Integer = cRow
+                cRow = i
+                Try
+                    GetGoldPurity(Karat)
+                Finally
+                    cRow = FocusRow
+                End Try
                 tRate = Val(ItemGrid.Item(5, i).Value)
                 tItemWt = Val(ItemGrid.Item(6, i).Value)
                 ' Net weight is derived from column 5, which CheckItem fills with gross weight.
@@ -341,6 +347,7 @@ Partial Public Class trnSaleBarcode
                 ItemGrid.Item(20, cRow).Value = 1
             End If
         End If
+        CurrDr.Close()
     End Sub
 
     ''' <summary>
@@ -358,8 +365,8 @@ Partial Public Class trnSaleBarcode
 
         GoldRate = GoldRate
         If MetalName = "GOLD" Then
-            ' Writes to cRow, the last entered row, even when called for another row from
-            ' CalculateTotals.
+            ' Writes to cRow. CalculateTotals sets cRow to the row being totalled for the
+            ' duration of the call.
             ItemGrid.Item(21, cRow).Value = PurityPer.ToString
         End If
     End Sub
@@ -383,6 +390,7 @@ Partial Public Class trnSaleBarcode
         CurrCmd = New OleDbCommand("SELECT * FROM tblBarCode WHERE BarCode=?", CurrConn)
         CurrCmd.Parameters.AddWithValue("@BarCode", ColItemCode)
         CurrDr = CurrCmd.ExecuteReader
+        Dim Found As Boolean = CurrDr.HasRows
         If CurrDr.HasRows Then
             CurrDr.Read()
             ICode = CurrDr.Item("Itm_Code").ToString
@@ -395,8 +403,8 @@ Partial Public Class trnSaleBarcode
         End If
         CurrDr.Close()
         CurrConn.Close()
-        ' Runs even when the barcode is not found. ICode then keeps its previous value.
-        FillItemInGrid(ICode)
+        ' Runs only when the barcode is found.
+        If Found Then FillItemInGrid(ICode)
     End Sub
 
 
@@ -522,7 +530,7 @@ Partial Public Class trnSaleBarcode
                     ItemGrid.Item(21, cRow).Value = PurityPer
                 End If
             End If
-            If cCol >= 16 Then
+            If cCol >= 16 And e.KeyCode = Keys.Enter Then
 
                 MetalName = ItemGrid.Item(3, cRow).Value
 
