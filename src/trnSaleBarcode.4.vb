@@ -373,7 +373,9 @@ Partial Public Class trnSaleBarcode
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         If MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
+            If xControlNo & "" = "" Then Exit Sub
             DeleteEntries()
+            xControlNo = ""
             MessageBox.Show("Records Delete!")
         End If
     End Sub
@@ -460,7 +462,7 @@ Partial Public Class trnSaleBarcode
 
             Next
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 
