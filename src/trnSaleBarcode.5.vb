@@ -77,6 +77,7 @@ Partial Public Class trnSaleBarcode
 
     Private Sub cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemove.Click
         ' Totals are recomputed straight away so they match the remaining rows.
+        If ItemGrid.CurrentRow Is Nothing Then Exit Sub
         ItemGrid.Rows.Remove(ItemGrid.CurrentRow)
         CalculateTotals()
     End Sub
@@ -176,6 +177,7 @@ Partial Public Class trnSaleBarcode
                         txtPAN.Text = CurrDr.Item("Cust_PAN").ToString
                         txtGSTno.Text = CurrDr.Item("Cust_GST").ToString
                     Else
+                        FNoFound = False
                         txtPCode.Focus()
                     End If
                     CurrDr.Close()
@@ -305,6 +307,7 @@ Partial Public Class trnSaleBarcode
                 CheckOldBal()
             Else
                 MsgBox("No Customer available.")
+                CurrDr.Close()
                 txtPCode.Focus()
                 Exit Sub
             End If
@@ -575,7 +578,7 @@ Partial Public Class trnSaleBarcode
         txtRoundOff.Text = Math.Round(Math.Round(x, 0) - Math.Round(x, 2), 2)
         txtInvoiceAmt.Text = Math.Round(x, 0)
         If Flag = 1 Then
-            txtCash.Text = txtInvAmt.Text
+            txtCash.Text = txtInvoiceAmt.Text
         End If
     End Sub
 
