@@ -44,7 +44,7 @@ Partial Public Class trnSaleBarcode
         If CurrDr.HasRows = True Then
             CurrDr.Read()
             ApplyTounch = CurrDr!ApplyTounchGoldSale.ToString
-            CalFormula = CInt(CurrDr!SaleFormula.ToString)
+            CalFormula = CInt(Val(CurrDr!SaleFormula.ToString))
             AllowNegSale = CurrDr!AllowNegSale.ToString
             ChangeGoldWt = IIf(IsDBNull(CurrDr!ChangeGoldWt) = False, CurrDr!ChangeGoldWt, "N")
             ChangeGoldRt = IIf(IsDBNull(CurrDr!ChangeGoldRate) = False, CurrDr!ChangeGoldRate, "N")
