@@ -510,9 +510,9 @@ Partial Public Class trnSaleIncomeExps
             MessageBox.Show(ex.Message)
         End Try
 
-        ' The taxable amount subtracts the discount in txtDisAmt, not the per-row discounts taken
-        ' off above.
-        txtTaxableAmt.Text = Math.Round(Val(txtGrossAmt.Text) - Val(txtDisAmt.Text), 2)
+        ' The taxable amount subtracts the per-row discounts taken off above and the discount in
+        ' txtDisAmt.
+        txtTaxableAmt.Text = Math.Round(Val(txtGrossAmt.Text) - xGrossQty - Val(txtDisAmt.Text), 2)
 
         tTaxableIGST = Math.Round(tIGSTAmt0 + tIgstAmt_25 + tIgstAmt3 + tIGSTAmt5 + tIGSTAmt12 + tIGSTAmt18 + tIGSTAmt28, 2)
         txtIGST.Text = Math.Round(tIGSTTax5 + tIgstTax_25 + tIgstTax3 + tIGSTTax12 + tIGSTTax18 + tIGSTTax28, 2)
@@ -521,9 +521,9 @@ Partial Public Class trnSaleIncomeExps
         tTaxableCGST = Math.Round(tCGSTAmt0 + tCGSTAmt_25 + tCGSTAmt3 + tCGSTAmt5 + tCGSTAmt12 + tCGSTAmt18 + tCGSTAmt28, 2)
         txtCGST.Text = Math.Round(tCGSTTax5 + tCGSTTax_25 + tCGSTTax3 + tCGSTTax12 + tCGSTTax18 + tCGSTTax28, 2)
 
-        ' Before round off, the invoice is gross plus the taxes minus txtDisAmt. With TaxType "L"
-        ' the IGST total is 0; otherwise SGST and CGST are 0.
-        txtInvAmt.Text = Val(txtGrossAmt.Text) + Val(txtIGST.Text) + Val(txtSGST.Text) + Val(txtCGST.Text) - Val(txtDisAmt.Text)
+        ' Before round off, the invoice is gross less the row discounts plus the taxes minus
+        ' txtDisAmt. With TaxType "L" the IGST total is 0; otherwise SGST and CGST are 0.
+        txtInvAmt.Text = Val(txtGrossAmt.Text) - xGrossQty + Val(txtIGST.Text) + Val(txtSGST.Text) + Val(txtCGST.Text) - Val(txtDisAmt.Text)
 
         'Round Off calcution
         txtRoundOff.Text = Math.Round(Math.Round(Val(txtInvAmt.Text), 0) - Math.Round(Val(txtInvAmt.Text), 2), 2)
@@ -629,6 +629,7 @@ Partial Public Class trnSaleIncomeExps
                     LName = CurrDr("Pr_Name").ToString
                     xGrpCode = CurrDr("Grp_Code").ToString
                 Else
+                    CurrDr.Close()
                     Grid.CurrentCell = Grid.Item(0, cRow) : Exit Sub
                 End If
                 Grid.Item(1, cRow).Value = LName
@@ -650,6 +651,7 @@ Partial Public Class trnSaleIncomeExps
             End If
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -789,16 +791,14 @@ Partial Public Class trnSaleIncomeExps
                 Me.Close()
             End If
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
-        ' Clear and cmdAdd_Click run on every path, including after Me.Close and after a swallowed
-        ' error.
-        Clear()
-        cmdAdd_Click(sender, e)
     End Sub
 
     Private Sub cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemove.Click
         ' The current row is removed before totals are recomputed, so the removed line no longer
         ' counts.
+        If Grid.CurrentRow Is Nothing OrElse Grid.CurrentRow.IsNewRow Then Exit Sub
         Grid.Rows.Remove(Grid.CurrentRow)
         CalculateTotals()
         Grid.Focus()
