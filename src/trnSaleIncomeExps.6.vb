@@ -83,12 +83,13 @@ Partial Public Class trnSaleIncomeExps
         ' nothing.
         txtInvAmt.Text = Val(txtTaxableAmt.Text) + Val(txtIGST.Text) + Val(txtSGST.Text) + _
                 Val(txtCGST.Text) + Val(txtOthers.Text)
+        Dim InvTotal As Double = Val(txtInvAmt.Text)
         ' Round-off is the gap between the total rounded to whole units and to two decimals, e.g.
         ' 1234.56 gives 1235 - 1234.56 = 0.44. Math.Round here rounds halves to even, so 1234.50
         ' gives -0.50.
         txtRoundOff.Text = Math.Round(Math.Round(Val(txtInvAmt.Text), 0) - Math.Round(Val(txtInvAmt.Text), 2), 2)
         ' Adding the round-off always leaves a whole-unit invoice amount.
-        txtInvAmt.Text = Math.Round(Val(txtInvAmt.Text) + Val(txtRoundOff.Text), 2)
+        txtInvAmt.Text = Math.Round(InvTotal + Val(txtRoundOff.Text), 2)
     End Sub
 
 End Class
