@@ -178,7 +178,7 @@ Partial Public Class trnSaleKachhiWS
                 Catch ex As Exception
                     dgvSale.Rows.Add()
                 End Try
-                dgvSale.CurrentCell = dgvSale(0, SSRow + 1)
+                If SSRow + 1 < dgvSale.RowCount Then dgvSale.CurrentCell = dgvSale(0, SSRow + 1)
 
 
             End If
@@ -299,6 +299,8 @@ Partial Public Class trnSaleKachhiWS
                     tMakingCal = MCDV * tWeight
                 ElseIf rPCODE = "Total" Then
                     tMakingCal = MCDV
+                Else
+                    tMakingCal = 0
                 End If
 
                 xPDetail = dgvSale(11, i).Value
@@ -318,9 +320,9 @@ Partial Public Class trnSaleKachhiWS
 
             txtSaleInMetal.Text = tWeightT
 
-            ' Labour is included in the sale amount here; chkAdjustLabour takes it out again when
+            ' Labour is included in the sale amount here unless chkAdjustLabour is checked, when
             ' labour is settled in metal.
-            txtSaleInAmount.Text = tIssueAmount + tMaking
+            txtSaleInAmount.Text = If(chkAdjustLabour.Checked, tIssueAmount, tIssueAmount + tMaking)
 
 
             i = 0
@@ -338,14 +340,14 @@ Partial Public Class trnSaleKachhiWS
                     End Try
 
                     Try
-                        rSC = 0
+                        rSC = Val(dgvRecd(4, i).Value.ToString)
                     Catch ex As Exception
                         rSC = 0
                     End Try
 
                     rRate = Val(dgvRecd(3, i).Value)
-                    ' Fine metal received, e.g. weight 200 at rate 100 gives 200. rSC is always 0
-                    ' here, so the per-thousand deduction on the next line changes nothing.
+                    ' Fine metal received, e.g. weight 200 at rate 100 gives 200. The next line takes
+                    ' off the per-thousand deduction from column 4.
                     rAmount = System.Math.Round(rWeight * rRate / 100, 3)
                     rAmount = Val(rAmount - rAmount * rSC / 1000)
 
@@ -386,7 +388,7 @@ Partial Public Class trnSaleKachhiWS
         If chkAdjustLabour.Checked = True Then
 
             ' Labour expressed as metal at that average rate, e.g. 3000 / 6000 = 0.5.
-            txtLabourInMetal.Text = Math.Round(Val(txtLabourChg.Text) / AvRate, 2)
+            txtLabourInMetal.Text = If(AvRate > 0, Math.Round(Val(txtLabourChg.Text) / AvRate, 2), 0.0)
             txtSaleInMetal.Text = Val(txtMetalIssued.Text) + Val(txtLabourInMetal.Text)
             ' These branches adjust the amount already shown, so checking takes labour out and
             ' unchecking adds it back. Each relies on the box state matching what txtSaleInAmount
@@ -502,19 +504,20 @@ Partial Public Class trnSaleKachhiWS
         SaveBillOK = False
         ' SaveBillOK stays False unless every checked row passes; the first failing row stops the
         ' check and gets its cell selected.
-        For i = 0 To i = dgvRecd.RowCount - 1
+        For i = 0 To dgvSale.RowCount - 1
+            If dgvSale(11, i).Value = "" Then Continue For
             If Val(dgvSale(12, i).Value) = 0 Then
                 MsgBox("You have not selected proper stock...")
                 dgvSale.Rows(i).Cells(0).Selected = True
                 Exit Sub
             End If
             If Val(dgvSale(2, i).Value) > Val(dgvSale(13, i).Value) Then
-                MsgBox("Your are issuing more PCS then available pcs ie. " & Str(dgvSale(9, i).Value) & ". Please check")
+                MsgBox("Your are issuing more PCS then available pcs ie. " & Str(Val(dgvSale(13, i).Value)) & ". Please check")
                 dgvSale.Rows(i).Cells(1).Selected = True
                 Exit Sub
             End If
             If Val(dgvSale(1, i).Value) > Val(dgvSale(14, i).Value) Then
-                MsgBox("Your are issuing more weight then available weight ie. " & Str(dgvSale(10, i).Value) & ". Please check")
+                MsgBox("Your are issuing more weight then available weight ie. " & Str(Val(dgvSale(14, i).Value)) & ". Please check")
                 dgvSale.Rows(i).Cells(2).Selected = True
                 Exit Sub
             End If
