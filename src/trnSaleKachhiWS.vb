@@ -215,6 +215,8 @@ Partial Public Class trnSaleKachhiWS
                 dgvSale.Rows(dgvSale.Rows.Count - 1).Cells(0).Selected = True
             Else
                 MsgBox("No Customer available.")
+                CurrDr.Close()
+                CurrConn.Close()
                 txtCsCode.Focus()
                 Exit Sub
             End If
