@@ -137,8 +137,8 @@ Public Class trnSampleKachhi
 
     ''' <summary>
     ''' Loads a header by voucher number, party, type and year. When found, Flag becomes 2 and Save
-    ''' stays disabled until Modify. When not found, xControlNo stays empty and the header boxes
-    ''' keep what they showed before.
+    ''' stays disabled until Modify or Add. When not found, xControlNo stays empty and the header
+    ''' boxes keep what they showed before.
     ''' </summary>
     Private Sub MoveFields()
         ItemGrid.Rows.Clear()
@@ -180,8 +180,8 @@ Public Class trnSampleKachhi
 
     ''' <summary>
     ''' Rows are read in SlNo order. The Wt column comes from the receive or the issue field
-    ''' depending on voucher type. DeleteGrid keeps the stored issue pieces and weight, pure weight
-    ''' and stone weight for later reversal.
+    ''' depending on voucher type. DeleteGrid keeps the stored pieces, weight and pure weight of the
+    ''' voucher's side and the stone weight for later reversal.
     ''' </summary>
     Private Sub FillGridItems()
         i = 0
@@ -195,7 +195,7 @@ Public Class trnSampleKachhi
             ItemGrid.Item(1, i).Value = CurrDr.Item("Itm_Pack").ToString
             ItemGrid.Item(2, i).Value = CurrDr.Item("Tr_Nrr").ToString
             ItemGrid.Item(3, i).Value = CurrDr.Item("Tr_Metal").ToString
-            ItemGrid.Item(4, i).Value = CurrDr.Item("Tr_Qrec").ToString
+            ItemGrid.Item(4, i).Value = CurrDr.Item(If(cVType = "SAMPLE ISSUE", "Tr_QIss", "Tr_Qrec")).ToString
 
             If cVType = "SAMPLE RECEIVE" Then ItemGrid.Item(5, i).Value = CurrDr.Item("Tr_Wrec").ToString
             If cVType = "SAMPLE ISSUE" Then ItemGrid.Item(5, i).Value = CurrDr.Item("Tr_Wiss").ToString
@@ -216,9 +216,9 @@ Public Class trnSampleKachhi
 
             DeleteGrid.Rows.Add()
             DeleteGrid.Item(0, i).Value = CurrDr.Item("Itm_Code").ToString
-            DeleteGrid.Item(1, i).Value = CurrDr.Item("Tr_QIss").ToString
-            DeleteGrid.Item(2, i).Value = CurrDr.Item("Tr_WIss").ToString
-            DeleteGrid.Item(3, i).Value = CurrDr.Item("Tr_PureWRec").ToString
+            DeleteGrid.Item(1, i).Value = CurrDr.Item(If(cVType = "SAMPLE RECEIVE", "Tr_Qrec", "Tr_QIss")).ToString
+            DeleteGrid.Item(2, i).Value = CurrDr.Item(If(cVType = "SAMPLE RECEIVE", "Tr_Wrec", "Tr_WIss")).ToString
+            DeleteGrid.Item(3, i).Value = CurrDr.Item(If(cVType = "SAMPLE RECEIVE", "Tr_PureWRec", "Tr_PureWIss")).ToString
             ' This serial is the 1-based load order, not the stored SlNo.
             DeleteGrid.Item(4, i).Value = i + 1
             DeleteGrid.Item(5, i).Value = CurrDr.Item("StoneWt").ToString
@@ -254,6 +254,7 @@ Public Class trnSampleKachhi
             ItemGrid.Item(18, cRow).Value = IIf(IsDBNull(CurrDr.Item("Itm_Code")) = False, CurrDr.Item("Itm_Code"), "-")
             ItemGrid.Item(19, cRow).Value = IIf(IsDBNull(CurrDr.Item("Itm_HsnCode")) = False, CurrDr.Item("Itm_HsnCode"), "-")
             cCol = 2
+            CurrDr.Close()
         Else
             CurrDr.Close()
             cCol = 0
@@ -395,6 +396,7 @@ Public Class trnSampleKachhi
                 ItemGrid.Item(9, cRow).Value = 1
             End If
         End If
+        CurrDr.Close()
     End Sub
 
     Private Sub GetKaratRate()
@@ -440,15 +442,17 @@ Public Class trnSampleKachhi
     Private Sub DeleteEntries()
         If (CurrConn.State = ConnectionState.Closed) Then CurrConn.Open()
         CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn)
+        JoinOpenTrans()
         AddParam(xControlNo)
         CurrCmd.ExecuteNonQuery()
         CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn)
+        JoinOpenTrans()
         AddParam(xControlNo)
         CurrCmd.ExecuteNonQuery()
 
         Dim xStnWt, xGemBal As Double
         Try
-            ' An exception anywhere in this loop ends the balance adjustments without a message.
+            ' An exception anywhere in this loop ends the balance adjustments and goes to the caller.
             ' The two deletes above have already run by then.
             For i = 0 To DeleteGrid.Rows.Count - 1
                 xCode = ""
@@ -458,21 +462,24 @@ Public Class trnSampleKachhi
                     xPcs = Val(DeleteGrid.Item(1, i).Value)  'Pcs
                     Qty = Val(DeleteGrid.Item(2, i).Value)  'Qty
                     xPureWt = Val(DeleteGrid.Item(3, i).Value) 'Pure Wt
-                    SlNo = Val(DeleteGrid.Item(5, i).Value)
-                    xStnWt = Val(DeleteGrid.Item(6, i).Value)
+                    SlNo = Val(DeleteGrid.Item(4, i).Value)
+                    xStnWt = Val(DeleteGrid.Item(5, i).Value)
 
                     If Qty <> 0 Then
                         CurrCmd = New OleDbCommand("Select * FROM Item_Mas Where Itm_Code=? ", CurrConn)
+                        JoinOpenTrans()
                         AddParam(xCode)
                         CurrDr = CurrCmd.ExecuteReader
                         If CurrDr.HasRows Then
                             CurrDr.Read()
-                            Dim QOBal As Double = System.Math.Round(Val(CurrDr.Item("Itm_QBal").ToString) - xPcs, 2)
-                            Dim WOBal As Double = System.Math.Round(Val(CurrDr.Item("Itm_WBal").ToString) - Qty, 2)
-                            Dim PureBal As Double = System.Math.Round(Val(CurrDr.Item("Itm_PureWt").ToString) - xPureWt, 2)
-                            xGemBal = System.Math.Round(Val(CurrDr.Item("Itm_GemBal").ToString) - xStnWt, 2)
+                            Dim xSign As Double = If(cVType = "SAMPLE ISSUE", 1, -1)
+                            Dim QOBal As Double = System.Math.Round(Val(CurrDr.Item("Itm_QBal").ToString), 2)
+                            Dim WOBal As Double = System.Math.Round(Val(CurrDr.Item("Itm_WBal").ToString) + xSign * Qty, 2)
+                            Dim PureBal As Double = System.Math.Round(Val(CurrDr.Item("Itm_PureWt").ToString) + xSign * xPureWt, 2)
+                            xGemBal = System.Math.Round(Val(CurrDr.Item("Itm_GemBal").ToString) + xSign * xStnWt, 2)
                             If CurrDr.IsClosed = False Then CurrDr.Close()
                             CurrCmd = New OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & QOBal & ", Itm_WBal=" & WOBal & ",Itm_PureWt=" & PureBal & ",Itm_GemBal=" & xGemBal & " WHERE Itm_Code=?", CurrConn)
+                            JoinOpenTrans()
                             AddParam(xCode)
                             CurrCmd.ExecuteNonQuery()
                         End If
@@ -482,8 +489,15 @@ Public Class trnSampleKachhi
             Next i
 
         Catch ex As Exception
-
+            Throw
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Makes CurrCmd carry CurrTrans while that transaction is still pending on CurrConn.
+    ''' </summary>
+    Private Sub JoinOpenTrans()
+        If CurrTrans IsNot Nothing AndAlso CurrTrans.Connection Is CurrConn Then CurrCmd.Transaction = CurrTrans
     End Sub
 
     Private Sub txtRemark_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRemark.KeyPress
@@ -537,6 +551,8 @@ Public Class trnSampleKachhi
                 cmdSave.Enabled = False
             End If
             CurrDr.Close()
+            ItemGrid.Rows.Clear()
+            DeleteGrid.Rows.Clear()
             Call FillGridItems()
             txtCsCode.Focus()
         End If
@@ -549,6 +565,7 @@ Public Class trnSampleKachhi
         txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
         txtVoucherNo.Focus()
         Flag = 1
+        cmdSave.Enabled = True
     End Sub
 
     Private Sub cmdPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
@@ -607,13 +624,6 @@ Public Class trnSampleKachhi
             Exit Sub
         End If
 
-        ' Saving an existing voucher first removes its old rows and reverses stock, then inserts
-        ' everything again under the same control number. This runs before the transaction below
-        ' is opened, so its changes stand whether that transaction commits or rolls back.
-        If Flag = 2 Then
-            Call DeleteEntries()
-        End If
-
         If (CurrConn.State = ConnectionState.Open) Then CurrConn.Close()
         ' The transaction always starts on a connection opened here from CurrString.
         CurrConn.ConnectionString = CurrString
@@ -621,10 +631,16 @@ Public Class trnSampleKachhi
         CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
         CurrCmd.Connection = CurrConn
         ' With OleDb, every command on a connection with a pending local transaction must carry
-        ' that transaction. For that reason CurrCmd is reused inside the Try, and only its text
-        ' and parameters change.
+        ' that transaction. For that reason DeleteEntries joins it, and the save then reuses
+        ' CurrCmd with only its text and parameters changed.
         CurrCmd.Transaction = CurrTrans
         Try
+            ' Saving an existing voucher first removes its old rows and reverses stock, then inserts
+            ' everything again under the same control number. This runs inside the transaction, so
+            ' a rollback restores them.
+            If Flag = 2 Then
+                Call DeleteEntries()
+            End If
             CurrCmd.CommandText = "Select Cno FROM  Consolidate_Trn Where Cno=? "
             CurrCmd.Parameters.Clear()
             AddParam(xControlNo)
@@ -750,7 +766,7 @@ Public Class trnSampleKachhi
                     End If
                     ''/////Sample Receive////
                     If cVType = "SAMPLE RECEIVE" Then
-                        CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Itm_Pack,Tr_Metal,Tr_QRec,Tr_Wrec,Tr_Purity,Tr_Wstg,Tr_TrdCp,Making_Charges,Tr_IGST,Tr_Dis,Tr_RatePer,MakingPer,Tr_PureWRec,Tr_PureWIss,SlNo,StoneWt,StoneRate,StonePurity,StoneName,Tr_Nrr,Tr_HSNCode) VALUES (?,?,'" & CurrDate & "',?, ?,?,'" & vDate & "',?,?, ?, " & xPcs & ", " & Qty & ", " & Purity & ", " & xAlloy & ", " & Rate & "," & Making & ", " & Tax & ",'0', " & DivBy & ", ?," & 0 & "," & xPureWt & "," & i + 1 & ", " & xStnWt & ", " & xStnRate & "," & 0 & ",?,?,?) "
+                        CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Itm_Pack,Tr_Metal,Tr_QRec,Tr_Wrec,Tr_Purity,Tr_Wstg,Tr_TrdCp,Making_Charges,Tr_IGST,Tr_Dis,Tr_RatePer,MakingPer,Tr_PureWRec,Tr_PureWIss,SlNo,StoneWt,StoneRate,StonePurity,StoneName,Tr_Nrr,Tr_HSNCode) VALUES (?,?,'" & CurrDate & "',?, ?,?,'" & vDate & "',?,?, ?, " & xPcs & ", " & Qty & ", " & Purity & ", " & xAlloy & ", " & Rate & "," & Making & ", " & Tax & ",'0', " & DivBy & ", ?," & xPureWt & "," & 0 & "," & i + 1 & ", " & xStnWt & ", " & xStnRate & "," & 0 & ",?,?,?) "
                         CurrCmd.Parameters.Clear()
                         AddParam(CompCode)
                         AddParam(xControlNo)
@@ -806,6 +822,7 @@ Public Class trnSampleKachhi
     Private Sub cmdRemove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRemove.Click
         ' Only the item grid changes here. DeleteGrid still holds the loaded row, so a later save
         ' of an existing voucher still reverses it.
+        If ItemGrid.CurrentRow Is Nothing Then Exit Sub
         ItemGrid.Rows.Remove(ItemGrid.CurrentRow)
         Call CalculateTotals()
     End Sub
@@ -819,8 +836,12 @@ Public Class trnSampleKachhi
 
     Private Sub cmdDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         If (MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.Yes) Then
-            Call DeleteEntries()
-            MessageBox.Show("Records Delete!")
+            Try
+                Call DeleteEntries()
+                MessageBox.Show("Records Delete!")
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
 
@@ -972,6 +993,8 @@ Public Class trnSampleKachhi
             txtCsPhone.Text = CurrDr.Item("Pr_Phone").ToString
             xGrpCode = CurrDr.Item("Grp_Code").ToString
         Else
+            xGrpCode = ""
+            CurrDr.Close()
             MsgBox("No Customer available.")
             txtCsCode.Focus()
             Exit Sub
@@ -1002,10 +1025,10 @@ Public Class trnSampleKachhi
                 ProcedureName = ""
             End If
             If cCol = 3 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
             End If
             If cCol = 4 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
                     ' Per/Gm defaults treat the Rate column as the price of 10 units for gold,
                     ' 1000 for silver and 1 for anything else.
@@ -1017,7 +1040,7 @@ Public Class trnSampleKachhi
                 End If
             End If
             If cCol = 8 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
                     ItemGrid.Item(9, cRow).Value = 10
                 ElseIf MetalName = "SILVER" Then
@@ -1029,7 +1052,7 @@ Public Class trnSampleKachhi
             ' From the Per column onward, Enter recalculates, adds a row when the last row is
             ' named, and moves to the first cell of the next row.
             If cCol >= 14 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
                     ItemGrid.Item(9, cRow).Value = 10
                 ElseIf MetalName = "SILVER" Then
@@ -1058,10 +1081,10 @@ Public Class trnSampleKachhi
             End If
 
             If cCol = 3 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
             End If
             If cCol = 4 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
                     ItemGrid.Item(9, cRow).Value = 10
                 ElseIf MetalName = "SILVER" Then
@@ -1077,7 +1100,7 @@ Public Class trnSampleKachhi
                 End If
             End If
             If cCol = 8 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
                     ItemGrid.Item(9, cRow).Value = 10
                 ElseIf MetalName = "SILVER" Then
@@ -1087,7 +1110,7 @@ Public Class trnSampleKachhi
                 End If
             End If
             If cCol >= 14 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
                     ItemGrid.Item(9, cRow).Value = 10
                 ElseIf MetalName = "SILVER" Then
