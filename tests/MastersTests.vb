@@ -551,6 +551,17 @@ Public Class MastersTests
                    Assert.Equal("006", dep.Controls.Find("txtGrpCode", True)(0).Text)
                    Assert.Equal("SUNDRY CREDITORS", dep.Controls.Find("txtGrpName", True)(0).Text)
                    Assert.Equal(New String() {"masParty", "masServices", "masCustomer", "SelectHelp"}, ModalForms.ToArray())
+                   ' Enter in the group list picks the row it is pressed on, the last group too (the new-record row is below it).
+                   Dim last As String = ""
+                   Ui.OnModal = Sub(p)
+                                    Dim g = DirectCast(p, SelectHelp).Grid
+                                    g.CurrentCell = g(0, g.Rows.Count - 2)
+                                    last = CStr(g.CurrentCell.Value)
+                                    Enter(g)
+                                End Sub
+                   dep.Controls.Find("txtGrpCode", True)(0).Text = ""
+                   Enter(dep.Controls.Find("txtGrpCode", True)(0))
+                   Assert.Equal(last, dep.Controls.Find("txtGrpCode", True)(0).Text)
                    Ui.CloseAll()
                End Sub)
     End Sub

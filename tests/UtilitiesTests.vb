@@ -614,6 +614,10 @@ Public Class UtilitiesTests
                        Assert.EndsWith(prev, CurrString)
                        Assert.Equal(New Date(2025, 4, 1), FinStart)
                        Assert.Equal("01/04/2025  -", JalriVia.My.MyProject.Forms.MainForm.tsFinStart.Text)
+                       ' Opened again and left with Exit, the year in use stays.
+                       f = Ui.Menu(Of hotChangeFirmYear)(Function(m) m.mnuChangeFirmYear)
+                       f.cmdExit.PerformClick()
+                       Assert.Equal("2526", FinYear)
                    Finally
                        DropPreviousYear()
                    End Try

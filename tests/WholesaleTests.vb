@@ -184,6 +184,20 @@ Public Class WholesaleTests
                    Dim ct = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI PURCHASE' AND VchrNo='2'")
                    Assert.Equal(46.35, CDbl(ct.Rows(0)("NetFineMetal")))
                    Assert.Equal(30.0, CDbl(Session.Scalar("SELECT Bt_Qiss FROM Batch_Trn")))
+                   ' F9 in the lot picker puts the lot on hold in Batch_Trn too.
+                   Ui.OnModal = Sub(m)
+                                    If TypeOf m Is masItem Then
+                                        PickItem("SIL1", "SILVER PAYAL")(m)
+                                    ElseIf TypeOf m Is SelectBatch Then
+                                        Dim b = DirectCast(m, SelectBatch)
+                                        b.batchGrid.CurrentCell = b.batchGrid(0, 0)
+                                        b.GetType().GetMethod("batchGrid_KeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(b, New Object() {b.batchGrid, New KeyEventArgs(Keys.F9)})
+                                        b.Close()
+                                    End If
+                                End Sub
+                   Cells(f.dgvRecd, 0)
+                   EnterAt(f, "dgvRecd", 0, 0)
+                   Assert.Equal("Y", Session.Scalar("SELECT Bt_Hold FROM Batch_Trn").ToString())
                    Ui.CloseAll()
                End Sub)
     End Sub
