@@ -114,6 +114,7 @@ Public Class frmBackupRestore
                     SqlCon.Open()
                 Catch ex As Exception
                     SqlString = "Data Source=" & myServerName & ";Initial Catalog=" & cmbDatabaseName.Text & ";User ID=" & txtUserName.Text & ";Password=" & txtPass.Text & ";Timeout=30;MultipleActiveResultSets=True"
+                    SqlCon.ConnectionString = SqlString
                     SqlCon.Open()
                 End Try
                 ' For example, path D:\Bak and name Shop give D:\Bak\Shop.bak.
@@ -168,6 +169,7 @@ Public Class frmBackupRestore
                 SqlCon.Open()
             Catch ex As Exception
                 SqlString = "Data Source=" & myServerName & ";Initial Catalog=" & cmbDatabaseName.Text & ";User ID=" & txtUserName.Text & ";Password=" & txtPass.Text & ";Timeout=30;MultipleActiveResultSets=True"
+                SqlCon.ConnectionString = SqlString
                 SqlCon.Open()
             End Try
             ' Restore reads the unzipped .bak at path\name.bak, so the file name box must match
