@@ -127,9 +127,9 @@ Partial Public Class frmGSTR1_N
 
             '----For B2C_Small 
             Try
-                ' These Cn_LC='C' sums keep only invoices with Cn_Net below 250001, the same limit
+                ' These Cn_LC='C' sums keep only invoices with Cn_Net up to 250000, the same limit
                 ' the state list uses for 'C'.
-                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=0 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
+                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=0 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt0 = CType(CurrCmd.ExecuteScalar, Double)
                 tIGSTAmt0 = Math.Round(tIGSTAmt0, 2)
@@ -137,7 +137,7 @@ Partial Public Class frmGSTR1_N
                 tIGSTAmt0 = 0
             End Try
             Try
-                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=.25 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
+                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=.25 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIgstAmt_25 = CType(CurrCmd.ExecuteScalar, Double)
                 tIgstAmt_25 = Math.Round(tIgstAmt_25, 2)
@@ -145,7 +145,7 @@ Partial Public Class frmGSTR1_N
                 tIgstAmt_25 = 0
             End Try
             Try
-                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=3 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
+                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=3 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIgstAmt3 = CType(CurrCmd.ExecuteScalar, Double)
                 tIgstAmt3 = Math.Round(tIgstAmt3, 2)
@@ -153,7 +153,7 @@ Partial Public Class frmGSTR1_N
                 tIgstAmt3 = 0
             End Try
             Try
-                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=5 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
+                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=5 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt5 = CType(CurrCmd.ExecuteScalar, Double)
                 tIGSTAmt5 = Math.Round(tIGSTAmt5, 2)
@@ -161,7 +161,7 @@ Partial Public Class frmGSTR1_N
                 tIGSTAmt5 = 0
             End Try
             Try
-                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=12 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
+                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=12 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt12 = CType(CurrCmd.ExecuteScalar, Double)
                 tIGSTAmt12 = Math.Round(tIGSTAmt12, 2)
@@ -169,7 +169,7 @@ Partial Public Class frmGSTR1_N
                 tIGSTAmt12 = 0
             End Try
             Try
-                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=18 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
+                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=18 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt18 = CType(CurrCmd.ExecuteScalar, Double)
                 tIGSTAmt18 = Math.Round(tIGSTAmt18, 2)
@@ -177,7 +177,7 @@ Partial Public Class frmGSTR1_N
                 tIGSTAmt18 = 0
             End Try
             Try
-                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=28 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<250001 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
+                CurrCmd = New OleDb.OleDbCommand("SELECT Sum(Tr_TaxableAmt) FROM Tax_Calculator WHERE Tr_IGST=28 And VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Net<=250000 And Pr_GSTNo='' And Cn_LC='C' And Tr_Canc<>'Y' And State_Name = ?", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@StateName", StateName)
                 tIGSTAmt28 = CType(CurrCmd.ExecuteScalar, Double)
                 tIGSTAmt28 = Math.Round(tIGSTAmt28, 2)
