@@ -52,6 +52,9 @@ Partial Public Class frmGSTR1_N
         Do While CurrDr.Read = True
             pGstNo = CurrDr!Pr_GstNo.ToString
             xPName = CurrDr!Pr_Name.ToString
+            ' A name holding a comma or a quote is quoted, with inner quotes doubled, so it stays
+            ' in one CSV field.
+            If xPName.IndexOfAny(New Char() {","c, """"c}) >= 0 Then xPName = """" & xPName.Replace("""", """""") & """"
             ' Upper-cased before the length check so the written GSTIN is consistent in case.
             pGstNo = UCase(pGstNo)
             xVNo = CurrDr!VchrNo.ToString
