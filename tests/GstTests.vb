@@ -158,6 +158,17 @@ Public Class GstTests
                            Assert.True(wb.Worksheet(n).Cell(5, 1).IsEmpty(), n)
                        Next
                    End Using
+                   ' A sale return converted into the return: every rate row carries the note's own number and date.
+                   Exec("INSERT INTO Consolidate_Trn (Cno,Cdt,VType,VchrNo,VchrDt,Fin_Yr,Pr_Code,Cn_Net,Cn_Canc,Company_Code,Bill_Series,Cn_ClConv,Cn_LC,CN_AgnstInv,CN_AgnstInvDt) " &
+                        "VALUES ('CN21','4/25/2026','CREDIT NOTE','000021','4/25/2026',?,'P1',1030,'N','001','SR','Y','L','JW000001','4/10/2026')", FinYear)
+                   Exec("INSERT INTO Item_Trn (Company_Code,Cno,VType,VchrNo,VchrDt,Itm_Code,Tr_Igst,Tr_TaxableAmt,Tr_TaxAmt,Tr_Canc) VALUES ('001','CN21','CREDIT NOTE','000021','4/25/2026','1',3,1000,30,'N')")
+                   Gstr1(True)
+                   Using wb As New XLWorkbook(Exported("DEMO JEWELLERS_GSTR 1_01042026_30042026.xlsx"))
+                       Assert.Equal("08BBBBB1111B1Z1|RAJ TRADERS|21|4/25/2026 12:00:00 AM|C", RowText(wb.Worksheet("cdnr"), 5, 5))
+                   End Using
+                   ' A date that does not exist is asked for again.
+                   Report(Of frmGSTR1_N)(Function(m) m.mnuGSTRNew, Sub(f) f.txtToDate.Text = "31/04/2026")
+                   Assert.Contains("Please Enter the Correct Date.", Ui.Messages)
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -179,6 +190,10 @@ Public Class GstTests
                    For Each n In {"CDNR", "CDNUR", "Exp", "HSN"}
                        Assert.Single(csv(n))
                    Next
+                   ' A name holding a comma stays in its own field.
+                   Exec("UPDATE Party_Mas SET Pr_Name='DELHI GEMS, KAROL BAGH' WHERE Pr_Code='P2'")
+                   Gstr1(False)
+                   Assert.Equal("07CCCCC2222C1Z2,""DELHI GEMS, KAROL BAGH"",000002,12-Apr-2026, 20600,07-DELHI,N,,Regular B2B,,3, 20000,0", csv("B2B")(2))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -226,6 +241,11 @@ Public Class GstTests
                    Assert.Contains("|Supplies made to Unregistered Persons|MAHARASHTRA|301000|9030||", rows)
                    Assert.Contains("|(5) All other ITC|360|120|120|0|", rows)
                    Assert.Contains("|Integrated Tax|9630|360|||", rows)
+                   ' The IGST paid on an import (row (A)(1)) is part of the net credit.
+                   Invoice("PURCHASE INVOICE", "P-9", "4/16/2026", "P2", "C", 10000, "7108")
+                   Exec("UPDATE Consolidate_Trn SET Cn_LC='I' WHERE VchrNo='P-9'")
+                   g = Report(Of frmGSTR3B)(Function(m) m.mnuGSTR3B).dgvGSTR
+                   Assert.Contains("|Integrated Tax|9630|660|||", Enumerable.Range(0, g.RowCount).Select(Function(r) GridRow(g, r, 7)))
                    Ui.CloseAll()
                End Sub)
     End Sub
