@@ -259,7 +259,9 @@ Public Class MastersTests
     Public Sub J14_SundryDebtorIsSavedWithOpeningBalanceAndCity()
         Ui.Run(Sub()
                    Session.Start()
+                   Session.Scalar("INSERT INTO Party_Mas (Pr_Code,Pr_Name,Grp_Code,Pr_system,Pr_OBalDrK,Pr_SilverOpenK) VALUES ('OLDK','OLD K','005','N',300,5)")
                    Dim f = Ui.Menu(Of masParty)(Function(m) m.mnuSundryDebitors)
+                   Pick(f.Grid, 0, "OLDK") ' New after viewing a party leaves none of its values in the boxes
                    f.cmdAdd.PerformClick()
                    Dim code As String = f.txtCode.Text
                    f.txtName.Text = "Ram Lal"
@@ -273,6 +275,8 @@ Public Class MastersTests
                    Assert.Equal("005", r("Grp_Code"))
                    Assert.Equal(500.0, CDbl(r("Pr_OBalDr")))
                    Assert.Equal("1", r("City_Code"))
+                   Assert.Equal(0.0, CDbl(r("Pr_OBalDrK")))
+                   Assert.Equal(0.0, CDbl(r("Pr_SilverOpenK")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -339,6 +343,8 @@ Public Class MastersTests
                    f.txtName.Text = "POLISH" : f.txtRate.Text = "150"
                    f.cmdSave.PerformClick()
                    Assert.Equal(150.0, CDbl(Session.Scalar("Select Rate from Service_Mas Where Code='1' and Services='POLISH'")))
+                   f.cmdSave.PerformClick() ' Save again with the cleared boxes
+                   Assert.Equal(150.0, CDbl(Session.Scalar("Select Rate from Service_Mas Where Code='1' and Services='POLISH'")))
                    Pick(f.Grid, 1, "POLISH")
                    f.cmdEdit.PerformClick()
                    f.txtRate.Text = "175"
@@ -359,6 +365,11 @@ Public Class MastersTests
                    Assert.Contains("Message Saved.", Messages)
                    Assert.Equal("Visit again.", Session.Scalar("Select Message1 from Sale_Message"))
                    Assert.Equal("SBIN0000001", Session.Scalar("Select IFSC from Branch Where Company_Code='001'"))
+                   Session.Scalar("DELETE FROM Sale_Message")
+                   f = Ui.Menu(Of frmSaleMessage)(Function(m) m.mnuSBMessage)
+                   f.txtMsg1.Text = "Come again."
+                   f.cmdSave.PerformClick()
+                   Assert.Equal("Come again.", Session.Scalar("Select Message1 from Sale_Message"))
                    Ui.CloseAll()
                End Sub)
     End Sub
