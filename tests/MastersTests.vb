@@ -343,13 +343,18 @@ Public Class MastersTests
                    f.txtName.Text = "POLISH" : f.txtRate.Text = "150"
                    f.cmdSave.PerformClick()
                    Assert.Equal(150.0, CDbl(Session.Scalar("Select Rate from Service_Mas Where Code='1' and Services='POLISH'")))
-                   f.cmdSave.PerformClick() ' Save again with the cleared boxes
-                   Assert.Equal(150.0, CDbl(Session.Scalar("Select Rate from Service_Mas Where Code='1' and Services='POLISH'")))
                    Pick(f.Grid, 1, "POLISH")
                    f.cmdEdit.PerformClick()
                    f.txtRate.Text = "175"
                    f.cmdSave.PerformClick()
                    Assert.Equal(175.0, CDbl(Session.Scalar("Select Rate from Service_Mas Where Services='POLISH'")))
+                   ' With the local search, Save again with the cleared boxes leaves the saved row as it is.
+                   f.chkGlobal.Checked = False
+                   f.cmdAdd.PerformClick()
+                   f.txtName.Text = "WASH" : f.txtRate.Text = "50"
+                   f.cmdSave.PerformClick()
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(50.0, CDbl(Session.Scalar("Select Rate from Service_Mas Where Services='WASH'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
