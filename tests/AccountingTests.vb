@@ -54,9 +54,12 @@ Public Class AccountingTests
                    Assert.Equal(600.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='P1'")))
                    Assert.Equal(600.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='CASH'")))
                    f.cmdBottom.PerformClick()
+                   ReportsTests.AnswerPrint("cmdScreen")
                    f.cmdPrint.PerformClick()
                    Assert.Equal("CASHRECEIVED", ReportName)
                    Assert.Equal("000001", Printed("TFLD6"))
+                   ' The report shows the voucher's row once.
+                   Assert.Equal(1, ReportsTests.Viewer().DataSource.Tables("TempFile").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -387,6 +390,38 @@ Public Class AccountingTests
                    f.cmdPrint.PerformClick()
                    Assert.Equal("LOAN ACCOUNT", ReportName)
                    Assert.True(Application.OpenForms.OfType(Of rptViewer)().Any())
+                   Ui.CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J58_ALoanByChequeCreditsTheBankStaysOnScreenAndAnEditKeepsItsDate()
+        Ui.Run(Sub()
+                   Session.Start()
+                   PartyWithBill("A1", "005", "SALE INVOICE", "INV1", 1000)
+                   PartyWithBill("P1", "005", "SALE INVOICE", "INV2", 1000)
+                   ReportsTests.LoanAccount("000001", Date.Today, "A1", 500)
+                   Dim f = Ui.Menu(Of trnLoanAcc)(Function(m) m.mnuLoanAccount)
+                   Assert.Equal("000002", C(f, "txtAcNo").Text)
+                   f.dtpOpenDate.Value = New Date(2026, 4, 10)
+                   C(f, "txtCsCode").Text = "P1"
+                   Key(C(f, "txtCsCode"))
+                   C(f, "txtMoneyPaid").Text = "10000"
+                   C(f, "cmbCB").Text = "Bank"
+                   C(f, "cboBankName").Text = "DEMO BANK"
+                   C(f, "txtInstt").Text = "12"
+                   C(f, "txtInstAmt").Text = "1000"
+                   f.cmdSave.PerformClick()
+                   ' The cheque leaves the bank, and the account just opened stays on screen for Print.
+                   Assert.Equal(10000.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='BANK'")))
+                   Assert.Equal(0.0, Balance())
+                   Assert.Equal("000002", C(f, "txtAcNo").Text)
+                   ' Edit and Save keep the date the account was opened on.
+                   f.cmdAdd.PerformClick()
+                   f.cmdBottom.PerformClick()
+                   f.cmdEdit.PerformClick()
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(New Date(2026, 4, 10), CDate(Session.Scalar("SELECT AccountDate FROM BankAccount_Mas WHERE AccountNo='000002'")))
                    Ui.CloseAll()
                End Sub)
     End Sub

@@ -564,6 +564,10 @@ Public Class ReportsTests
                                 String.Join("|", t.Rows.Cast(Of DataRow).OrderBy(Function(x) x("TN30")).Select(Function(x) String.Join(":", x("TFLD5"), x("TN1"), x("TN2"), x("TN3"), x("TFLD6")))))
                    EnterOnRow(f, f.Grid, 1, "Grid_KeyPress")
                    Assert.Equal("000001", Ctl(Of TextBox)(Application.OpenForms.OfType(Of trnSaleBarcode)().Single(), "txtVoucherNo").Text)
+                   ' A day that the month does not have is refused with a message.
+                   f.txtToDate.Text = "31/04/2026"
+                   f.cmdOk.PerformClick()
+                   Assert.Contains("Enter correct date.", Ui.Messages)
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -661,6 +665,9 @@ Public Class ReportsTests
                    Assert.Equal("10/04/2026|A1|APPROVAL PARTY|10|0|0|0|5000", row(0))
                    Assert.Equal("05/05/2026|R1|APPROVAL PARTY|0|4|0|0|2000", row(1))
                    Assert.DoesNotContain(f.dgv.Rows.Cast(Of DataGridViewRow), Function(r) Convert.ToString(r.Cells(1).Value) = "A2")
+                   ' The grand balance closes the list, issued 10 less received 4.
+                   Dim last = f.dgv.Rows.Cast(Of DataGridViewRow).Last(Function(r) Not r.IsNewRow).Index
+                   Assert.Equal("Balance Gold|6", f.dgv(3, last).Value & "|" & f.dgv(4, last).Value)
                    EnterOnRow(f, f.dgv, 0, "Grid_KeyPress")
                    Assert.Equal("A1", Ctl(Of TextBox)(Application.OpenForms.OfType(Of trnSampleIssue)().Single(), "txtVoucherNo").Text)
                    Ui.CloseAll()
