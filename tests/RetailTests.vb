@@ -328,6 +328,12 @@ Public Class RetailTests
                    Dim bt = One("SELECT * FROM Batch_Trn")
                    Assert.Equal(50.0, CDbl(bt("Bt_WBal")))
                    Assert.Equal("OS", bt("Pr_Code"))
+                   ' Add after viewing the saved voucher starts one that can be saved.
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   Assert.False(f.cmdSave.Enabled)
+                   f.cmdAdd.PerformClick()
+                   Assert.True(f.cmdSave.Enabled)
                    Ui.CloseAll()
                End Sub)
     End Sub

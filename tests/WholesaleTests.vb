@@ -184,6 +184,14 @@ Public Class WholesaleTests
                    Dim ct = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI PURCHASE' AND VchrNo='2'")
                    Assert.Equal(46.35, CDbl(ct.Rows(0)("NetFineMetal")))
                    Assert.Equal(30.0, CDbl(Session.Scalar("SELECT Bt_Qiss FROM Batch_Trn")))
+                   ' Cash first above the labour, then cut below it, leaves nothing set against the silver.
+                   f.txtCsCode.Text = "P1"
+                   Press(f, "txtCsCode_KeyPress")
+                   f.txtSilverRate.Text = "60000"
+                   f.txtCashDep.Text = "100"
+                   Assert.Equal("80", f.txtLessSilver.Text)
+                   f.txtCashDep.Text = "10"
+                   Assert.Equal("0", f.txtLessSilver.Text)
                    ' F9 in the lot picker puts the lot on hold in Batch_Trn too.
                    Ui.OnModal = Sub(m)
                                     If TypeOf m Is masItem Then
@@ -408,6 +416,13 @@ Public Class WholesaleTests
                    Assert.Equal(1000.0, CDbl(lot("Bt_Qrec")))
                    Assert.Equal(931.0, CDbl(lot("Bt_PureWt")))
                    Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn WHERE Pr_Code='OS'").Rows.Count)
+                   ' A line with no Per unit adds no labour, and Enter on the empty last line changes nothing.
+                   Cells(f.dgvOpenStock, 0, "SILVER PAYAL", "1000", "10", "2", Nothing, "92", "3", Nothing, "5", "PCS", "SIL1")
+                   Cells(f.dgvOpenStock, 1, "SILVER 49", "100", "1", "0", Nothing, "92", "0", Nothing, Nothing, Nothing, "SIL2")
+                   EnterAt(f, "dgvOpenStock", 11, 1)
+                   Assert.Equal("50", f.txtMakingCharge.Text)
+                   EnterAt(f, "dgvOpenStock", 11, f.dgvOpenStock.RowCount - 1)
+                   Assert.Equal("50", f.txtMakingCharge.Text)
                    Ui.CloseAll()
                End Sub)
     End Sub
