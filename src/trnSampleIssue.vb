@@ -1184,9 +1184,9 @@ Line2:
 
                 ProcedureName = ""
             End If
-            If cCol = 3 Then MetalName = ItemGrid.Item(2, cRow).Value
+            If cCol = 3 Then MetalName = ItemGrid.Item(3, cRow).Value
             If cCol = 4 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 ' Per / Gm defaults by metal: 10 for gold, 1000 for silver and 1 otherwise. The
                 ' same rule is repeated in KeyUp and in GetMetalRate's fallback.
                 If MetalName = "GOLD" Then
@@ -1199,7 +1199,7 @@ Line2:
                 End If
             End If
             If cCol = 8 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
 
                     ItemGrid.Item(9, cRow).Value = 10
@@ -1215,7 +1215,7 @@ Line2:
             ' recomputed, a blank row is added if the last one has an item, and the cursor moves
             ' to the next row.
             If cCol > 21 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
 
                     ItemGrid.Item(9, cRow).Value = 10
@@ -1253,9 +1253,9 @@ Line2:
             End If
 
 
-            If cCol = 3 Then MetalName = ItemGrid.Item(2, cRow).Value
+            If cCol = 3 Then MetalName = ItemGrid.Item(3, cRow).Value
             If cCol = 4 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
 
                     ItemGrid.Item(9, cRow).Value = 10
@@ -1274,7 +1274,7 @@ Line2:
 
             End If
             If cCol = 8 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
 
                     ItemGrid.Item(9, cRow).Value = 10
@@ -1287,7 +1287,7 @@ Line2:
 
 
             If cCol > 21 Then
-                MetalName = ItemGrid.Item(2, cRow).Value
+                MetalName = ItemGrid.Item(3, cRow).Value
                 If MetalName = "GOLD" Then
 
                     ItemGrid.Item(9, cRow).Value = 10
