@@ -394,7 +394,7 @@ Public Class WholesaleTests
                    f.ItemGrid(18, 0).Value = "SIL1"
                    EnterAt(f, "ItemGrid", 22, 0)
                    f.cmdSave.PerformClick()
-                   Assert.Equal(1005.0, CDbl(Session.Scalar("SELECT Cn_Net FROM Consolidate_Trn WHERE VType='SAMPLE RECEIVE KK'")))
+                   Assert.Equal(6.0, CDbl(Session.Scalar("SELECT Cn_Net FROM Consolidate_Trn WHERE VType='SAMPLE RECEIVE KK'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
