@@ -150,8 +150,8 @@ Public Class trnSampleIssue
         CurrCmd.Parameters.AddWithValue("?", FinYear & "")
         CurrDr = CurrCmd.ExecuteReader
 
-        ' When a row is found, Flag becomes 2 and Save stays off until Modify. When none is found,
-        ' xControlNo stays empty and the grids load nothing.
+        ' When a row is found, Flag becomes 2 and Save stays off until Modify or Add. When none is
+        ' found, xControlNo stays empty and the grids load nothing.
         If CurrDr.HasRows = True Then
             CurrDr.Read()
             Flag = 2
@@ -640,6 +640,7 @@ Line2:
         txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
         txtVoucherNo.Focus()
         Flag = 1
+        cmdSave.Enabled = True
     End Sub
 
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
