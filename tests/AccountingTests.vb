@@ -87,7 +87,7 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>Fills and saves a cheque voucher for a party with one open bill.</summary>
-    Private Shared Function Cheque(ByVal item As Func(Of MainForm, ToolStripItem), ByVal party As String, ByVal amount As Double) As trnBankVoucher
+    Private Shared Function Cheque(ByVal item As Func(Of MainForm, ToolStripItem), ByVal party As String, ByVal amount As Double, Optional ByVal discount As Double = 0) As trnBankVoucher
         Dim f = Ui.Menu(Of trnBankVoucher)(item)
         C(f, "txtLCode").Text = party
         Key(C(f, "txtLCode"))
@@ -96,6 +96,7 @@ Public Class AccountingTests
         C(f, "txtChqNo").Text = "123456"
         C(f, "txtChqDate").Text = C(f, "txtVoucherDate").Text
         f.Grid.Item(6, 0).Value = amount
+        f.Grid.Item(7, 0).Value = discount
         C(f, "cmdSave").PerformClick()
         Return f
     End Function
@@ -136,6 +137,10 @@ Public Class AccountingTests
                    f.cmdPrint.PerformClick()
                    Assert.Equal("CHEQUEPRINT", ReportName)
                    Assert.Equal("S1 NAME", Printed("TFLD0"))
+                   ' A discount on a bill settles it together with the amount paid.
+                   Session.Scalar("INSERT INTO Consolidate_Trn (Company_Code,Cno,Fin_Yr,Vtype,Pr_Code,Vchrno,Vchrdt,Cn_Net,Cn_Amtpay,Cn_Canc,Invoice_Type) VALUES ('001','PB2','2627','PURCHASE INVOICE','S1','000008','2026-05-11',500,0,'N','TI')")
+                   Cheque(Function(m) m.mnuQP, "S1", 450, 50)
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Cn_Amtpay FROM Consolidate_Trn WHERE Cno='PB2'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -161,6 +166,13 @@ Public Class AccountingTests
                    f.cmdPrint.PerformClick()
                    Assert.Equal("JVPRINT", ReportName)
                    Assert.Equal(500.0, CDbl(Printed("Sum(TN1)")))
+                   ' Modified so that INTT takes CAPITAL's line: the party taken off goes back to nil.
+                   f.Grid.Rows.RemoveAt(1)
+                   f.Grid.Rows.Add("INTT", "INTEREST", "0", "500", "")
+                   Ui.Answers.Enqueue(DialogResult.No)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='INTT'")))
+                   Assert.Equal(0.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='CAPITAL'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -354,6 +366,7 @@ Public Class AccountingTests
                    f.cmdSave.PerformClick()
                    Dim t = Session.Rows("SELECT CashDenoNo,CashBalance,CashType,CashDetail FROM Cash_Book_Closing")
                    Assert.Equal(1, t.Rows.Count)
+                   Assert.Equal(1L, CLng(t.Rows(0)("CashDenoNo")))
                    Assert.Equal(1500.0, CDbl(t.Rows(0)("CashBalance")))
                    Assert.Equal("DR", t.Rows(0)("CashType"))
                    Assert.Equal("2000 x 1", t.Rows(0)("CashDetail"))

@@ -391,6 +391,9 @@ Public Class ReportsTests
                    Assert.Contains("The Cash Recd has been saved.", Ui.Messages)
                    Assert.Equal(2500.0, CDbl(Session.Scalar("SELECT Cn_AmtPay FROM Consolidate_Trn WHERE VchrNo='000001' AND VType='SALE INVOICE'")))
                    Assert.Equal(1500.0, CDbl(Session.Scalar("SELECT Sum(Ld_AmtDr) FROM Ledger_Trn WHERE Pr_Code='CASH' AND Cno=?", FinYear & "001CS000001PAYOUT")))
+                   ' A second click on Save takes nothing twice.
+                   Ctl(Of Button)(w, "cmdSave").PerformClick()
+                   Assert.Equal(2500.0, CDbl(Session.Scalar("SELECT Cn_AmtPay FROM Consolidate_Trn WHERE VchrNo='000001' AND VType='SALE INVOICE'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
