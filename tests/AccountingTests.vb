@@ -325,6 +325,16 @@ Public Class AccountingTests
                    Assert.Equal("INCOME", ReportName)
                    Assert.Contains(cno, strSQL)
                    Assert.True(Application.OpenForms.OfType(Of rptViewer)().Any())
+                   ' A line with a 10% discount: the taxable value, the tax and the invoice are on 900.
+                   C(f, "txtPartyCode").Text = "P1"
+                   f.Grid.Rows.Add("SERVICE", "", "9983", "1000", "service", "3", "10")
+                   f.Grid.Focus()
+                   f.Grid.CurrentCell = f.Grid.Item(7, 0)
+                   Key(f.Grid)
+                   Assert.Equal("900", C(f, "txtTaxableAmt").Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(927.0, CDbl(Session.Scalar("SELECT Cn_Net FROM Consolidate_Trn WHERE VchrNo='000002' AND Bill_Type='INEX'")))
+                   Assert.Equal(0.0, Balance())
                    Ui.CloseAll()
                End Sub)
     End Sub

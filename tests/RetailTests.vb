@@ -136,6 +136,15 @@ Public Class RetailTests
                    Hit(f, "ItemGrid_KeyPress")
                    Assert.Equal("2100", f.txtIGSTAmt.Text)
                    Assert.Equal("72100", f.txtInvAmt.Text)
+                   ' A discount percentage cleared again takes its amount with it; a typed amount stays.
+                   f.txtDisPer.Text = "2"
+                   Assert.Equal("1400", f.txtDisAmt.Text)
+                   f.txtDisPer.Text = ""
+                   Hit(f, "txtDisPer_Leave", EventArgs.Empty)
+                   Assert.Equal("72100", f.txtInvAmt.Text)
+                   f.txtDisAmt.Text = "100"
+                   Assert.Equal("72000", f.txtInvAmt.Text)
+                   f.txtDisAmt.Text = "0"
                    f.cmdSave.PerformClick()
                    Assert.Contains("The PURCHASE has been saved.", Messages)
                    Dim ct = One("SELECT * FROM Consolidate_Trn")
@@ -148,6 +157,13 @@ Public Class RetailTests
                    Dim lt = One("SELECT Sum(Ld_AmtDr) AS Dr, Sum(Ld_AmtCr) AS Cr FROM Ledger_Trn")
                    Assert.Equal(72100.0, CDbl(lt("Cr")))
                    Assert.Equal(CDbl(lt("Dr")), CDbl(lt("Cr")))
+                   ' Found again by its reference and deleted twice: its stock is taken back once.
+                   f.txtRefNo.Text = "000001"
+                   Hit(f, "txtRefNo_KeyPress")
+                   f.cmdDelete.PerformClick()
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
+                   Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas WHERE Itm_Code='G001'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -183,6 +199,9 @@ Public Class RetailTests
                    Assert.Contains("Records Delete!", Messages)
                    Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
                    Assert.Equal(0, Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count)
+                   Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' A second Delete finds no bill and returns no stock again.
+                   g.cmdDelete.PerformClick()
                    Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    BillLedger = False
                    Ui.CloseAll()
