@@ -413,33 +413,22 @@ Public Class AccountingTests
                    f.cmdPrint.PerformClick()
                    Assert.Equal("LOAN ACCOUNT", ReportName)
                    Assert.True(Application.OpenForms.OfType(Of rptViewer)().Any())
-                   Ui.CloseAll()
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub J58_ALoanByChequeCreditsTheBankStaysOnScreenAndAnEditKeepsItsDate()
-        Ui.Run(Sub()
-                   Session.Start()
-                   PartyWithBill("A1", "005", "SALE INVOICE", "INV1", 1000)
-                   PartyWithBill("P1", "005", "SALE INVOICE", "INV2", 1000)
-                   ReportsTests.LoanAccount("000001", Date.Today, "A1", 500)
-                   Dim f = Ui.Menu(Of trnLoanAcc)(Function(m) m.mnuLoanAccount)
-                   Assert.Equal("000002", C(f, "txtAcNo").Text)
+                   ' Add after it opens the next account; paid by cheque, it leaves the bank and stays on screen.
+                   f.cmdAdd.PerformClick()
+                   Assert.True(f.cmdSave.Enabled)
                    f.dtpOpenDate.Value = New Date(2026, 4, 10)
                    C(f, "txtCsCode").Text = "P1"
                    Key(C(f, "txtCsCode"))
-                   C(f, "txtMoneyPaid").Text = "10000"
+                   C(f, "txtMoneyPaid").Text = "5000"
                    C(f, "cmbCB").Text = "Bank"
                    C(f, "cboBankName").Text = "DEMO BANK"
                    C(f, "txtInstt").Text = "12"
-                   C(f, "txtInstAmt").Text = "1000"
+                   C(f, "txtInstAmt").Text = "500"
                    f.cmdSave.PerformClick()
-                   ' The cheque leaves the bank, and the account just opened stays on screen for Print.
-                   Assert.Equal(10000.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='BANK'")))
+                   Assert.Equal(5000.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='BANK'")))
                    Assert.Equal(0.0, Balance())
                    Assert.Equal("000002", C(f, "txtAcNo").Text)
-                   ' Edit and Save keep the date the account was opened on.
+                   ' Found again after Add, Edit and Save keep the date the account was opened on.
                    f.cmdAdd.PerformClick()
                    f.cmdBottom.PerformClick()
                    f.cmdEdit.PerformClick()
