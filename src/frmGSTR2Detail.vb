@@ -126,7 +126,7 @@ Public Class frmGSTR2Detail
         Else
             txtToDate.Text = Format$(FinEnd, "dd/MM/yyyy")
         End If
-        dgv.Font = New Font("Verdna", 8, FontStyle.Bold, GraphicsUnit.Point)
+        dgv.Font = New Font("Verdana", 8, FontStyle.Bold, GraphicsUnit.Point)
         ' The text is always dd/MM/yyyy. When SysDateFormate is "A", day and month are swapped so
         ' that DateValue reads them in that system order.
         d1 = Mid$(txtFromDate.Text, 1, 2) : d2 = Mid$(txtFromDate.Text, 4, 2) : d3 = Mid$(txtFromDate.Text, 7, 4)

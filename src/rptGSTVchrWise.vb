@@ -89,7 +89,7 @@ Public Class rptGSTVchrWise
         Else
             txtToDate.Text = Format(FinEnd, "dd/MM/yyyy")
         End If
-        dgv.Font = New Font("Verdna", 8, FontStyle.Bold, GraphicsUnit.Point)
+        dgv.Font = New Font("Verdana", 8, FontStyle.Bold, GraphicsUnit.Point)
         ' The text box holds dd/MM/yyyy. When SysDateFormate is "A", day and month are swapped
         ' before DateValue, so day 05 and month 04 become "04/05/" plus the year and still parse
         ' as the right day.

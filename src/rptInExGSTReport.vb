@@ -14,7 +14,7 @@ Public Class rptInExGSTReport
             txtToDate.Text = Format(FinEnd, "dd/MM/yyyy")
         End If
 
-        dgv.Font = New System.Drawing.Font("Verdna", 8, FontStyle.Bold, GraphicsUnit.Point)
+        dgv.Font = New System.Drawing.Font("Verdana", 8, FontStyle.Bold, GraphicsUnit.Point)
 
         d1 = Mid(txtFromDate.Text, 1, 2)
         d2 = Mid(txtFromDate.Text, 4, 2)

@@ -154,7 +154,7 @@ Public Class rptJVBook
         jvControlGrid.Columns(5).Width = 300
         jvControlGrid.Columns(6).Width = 90
         jvControlGrid.Columns(7).Visible = False
-        jvControlGrid.Font = New Font("Verdna", 9, FontStyle.Bold, GraphicsUnit.Point)
+        jvControlGrid.Font = New Font("Verdana", 9, FontStyle.Bold, GraphicsUnit.Point)
         jvControlGrid.Columns(0).DefaultCellStyle.Format = "dd/MM/yyyy"
         jvControlGrid.Columns(2).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         jvControlGrid.Columns(3).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight

@@ -95,7 +95,7 @@ Public Class trnAmtDrCr
             Me.Panel1.Text = "Sale Type"
             xBillSufix = "SRA"
         End If
-        Grid.Font = New Font("Verdna", 9.0!, FontStyle.Bold, GraphicsUnit.Point)
+        Grid.Font = New Font("Verdana", 9.0!, FontStyle.Bold, GraphicsUnit.Point)
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         If xBillLedger Then
             Flag = 2

@@ -37,7 +37,7 @@ Partial Public Class trnCashVoucher
             End If
         Catch ex As Exception : LockDate = Date.Now.Date.AddDays(1365) : End Try
         If Not CurrDr.IsClosed Then CurrDr.Close()
-        CashBind() : Grid.Font = New Font("Verdna", 9, FontStyle.Bold, GraphicsUnit.Point)
+        CashBind() : Grid.Font = New Font("Verdana", 9, FontStyle.Bold, GraphicsUnit.Point)
         ' Flag 1 means a new entry. MoveFields sets Flag 2 when a saved voucher is loaded.
         PartyType = "" : FilterCode = "" : BToB = "" : OVno = "" : Flag = 1
         ' cVtype must be set before GetVchrNo or MoveFields run, because it chooses the number

@@ -19,7 +19,7 @@ Public Class trnRecvMfgr
         End If
 
         txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
-        dgvProcess.Font = New Font("Verdna", 8, FontStyle.Bold, GraphicsUnit.Point)
+        dgvProcess.Font = New Font("Verdana", 8, FontStyle.Bold, GraphicsUnit.Point)
         ' Column 3 is Start Date.
         dgvProcess.Columns(3).DefaultCellStyle.Format = "dd/MM/yyyy"
         ShowRunningProcess()
