@@ -22,7 +22,7 @@ Friend Module Ui
     Private ModalFailure As Exception
     Private ReadOnly Handled As New HashSet(Of Form)
 
-    Public Sub Run(ByVal steps As Action)
+    Public Sub Run(ByVal steps As Action, Optional ByVal seconds As Integer = 60)
         If UiThread Is Nothing Then
             UiThread = New Thread(Sub()
                                       Session.UseCulture()
@@ -57,7 +57,7 @@ Friend Module Ui
                          done.Set()
                      End Try
                  End Sub)
-        If Not done.Wait(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("the user-interface steps did not end; messages: " & String.Join(" | ", Messages) & "; modal forms: " & String.Join(", ", ModalForms))
+        If Not done.Wait(TimeSpan.FromSeconds(seconds)) Then Throw New TimeoutException("the user-interface steps did not end; messages: " & String.Join(" | ", Messages) & "; modal forms: " & String.Join(", ", ModalForms))
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 

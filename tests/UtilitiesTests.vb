@@ -508,7 +508,7 @@ Public Class UtilitiesTests
                    Assert.Equal(2, Ui.Messages.Count)
                    Assert.True(IO.Directory.Exists(folder))
                    Ui.CloseAll()
-               End Sub)
+               End Sub, 120) ' the backup waits out its 30 s connect timeout on both servers it tries
     End Sub
 
     <Fact>
