@@ -600,6 +600,8 @@ Public Class RetailTests
     Public Sub J37_MetalTransferTakesTheDaysRateAndItsDeleteReturnsTheStock()
         Ui.Run(Sub()
                    Session.Start()
+                   ' The seed's rate row is dated; the voucher looks up the rate of its own date, today.
+                   Session.Scalar("UPDATE DailyRatesMas SET Today_date=?", Date.Today)
                    AddItem("G101", "GOLD RING", "GOLD", 100)
                    AddParty("K1", "KARIGAR", "006", "JAIPUR", "")
                    Dim f = Ui.Menu(Of trnMetalTfr)(Function(m) m.mnuMetalPayment)
