@@ -128,8 +128,8 @@ Public Class ExcelConnection
                 Dim ls_sFirstRange As String = "A1"
                 'COLUMN COUNT
                 Dim ls_sSecondRange As String = GetColumnLetter(ta.Tables(0).Columns.Count)
-                ' The target range spans one column per table column, with one extra row for the headers.
-                ' For example, 10 data rows and 5 columns give A1:E11.
+                ' The target range spans one column per table column, with one extra row for the
+                ' headers. For example, 10 data rows and 5 columns give A1:E11.
                 Dim ls_sLastCell As String = ls_sSecondRange & (ta.Tables(0).Rows.Count + 1).ToString
 
                 ls_rgTopLeft = xlWorkSheet.Range(ls_sFirstRange, ls_sLastCell)

@@ -71,16 +71,6 @@ Partial Public Class frmGSTR1_N
             ' The main query selects only 'CREDIT NOTE' rows, so VType is always "C" here.
             If xVTyp = "DEBIT NOTE" Then VType = "D" Else VType = "C"
             Dim ReasonForIssuCreditDebitNote As String = CurrDr!Cn_Doctor.ToString
-            ' The original invoice's number and date are read but not written: the sheet's columns
-            ' 3 and 4 take the note's own number and date.
-            Dim OrgGstInvNo As String = "GST" & CurrDr!CN_AgnstInv.ToString
-            Dim OrgGstinvDt As String = Format(CurrDr!CN_AgnstInvDt, "dd/MM/yyyy")
-            d1 = Mid(OrgGstinvDt, 1, 2)
-            d2 = Mid(OrgGstinvDt, 4, 2)
-            d3 = Mid(OrgGstinvDt, 7, 4)
-            cMonth = ReturnMonthName(d2)
-            cMonth = Mid(cMonth, 1, 3)
-            OrgGstinvDt = d1 & "-" & cMonth & "-" & d3
             CurrCmd = New OleDb.OleDbCommand("SELECT Tr_TaxableAmt,Tr_TaxAmt,Tr_Igst FROM Tax_Calculator WHERE Cno=? And Tr_Canc<>'Y' ", CurrConn)
             CurrCmd.Parameters.AddWithValue("@Cno", xCno)
             dr1 = CurrCmd.ExecuteReader

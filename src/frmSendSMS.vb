@@ -54,7 +54,8 @@ Public Class frmSendSMS
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         Try
 
-            ' Uses the port as btnSMS left it; any exception, such as a closed port, is shown to the user.
+            ' Uses the port as btnSMS left it; any exception, such as a closed port, is shown to the
+            ' user.
             With SerialPort
                 .Write("at+cmgf=1" + vbCrLf)
                 System.Threading.Thread.Sleep(1000)

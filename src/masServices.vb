@@ -203,7 +203,8 @@ Public Class masServices
             Dim row As Integer = Grid.RowCount
             Dim c As DataGridViewCell = Grid.CurrentCell
             ' Enter steps to the next cell, wrapping to column 0 of the next row. It stays put on
-            ' the last cell, and like the KeyPress handlers it closes the form only in pick-list mode.
+            ' the last cell, and like the KeyPress handlers it closes the form only in pick-list
+            ' mode.
             If c.ColumnIndex = col - 1 Then
                 If c.RowIndex < row - 1 Then
                     Grid.CurrentCell = Grid.Item(0, c.RowIndex + 1)

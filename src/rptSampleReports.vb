@@ -516,8 +516,8 @@ Public Class rptSampleReports
             Dim cCount As Integer = dgv.ColumnCount
             Dim rCount As Integer = dgv.RowCount
             Dim cCell As DataGridViewCell = dgv.CurrentCell
-            ' Enter moves one visible cell right and wraps to the first cell of the next row. It stops on
-            ' the last cell of the last row.
+            ' Enter moves one visible cell right and wraps to the first cell of the next row. It
+            ' stops on the last cell of the last row.
             If cCell.ColumnIndex = (cCount - 1) Then
                 If cCell.RowIndex < (rCount - 1) Then
                     dgv.CurrentCell = dgv(0, (cCell.RowIndex + 1))

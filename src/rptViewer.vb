@@ -491,9 +491,8 @@ Public Class rptViewer
 
             ' When tData is set and no branch above filled it, the TempFile table from TCn is
             ' filled into ds only after the first SetDataSource call. That is why ds is bound a
-            ' second time below: the report
-            ' has to see the added table. TempData then becomes the database name instead of
-            ' myDataBaseName.
+            ' second time below: the report has to see the added table. TempData then becomes the
+            ' database name instead of myDataBaseName.
             With crConnectionInfo
                 If tData Then
                     Dim da As New OleDb.OleDbDataAdapter("Select * From TempFile", TCn)

@@ -346,8 +346,8 @@ Partial Public Class trnSaleKachhiWS
                     End Try
 
                     rRate = Val(dgvRecd(3, i).Value)
-                    ' Fine metal received, e.g. weight 200 at rate 100 gives 200. The next line takes
-                    ' off the per-thousand deduction from column 4.
+                    ' Fine metal received, e.g. weight 200 at rate 100 gives 200. The next line
+                    ' takes off the per-thousand deduction from column 4.
                     rAmount = System.Math.Round(rWeight * rRate / 100, 3)
                     rAmount = Val(rAmount - rAmount * rSC / 1000)
 

@@ -452,8 +452,8 @@ Public Class trnSampleKachhi
 
         Dim xStnWt, xGemBal As Double
         Try
-            ' An exception anywhere in this loop ends the balance adjustments and goes to the caller.
-            ' The two deletes above have already run by then.
+            ' An exception anywhere in this loop ends the balance adjustments and goes to the
+            ' caller. The two deletes above have already run by then.
             For i = 0 To DeleteGrid.Rows.Count - 1
                 xCode = ""
                 If DeleteGrid.Item(0, i).Value = "" Then
