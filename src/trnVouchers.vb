@@ -140,7 +140,7 @@ Public Class trnVouchers
     End Sub
     ''' <summary>
     ''' Loads an existing voucher of this type by number. Padding lets 42 match 000042. On a match
-    ''' the form switches to Modify and keeps the Cno for the save. On no match Flag is unchanged.
+    ''' the form switches to Modify and keeps the Cno for the save. On no match Flag returns to 1.
     ''' </summary>
     Private Sub CheckOldVoucher()
 
@@ -168,6 +168,8 @@ Public Class trnVouchers
             txtLCityPin.Text = CurrDr("City_Name").ToString & "  " & CurrDr("City_Pin").ToString
             txtFromCode.Text = CurrDr("Cn_Form").ToString
             cmbFrom.Text = CurrDr("FromParty").ToString
+        Else
+            Flag = 1
         End If
         CurrDr.Close()
         CurrConn.Close()
@@ -216,6 +218,7 @@ Public Class trnVouchers
                 Else
                     xPrCType = "Cr"
                 End If
+                txtLBalance.Text = xPrBal & " " & xPrCType
                 FirstHead = CurrDr("Grp_Code")
             End If
             If Not CurrDr.IsClosed Then CurrDr.Close()
@@ -246,11 +249,11 @@ Public Class trnVouchers
         End If
     End Sub
     ''' <summary>
-    ''' This only switches the mode. Load the voucher by its number first, so xControlNo holds its
+    ''' Unless already in modify mode, this loads the voucher by its number, so xControlNo holds its
     ''' Cno.
     ''' </summary>
     Private Sub CmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
-        Flag = 2
+        If Flag <> 2 Then Call CheckOldVoucher()
         txtLCode.Focus()
     End Sub
 
@@ -275,6 +278,8 @@ Public Class trnVouchers
 
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim xRowNo As Int32 = 1
+        Dim xOldPrCode As String = ""
+        Dim xOldFromCode As String = ""
         ' Month first. Mid below picks the parts by position, so 5 March 2024 gives "03/05/2024",
         ' cMM "03", cDD "05", cYY "2024". The same text goes into the SQL as the voucher date.
         Dim VchrDatePick As String = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
@@ -312,13 +317,22 @@ Public Class trnVouchers
             End If
             If Not CurrDr.IsClosed Then CurrDr.Close()
 
+            ' The From code is taken again from the name shown.
+            Call cmbFrom_SelectedIndexChanged(cmbFrom, EventArgs.Empty)
+            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             CurrCmd = New OleDbCommand("Select * FROM Party_Mas WHERE Pr_Code=? ", CurrConn)
             CurrCmd.Parameters.AddWithValue("@Pr_Code", Me.txtFromCode.Text)
             CurrDr = CurrCmd.ExecuteReader
-            ' If the From code is not found, SecondHead keeps the last value it held.
+            ' If the From code is not found, the save stops.
             If CurrDr.HasRows = True Then
                 CurrDr.Read()
                 SecondHead = CurrDr("Grp_Code")
+            Else
+                CurrDr.Close()
+                CurrConn.Close()
+                MsgBox("Please select the From party")
+                cmbFrom.Focus()
+                Exit Sub
             End If
             If Not CurrDr.IsClosed Then CurrDr.Close()
 
@@ -360,6 +374,9 @@ Public Class trnVouchers
                 CurrCmd.CommandType = CommandType.Text
                 CurrDr = CurrCmd.ExecuteReader
                 If CurrDr.HasRows Then
+                    CurrDr.Read()
+                    xOldPrCode = CurrDr("Pr_Code").ToString
+                    xOldFromCode = CurrDr("Cn_Form").ToString
                     ' The reader is closed first because the same command and connection run the
                     ' next statement.
                     If Not CurrDr.IsClosed Then CurrDr.Close()
@@ -484,10 +501,12 @@ Public Class trnVouchers
                 ' outside the transaction, so the header is updated rather than inserted twice.
                 Flag = 3
                 MsgBox("Voucher Saved...")
-                ' Balances are corrected only after the commit, for both the party and the From
-                ' party.
+                ' Balances are corrected only after the commit, for the party, the From party and
+                ' any party the voucher held before.
                 Call CorrectLedgerBalance(txtLCode.Text)
                 Call CorrectLedgerBalance(txtFromCode.Text)
+                If xOldPrCode <> "" And xOldPrCode <> txtLCode.Text And xOldPrCode <> txtFromCode.Text Then Call CorrectLedgerBalance(xOldPrCode)
+                If xOldFromCode <> "" And xOldFromCode <> txtLCode.Text And xOldFromCode <> txtFromCode.Text Then Call CorrectLedgerBalance(xOldFromCode)
 
             Catch ex As Exception
                 ' Undoes only the header and ledger writes made inside this transaction.
@@ -508,6 +527,17 @@ Public Class trnVouchers
             txtVoucherNo.Text = Microsoft.VisualBasic.Right("000000" & Microsoft.VisualBasic.Trim(txtVoucherNo.Text), 6)
             If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             If Not CurrDr.IsClosed Then CurrDr.Close()
+            Dim xOldPrCode As String = ""
+            Dim xOldFromCode As String = ""
+            CurrCmd = New OleDbCommand("SELECT Pr_Code, Cn_Form FROM Consolidate_Trn WHERE VType=? And VchrNo=? ", CurrConn)
+            CurrCmd.Parameters.AddWithValue("@VType", If(vType, ""))
+            CurrCmd.Parameters.AddWithValue("@VchrNo", txtVoucherNo.Text)
+            CurrDr = CurrCmd.ExecuteReader
+            If CurrDr.Read() Then
+                xOldPrCode = CurrDr("Pr_Code").ToString
+                xOldFromCode = CurrDr("Cn_Form").ToString
+            End If
+            CurrDr.Close()
             CurrCmd = New OleDbCommand("Delete FROM Consolidate_Trn  WHERE VType=? And VchrNo=? ", CurrConn)
             CurrCmd.Parameters.AddWithValue("@VType", If(vType, ""))
             CurrCmd.Parameters.AddWithValue("@VchrNo", txtVoucherNo.Text)
@@ -517,6 +547,9 @@ Public Class trnVouchers
             CurrCmd.Parameters.AddWithValue("@VType", If(vType, ""))
             CurrCmd.Parameters.AddWithValue("@VchrNo", txtVoucherNo.Text)
             CurrCmd.ExecuteNonQuery()
+            CurrConn.Close()
+            If xOldPrCode <> "" Then Call CorrectLedgerBalance(xOldPrCode)
+            If xOldFromCode <> "" Then Call CorrectLedgerBalance(xOldFromCode)
 
             MessageBox.Show("Record Delete!")
         End If
@@ -529,8 +562,8 @@ Public Class trnVouchers
         Me.Close()
     End Sub
     ''' <summary>
-    ''' The From party is found by name. The save uses its code from txtFromCode, which keeps its
-    ''' old value if no name matches.
+    ''' The From party is found by name. The save uses its code from txtFromCode, which is cleared
+    ''' if no name matches.
     ''' </summary>
     Private Sub cmbFrom_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbFrom.SelectedIndexChanged
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
@@ -541,6 +574,8 @@ Public Class trnVouchers
             CurrDr.Read()
             Me.txtFromCode.Text = CurrDr("Pr_Code").ToString
             SecondHead = CurrDr("Grp_Code").ToString
+        Else
+            Me.txtFromCode.Text = ""
         End If
         If Not CurrDr.IsClosed Then CurrDr.Close()
         CurrConn.Close()
