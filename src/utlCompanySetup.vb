@@ -54,8 +54,8 @@ Public Class utlCompanySetup
             txtPhone.Text = CurrDr.Item("Company_Phone").ToString
             txtFax.Text = CurrDr.Item("Company_Fax").ToString
             txtGSTNO.Text = CurrDr.Item("Company_GSTNO").ToString
-            txtSTART_DATE.Text = DateValue(CStr(IIf(Not IsDBNull(CurrDr.Item("Start_Date")), CurrDr.Item("Start_Date"), "")))
-            txtEND_DATE.Text = DateValue(CStr(IIf(Not IsDBNull(CurrDr.Item("End_Date")), CurrDr.Item("End_Date"), "")))
+            txtSTART_DATE.Text = If(IsDBNull(CurrDr.Item("Start_Date")), "", CStr(DateValue(CStr(CurrDr.Item("Start_Date")))))
+            txtEND_DATE.Text = If(IsDBNull(CurrDr.Item("End_Date")), "", CStr(DateValue(CStr(CurrDr.Item("End_Date")))))
             ' The dates are normalised to dd/MM/yyyy because the code below and cmdSave_Click read
             ' day, month and year by fixed character positions.
             If txtSTART_DATE.Text <> "" Then txtSTART_DATE.Text = Format(DateValue(txtSTART_DATE.Text), "dd/MM/yyyy")
@@ -98,7 +98,7 @@ Public Class utlCompanySetup
             Else
                 xEYr = SYr & "/" & EYr & "/" & xSYr
             End If
-            dtpStartDate.Value = DateValue(xEYr)
+            If Len(xEYr) = 10 Then dtpStartDate.Value = DateValue(xEYr)
 
             SYr = Mid$(txtEND_DATE.Text, 1, 2)
             EYr = Mid$(txtEND_DATE.Text, 4, 2)
@@ -154,6 +154,11 @@ Public Class utlCompanySetup
         Me.Close()
     End Sub
 
+    Private Sub utlCompanySetup_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        If nCn IsNot Nothing Then nCn.Dispose()
+        If nTCn IsNot Nothing Then nTCn.Dispose()
+    End Sub
+
     ''' <summary>
     ''' This replaces the designer's fixed state list with State_Mas rows. Items are cleared before
     ''' DataSource is set, because a bound combo's Items cannot be changed. It uses CurrConn, not
@@ -198,7 +203,7 @@ Public Class utlCompanySetup
         If nCn.State = ConnectionState.Closed Then nCn.Open()
         ' The row is matched on the session CompCode, not on txtCompCode, so editing the code box
         ' does not move the record. Financial_Year takes the short form held in nYFile.
-        CurrCmd = New OleDbCommand("UPDATE ParamFile SET Company_Name=?,Company_Address=?,Company_City=?,Company_Pin=?,Company_Phone=?,Company_Fax=?,Company_GSTNO=?,START_DATE=?,END_DATE=?,Financial_Year=?,Company_PAN=?,Email=?,WebSite=? WHERE Company_Code=? ", nCn)
+        CurrCmd = New OleDbCommand("UPDATE ParamFile SET Company_Name=?,Company_Address=?,Company_City=?,Company_Pin=?,Company_Phone=?,Company_Fax=?,Company_GSTNO=?,START_DATE=?,END_DATE=?,Financial_Year=?,Company_PAN=?,Email=?,WebSite=? WHERE Company_Code=? And Financial_Year=? ", nCn)
         CurrCmd.Parameters.AddWithValue("@Company_Name", txtCompany.Text)
         CurrCmd.Parameters.AddWithValue("@Company_Address", txtAddress.Text)
         CurrCmd.Parameters.AddWithValue("@Company_City", txtCity.Text)
@@ -214,6 +219,7 @@ Public Class utlCompanySetup
         CurrCmd.Parameters.AddWithValue("@Email", txtMail.Text)
         CurrCmd.Parameters.AddWithValue("@WebSite", txtWeb.Text)
         CurrCmd.Parameters.AddWithValue("@Company_Code", If(CompCode, ""))
+        CurrCmd.Parameters.AddWithValue("@OldFinancial_Year", If(FinYear, ""))
         CurrCmd.ExecuteNonQuery()
         CurrCmd = New OleDbCommand("UPDATE Setup_Box SET STATE=? WHERE Company_Code=?", nCn)
         CurrCmd.Parameters.AddWithValue("@STATE", CmbState.Text)
@@ -263,6 +269,7 @@ Public Class utlCompanySetup
             WriteString("Data " & CompCode & " " & nYFile, "Path", MainData, System.Windows.Forms.Application.StartupPath & "\CONFIG.INI")
             ProcedureName = ""
         End If
+        nTCn.Close()
         ' The logo is saved only for ACCESS. It is re-encoded as JPEG every time, including when
         ' the noImage default is showing.
         If DatabaseType = "ACCESS" Then
@@ -354,11 +361,13 @@ Public Class utlCompanySetup
             oFd.Filter = "Image File (*.jpg;*.bmp;*.gif;*.png;*.*)|*.jpg;*.bmp;*.gif;*.png;*.*"
             If oFd.ShowDialog() = DialogResult.OK Then
                 ImageFilename = oFd.FileName
-                Dim bm As New Bitmap(ImageFilename)
+                Dim bm As Bitmap
+                ' The image is copied so the chosen file is not held open while it is in use.
+                Using src As New Bitmap(ImageFilename)
+                    bm = New Bitmap(src)
+                End Using
                 LogoBox.SizeMode = PictureBoxSizeMode.StretchImage
                 LogoBox.Image = bm
-                ' Image.FromFile keeps the chosen file open while the image is in use.
-                LogoBox.Image = Image.FromFile(oFd.FileName)
 
             End If
             oFd = Nothing
