@@ -262,6 +262,7 @@ Public Class utlHelpTopics
             ' This branch builds its three lines inline and does not use the msg fields.
             txtText.Text = "(1)If You Want To Take Local Sale Bill Printout in Printed Bill then type Local Sale Invoice(LS1) And Central Sale Invoice for (CS1) " + Environment.NewLine + "(2)If you want to take Printout in plain paper for A4 Size in local Sale Invoice(LS2) And Central Sale Invoice for (CS2) " + Environment.NewLine + "(3)If you want to take Printout in plain paper for Half Size Size in local Sale Invoice(LS3) And Central Sale Invoice for (CS3)"
         ElseIf nodeText = ("Modify Company") Then
+            txtHeader.Text = "About The Administration Tool"
             txtHeader1.Text = "Change the Company Parameters"
             txtText.Text = "(1)You Can Change any fields for company like e.g.CompanyName,Company Address,PinNo,TinNo,CstNo,DlNo,PhoneNo,FaxNo " + Environment.NewLine + "(2)Amount Filed is Related to the Retail Bill Amount for only Counter Sale Bill Only " + Environment.NewLine + "(3) if You Want to take Some Remarks in every Sale Bill Prinout type the text for Printing Remarks Text Options"
         ElseIf nodeText = ("Registration") Then
