@@ -54,6 +54,7 @@ Public Class utlInventoryAuditor
         dgv2.DataSource = bnd
         ProgressBar1.Visible = True
         ProgressBar1.Maximum = dgv2.RowCount()
+        ProgressBar1.Value = 0
         Try
             ' Null transaction columns are rewritten as '0' across the whole table before the
             ' per-item pass.
@@ -84,13 +85,14 @@ Public Class utlInventoryAuditor
 
                 Loop : oDr.Close()
 
-                ' In SQL, a NULL Tr_Canc fails "<>'Y'", so rows with no cancel flag are left out
-                ' of the balance along with cancelled ones.
-                CurrCmd = New OleDbCommand("Select * FROM Item_Trn WHERE Itm_Code=? And Tr_Canc<>'Y' ", CurrConn) : AddParam(CurrCmd, Icode) : CurrCmd.ExecuteNonQuery()
+                ' In SQL, a NULL Tr_Canc fails "<>'Y'", so rows with no cancel flag are matched
+                ' by IS NULL and kept in the balance; only cancelled ones are left out.
+                CurrCmd = New OleDbCommand("Select * FROM Item_Trn WHERE Itm_Code=? And (Tr_Canc<>'Y' OR Tr_Canc IS NULL) ", CurrConn) : AddParam(CurrCmd, Icode) : CurrCmd.ExecuteNonQuery()
                 oDr = CurrCmd.ExecuteReader()
                 tQty = 0 : qty = 0
                 TWt = 0 : Wt = 0 : tPuer = 0 : Puer1 = 0 : Qnty = 0 : Weight = 0 : Purew = 0
                 Dim issuestontes, receivestones, systemWT As Double
+                receivestones = 0 : issuestontes = 0
 
                 Do While oDr.Read
 
@@ -101,13 +103,13 @@ Public Class utlInventoryAuditor
                     Purew = Purew + Val(oDr("Tr_PureWRec").ToString)
                     Puer1 = Puer1 + Val(oDr("Tr_PureWIss").ToString)
 
-                    ' StoneWt is assigned, not summed. Only the last receipt row's and the last
-                    ' issue row's values reach Itm_GemBal through systemWT.
+                    ' StoneWt is summed over the receipt rows and over the issue rows; the
+                    ' difference reaches Itm_GemBal through systemWT.
                     If Val(oDr("Tr_Qrec").ToString) > 0 Then
-                        receivestones = Val(oDr("StoneWt").ToString)
+                        receivestones = receivestones + Val(oDr("StoneWt").ToString)
                     End If
                     If Val(oDr("Tr_Qiss").ToString) > 0 Then
-                        issuestontes = Val(oDr("StoneWt").ToString)
+                        issuestontes = issuestontes + Val(oDr("StoneWt").ToString)
                     End If
                 Loop : oDr.Close()
 
@@ -228,6 +230,7 @@ Public Class utlInventoryAuditor
             End If
 
         Loop
+        CurrDr.Close()
         MsgBox("Work Completed.")
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -274,7 +277,7 @@ Public Class utlInventoryAuditor
         Try
             For rowcount = 0 To dgv2.RowCount() - 1
                 ICode = dgv2.Item(0, rowcount).Value
-                tCmd.CommandText = "Select * FROM Item_Trn WHERE Itm_Code=? And Tr_Canc<>'Y' "
+                tCmd.CommandText = "Select * FROM Item_Trn WHERE Itm_Code=? And (Tr_Canc<>'Y' OR Tr_Canc IS NULL) "
                 tCmd.Parameters.Clear() : AddParam(tCmd, ICode)
                 tCmd.CommandType = CommandType.Text : dr1 = tCmd.ExecuteReader
 
@@ -302,9 +305,9 @@ Public Class utlInventoryAuditor
                         TotQ = TotQ + OutQty + InFree
                     ElseIf trtype = "OPENING STOCK" Then
                         ' Only OutFree is divided by trcnv, by operator precedence. With INQty 10,
-                        ' OutFree 4 and trcnv 2 this adds 12. A zero trcnv gives an infinite or
-                        ' NaN Double rather than an exception.
-                        CurrQ = Math.Round(CurrQ + INQty + OutFree / trcnv, 2)
+                        ' OutFree 4 and trcnv 2 this adds 12. A zero OutFree adds nothing; a zero
+                        ' trcnv with a nonzero OutFree gives an infinite Double rather than an exception.
+                        CurrQ = Math.Round(CurrQ + INQty + If(OutFree = 0, 0.0, OutFree / trcnv), 2)
                     End If
                 Loop : dr1.Close()
 
@@ -355,9 +358,9 @@ Public Class utlInventoryAuditor
             Do While (dr1.Read = True)
                 trws = dr1("Tr_Ws").ToString
                 trcanc = dr1("Tr_Canc").ToString
-                ' Only an exact "N" counts here; an empty flag is skipped, unlike Button3_Click,
-                ' where empty is treated as "N".
-                If trws <> "Y" And trcanc = "N" Then
+                ' Any flag other than "Y" counts here; an empty flag is treated as "N", as in
+                ' Button3_Click.
+                If trws <> "Y" And trcanc <> "Y" Then
                     trcnv = Val(dr1("Tr_Conv").ToString)
                     trtype = dr1("VType").ToString
                     INQty = Val(dr1("Tr_Qrec").ToString)
@@ -376,8 +379,8 @@ Public Class utlInventoryAuditor
                         TotQ = TotQ + OutQty + InFree
                     ElseIf trtype = "OPENING STOCK" Then
                         ' Same precedence as the opening-stock rule in Button4_Click: only OutFree
-                        ' is divided by the conversion factor.
-                        CurrQ = Math.Round(CurrQ + INQty + OutFree / trcnv, 2)
+                        ' is divided by the conversion factor, and a zero OutFree adds nothing.
+                        CurrQ = Math.Round(CurrQ + INQty + If(OutFree = 0, 0.0, OutFree / trcnv), 2)
                     End If
                 End If
             Loop
@@ -464,6 +467,7 @@ Public Class utlInventoryAuditor
 
             End If
         Loop
+        CurrDr.Close()
         ' The form closes itself when the rebuild ends.
         Close()
 
