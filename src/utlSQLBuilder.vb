@@ -30,12 +30,12 @@ Public Class utlSQLBuilder
     End Sub
 
     Private Sub cmdExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExecute.Click
-        If MainModule.CurrConn.State = ConnectionState.Closed Then
-            MainModule.CurrConn.Open()
-        End If
         Try
+            If MainModule.CurrConn.State = ConnectionState.Closed Then
+                MainModule.CurrConn.Open()
+            End If
             If TextBox1.Text <> "" Then
-                TrimName = TextBox1.Text.Substring(0, 6)
+                TrimName = TextBox1.Text.Substring(0, Min(6, TextBox1.Text.Length))
                 If UCase(TrimName) = "SELECT" Then
                     Dim ds As New DataSet()
 
@@ -58,6 +58,7 @@ Public Class utlSQLBuilder
 
                     MainModule.CurrCmd = New OleDbCommand(TextBox1.Text, MainModule.CurrConn)
                     MainModule.CurrDr = MainModule.CurrCmd.ExecuteReader()
+                    MainModule.CurrDr.Close()
                 End If
                 MsgBox("Query Executed Sucessfully")
             Else
