@@ -50,19 +50,27 @@ Public Class utlWallpaperChanger
     Public Function SetDesktop(ByVal strFilename As String) As Boolean
         Try
             ' Windows reports failure through the return value rather than an exception, so True
-            ' means only that the call was made.
-            SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, strFilename, SPIF_UPDATEINIFILE)
-            Return True
+            ' means the call returned nonzero.
+            Return SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, strFilename, SPIF_UPDATEINIFILE) <> 0
         Catch
             Return False
         End Try
     End Function
 
     Private Sub btsetwallpaper_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btsetwallpaper.Click
+        If PictureBox1.Image Is Nothing OrElse txtWallpaper.Text.Trim() = "" Then
+            MessageBox.Show("No picture is loaded.", "Set Wallpaper", _
+                MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
         SetWallpaper(PictureBox1.Image)
         ' Runs after SetWallpaper, so the desktop ends up on the original file rather than the
         ' bitmap copy.
-        SetDesktop(txtWallpaper.Text)
+        If Not SetDesktop(txtWallpaper.Text) Then
+            MessageBox.Show("The wallpaper could not be changed.", "Set Wallpaper", _
+                MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End If
 
         MessageBox.Show("Wallpaper has been changed", "Set Wallpaper", _
             MessageBoxButtons.OK, MessageBoxIcon.Information)
