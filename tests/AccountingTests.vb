@@ -211,7 +211,7 @@ Public Class AccountingTests
     End Sub
 
     ''' <summary>Saves an amount voucher of the kind the menu item opens: party, amount, the other ledger by name.</summary>
-    Private Shared Sub AmountVoucher(ByVal item As Func(Of MainForm, ToolStripItem), ByVal party As String, ByVal other As String)
+    Private Shared Function AmountVoucher(ByVal item As Func(Of MainForm, ToolStripItem), ByVal party As String, ByVal other As String) As trnVouchers
         Dim f = Ui.Menu(Of trnVouchers)(item)
         C(f, "txtLCode").Text = party
         Key(C(f, "txtLCode"))
@@ -221,15 +221,31 @@ Public Class AccountingTests
         f.cmdSave.PerformClick()
         Assert.Contains("Voucher Saved...", Messages)
         Assert.Equal(0.0, Balance())
-    End Sub
+        Return f
+    End Function
 
     <Fact>
     Public Sub J50_SaleVoucherDebitsThePartyAndCreditsTheSaleLedger()
         Ui.Run(Sub()
                    Session.Start()
                    PartyWithBill("P1", "005", "SALE INVOICE", "INV1", 1000)
-                   AmountVoucher(Function(m) m.mnuSaleV, "P1", "SALES ACCOUNT")
+                   Dim f = AmountVoucher(Function(m) m.mnuSaleV, "P1", "SALES ACCOUNT")
                    Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Cn_Net FROM Consolidate_Trn WHERE Cno LIKE '%VOURCHERS_SV'")))
+                   Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='P1'")))
+                   Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='SALES'")))
+                   ' The next number, typed after the save, is a new voucher: the saved one stays.
+                   C(f, "txtVoucherNo").Text = "2"
+                   Key(C(f, "txtVoucherNo"))
+                   C(f, "txtLCode").Text = "P1"
+                   Key(C(f, "txtLCode"))
+                   Assert.Equal("250 Dr", C(f, "txtLBalance").Text)
+                   C(f, "txtAmount").Text = "100"
+                   C(f, "cmbFrom").Text = "SALES ACCOUNT"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(2L, Session.Scalar("SELECT Count(*) FROM Consolidate_Trn WHERE Cno LIKE '%VOURCHERS_SV'"))
+                   Assert.Equal(350.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='P1'")))
+                   ' Its delete takes it off both parties' balances.
+                   f.cmdDelete.PerformClick()
                    Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='P1'")))
                    Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='SALES'")))
                    Ui.CloseAll()

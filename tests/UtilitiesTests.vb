@@ -133,7 +133,9 @@ Public Class UtilitiesTests
                    Ui.OnModal = Pick(Picture())
                    f.Insert.PerformClick()
                    f.txtAddress.Text = "5 NEW ROAD"
+                   Session.Scalar("INSERT INTO Paramfile (Company_Code,Financial_Year,Company_Address) VALUES ('001','2526','OLD ROAD')")
                    f.cmdSave.PerformClick()
+                   Assert.Equal("OLD ROAD", Session.Scalar("SELECT Company_Address FROM Paramfile WHERE Financial_Year='2526'"))
                    Assert.Equal("5 NEW ROAD", Session.Scalar("SELECT Company_Address FROM Paramfile"))
                    Assert.Equal("5 NEW ROAD", Session.Scalar("SELECT Company_Address FROM Branch"))
                    Assert.Equal("2627", FinYear)
@@ -152,6 +154,10 @@ Public Class UtilitiesTests
                    Session.Scalar("INSERT INTO Item_Trn (Company_Code,Cno,VType,Itm_Code,Tr_QRec,Tr_QIss,Tr_WRec,Tr_WIss,Tr_Canc) VALUES ('001','P1','PURCHASE INVOICE','R1',10,0,100,0,'N')")
                    Session.Scalar("INSERT INTO Item_Trn (Company_Code,Cno,VType,Itm_Code,Tr_QRec,Tr_QIss,Tr_WRec,Tr_WIss,Tr_Canc) VALUES ('001','S1','SALE INVOICE','R1',0,3,0,30,'N')")
                    Session.Scalar("INSERT INTO Batch_Trn (Cno,Itm_Code,Bt_QBal,Bt_WBal,Bt_PureWt) VALUES ('P1','R1',-2,70,0)")
+                   ' Two receipts with stones, one with no cancel flag.
+                   Session.Scalar("INSERT INTO Item_Mas (Itm_Code,Itm_Name,Company_code,Metal_Name) VALUES ('R2','STONE RING','001','GOLD')")
+                   Session.Scalar("INSERT INTO Item_Trn (Company_Code,Cno,VType,Itm_Code,Tr_QRec,Tr_QIss,Tr_WRec,Tr_WIss,StoneWt,Tr_Canc) VALUES ('001','P2','PURCHASE INVOICE','R2',1,0,10,0,1.5,'N'),('001','P3','PURCHASE INVOICE','R2',1,0,10,0,1.5,NULL)")
+                   Session.Scalar("INSERT INTO Batch_Trn (Cno,Itm_Code,Bt_QBal,Bt_WBal,Bt_PureWt) VALUES ('P2','R2',2,20,0)")
                    Dim f = Ui.Menu(Of utlInventoryAuditor)(Function(m) m.mnuInvAuditor)
                    f.Button2.PerformClick()
                    Assert.Contains("Work Done. Total Reords Different Records : 1", Ui.Messages)
@@ -159,6 +165,8 @@ Public Class UtilitiesTests
                    Assert.Equal(70.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas WHERE Itm_Code='R1'")))
                    Assert.Equal(0.0, CDbl(Session.Scalar("SELECT Bt_QBal FROM Batch_Trn")))
                    Assert.Equal({"R1", "0", "7"}, {f.dgv.Item(0, 0).Value, f.dgv.Item(3, 0).Value, f.dgv.Item(4, 0).Value})
+                   Assert.Equal(2.0, CDbl(Session.Scalar("SELECT Itm_QBal FROM Item_Mas WHERE Itm_Code='R2'")))
+                   Assert.Equal(3.0, CDbl(Session.Scalar("SELECT Itm_GemBal FROM Item_Mas WHERE Itm_Code='R2'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -230,6 +238,12 @@ Public Class UtilitiesTests
                    Start()
                    Dim file As String = Picture()
                    Dim f = Ui.Menu(Of utlWallpaperChanger)(Function(m) m.ToolStripMenuItem7)
+                   ' With no picture chosen, the desktop wallpaper is left as it is.
+                   Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Control Panel\Desktop", "Wallpaper", "before.bmp")
+                   f.btsetwallpaper.PerformClick()
+                   Assert.Equal({"No picture is loaded."}, Ui.Messages)
+                   Assert.Equal("before.bmp", Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Control Panel\Desktop", "Wallpaper", ""))
+                   Ui.Messages.Clear()
                    Ui.OnModal = Pick(file)
                    f.btnBrowseFile.PerformClick()
                    Assert.Equal(file, f.txtWallpaper.Text)
