@@ -1,5 +1,0 @@
-Partial Public Class MainForm
-
-    Inherits System.Windows.Forms.Form
-
-End Class
