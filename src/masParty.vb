@@ -39,6 +39,58 @@ Partial Public Class masParty
     Friend WithEvents Label24 As System.Windows.Forms.Label
     Friend WithEvents Label23 As Label
     Friend WithEvents chkTCS As CheckBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents lblHeader As System.Windows.Forms.Label
+    Friend WithEvents cmbODbCr As System.Windows.Forms.ComboBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtObal As System.Windows.Forms.TextBox
+    Friend WithEvents Grid As System.Windows.Forms.DataGridView
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents txtGSTNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtFax As System.Windows.Forms.TextBox
+    Friend WithEvents txtPhone As System.Windows.Forms.TextBox
+    Friend WithEvents txtPin As System.Windows.Forms.TextBox
+    Friend WithEvents txtLicNo As System.Windows.Forms.TextBox
+    Friend WithEvents cmbGroup As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtName As System.Windows.Forms.TextBox
+    Friend WithEvents txtCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents myToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdDelete As System.Windows.Forms.Button
+    Friend WithEvents cmdExit As System.Windows.Forms.Button
+    Friend WithEvents cmdAdd As System.Windows.Forms.Button
+    Friend WithEvents cmdBottom As System.Windows.Forms.Button
+    Friend WithEvents cmdEdit As System.Windows.Forms.Button
+    Friend WithEvents cmdNext As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents cmdPrevious As System.Windows.Forms.Button
+    Friend WithEvents cmdRefresh As System.Windows.Forms.Button
+    Friend WithEvents cmdTop As System.Windows.Forms.Button
+    Friend WithEvents txtGetVchrNo As System.Windows.Forms.TextBox
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnSecondary As System.Windows.Forms.RadioButton
+    Friend WithEvents btnPrimary As System.Windows.Forms.RadioButton
+    Friend WithEvents LblUnderParty As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblUnderName As System.Windows.Forms.Label
+    Friend WithEvents txtUnder As System.Windows.Forms.TextBox
+    Friend WithEvents grpSelector As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCode As System.Windows.Forms.RadioButton
+    Friend WithEvents btnAddress As System.Windows.Forms.RadioButton
+    Friend WithEvents btnTelephone As System.Windows.Forms.RadioButton
 
     ''' <summary>
     ''' One DataSet is created per form instance and lives as long as the form.
