@@ -32,6 +32,71 @@ Partial Public Class trnBankVoucher
     Friend WithEvents lblCashBal As System.Windows.Forms.Label
     Friend WithEvents HeaderText As System.Windows.Forms.Label
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Private WithEvents LblAddress As System.Windows.Forms.Label
+    Private WithEvents LblPrName As System.Windows.Forms.Label
+    Private WithEvents lblVNo As System.Windows.Forms.Label
+    Private WithEvents dtpChqDate As System.Windows.Forms.DateTimePicker
+    Private WithEvents cboBankName As System.Windows.Forms.ComboBox
+    Private WithEvents txtLCode As System.Windows.Forms.TextBox
+    Private WithEvents label5 As System.Windows.Forms.Label
+    Private WithEvents txtAmount As System.Windows.Forms.TextBox
+    Private WithEvents label10 As System.Windows.Forms.Label
+    Private WithEvents dtpVoucherDate As System.Windows.Forms.DateTimePicker
+    Private WithEvents label11 As System.Windows.Forms.Label
+    Private WithEvents label6 As System.Windows.Forms.Label
+    Private WithEvents txtPBank As System.Windows.Forms.TextBox
+    Private WithEvents lblVdate As System.Windows.Forms.Label
+    Private WithEvents Label100 As System.Windows.Forms.Label
+    Private WithEvents lblAmt As System.Windows.Forms.Label
+    Private WithEvents txtVoucherNo As System.Windows.Forms.TextBox
+    Private WithEvents txtChqNo As System.Windows.Forms.TextBox
+    Private WithEvents txtNarration As System.Windows.Forms.TextBox
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Private WithEvents txtUnadjustedAmt As System.Windows.Forms.TextBox
+    Private WithEvents Label4 As System.Windows.Forms.Label
+    Private WithEvents txtAdjustedAmt As System.Windows.Forms.TextBox
+    Private WithEvents Label3 As System.Windows.Forms.Label
+    Private WithEvents txtFinYear As System.Windows.Forms.TextBox
+    Private WithEvents txtCno As System.Windows.Forms.TextBox
+    Private WithEvents txtControlNo As System.Windows.Forms.TextBox
+    Private WithEvents txtBankCode As System.Windows.Forms.TextBox
+    Private WithEvents txtBankName As System.Windows.Forms.TextBox
+    Private WithEvents txtVoucherDate As System.Windows.Forms.TextBox
+    Private WithEvents txtChqDate As System.Windows.Forms.TextBox
+    Friend WithEvents lblCBal As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Grid As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents txtDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents DataGridViewTextBoxColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DelGrid As System.Windows.Forms.DataGridView
+    Friend WithEvents PanelSaved As System.Windows.Forms.Panel
+    Private WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column17 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgv2 As System.Windows.Forms.DataGridView
+    Friend WithEvents lblUser As System.Windows.Forms.Label
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
 
     ''' <summary>
     ''' These readers are held at form level rather than per method. An open OleDbDataReader keeps
