@@ -26,6 +26,67 @@ Partial Public Class trnCashVoucher
     Friend WithEvents lblCashBal As System.Windows.Forms.Label
     Friend WithEvents HeaderText As System.Windows.Forms.Label
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Private WithEvents lblVNo As System.Windows.Forms.Label
+    Private WithEvents txtCashCode As System.Windows.Forms.TextBox
+    Private WithEvents txtControlNo As System.Windows.Forms.TextBox
+    Private WithEvents txtAmount As System.Windows.Forms.TextBox
+    Private WithEvents dtpVoucherDate As System.Windows.Forms.DateTimePicker
+    Private WithEvents txtCno As System.Windows.Forms.TextBox
+    Private WithEvents txtVoucherDate As System.Windows.Forms.TextBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents cmdPrint As System.Windows.Forms.Button
+    Friend WithEvents cmdDelete As System.Windows.Forms.Button
+    Friend WithEvents cmdExit As System.Windows.Forms.Button
+    Friend WithEvents cmdAdd As System.Windows.Forms.Button
+    Friend WithEvents cmdBottom As System.Windows.Forms.Button
+    Friend WithEvents cmdEdit As System.Windows.Forms.Button
+    Friend WithEvents cmdNext As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents cmdPrevious As System.Windows.Forms.Button
+    Friend WithEvents cmdRefresh As System.Windows.Forms.Button
+    Friend WithEvents cmdTop As System.Windows.Forms.Button
+    Private WithEvents txtFinYear As System.Windows.Forms.TextBox
+    Private WithEvents txtNarration As System.Windows.Forms.TextBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Private WithEvents Label8 As System.Windows.Forms.Label
+    Private WithEvents txtLCode As System.Windows.Forms.TextBox
+    Private WithEvents label11 As System.Windows.Forms.Label
+    Private WithEvents cboCashName As System.Windows.Forms.ComboBox
+    Private WithEvents txtUnadjustedAmt As System.Windows.Forms.TextBox
+    Private WithEvents Label4 As System.Windows.Forms.Label
+    Private WithEvents txtAdjustedAmt As System.Windows.Forms.TextBox
+    Private WithEvents Label3 As System.Windows.Forms.Label
+    Private WithEvents lblVdate As System.Windows.Forms.Label
+    Private WithEvents Label100 As System.Windows.Forms.Label
+    Private WithEvents lblAmt As System.Windows.Forms.Label
+    Private WithEvents txtVoucherNo As System.Windows.Forms.TextBox
+    Private WithEvents LblPrName As System.Windows.Forms.Label
+    Private WithEvents LblAddress As System.Windows.Forms.Label
+    Private WithEvents txtCashName As System.Windows.Forms.TextBox
+    Friend WithEvents lblCBal As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Grid As System.Windows.Forms.DataGridView
+    Private WithEvents txtDiscount As System.Windows.Forms.TextBox
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn9 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn14 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DelGrid As System.Windows.Forms.DataGridView
+    Friend WithEvents PanelSaved As System.Windows.Forms.Panel
+    Private WithEvents Label1 As System.Windows.Forms.Label
+    Private WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Column15 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column16 As System.Windows.Forms.DataGridViewTextBoxColumn
 
     ''' <summary>
     ''' This one reader field is shared by the whole form. An open OleDbDataReader keeps its
