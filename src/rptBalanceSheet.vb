@@ -119,7 +119,7 @@ Public Class rptBalanceSheet
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         Dim I, l As Integer
-        Dim xPrCode, xPrName, d1 As String
+        Dim xPrCode, xPrName As String
         Dim xLibAsAmtD, xLibAsAmtC As Double
 
         If TCn.State = ConnectionState.Closed Then TCn.Open()
@@ -404,8 +404,7 @@ Public Class rptBalanceSheet
                 xLibAsAmtC = 0
                 ' Parties are picked when either their own group or their Pr_Under matches this
                 ' group code.
-                d1 = "SELECT * FROM PARTY_MAS WHERE GRP_CODE=? OR PR_UNDER=? "
-                cmd1 = New OleDbCommand(d1, CurrConn)
+                cmd1 = New OleDbCommand("SELECT * FROM PARTY_MAS WHERE GRP_CODE=? OR PR_UNDER=? ", CurrConn)
                 cmd1.Parameters.AddWithValue("@Grp_Code", xGrpCode)
                 cmd1.Parameters.AddWithValue("@Pr_Under", xGrpCode)
                 dr1 = cmd1.ExecuteReader

@@ -75,13 +75,11 @@ Public Class rptGPCalc
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim selectedDate As Date = dtpFromDate.Value
-        txtFromDate.Text = Format(selectedDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim selectedDate As Date = dtpToDate.Value
-        txtToDate.Text = Format(selectedDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtFromDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFromDate.KeyPress

@@ -147,13 +147,11 @@ Public Class rptGSTVchrWise
     ''' cmdOk_Click checks.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim [cDate] As Date = dtpFromDate.Value
-        txtFromDate.Text = Format([cDate], "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
         txtFromDate.Focus()
     End Sub
     Private Sub dtpToDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim [cDate] As Date = dtpToDate.Value
-        txtToDate.Text = Format([cDate], "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
         txtToDate.Focus()
     End Sub
     ''' <summary>
@@ -276,15 +274,15 @@ Public Class rptGSTVchrWise
             strSQL = "SELECT VchrDt,Bill_Series,VchrNo,Pr_Name,Pr_GSTNo,Cn_Net,Cn_IgstTaxableAmt,Cn_IgstAmt,Cn_SgstTaxableAmt,Cn_SgstAmt,Cn_CgstAmt,State_Name,State_Code,Cno FROM Cons_Party WHERE VTYpe='CREDIT NOTE' And Bill_Series='SR' And Cn_ClConv='Y' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Cn_Canc<>'Y' ORDER BY VchrDt,VchrNo "
         End If
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-        Dim cmd As New System.Data.OleDb.OleDbDataAdapter(strSQL, CurrConn)
-        If txtLCode.Text <> "" And strSQL.Contains("Pr_Code=?") Then cmd.SelectCommand.Parameters.AddWithValue("?", txtLCode.Text)
+        Dim da As New System.Data.OleDb.OleDbDataAdapter(strSQL, CurrConn)
+        If txtLCode.Text <> "" And strSQL.Contains("Pr_Code=?") Then da.SelectCommand.Parameters.AddWithValue("?", txtLCode.Text)
         Dim ds As New DataSet
-        cb = New OleDb.OleDbCommandBuilder(cmd)
+        cb = New OleDb.OleDbCommandBuilder(da)
         ds.Clear()
         ' Loading the source schema first gives the table real column types, so the date format
         ' set on column 0 applies to date values.
-        cmd.FillSchema(ds, SchemaType.Source, "Cons_Party")
-        cmd.Fill(ds, "Cons_Party")
+        da.FillSchema(ds, SchemaType.Source, "Cons_Party")
+        da.Fill(ds, "Cons_Party")
         bnd = New BindingSource
         bnd.DataMember = "Cons_Party"
         bnd.DataSource = ds

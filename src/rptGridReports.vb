@@ -316,13 +316,11 @@ Public Class rptGridReports
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim xDate As DateTime = dtpFromDate.Value
-        txtFromDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim xDate As DateTime = dtpToDate.Value
-        txtToDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     ''' <summary>

@@ -98,15 +98,11 @@ Public Class rptGroupedPnL
     ''' expects.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim xFromDate As Date
-        xFromDate = dtpFromDate.Value
-        txtFromDate.Text = Format(xFromDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim xToDate As Date
-        xToDate = dtpToDate.Value
-        txtToDate.Text = Format(xToDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtFromDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFromDate.KeyPress
@@ -191,10 +187,10 @@ Public Class rptGroupedPnL
         Dim sr As Integer
         Dim xGrpCode As String
 
-        Dim debit As Double
-        Dim credit As Double
-        debit = 0
-        credit = 0
+        Dim incomeTotal As Double
+        Dim expenseTotal As Double
+        incomeTotal = 0
+        expenseTotal = 0
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
@@ -228,28 +224,28 @@ Public Class rptGroupedPnL
                             ' the total, otherwise the credit lowers it. A row whose Ld_Amtdr is 0
                             ' is taken from Ld_Amtcr.
                             If dr1("Ld_Amtdr") > 0 Then
-                                debit = debit - dr1("Ld_Amtdr")
+                                incomeTotal = incomeTotal - dr1("Ld_Amtdr")
                             Else
-                                debit = debit + dr1("Ld_Amtcr")
+                                incomeTotal = incomeTotal + dr1("Ld_Amtcr")
                             End If
                         ElseIf grptype = "Expenses" Then
                             If dr1("Ld_Amtdr") > 0 Then
-                                credit = credit + dr1("Ld_Amtdr")
+                                expenseTotal = expenseTotal + dr1("Ld_Amtdr")
                             Else
-                                credit = credit - dr1("Ld_Amtcr")
+                                expenseTotal = expenseTotal - dr1("Ld_Amtcr")
                             End If
                         End If
                     Loop
                     dr1.Close()
-                    ' The SILVER check runs before the GOLD check and resets credit. A group whose
+                    ' The SILVER check runs before the GOLD check and resets expenseTotal. A group whose
                     ' name holds both words therefore adds its amount to SilverExps only.
                     If lgName.Contains("SILVER") Then
-                        SilverExps = SilverExps + credit
-                        credit = 0
+                        SilverExps = SilverExps + expenseTotal
+                        expenseTotal = 0
                     End If
                     If lgName.Contains("GOLD") Then
-                        GoldExps = GoldExps + credit
-                        credit = 0
+                        GoldExps = GoldExps + expenseTotal
+                        expenseTotal = 0
                     End If
                 End If
             Loop
@@ -336,7 +332,7 @@ Public Class rptGroupedPnL
         Dim xName As String
         xName = ""
 
-        ' Second pass, over Direct Expenses groups only. debit and credit are reset per group so
+        ' Second pass, over Direct Expenses groups only. incomeTotal and expenseTotal are reset per group so
         ' each inserted row holds one group's total. Groups without GOLD or SILVER in the name are
         ' skipped. When both words appear, the silver label wins because it is tested second.
         CurrCmd = New OleDbCommand("Select * From Group_Mas Where (Grp_UName='Direct Expenses') Order By Grp_Name", CurrConn)
@@ -345,8 +341,8 @@ Public Class rptGroupedPnL
             Dim grptype, lgName, GrpOrLed As String
             Dim GrpCode As String
             Do While CurrDr.Read = True
-                debit = 0
-                credit = 0
+                incomeTotal = 0
+                expenseTotal = 0
                 grptype = CStr(CurrDr("Grp_Type"))
                 lgName = Replace(CStr(CurrDr("Grp_Name")), "'", "''")
                 lgName = UCase(lgName)
@@ -368,15 +364,15 @@ Public Class rptGroupedPnL
                     Do While dr1.Read
                         If grptype = "Income" Then
                             If dr1("Ld_Amtdr") > 0 Then
-                                debit = debit - dr1("Ld_Amtdr")
+                                incomeTotal = incomeTotal - dr1("Ld_Amtdr")
                             Else
-                                debit = debit + dr1("Ld_Amtcr")
+                                incomeTotal = incomeTotal + dr1("Ld_Amtcr")
                             End If
                         ElseIf grptype = "Expenses" Then
                             If dr1("Ld_Amtdr") > 0 Then
-                                credit = credit + dr1("Ld_Amtdr")
+                                expenseTotal = expenseTotal + dr1("Ld_Amtdr")
                             Else
-                                credit = credit - dr1("Ld_Amtcr")
+                                expenseTotal = expenseTotal - dr1("Ld_Amtcr")
                             End If
                         End If
                     Loop
@@ -385,14 +381,14 @@ Public Class rptGroupedPnL
                     If TCn.State = ConnectionState.Closed Then
                         TCn.Open()
                     End If
-                    If grptype = "Expenses" And credit <> 0 Then
+                    If grptype = "Expenses" And expenseTotal <> 0 Then
                         ' Expense groups go to the TN5 side under TFLD1, and income groups to the
                         ' TN6 side under TFLD3 and TFLD4. In both cases the metal label xName is
                         ' the grouping key.
-                        CurrCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD0,TFLD1,TN5,TN30)Values(?,'" & xName & "','" & lgName & "'," & CStr(credit) & "," & CStr(sr) & ")", TCn)
+                        CurrCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD0,TFLD1,TN5,TN30)Values(?,'" & xName & "','" & lgName & "'," & CStr(expenseTotal) & "," & CStr(sr) & ")", TCn)
                         CurrCmd.Parameters.AddWithValue("@Company_Name", If(CompName, ""))
-                    ElseIf grptype = "Income" And debit <> 0 Then
-                        CurrCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD3,TFLD4,TN6,TN30)Values(?,'" & xName & "','" & lgName & "'," & CStr(debit) & "," & CStr(sr) & ")", TCn)
+                    ElseIf grptype = "Income" And incomeTotal <> 0 Then
+                        CurrCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD3,TFLD4,TN6,TN30)Values(?,'" & xName & "','" & lgName & "'," & CStr(incomeTotal) & "," & CStr(sr) & ")", TCn)
                         CurrCmd.Parameters.AddWithValue("@Company_Name", If(CompName, ""))
                     End If
                     CurrCmd.ExecuteNonQuery()
@@ -422,11 +418,11 @@ Public Class rptGroupedPnL
 
         End Try
         sr += 1
-        Dim TdrAmount As Double
         Dim TCrAmount As Double
+        Dim TdrAmount As Double
         Dim TnAmount As Double
-        TdrAmount = 0
         TCrAmount = 0
+        TdrAmount = 0
         TnAmount = 0
         ' Every Tempfile row is summed, with TN5 as one side and TN6 as the other, rounding to 2
         ' places after each addition. TnAmount = TN6 total − TN5 total, so a positive result means
@@ -435,11 +431,11 @@ Public Class rptGroupedPnL
         CurrCmd = New OleDbCommand(strSQL, TCn)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
-            TCrAmount = Math.Round(TCrAmount + Val(CurrDr("TN5").ToString), 2)
-            TdrAmount = Math.Round(TdrAmount + Val(CurrDr("TN6").ToString), 2)
+            TdrAmount = Math.Round(TdrAmount + Val(CurrDr("TN5").ToString), 2)
+            TCrAmount = Math.Round(TCrAmount + Val(CurrDr("TN6").ToString), 2)
         Loop
         CurrDr.Close()
-        TnAmount = Math.Round(TdrAmount - TCrAmount, 2)
+        TnAmount = Math.Round(TCrAmount - TdrAmount, 2)
 
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
 
@@ -464,8 +460,8 @@ Public Class rptGroupedPnL
     Private Sub CalOpenStk()
         nOSgold = 0
         nOSsilver = 0
-        Dim Qty As Double
-        Dim Wt As Double
+        Dim WtRec As Double
+        Dim WtIss As Double
         Dim Rate As Double
         nOsGoldWt = 0
         nOsSilverWt = 0
@@ -474,11 +470,11 @@ Public Class rptGroupedPnL
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
-            Qty = Val(CurrDr("Tr_WRec").ToString)
-            Wt = Val(CurrDr("Tr_WIss").ToString)
-            nOsGoldWt = Math.Round(nOsGoldWt + (Qty - Wt), 4)
+            WtRec = Val(CurrDr("Tr_WRec").ToString)
+            WtIss = Val(CurrDr("Tr_WIss").ToString)
+            nOsGoldWt = Math.Round(nOsGoldWt + (WtRec - WtIss), 4)
             Rate = Val(CurrDr("Tr_TrdCp").ToString)
-            nOSgold = nOSgold + ((Qty - Wt) * Rate)
+            nOSgold = nOSgold + ((WtRec - WtIss) * Rate)
         Loop
         If CurrDr.IsClosed = False Then CurrDr.Close()
 
@@ -486,11 +482,11 @@ Public Class rptGroupedPnL
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
-            Qty = Val(CurrDr("Tr_WRec").ToString)
-            Wt = Val(CurrDr("Tr_WIss").ToString)
-            nOsSilverWt = Math.Round(nOsSilverWt + (Qty - Wt), 4)
+            WtRec = Val(CurrDr("Tr_WRec").ToString)
+            WtIss = Val(CurrDr("Tr_WIss").ToString)
+            nOsSilverWt = Math.Round(nOsSilverWt + (WtRec - WtIss), 4)
             Rate = Val(CurrDr("Tr_TrdCp").ToString)
-            nOSsilver = nOSsilver + ((Qty - Wt) * Rate)
+            nOSsilver = nOSsilver + ((WtRec - WtIss) * Rate)
         Loop
         If CurrDr.IsClosed = False Then CurrDr.Close()
         txtOS.Text = CStr(Math.Round(nOSgold + nOSsilver, 4))
@@ -504,8 +500,8 @@ Public Class rptGroupedPnL
     Private Sub CalCloseStk()
         nCSgold = 0
         nCSsilver = 0
-        Dim Qty As Double
-        Dim Wt As Double
+        Dim WtRec As Double
+        Dim WtIss As Double
         nCsGoldWt = 0
         nCsSilverWt = 0
 
@@ -514,9 +510,9 @@ Public Class rptGroupedPnL
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
-            Qty = Math.Round(Val(CurrDr("Tr_WRec").ToString), 3)
-            Wt = Math.Round(Val(CurrDr("Tr_WIss").ToString), 3)
-            nCsGoldWt = Math.Round(nCsGoldWt + (Qty - Wt), 3)
+            WtRec = Math.Round(Val(CurrDr("Tr_WRec").ToString), 3)
+            WtIss = Math.Round(Val(CurrDr("Tr_WIss").ToString), 3)
+            nCsGoldWt = Math.Round(nCsGoldWt + (WtRec - WtIss), 3)
         Loop
         If CurrDr.IsClosed = False Then CurrDr.Close()
 
@@ -524,9 +520,9 @@ Public Class rptGroupedPnL
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
-            Qty = Math.Round(Val(CurrDr("Tr_WRec").ToString), 3)
-            Wt = Math.Round(Val(CurrDr("Tr_WIss").ToString), 3)
-            nCsSilverWt = Math.Round(nCsSilverWt + (Qty - Wt), 3)
+            WtRec = Math.Round(Val(CurrDr("Tr_WRec").ToString), 3)
+            WtIss = Math.Round(Val(CurrDr("Tr_WIss").ToString), 3)
+            nCsSilverWt = Math.Round(nCsSilverWt + (WtRec - WtIss), 3)
         Loop
         If CurrDr.IsClosed = False Then CurrDr.Close()
 
@@ -538,7 +534,7 @@ Public Class rptGroupedPnL
     ''' </summary>
     Private Sub CalSaleTrans()
         Dim Wg As Double
-        Dim Wt, Rate As Double
+        Dim TrdCp, Rate As Double
         Dim sBill As String
         Dim NetAmt As Double = 0
         Dim Adjustment As Double = 0
@@ -564,7 +560,7 @@ Public Class rptGroupedPnL
         ' Item_Trn.
         Do While CurrDr.Read
             Wg = Math.Round(Val(CurrDr("Tr_WIss").ToString), 3)
-            Wt = Val(CurrDr("Tr_TrdCp").ToString)
+            TrdCp = Val(CurrDr("Tr_TrdCp").ToString)
             Rate = Val(CurrDr("Tr_RatePer").ToString)
             nSampleGoldQty = Math.Round(nSampleGoldQty + Wg, 3)
         Loop
@@ -575,7 +571,7 @@ Public Class rptGroupedPnL
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
             Wg = Math.Round(Val(CurrDr("Tr_WRec").ToString), 3)
-            Wt = Val(CurrDr("Tr_TrdCp").ToString)
+            TrdCp = Val(CurrDr("Tr_TrdCp").ToString)
             Rate = Val(CurrDr("Tr_RatePer").ToString)
             nSampleGoldQty = Math.Round(nSampleGoldQty - Wg, 3)
         Loop
@@ -586,7 +582,7 @@ Public Class rptGroupedPnL
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
             Wg = Math.Round(Val(CurrDr("Tr_WIss").ToString), 3)
-            Wt = Val(CurrDr("Tr_TrdCp").ToString)
+            TrdCp = Val(CurrDr("Tr_TrdCp").ToString)
             Rate = Val(CurrDr("Tr_RatePer").ToString)
             nSampleSilverQty = Math.Round(nSampleSilverQty + Wg, 3)
         Loop
@@ -597,7 +593,7 @@ Public Class rptGroupedPnL
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
             Wg = Math.Round(Val(CurrDr("Tr_WRec").ToString), 3)
-            Wt = Val(CurrDr("Tr_TrdCp").ToString)
+            TrdCp = Val(CurrDr("Tr_TrdCp").ToString)
             Rate = Val(CurrDr("Tr_RatePer").ToString)
             nSampleSilverQty = Math.Round(nSampleSilverQty - Wg, 3)
         Loop
@@ -621,7 +617,7 @@ Public Class rptGroupedPnL
             DrProc = CmdProc.ExecuteReader
             Do While DrProc.Read
                 Wg = Math.Round(Val(DrProc("Tr_WIss").ToString), 3)
-                Wt = Val(DrProc("Tr_TrdCp").ToString)
+                TrdCp = Val(DrProc("Tr_TrdCp").ToString)
                 Rate = Val(DrProc("Tr_RatePer").ToString)
                 nSaleQtyGold = Math.Round(nSaleQtyGold + Wg, 3)
             Loop
@@ -661,7 +657,7 @@ Public Class rptGroupedPnL
             DrProc = CmdProc.ExecuteReader
             Do While DrProc.Read
                 Wg = Math.Round(Val(DrProc("Tr_WIss").ToString), 3)
-                Wt = Val(DrProc("Tr_TrdCp").ToString)
+                TrdCp = Val(DrProc("Tr_TrdCp").ToString)
                 Rate = Val(DrProc("Tr_RatePer").ToString)
                 nSaleQtySilver = Math.Round(nSaleQtySilver + Wg, 3)
             Loop
@@ -692,7 +688,7 @@ Public Class rptGroupedPnL
     ''' </summary>
     Private Sub CalPurchaseTrans()
         Dim Wg As Double
-        Dim Wt As Double
+        Dim TrdCp As Double
         Dim NetAmount As Double
         Dim Adjustment, Tp, Cs As Integer
         Dim SrBH As Integer = 1
@@ -718,7 +714,7 @@ Public Class rptGroupedPnL
         If CurrDr.HasRows Then
             Do While CurrDr.Read
                 Wg = Val(CurrDr("Tr_PureWRec").ToString)
-                Wt = Val(CurrDr("Tr_TrdCp").ToString)
+                TrdCp = Val(CurrDr("Tr_TrdCp").ToString)
                 NetAmount = Val(CurrDr("Taxable3").ToString) + Val(CurrDr("Taxable0").ToString)
                 sBill2 = CurrDr("Cno").ToString
                 nPurcQtyGoldGST = Math.Round(nPurcQtyGoldGST + Wg, 3)
@@ -736,7 +732,7 @@ Public Class rptGroupedPnL
         If CurrDr.HasRows Then
             Do While CurrDr.Read
                 Wg = Val(CurrDr("Tr_PureWRec").ToString)
-                Wt = Val(CurrDr("Tr_TrdCp").ToString)
+                TrdCp = Val(CurrDr("Tr_TrdCp").ToString)
                 NetAmount = Val(CurrDr("Taxable3").ToString) + Val(CurrDr("Taxable0").ToString)
                 sBill2 = CurrDr("Cno").ToString
                 nPurcQtySilverGST = Math.Round(nPurcQtySilverGST + Wg, 3)
@@ -754,7 +750,7 @@ Public Class rptGroupedPnL
         If CurrDr.HasRows Then
             Do While CurrDr.Read
                 Wg = Val(CurrDr("Tr_PureWRec").ToString)
-                Wt = Val(CurrDr("Tr_TrdCp").ToString)
+                TrdCp = Val(CurrDr("Tr_TrdCp").ToString)
                 NetAmount = Val(CurrDr("Taxable3").ToString) + Val(CurrDr("Taxable0").ToString)
                 sBill2 = CurrDr("Cno").ToString
                 nPurcQtyGoldNonGST = Math.Round(nPurcQtyGoldNonGST + Wg, 3)
@@ -772,7 +768,7 @@ Public Class rptGroupedPnL
         If CurrDr.HasRows Then
             Do While CurrDr.Read
                 Wg = Val(CurrDr("Tr_PureWRec").ToString)
-                Wt = Val(CurrDr("Tr_TrdCp").ToString)
+                TrdCp = Val(CurrDr("Tr_TrdCp").ToString)
                 NetAmount = Val(CurrDr("Taxable3").ToString) + Val(CurrDr("Taxable0").ToString)
                 sBill2 = CurrDr("Cno").ToString
                 nPurcQtySilverNonGST = Math.Round(nPurcQtySilverNonGST + Wg, 3)
@@ -827,14 +823,14 @@ Public Class rptGroupedPnL
         Dim GrpCode As String
         Dim Item As String
         Dim Expenses As Double
-        Dim GoldSilverExps As Double
+        Dim Income As Double
         Dim TotalIncome As Double = 0
         Dim TotalExpense As Double = 0
         CurrCmd = New OleDbCommand("Select * From Group_Mas Where ((Grp_Type='Expenses' And Grp_UName<>'Direct Expenses') Or Grp_type='Income') Order By Grp_Name", CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then
             Do While CurrDr.Read = True
-                GoldSilverExps = 0
+                Income = 0
                 Expenses = 0
                 grptype = CStr(CurrDr("Grp_Type"))
                 lgName = Replace(CStr(CurrDr("Grp_Name")), "'", "''")
@@ -848,9 +844,9 @@ Public Class rptGroupedPnL
                 Do While dr1.Read
                     If grptype = "Income" Then
                         If dr1("Ld_Amtdr") > 0 Then
-                            GoldSilverExps = GoldSilverExps - dr1("Ld_Amtdr")
+                            Income = Income - dr1("Ld_Amtdr")
                         Else
-                            GoldSilverExps = GoldSilverExps + dr1("Ld_Amtcr")
+                            Income = Income + dr1("Ld_Amtcr")
                         End If
                     ElseIf grptype = "Expenses" Then
                         If dr1("Ld_Amtdr") > 0 Then
@@ -873,12 +869,12 @@ Public Class rptGroupedPnL
                     xGl = xGl + Expenses
                     TotalExpense = TotalExpense + Expenses
 
-                ElseIf grptype = "Income" And GoldSilverExps <> 0 Then
-                    CurrCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD0,TFLD2,TN2,TN30)Values(?,'" & Item & "','" & lgName & "'," & CStr(GoldSilverExps) & "," & CStr(SrNo) & ")", TCn)
+                ElseIf grptype = "Income" And Income <> 0 Then
+                    CurrCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD0,TFLD2,TN2,TN30)Values(?,'" & Item & "','" & lgName & "'," & CStr(Income) & "," & CStr(SrNo) & ")", TCn)
                     CurrCmd.Parameters.AddWithValue("@Company_Name", If(CompName, ""))
-                    xGp = xGp - GoldSilverExps
-                    xGl = xGl + GoldSilverExps
-                    TotalIncome = TotalIncome + GoldSilverExps
+                    xGp = xGp - Income
+                    xGl = xGl + Income
+                    TotalIncome = TotalIncome + Income
                 End If
                 CurrCmd.ExecuteNonQuery()
                 SrNo = SrNo + 1

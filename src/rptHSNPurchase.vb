@@ -82,16 +82,14 @@ Public Class rptHSNPurchase
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim dtValue As DateTime = dtpFromDate.Value
         ' Any picker change rewrites the text box in dd/MM/yyyy, the layout that the Mid calls
         ' below slice by position.
-        txtFromDate.Text = Format(dtValue, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
         txtFromDate.Focus()
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim dtValue As DateTime = dtpToDate.Value
-        txtToDate.Text = Format(dtValue, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
         txtToDate.Focus()
     End Sub
 

@@ -76,14 +76,12 @@ Public Class rptInExGSTReport
     ''' Keeps the text box in step with the picker.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(sender As Object, e As EventArgs) Handles dtpFromDate.ValueChanged
-        Dim edt1 As Date = dtpFromDate.Value
-        txtFromDate.Text = Format(edt1, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
         txtFromDate.Focus()
     End Sub
 
     Private Sub dtpToDate_ValueChanged(sender As Object, e As EventArgs) Handles dtpToDate.ValueChanged
-        Dim edt2 As Date = dtpToDate.Value
-        txtToDate.Text = Format(edt2, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
         txtToDate.Focus()
     End Sub
 

@@ -523,14 +523,10 @@ Public Class rptItemLedger
     ''' box as dd/MM/yyyy.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim NewDate As Date
-        NewDate = dtpFromDate.Value
-        txtFromDate.Text = Format(NewDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub dtpToDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim NewDate As Date
-        NewDate = dtpToDate.Value
-        txtToDate.Text = Format(NewDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         Me.Close()

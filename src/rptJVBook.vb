@@ -74,17 +74,13 @@ Public Class rptJVBook
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim NewDate As Date
-        NewDate = dtpFromDate.Value
         ' The pickers push their value to the text boxes. A text box only updates its picker when
         ' Enter is pressed.
-        txtFromDate.Text = Format(NewDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim NewDate As Date
-        NewDate = dtpToDate.Value
-        txtToDate.Text = Format(NewDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     ''' <summary>

@@ -353,13 +353,11 @@ Public Class rptKPLedger
     ''' Load, Refresh and Ok therefore also normalises the text.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim da As DateTime = dtpFromDate.Value
-        txtFromDate.Text = Format(da, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim da As DateTime = dtpToDate.Value
-        txtToDate.Text = Format(da, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub txtFromDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFromDate.KeyPress
         Try

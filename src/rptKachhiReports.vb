@@ -103,14 +103,10 @@ Public Class rptKachhiReports
     ''' Picker changes rewrite the text as dd/MM/yyyy so text and picker stay in step.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim da As Date
-        da = dtpFromDate.Value
-        txtFromDate.Text = Format(da, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim da As Date
-        da = dtpToDate.Value
-        txtToDate.Text = Format(da, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         ' Only the length is tested here, so any 10-character text passes; DateValue below raises

@@ -202,16 +202,16 @@ Public Class rptLWI
     Private Sub LedgerDetail()
         Dim NewAmtdr As Double = 0
         Dim NewAmtcr As Double = 0
-        Dim onew_vr As String
+        Dim rowCno As String
         Dim VrType As String
         Dim strAdd As String = ""
         Dim strCity As String = ""
 
-        Dim nReceivedAmt As Double = 0
-        Dim nIssueAmt As Double = 0
+        Dim nReceivedWt As Double = 0
+        Dim nIssueWt As Double = 0
         Dim nItWt As Double = 0
 
-        Dim vtype As String = ""
+        Dim ldFrom As String = ""
 
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         Try
@@ -320,10 +320,10 @@ Public Class rptLWI
                     End If
                     rDr1.Close()
                     Grid.Rows.Add()
-                    onew_vr = CurrDr!Cno
+                    rowCno = CurrDr!Cno
                     amtdr = Val(CurrDr!Ld_Amtdr.ToString)
                     amtcr = Val(CurrDr!Ld_Amtcr.ToString)
-                    vtype = CurrDr!Ld_From.ToString
+                    ldFrom = CurrDr!Ld_From.ToString
 
                     NewAmtdr += amtdr
                     NewAmtcr += amtcr
@@ -368,10 +368,10 @@ Public Class rptLWI
                     ' Print_File lines of the voucher are summed, received plus issued, to 3
                     ' places: lines of 10.125 and 2.5 give 12.625. VrType is the type of the last
                     ' line read, and it decides the side.
-                    If ParCode1 <> vtype Then
+                    If ParCode1 <> ldFrom Then
                         nItWt = 0 : VrType = ""
                         Cmd1 = New OleDbCommand("Select * from Print_File Where Cno=? ", CurrConn)
-                        Cmd1.Parameters.AddWithValue("?", onew_vr)
+                        Cmd1.Parameters.AddWithValue("?", rowCno)
                         rDr1 = Cmd1.ExecuteReader
                         Do While rDr1.Read
                             VrType = rDr1!VType
@@ -381,11 +381,11 @@ Public Class rptLWI
 
                         If VrType = "PURCHASE INVOICE" Then
                             Grid(4, CurrentRow).Value = nItWt
-                            nReceivedAmt = Math.Round(nReceivedAmt + nItWt, 3)
+                            nReceivedWt = Math.Round(nReceivedWt + nItWt, 3)
                         End If
                         If VrType = "SALE INVOICE" Then
                             Grid(7, CurrentRow).Value = nItWt
-                            nIssueAmt = Math.Round(nIssueAmt + nItWt, 3)
+                            nIssueWt = Math.Round(nIssueWt + nItWt, 3)
                         End If
                     End If
                     CurrentRow += 1
@@ -394,9 +394,9 @@ Public Class rptLWI
                 ' no balance.
                 Grid.Rows.Add()
                 Grid(3, CurrentRow).Value = Format(NewAmtdr, "0.00")
-                Grid(4, CurrentRow).Value = Format(nReceivedAmt, "0.000")
+                Grid(4, CurrentRow).Value = Format(nReceivedWt, "0.000")
                 Grid(6, CurrentRow).Value = Format(NewAmtcr, "0.00")
-                Grid(7, CurrentRow).Value = Format(nIssueAmt, "0.000")
+                Grid(7, CurrentRow).Value = Format(nIssueWt, "0.000")
 
             End If
         Catch ex As Exception
@@ -649,13 +649,11 @@ Public Class rptLWI
     ''' assignment.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim theDate As DateTime = dtpFromDate.Value
-        txtFromDate.Text = Format(theDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim theDate As DateTime = dtpToDate.Value
-        txtToDate.Text = Format(theDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtFromDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFromDate.KeyPress

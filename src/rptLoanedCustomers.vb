@@ -31,13 +31,11 @@ Public Class rptLoanedCustomers
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim xdat As Date = dtpFromDate.Value
-        txtFromDate.Text = Format(xdat, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim xdat As Date = dtpToDate.Value
-        txtToDate.Text = Format(xdat, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtFromDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFromDate.KeyPress
@@ -125,8 +123,8 @@ Public Class rptLoanedCustomers
                 ' OLE DB parameters are bound by position, not name, so the AddWithValue calls
                 ' must follow the order of the ? marks.
                 CurrCmd = New OleDbCommand("Insert into TempFile(TFLD0,TFLD1,TFLD2,TFLD3,TFLD4,TFLD5,TFLD6,TFLD7,TFLD8,TN1) Values (?,?,?,?,?,?,?,?,?,?)", TCn)
-                CurrCmd.Parameters.AddWithValue("@TFLD0", Convert.ToString(CompName))
-                CurrCmd.Parameters.AddWithValue("@TFLD1", Convert.ToString(CompAddress))
+                CurrCmd.Parameters.AddWithValue("@TFLD0", CompName)
+                CurrCmd.Parameters.AddWithValue("@TFLD1", CompAddress)
                 CurrCmd.Parameters.AddWithValue("@TFLD2", Convert.ToString(.Item(0, i).Value))
                 CurrCmd.Parameters.AddWithValue("@TFLD3", Convert.ToString(.Item(1, i).Value))
                 CurrCmd.Parameters.AddWithValue("@TFLD4", Convert.ToString(.Item(2, i).Value))

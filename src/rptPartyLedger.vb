@@ -152,11 +152,11 @@ Public Class RptPartyLedger
         Dim InvDate, InvNo As String
         Dim inputString, newdate, tdate As String
         Dim VType, InvoiceType As String
-        Dim xBillNo, xCno, PartyName As String
+        Dim xBillNo, CityName, Address As String
         InvDate = ""
         xBillNo = ""
-        xCno = ""
-        PartyName = ""
+        CityName = ""
+        Address = ""
         InvoiceType = ""
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         Try
@@ -172,8 +172,8 @@ Public Class RptPartyLedger
             CurrDr = CurrCmd.ExecuteReader()
             If CurrDr.HasRows = True Then
                 CurrDr.Read()
-                PartyName = Replace(CurrDr!Pr_Address.ToString, "'", "''")
-                xCno = Replace(CurrDr!City_Name.ToString, "'", "''")
+                Address = Replace(CurrDr!Pr_Address.ToString, "'", "''")
+                CityName = Replace(CurrDr!City_Name.ToString, "'", "''")
                 ' Only one side of the master's opening balance is used. Debit wins when it is
                 ' positive. For example, OBalDr 500 and OBalCr 200 gives an opening of 500 DR, not
                 ' 300.
@@ -511,12 +511,10 @@ Public Class RptPartyLedger
     ''' from code in Load and Refresh.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim nDt As Date = dtpFromDate.Value
-        txtFromDate.Text = Format(nDt, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim nDt As Date = dtpToDate.Value
-        txtToDate.Text = Format(nDt, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub txtFromDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFromDate.KeyPress
         Try

@@ -108,15 +108,11 @@ Public Class rptProfitFineSilverWise
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim xDate As Date
-        xDate = dtpFromDate.Value
-        txtFromDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim xDate As Date
-        xDate = dtpToDate.Value
-        txtToDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub cmdOk_Click(sender As System.Object, e As System.EventArgs) Handles cmdOk.Click

@@ -156,9 +156,9 @@ MovToNxtRec:
         ' before Show.
         ReportName = "PROFITNLOSSNEW"
         strSQL = "SELECT * FROM TempFile Order By TN10"
-        Dim EOFtRpt As New rptViewer
-        EOFtRpt.MdiParent = Me.MdiParent
-        EOFtRpt.Show()
+        Dim Rpt As New rptViewer
+        Rpt.MdiParent = Me.MdiParent
+        Rpt.Show()
     End Sub
 
   
@@ -280,7 +280,7 @@ MovToNxtRec:
                 Dim CrAmt, DrAmt, GPrevious_Year, sPreYear, pLast_Cramt, pLast_DrAmt As Double
                 Dim pPreYear, pGrpNp, pCur_year, pOpeningCr, pOpeningDr, pClosingCr, pClosingDr As Double
                 Dim SubTotal, SubTot, Pre_year, GrpNp, Cur_year, OpeningCr, OpeningDr, ClosingCr, ClosingDr As Double
-                Dim Ledtype, NrrtDB, Purstype, CalcType, xPartySQL As String
+                Dim Ledtype, NrrtDB, Purstype, CalcType As String
                 Dim xTotal, PTotal As Double
                 Dim Opening_Credit, Opening_Debit As Double
 
@@ -338,9 +338,7 @@ MovToNxtRec:
                 Ledtype = ""
                 SubTotal = 0
 
-                xPartySQL = "SELECT * FROM PARTY_MAS WHERE GRP_CODE=? OR PR_UNDER=?  ORDER BY PR_NAME"
-
-                cmd1 = New OleDbCommand(xPartySQL, CurrConn)
+                cmd1 = New OleDbCommand("SELECT * FROM PARTY_MAS WHERE GRP_CODE=? OR PR_UNDER=?  ORDER BY PR_NAME", CurrConn)
                 cmd1.Parameters.AddWithValue("?", GrpCode)
                 cmd1.Parameters.AddWithValue("?", GrpCode)
                 dr1 = cmd1.ExecuteReader
@@ -463,25 +461,25 @@ MovToNxtRec:
         totalExpsSide = 0
         totalIncomeSide = 0
         Dim xRowIndex As Integer
-        Dim xColIndex As Integer
+        Dim xGridRow As Integer
         Dim xp As Integer
         Dim xFirstField, xSecondField, xf, xs As String
         ' This local xNp hides the class field of the same name; the Pre_Year update and the
         ' voucher below use this one.
         Dim xNp As Double
         xRowIndex = 0
-        xColIndex = 0
-        ' Despite its name, xColIndex walks rows. Only the Total columns (2 and 7) are summed, so
-        ' gross lines and group totals count once and per-party amounts in columns 1 and 6 are not
-        ' added again. Rounding to 2 places happens at each step.
-        For xColIndex = 0 To dgvGrid.RowCount - 1
+        xGridRow = 0
+        ' Only the Total columns (2 and 7) are summed, so gross lines and group totals count once
+        ' and per-party amounts in columns 1 and 6 are not added again. Rounding to 2 places
+        ' happens at each step.
+        For xGridRow = 0 To dgvGrid.RowCount - 1
             Try
-                xFirstField = dgvGrid.Item(3, xColIndex).Value
-                xSecondField = dgvGrid.Item(8, xColIndex).Value
-                totalExpsSide = System.Math.Round(totalExpsSide + Val(dgvGrid.Item(2, xColIndex).Value), 2)
-                totalIncomeSide = System.Math.Round(totalIncomeSide + Val(dgvGrid.Item(7, xColIndex).Value), 2)
-                xf = dgvGrid.Item(0, xColIndex).Value
-                xs = dgvGrid.Item(5, xColIndex).Value
+                xFirstField = dgvGrid.Item(3, xGridRow).Value
+                xSecondField = dgvGrid.Item(8, xGridRow).Value
+                totalExpsSide = System.Math.Round(totalExpsSide + Val(dgvGrid.Item(2, xGridRow).Value), 2)
+                totalIncomeSide = System.Math.Round(totalIncomeSide + Val(dgvGrid.Item(7, xGridRow).Value), 2)
+                xf = dgvGrid.Item(0, xGridRow).Value
+                xs = dgvGrid.Item(5, xGridRow).Value
             Catch ex As Exception
                 MsgBox(ex.Message)
             End Try
@@ -579,7 +577,7 @@ MovToNxtRec:
         CalSaleTrans()
         CalPurchaseTrans()
 
-        Dim xVType, xPARTNAM, xPARTNAM0, xName, xName0 As String
+        Dim xMetalLabel, xPARTNAM, xPARTNAM0, xName, xName0 As String
         Dim xTn1 As Double = 0
         Dim xTn2 As Double = 0
 
@@ -738,15 +736,15 @@ MovToNxtRec:
                 CreditBalS = 0
                 Dim BeginWith As String = "N"
                 If GrpName.Contains("GOLD") Then
-                    xVType = xPARTNAM
+                    xMetalLabel = xPARTNAM
                     BeginWith = "Y"
                 End If
                 If GrpName.Contains("SILVER") Then
-                    xVType = xPARTNAM0
+                    xMetalLabel = xPARTNAM0
                     BeginWith = "Y"
                 End If
 
-                ' Groups without GOLD or SILVER in the name are skipped. xVType picks the gold or
+                ' Groups without GOLD or SILVER in the name are skipped. xMetalLabel picks the gold or
                 ' silver label, with silver winning when both words appear.
                 If BeginWith = "Y" Then
 
@@ -775,12 +773,12 @@ MovToNxtRec:
                     If Grptype = "Expenses" And xTn2 <> 0 Then
                         CurrCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD0,TFLD1,TN5,TN30)Values(?,?,?," & xTn2 & "," & xTn0 & ")", TCn)
                         CurrCmd.Parameters.AddWithValue("?", If(CompName, ""))
-                        CurrCmd.Parameters.AddWithValue("?", xVType)
+                        CurrCmd.Parameters.AddWithValue("?", xMetalLabel)
                         CurrCmd.Parameters.AddWithValue("?", GrpName)
                     ElseIf Grptype = "Income" And xTn1 <> 0 Then
                         CurrCmd = New OleDbCommand("Insert into TempFile(Company_Name,TFLD3,TFLD4,TN6,TN30)Values(?,?,?," & xTn1 & "," & xTn0 & ")", TCn)
                         CurrCmd.Parameters.AddWithValue("?", If(CompName, ""))
-                        CurrCmd.Parameters.AddWithValue("?", xVType)
+                        CurrCmd.Parameters.AddWithValue("?", xMetalLabel)
                         CurrCmd.Parameters.AddWithValue("?", GrpName)
                     End If
                     CurrCmd.ExecuteNonQuery()
@@ -1005,10 +1003,10 @@ MovToNxtRec:
             cmd.Parameters.AddWithValue("?", xCno)
             dr = cmd.ExecuteReader
             While dr.Read
-                xRecWt = Val(dr("Tr_WIss").ToString)
+                xIssWt = Val(dr("Tr_WIss").ToString)
                 xCurRate = Val(dr("Tr_TrdCp").ToString)
                 xCurWt = Val(dr("Tr_RatePer").ToString)
-                nSaleTransGold = System.Math.Round(nSaleTransGold + xRecWt, 3)
+                nSaleTransGold = System.Math.Round(nSaleTransGold + xIssWt, 3)
             End While
             dr.Close()
         End While
@@ -1030,10 +1028,10 @@ MovToNxtRec:
             cmd.Parameters.AddWithValue("?", xCno)
             dr = cmd.ExecuteReader
             While dr.Read
-                xRecWt = Val(dr("Tr_WIss").ToString)
+                xIssWt = Val(dr("Tr_WIss").ToString)
                 xCurRate = Val(dr("Tr_TrdCp").ToString)
                 xCurWt = Val(dr("Tr_RatePer").ToString)
-                nSaleTransSilver = System.Math.Round(nSaleTransSilver + xRecWt, 3)
+                nSaleTransSilver = System.Math.Round(nSaleTransSilver + xIssWt, 3)
             End While
             dr.Close()
         End While
@@ -1115,9 +1113,9 @@ MovToNxtRec:
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then
             While CurrDr.Read
-                xIssWt = Val(CurrDr("Tr_WRec").ToString)
+                xRecWt = Val(CurrDr("Tr_WRec").ToString)
                 xRate = Val(CurrDr("Tr_TrdCp").ToString)
-                nPurcTransGoldGST = System.Math.Round(nPurcTransGoldGST + xIssWt, 3)
+                nPurcTransGoldGST = System.Math.Round(nPurcTransGoldGST + xRecWt, 3)
             End While
         End If
         If CurrDr.IsClosed = False Then CurrDr.Close()
@@ -1129,9 +1127,9 @@ MovToNxtRec:
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then
             While CurrDr.Read
-                xIssWt = Val(CurrDr("Tr_WRec").ToString)
+                xRecWt = Val(CurrDr("Tr_WRec").ToString)
                 xRate = Val(CurrDr("Tr_TrdCp").ToString)
-                nPurcTransSilverGST = System.Math.Round(nPurcTransSilverGST + xIssWt, 3)
+                nPurcTransSilverGST = System.Math.Round(nPurcTransSilverGST + xRecWt, 3)
             End While
         End If
         If CurrDr.IsClosed = False Then CurrDr.Close()
@@ -1143,9 +1141,9 @@ MovToNxtRec:
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then
             While CurrDr.Read
-                xIssWt = Val(CurrDr("Tr_WRec").ToString)
+                xRecWt = Val(CurrDr("Tr_WRec").ToString)
                 xRate = Val(CurrDr("Tr_TrdCp").ToString)
-                nPurcTransGoldNonGST = System.Math.Round(nPurcTransGoldNonGST + xIssWt, 3)
+                nPurcTransGoldNonGST = System.Math.Round(nPurcTransGoldNonGST + xRecWt, 3)
             End While
         End If
         If CurrDr.IsClosed = False Then CurrDr.Close()
@@ -1157,9 +1155,9 @@ MovToNxtRec:
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then
             While CurrDr.Read
-                xIssWt = Val(CurrDr("Tr_WRec").ToString)
+                xRecWt = Val(CurrDr("Tr_WRec").ToString)
                 xRate = Val(CurrDr("Tr_TrdCp").ToString)
-                nPurcTransSilverNonGST = System.Math.Round(nPurcTransSilverNonGST + xIssWt, 3)
+                nPurcTransSilverNonGST = System.Math.Round(nPurcTransSilverNonGST + xRecWt, 3)
             End While
         End If
         If CurrDr.IsClosed = False Then CurrDr.Close()

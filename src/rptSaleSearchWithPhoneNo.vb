@@ -23,8 +23,6 @@ Public Class rptSaleSearchWithPhoneNo
     End Sub
     Public Sub Center_Form()
         'Center the Form including width and for the height it takes 85% of total height
-        Dim Ctop As Integer
-        Dim cleft As Integer
         Dim fWidth As Integer 'Desired Form Width
         Dim fHeight As Integer
         fWidth = Screen.PrimaryScreen.WorkingArea.Size.Width
@@ -34,10 +32,8 @@ Public Class rptSaleSearchWithPhoneNo
         fHeight = Screen.PrimaryScreen.WorkingArea.Size.Height - (Screen.PrimaryScreen.WorkingArea.Size.Height * 0.15)
 
         Me.WindowState = FormWindowState.Maximized
-        cleft = (fWidth - Panel1.Width) / 2
-        Ctop = (fHeight - Panel1.Height) / 2
-        Me.Panel1.Left = cleft
-        Me.Panel1.Top = Ctop
+        Me.Panel1.Left = (fWidth - Panel1.Width) / 2
+        Me.Panel1.Top = (fHeight - Panel1.Height) / 2
 
     End Sub
 
@@ -58,7 +54,7 @@ Public Class rptSaleSearchWithPhoneNo
         dgv.Columns(0).DefaultCellStyle.Format = "dd/MM/yyyy"
         Dim ctr As Integer = 0
         Dim Bal As Double
-        Dim [cStr] As String = "%"
+        Dim wildcard As String = "%"
         ' Clearing first keeps ctr equal to the index of the row just added.
         dgv.Rows.Clear()
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
@@ -72,7 +68,7 @@ Public Class rptSaleSearchWithPhoneNo
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         ' The text is wrapped as %text% to match anywhere. Empty text matches every row where the
         ' searched column is not null.
-        CurrCmd.Parameters.AddWithValue("@Search", [cStr] & UCase(Me.txtNo.Text) & [cStr])
+        CurrCmd.Parameters.AddWithValue("@Search", wildcard & UCase(Me.txtNo.Text) & wildcard)
         CurrDr = CurrCmd.ExecuteReader
         Do While CurrDr.Read
             dgv.Rows.Add()

@@ -91,19 +91,19 @@ Public Class rptSampleReportLedger
         End If
     End Sub
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
-        Dim qry, qry1 As String
+        Dim qry As String
         Dim cmd1, cmd2 As OleDbCommand
         Dim rs1, rs2 As OleDbDataReader
         Dim Cno, Vd As String
-        Dim TotalDrWt, TotalCrWt, TotalDrAmt, TotalCrAmt, GoldCrc, GoldDrC, SilCrc, SilDrc As Double
+        Dim TotalDrWt, TotalCrWt, TotalSilverIss, TotalSilverRec, GoldCrc, GoldDrC, SilCrc, SilDrc As Double
         Dim Metal As String
         Dim cNt As Double
         Dim i As Integer = 0
         dgv.Rows.Clear()
         TotalDrWt = 0
         TotalCrWt = 0
-        TotalDrAmt = 0
-        TotalCrAmt = 0
+        TotalSilverIss = 0
+        TotalSilverRec = 0
         Dim PCode As String
         Dim PName As String
         Dim Vtype As String
@@ -229,9 +229,7 @@ Public Class rptSampleReportLedger
 
                 ' Cno links the voucher header to its item lines in Print_File, where the weights
                 ' are summed.
-                qry1 = "Select * FROM Print_File WHERE Cno=?"
-
-                cmd2 = New OleDbCommand(qry1, CurrConn)
+                cmd2 = New OleDbCommand("Select * FROM Print_File WHERE Cno=?", CurrConn)
                 cmd2.Parameters.AddWithValue("?", Cno)
                 rs2 = cmd2.ExecuteReader
 
@@ -256,10 +254,9 @@ Public Class rptSampleReportLedger
 
                 TotalDrWt = TotalDrWt + GoldDrC
                 TotalCrWt = TotalCrWt + GoldCrc
-                ' TotalDrAmt and TotalCrAmt hold silver issue and receive weights, not money. They
-                ' fill the silver columns of the grand total row.
-                TotalDrAmt = TotalDrAmt + SilDrc
-                TotalCrAmt = TotalCrAmt + SilCrc
+                ' TotalSilverIss and TotalSilverRec fill the silver columns of the grand total row.
+                TotalSilverIss = TotalSilverIss + SilDrc
+                TotalSilverRec = TotalSilverRec + SilCrc
 
                 ' Row index i must stay equal to the number of rows added. Every Rows.Add below is
                 ' paired with i = i + 1.
@@ -356,8 +353,8 @@ Public Class rptSampleReportLedger
         dgv.Item(2, i).Value = "Total Weight"
         dgv.Item(3, i).Value = TotalDrWt
         dgv.Item(4, i).Value = TotalCrWt
-        dgv.Item(5, i).Value = TotalDrAmt
-        dgv.Item(6, i).Value = TotalCrAmt
+        dgv.Item(5, i).Value = TotalSilverIss
+        dgv.Item(6, i).Value = TotalSilverRec
         dgv.Rows(i).DefaultCellStyle.BackColor = Color.Yellow
         ' No Rows.Add here. Index i is the grid's trailing new row, which is where the final
         ' balance row is written.
@@ -365,7 +362,7 @@ Public Class rptSampleReportLedger
         dgv.Item(3, i).Value = "Balance Gold"
         dgv.Item(4, i).Value = TotalDrWt - TotalCrWt
         dgv.Item(5, i).Value = "Balance Silver"
-        dgv.Item(6, i).Value = TotalDrAmt - TotalCrAmt
+        dgv.Item(6, i).Value = TotalSilverIss - TotalSilverRec
         dgv.Rows(i).DefaultCellStyle.BackColor = Color.LightGreen
         i = i + 1
 
@@ -432,15 +429,11 @@ Public Class rptSampleReportLedger
     ''' expects.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim ndt As DateTime
-        ndt = dtpFromDate.Value
-        txtFromDate.Text = Format(ndt, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim ndt As DateTime
-        ndt = dtpToDate.Value
-        txtToDate.Text = Format(ndt, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         ' Opening first means the connection always ends closed, whatever state it was in.

@@ -62,13 +62,13 @@ Public Class rptSampleReports
 
     Public Sub Center_Form()
         Dim dWidth, dHeight As Integer
-        Dim rWidth As Double
+        Dim rHeightCut As Double
         dWidth = Screen.PrimaryScreen.WorkingArea.Size.Width
         dHeight = Screen.PrimaryScreen.WorkingArea.Size.Height
         ' The working height is cut by 17 percent before centring. For a 1080-pixel area that
         ' gives 896, which puts the 574-high panel at top 161.
-        rWidth = 0.17
-        dHeight = CInt(dHeight - dHeight * rWidth)
+        rHeightCut = 0.17
+        dHeight = CInt(dHeight - dHeight * rHeightCut)
         Me.WindowState = FormWindowState.Maximized
         Panel1.Left = (dWidth - Panel1.Width) / 2
         Panel1.Top = (dHeight - Panel1.Height) / 2
@@ -105,31 +105,31 @@ Public Class rptSampleReports
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
-        Dim sSql, CnoSql, ClsSql, EmpSql, ProSql As String
+        Dim sSql, ClsSql, EmpSql, ProSql As String
         Dim Irow As Integer = 0
         dgv.Rows.Clear()
         Dim SType As String
         Dim DebitSum As Double = 0
         Dim CreditSum As Double = 0
 
-        Dim PGWISS As Double = 0
-        Dim PGWREC As Double = 0
+        Dim SilverIss As Double = 0
+        Dim SilverRec As Double = 0
         Dim PSWISS As Double = 0
         Dim PSWREC As Double = 0
-        Dim PRate As Double = 0
+        Dim NetAmount As Double = 0
         Dim DaysRate As Double = 0
         Dim PRemark As String = Nothing
 
-        Dim LPCode, LPName, LPVty, BPType, BPName As String
+        Dim LPCode, LPName, VchrDate, BPType, BPName As String
         Dim GPGWISS As Double = 0
         Dim GPGWREC As Double = 0
         Dim GPSWISS As Double = 0
         Dim GPSWREC As Double = 0
 
-        Dim GBalGW As Double = 0
-        Dim GBalSW As Double = 0
-        Dim TGBalGW As Double = 0
-        Dim TGBalSW As Double = 0
+        Dim GoldIss As Double = 0
+        Dim GoldRec As Double = 0
+        Dim TotGoldIss As Double = 0
+        Dim TotGoldRec As Double = 0
         Dim tWiss, tWrec As Double
         Dim tmetal As String
         Dim cno As String
@@ -137,7 +137,7 @@ Public Class rptSampleReports
         Dim OpeningBalance As Double = 0
         Dim DrOpeningBalance As Double = 0
         Dim CrOpeningBalance As Double = 0
-        Dim BalanceAmount As String
+        Dim BillNo As String
         Dim CurrCmd1, CurrCmd2 As OleDbCommand
         Dim CurrDr1, CurrDr2 As OleDbDataReader
         Dim LedgerDate, LedgerVType As String
@@ -191,7 +191,7 @@ Public Class rptSampleReports
         CurrDr = CurrCmd.ExecuteReader
 
         Dim CreditOpeningBalance, DebitOpeningBalance, OpeningBalanceAmount As String
-        Dim LedgerAmount, TotalCredit As Double
+        Dim RowDebit, RowCredit As Double
         Dim EType As String
         Dim ECount As Integer
         ' The outer party reader stays open while the voucher, Print_File and ledger commands run
@@ -243,18 +243,16 @@ Public Class rptSampleReports
             Do While CurrDr1.Read
                 cno = CurrDr1("Cno")
                 BPType = CurrDr1("VType")
-                LPVty = Format(CurrDr1("VchrDt"), "dd/MM/yyyy")
-                PRate = Val(CurrDr1("Cn_Net"))
-                ' BalanceAmount here holds the voucher number shown under Bill No.
-                BalanceAmount = CurrDr1("VchrNo")
-                ' GBalGW collects gold issued and GBalSW gold received for this voucher only.
-                ' PGWISS and PGWREC do the same for silver.
-                GBalGW = 0
-                GBalSW = 0
-                PGWISS = 0
-                PGWREC = 0
-                CnoSql = "Select * FROM Print_File WHERE Cno=?"
-                CurrCmd2 = New OleDbCommand(CnoSql, CurrConn)
+                VchrDate = Format(CurrDr1("VchrDt"), "dd/MM/yyyy")
+                NetAmount = Val(CurrDr1("Cn_Net"))
+                BillNo = CurrDr1("VchrNo")
+                ' GoldIss collects gold issued and GoldRec gold received for this voucher only.
+                ' SilverIss and SilverRec do the same for silver.
+                GoldIss = 0
+                GoldRec = 0
+                SilverIss = 0
+                SilverRec = 0
+                CurrCmd2 = New OleDbCommand("Select * FROM Print_File WHERE Cno=?", CurrConn)
                 CurrCmd2.Parameters.AddWithValue("@Cno", cno)
                 CurrDr2 = CurrCmd2.ExecuteReader()
                 ' When a voucher has several Print_File rows, DaysRate and PRemark take the last
@@ -264,14 +262,14 @@ Public Class rptSampleReports
                     DaysRate = Val(CurrDr2("Tr_DaysRate").ToString)
                     PRemark = CurrDr2("Tr_Remark").ToString
                     If tmetal = "GOLD" Then
-                        GBalGW += Val(CurrDr2("TR_Wiss").ToString)
-                        GBalSW += Val(CurrDr2("TR_Wrec").ToString)
+                        GoldIss += Val(CurrDr2("TR_Wiss").ToString)
+                        GoldRec += Val(CurrDr2("TR_Wrec").ToString)
                         GPGWISS += Val(CurrDr2("TR_Wiss").ToString)
                         GPGWREC += Val(CurrDr2("TR_Wrec").ToString)
                     End If
                     If tmetal = "SILVER" Then
-                        PGWISS += Val(CurrDr2("TR_Wiss").ToString)
-                        PGWREC += Val(CurrDr2("TR_Wrec").ToString)
+                        SilverIss += Val(CurrDr2("TR_Wiss").ToString)
+                        SilverRec += Val(CurrDr2("TR_Wrec").ToString)
                         GPSWISS += Val(CurrDr2("TR_Wiss").ToString)
                         GPSWREC += Val(CurrDr2("TR_Wrec").ToString)
                     End If
@@ -280,22 +278,22 @@ Public Class rptSampleReports
 
                 ' These grand totals are added before the pending check, so the closing balance
                 ' row covers every voucher even when pending mode hides the voucher rows.
-                TGBalGW += GBalGW
-                TGBalSW += GBalSW
-                tWiss += PGWISS
-                tWrec += PGWREC
+                TotGoldIss += GoldIss
+                TotGoldRec += GoldRec
+                tWiss += SilverIss
+                tWrec += SilverRec
 
                 If chkPending.Checked = False Then
 
                     dgv.Rows.Add()
-                    dgv(0, Irow).Value = LPVty                           'Date
-                    dgv(1, Irow).Value = BalanceAmount                   'Bill No
+                    dgv(0, Irow).Value = VchrDate                        'Date
+                    dgv(1, Irow).Value = BillNo                          'Bill No
                     dgv(2, Irow).Value = LPName                          'Name
-                    dgv(3, Irow).Value = GBalGW                          'Wt Gold Iss
-                    dgv(4, Irow).Value = GBalSW                          'Wt Gold Rec
-                    dgv(5, Irow).Value = PGWISS                          'Wt Silver Iss
-                    dgv(6, Irow).Value = PGWREC                          'Wt Silver Rec
-                    dgv(7, Irow).Value = PRate                           'Amount
+                    dgv(3, Irow).Value = GoldIss                         'Wt Gold Iss
+                    dgv(4, Irow).Value = GoldRec                         'Wt Gold Rec
+                    dgv(5, Irow).Value = SilverIss                       'Wt Silver Iss
+                    dgv(6, Irow).Value = SilverRec                       'Wt Silver Rec
+                    dgv(7, Irow).Value = NetAmount                       'Amount
 
                     ' Hidden columns 13 to 15 carry Cno, VType and Pr_Code so that Grid_KeyPress
                     ' can open the voucher. Column 16 shows DaysRate under Bhav.
@@ -330,14 +328,14 @@ Public Class rptSampleReports
                 Do While CurrDr1.Read
                     dgv.Rows.Add()
                     LedgerDate = Format(CurrDr1("VchrDt"), "dd/MM/yyyy")
-                    LedgerAmount = Val(CurrDr1("Ld_Amtdr").ToString)
-                    TotalCredit = Val(CurrDr1("Ld_Amtcr").ToString)
+                    RowDebit = Val(CurrDr1("Ld_Amtdr").ToString)
+                    RowCredit = Val(CurrDr1("Ld_Amtcr").ToString)
                     LedgerVType = CurrDr1("VType").ToString
                     ' The running balance continues from the opening debit and credit, rounded to
                     ' 2 places. For example, opening Dr 1000 with a row of debit 200 and credit
                     ' 500 shows 700 DR.
-                    DebitOpeningBalance += LedgerAmount
-                    CreditOpeningBalance += TotalCredit
+                    DebitOpeningBalance += RowDebit
+                    CreditOpeningBalance += RowCredit
                     OpeningBalanceAmount = Math.Round(DebitOpeningBalance - CreditOpeningBalance, 2)
                     If OpeningBalanceAmount > 0 Then
                         EType = "DR"
@@ -348,8 +346,8 @@ Public Class rptSampleReports
                     dgv(0, Irow).Value = LedgerDate                               'LDt
                     dgv(1, Irow).Value = CurrDr1("VchrNo")                        'bill no
                     dgv(2, Irow).Value = CurrDr1("Pr_Name")                       'Name
-                    dgv(8, Irow).Value = LedgerAmount.ToString                    'Debit
-                    dgv(9, Irow).Value = TotalCredit.ToString                     'Credit
+                    dgv(8, Irow).Value = RowDebit.ToString                        'Debit
+                    dgv(9, Irow).Value = RowCredit.ToString                       'Credit
                     dgv(10, Irow).Value = OpeningBalanceAmount.ToString           'Balance
                     dgv(11, Irow).Value = EType                                   'DR or CR
                     dgv(12, Irow).Value = LedgerVType                             'Voucher type
@@ -400,8 +398,8 @@ Public Class rptSampleReports
         dgv.Rows.Add()
         If chkPending.Checked = False Then
             dgv(2, Irow).Value = "Total Weight"
-            dgv(3, Irow).Value = TGBalGW
-            dgv(4, Irow).Value = TGBalSW
+            dgv(3, Irow).Value = TotGoldIss
+            dgv(4, Irow).Value = TotGoldRec
             dgv(5, Irow).Value = tWiss
             dgv(6, Irow).Value = tWrec
             dgv.Rows(Irow).DefaultCellStyle.BackColor = Color.Yellow
@@ -412,7 +410,7 @@ Public Class rptSampleReports
         dgv(3, Irow).Value = "Balance Gold"
         ' Grand gold balance is total gold issued less total gold received, for example 10.500
         ' issued and 4.250 received gives 6.250.
-        dgv(4, Irow).Value = TGBalGW - TGBalSW
+        dgv(4, Irow).Value = TotGoldIss - TotGoldRec
         dgv(5, Irow).Value = "Balance Silver"
         dgv(6, Irow).Value = tWiss - tWrec
         dgv.Rows(Irow).DefaultCellStyle.BackColor = Color.LightGreen
@@ -482,13 +480,11 @@ Public Class rptSampleReports
     Private Sub dtpFromDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
         ' Writing the text back as dd/MM/yyyy keeps it in the fixed layout that cmdOk_Click
         ' parses.
-        Dim sLDt As Date = dtpFromDate.Value
-        txtFromDate.Text = Format(sLDt, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim sLDt As Date = dtpToDate.Value
-        txtToDate.Text = Format(sLDt, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click

@@ -43,9 +43,7 @@ Public Class rptStockAsOnDate
         End If
     End Sub
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim [Cdate] As Date
-        [Cdate] = dtpToDate.Value
-        txtToDate.Text = Format([Cdate], "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
         txtToDate.Focus()
     End Sub
 

@@ -64,7 +64,7 @@ Public Class rptViewer
             Me.AutoSize = True
             Me.AutoSizeMode = Windows.Forms.AutoSizeMode.GrowAndShrink
         End If
-        If CurrConn.State = 0 Then CurrConn.Open()
+        If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
 
         CurrCmd = New OleDb.OleDbCommand("SELECT * FROM Setup_Box WHERE Company_Code=?", CurrConn)
         CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode & "")
@@ -106,16 +106,16 @@ Public Class rptViewer
     End Sub
     Sub Center_Form()
         Dim objScreenWidthInPixels As Integer
-        Dim intTaskBarHeightInPixels As Integer
+        Dim intUsableHeight As Integer
         objScreenWidthInPixels = Screen.PrimaryScreen.WorkingArea.Size.Width
         ' The usable height is taken as 85% of the working area. For example, 1040 gives 884.
-        intTaskBarHeightInPixels = Screen.PrimaryScreen.WorkingArea.Size.Height - (Screen.PrimaryScreen.WorkingArea.Size.Height * 0.15)
+        intUsableHeight = Screen.PrimaryScreen.WorkingArea.Size.Height - (Screen.PrimaryScreen.WorkingArea.Size.Height * 0.15)
         Me.WindowState = FormWindowState.Maximized
         ' Integer division results are rounded on assignment. For example, a 1920x1040 working
         ' area and a 1296x618 panel give Left = (1920 - 1296) / 2 = 312 and Top = (884 - 618) / 2
         ' = 133.
         Me.Panel1.Left = (objScreenWidthInPixels - Me.Panel1.Width) / 2
-        Me.Panel1.Top = (intTaskBarHeightInPixels - Me.Panel1.Height) / 2
+        Me.Panel1.Top = (intUsableHeight - Me.Panel1.Height) / 2
     End Sub
     ''' <summary>
     ''' The getter always returns True. The setter only reassigns its own parameter, so setting this
@@ -197,8 +197,8 @@ Public Class rptViewer
         ReportWithDs = False
         CRV.Refresh()
         sGRPName = DefaultPrinterName
-        If TCn.State = 0 Then TCn.Open()
-        If CurrConn.State = 0 Then CurrConn.Open()
+        If TCn.State = ConnectionState.Closed Then TCn.Open()
+        If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         Try
             If ReportName = "SALE INVOICE" Then
                 ' The table name given to Fill is the name the report's table is matched against
@@ -529,7 +529,7 @@ Public Class rptViewer
             CRName.Refresh()
             ' The shared connection is reopened if it is closed, so callers find it open after the
             ' report loads.
-            If CurrConn.State = 0 Then CurrConn.Open()
+            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -642,7 +642,7 @@ Public Class rptViewer
         xMailName = ""
         xPass = ""
         xMyMailID = ""
-        If CurrConn.State = 0 Then CurrConn.Open()
+        If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
 
         CurrCmd = New OleDb.OleDbCommand("SELECT * FROM Setup_Box WHERE Company_Code=?", CurrConn)
         CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode & "")
@@ -692,7 +692,7 @@ Public Class rptViewer
             Exit Sub
         End Try
 
-        If CurrConn.State = 0 Then CurrConn.Open()
+        If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
 
 
         CurrCmd = New OleDb.OleDbCommand("SELECT PR_EMAIL FROM Party_Detail WHERE Pr_Code=?", CurrConn)
@@ -854,7 +854,7 @@ Public Class rptViewer
 
 
         If dlg.ShowDialog() = DialogResult.OK Then
-            txtFilePath.Text = dlg.SelectedPath.ToString()
+            txtFilePath.Text = dlg.SelectedPath
             If Not txtFilePath.Text.EndsWith("\") Then txtFilePath.Text = txtFilePath.Text & "\"
         End If
         txtFilePath.Text = txtFilePath.Text

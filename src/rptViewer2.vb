@@ -126,9 +126,7 @@ Public Class rptViewer2
     ''' <returns> The custom paper source. </returns>
 
     Private Function GetCustomPaperSource(ByVal myReportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument) As System.Drawing.Printing.PaperSource
-        Dim papersource As System.Drawing.Printing.PaperSource
-        papersource = myReportDocument.PrintOptions.CustomPaperSource
-        Return papersource
+        Return myReportDocument.PrintOptions.CustomPaperSource
     End Function
 
     Private Sub CRV_ReportRefresh(ByVal source As Object, ByVal e As CrystalDecisions.Windows.Forms.ViewerEventArgs)
