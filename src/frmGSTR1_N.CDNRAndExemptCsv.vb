@@ -323,8 +323,8 @@ Partial Public Class frmGSTR1_N
             File.Delete(ApplPath & "\ExportedFile\" & TextFileName)
         End If
 
-        Dim Invoice_1, Invoice_2 As Double
-        Dim Dr_1, Dr_2 As Double
+        Dim xIntraReg, xInterReg As Double
+        Dim xIntraUnReg, xInterUnReg As Double
         Dim objWriter As New System.IO.StreamWriter(ApplPath & "\ExportedFile\" & TextFileName)
         strTemp = "Description,Nil Rated Supplies,Exempted (other than nil rated/non GST supply ),Non-GST supplies"
         objWriter.WriteLine(strTemp)
@@ -349,10 +349,10 @@ Partial Public Class frmGSTR1_N
                 " And Pr_GstNo<>'' And Cn_LC='L' ", CurrConn)
             ' SUM over no rows returns DBNull, and assigning that to a Double throws. The catch
             ' turns that case, and any query error, into 0.
-            Invoice_1 = CurrCmd.ExecuteScalar
-            Invoice_1 = Math.Round(Invoice_1, 2)
+            xIntraReg = CurrCmd.ExecuteScalar
+            xIntraReg = Math.Round(xIntraReg, 2)
         Catch ex As Exception
-            Invoice_1 = 0
+            xIntraReg = 0
         End Try
 
         Try
@@ -361,10 +361,10 @@ Partial Public Class frmGSTR1_N
                 " WHERE (VType='SALE INVOICE') " & _
                 " And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Tr_Canc<>'Y' And Tr_IGST=0 " & _
                 " And Pr_GstNo='' And Cn_LC='L' ", CurrConn)
-            Dr_1 = CurrCmd.ExecuteScalar
-            Dr_1 = Math.Round(Dr_1, 2)
+            xIntraUnReg = CurrCmd.ExecuteScalar
+            xIntraUnReg = Math.Round(xIntraUnReg, 2)
         Catch ex As Exception
-            Dr_1 = 0
+            xIntraUnReg = 0
         End Try
 
         Try
@@ -373,11 +373,11 @@ Partial Public Class frmGSTR1_N
                 " WHERE (VType='SALE INVOICE') " & _
                 " And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Tr_Canc<>'Y' And Tr_IGST=0 " & _
                 " And Pr_GstNo<>'' And Cn_LC='C' ", CurrConn)
-            Invoice_2 = CurrCmd.ExecuteScalar
-            Invoice_2 = Math.Round(Invoice_2, 2)
+            xInterReg = CurrCmd.ExecuteScalar
+            xInterReg = Math.Round(xInterReg, 2)
 
         Catch ex As Exception
-            Invoice_2 = 0
+            xInterReg = 0
         End Try
 
         Try
@@ -386,28 +386,28 @@ Partial Public Class frmGSTR1_N
                 " WHERE (VType='SALE INVOICE') " & _
                 " And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Tr_Canc<>'Y' And Tr_IGST=0 " & _
                 " And Pr_GstNo='' And Cn_LC='C' ", CurrConn)
-            Dr_2 = CurrCmd.ExecuteScalar
-            Dr_2 = Math.Round(Dr_2, 2)
+            xInterUnReg = CurrCmd.ExecuteScalar
+            xInterUnReg = Math.Round(xInterUnReg, 2)
 
         Catch ex As Exception
-            Dr_2 = 0
+            xInterUnReg = 0
         End Try
 
         ' Rows are written inter-state first, then intra-state, registered before unregistered.
         ' Only the nil-rated column is filled.
-        xTaxableValue = Str(Invoice_2)
+        xTaxableValue = Str(xInterReg)
         strTemp = "Inter-State supplies to registered persons," & xTaxableValue
         objWriter.WriteLine(strTemp)
 
-        xTaxableValue = Str(Invoice_1)
+        xTaxableValue = Str(xIntraReg)
         strTemp = "Intra-State supplies to registered persons," & xTaxableValue
         objWriter.WriteLine(strTemp)
 
-        xTaxableValue = Str(Dr_2)
+        xTaxableValue = Str(xInterUnReg)
         strTemp = "Inter-State supplies to unregistered persons," & xTaxableValue
         objWriter.WriteLine(strTemp)
 
-        xTaxableValue = Str(Dr_1)
+        xTaxableValue = Str(xIntraUnReg)
         strTemp = "Intra-State supplies to unregistered persons," & xTaxableValue
         objWriter.WriteLine(strTemp)
 

@@ -9,7 +9,7 @@ Partial Public Class frmGSTR1_N
     ''' produces no line but still advances the progress bar.
     ''' </summary>
     Private Sub CalCrDrWOGSTNo_2()
-        Dim strVSQL As String
+        Dim sLine As String
         Dim cntRow As Integer = 0
         Dim xVType, xNType, xCDNR As String
         Dim xDocNo, xOldDocDt As String
@@ -24,8 +24,8 @@ Partial Public Class frmGSTR1_N
 
         Dim xURType As String
         Dim Filewrite As New System.IO.StreamWriter(ApplPath & "\ExportedFile\" & TextFileName)
-        strVSQL = "UR Type,Note Number,Note date,Note Type,Place of Supply,Note Value,Applicable % of Tax Rate,Rate,Taxable Value,Cess Amount"
-        Filewrite.WriteLine(strVSQL)
+        sLine = "UR Type,Note Number,Note date,Note Type,Place of Supply,Note Value,Applicable % of Tax Rate,Rate,Taxable Value,Cess Amount"
+        Filewrite.WriteLine(sLine)
 
         txtSubForm.Text = "Cr/Dr Note Without GST No"
 
@@ -214,39 +214,39 @@ Partial Public Class frmGSTR1_N
                 ' Str always uses "." as the decimal separator, whatever the culture, and puts a
                 ' leading space before non-negative numbers, so Str(1180) gives " 1180". The note
                 ' value repeats on every rate line of the same note.
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",,0," & xTaxableValue & ","
-                Filewrite.WriteLine(strVSQL)
+                sLine = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",,0," & xTaxableValue & ","
+                Filewrite.WriteLine(sLine)
             End If
             If tIgstAmt_25 + tSGSTAmt_25 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt_25 + tIgstAmt_25)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & ".25" & "," & xTaxableValue & ","
+                sLine = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & ".25" & "," & xTaxableValue & ","
 
-                Filewrite.WriteLine(strVSQL)
+                Filewrite.WriteLine(sLine)
             End If
             If tIgstAmt3 + tSGSTAmt3 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt3 + tIgstAmt3)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "3" & "," & xTaxableValue & ","
-                Filewrite.WriteLine(strVSQL)
+                sLine = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "3" & "," & xTaxableValue & ","
+                Filewrite.WriteLine(sLine)
             End If
             If tIGSTAmt5 + tSGSTAmt5 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt5 + tIGSTAmt5)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "5" & "," & xTaxableValue & ","
-                Filewrite.WriteLine(strVSQL)
+                sLine = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "5" & "," & xTaxableValue & ","
+                Filewrite.WriteLine(sLine)
             End If
             If tIGSTAmt12 + tSGSTAmt12 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt12 + tIGSTAmt12)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "12" & "," & xTaxableValue & ","
-                Filewrite.WriteLine(strVSQL)
+                sLine = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "12" & "," & xTaxableValue & ","
+                Filewrite.WriteLine(sLine)
             End If
             If tIGSTAmt18 + tSGSTAmt18 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt18 + tIGSTAmt18)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "18" & "," & xTaxableValue & ","
-                Filewrite.WriteLine(strVSQL)
+                sLine = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "18" & "," & xTaxableValue & ","
+                Filewrite.WriteLine(sLine)
             End If
             If tIGSTAmt28 + tSGSTAmt28 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt28 + tIGSTAmt28)
-                strVSQL = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "28" & "," & xTaxableValue & ","
-                Filewrite.WriteLine(strVSQL)
+                sLine = xURType & "," & xVNo & "," & xVdt & "," & xNType & "," & xState & "," & Str(xInvAmt) & ",," & "28" & "," & xTaxableValue & ","
+                Filewrite.WriteLine(sLine)
             End If
 
             cntRow = cntRow + 1

@@ -82,7 +82,7 @@ Partial Public Class frmGSTR1_N
             cMonth = Mid(cMonth, 1, 3)
             antInVDt = d1 & "-" & cMonth & "-" & d3
             ' Every row gets "B2CS" in column 1.
-            Dim TaxRate As String = "B2CS"
+            Dim xURType As String = "B2CS"
             CurrCmd = New OleDbCommand("SELECT Tr_TaxableAmt,Tr_TaxAmt,Tr_Igst FROM Tax_Calculator WHERE Cno=? " & _
                                       " And Tr_Canc<>'Y' ", CurrConn)
             CurrCmd.Parameters.AddWithValue("@Cno", xCno)
@@ -326,7 +326,7 @@ Partial Public Class frmGSTR1_N
 
                 ' Column 6 holds the note's Cn_Net and repeats on every rate row of the same note.
                 ' Column 7 is not written. Str gives a positive number a leading space.
-                xlWorkSheet.Cells(i, 1).Value = TaxRate
+                xlWorkSheet.Cells(i, 1).Value = xURType
                 xlWorkSheet.Cells(i, 2).Value = xVNo
                 xlWorkSheet.Cells(i, 3).Value = xVdt
                 xlWorkSheet.Cells(i, 4).Value = Note_Type
@@ -341,7 +341,7 @@ Partial Public Class frmGSTR1_N
             If tIgstAmt_25 + tSGSTAmt_25 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt_25 + tIgstAmt_25)
 
-                xlWorkSheet.Cells(i, 1).Value = TaxRate
+                xlWorkSheet.Cells(i, 1).Value = xURType
                 xlWorkSheet.Cells(i, 2).Value = xVNo
                 xlWorkSheet.Cells(i, 3).Value = xVdt
                 xlWorkSheet.Cells(i, 4).Value = Note_Type
@@ -355,7 +355,7 @@ Partial Public Class frmGSTR1_N
             If tIgstAmt3 + tSGSTAmt3 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt3 + tIgstAmt3)
 
-                xlWorkSheet.Cells(i, 1).Value = TaxRate
+                xlWorkSheet.Cells(i, 1).Value = xURType
                 xlWorkSheet.Cells(i, 2).Value = xVNo
                 xlWorkSheet.Cells(i, 3).Value = xVdt
                 xlWorkSheet.Cells(i, 4).Value = Note_Type
@@ -369,7 +369,7 @@ Partial Public Class frmGSTR1_N
             If tIGSTAmt5 + tSGSTAmt5 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt5 + tIGSTAmt5)
 
-                xlWorkSheet.Cells(i, 1).Value = TaxRate
+                xlWorkSheet.Cells(i, 1).Value = xURType
                 xlWorkSheet.Cells(i, 2).Value = xVNo
                 xlWorkSheet.Cells(i, 3).Value = xVdt
                 xlWorkSheet.Cells(i, 4).Value = Note_Type
@@ -382,7 +382,7 @@ Partial Public Class frmGSTR1_N
             If tIGSTAmt12 + tSGSTAmt12 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt12 + tIGSTAmt12)
 
-                xlWorkSheet.Cells(i, 1).Value = TaxRate
+                xlWorkSheet.Cells(i, 1).Value = xURType
                 xlWorkSheet.Cells(i, 2).Value = xVNo
                 xlWorkSheet.Cells(i, 3).Value = xVdt
                 xlWorkSheet.Cells(i, 4).Value = Note_Type
@@ -396,7 +396,7 @@ Partial Public Class frmGSTR1_N
             If tIGSTAmt18 + tSGSTAmt18 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt18 + tIGSTAmt18)
 
-                xlWorkSheet.Cells(i, 1).Value = TaxRate
+                xlWorkSheet.Cells(i, 1).Value = xURType
                 xlWorkSheet.Cells(i, 2).Value = xVNo
                 xlWorkSheet.Cells(i, 3).Value = xVdt
                 xlWorkSheet.Cells(i, 4).Value = Note_Type
@@ -410,7 +410,7 @@ Partial Public Class frmGSTR1_N
             If tIGSTAmt28 + tSGSTAmt28 <> 0 Then
                 xTaxableValue = Str(tSGSTAmt28 + tIGSTAmt28)
 
-                xlWorkSheet.Cells(i, 1).Value = TaxRate
+                xlWorkSheet.Cells(i, 1).Value = xURType
                 xlWorkSheet.Cells(i, 2).Value = xVNo
                 xlWorkSheet.Cells(i, 3).Value = xVdt
                 xlWorkSheet.Cells(i, 4).Value = Note_Type

@@ -47,17 +47,13 @@ Partial Public Class frmGSTR1_N
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim x As Date
-        x = dtpFromDate.Value
         ' Keeps the text box in the dd/MM/yyyy form that cmdOk_Click slices by position.
-        txtFromDate.Text = Format(x, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
         txtFromDate.Focus()
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim x As Date
-        x = dtpToDate.Value
-        txtToDate.Text = Format(x, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
         txtToDate.Focus()
     End Sub
 

@@ -195,8 +195,8 @@ Partial Public Class frmGSTR1_N
         If System.IO.File.Exists(ApplPath & "\ExportedFile\" & TextFileName) = True Then
             System.IO.File.Delete(ApplPath & "\ExportedFile\" & TextFileName)
         End If
-        Dim xVchDt As String
-        Dim xVchNo As String
+        Dim xFromDt As String
+        Dim xToDt As String
         Dim xAcName As String
         Dim xInvValue As Double
         Dim xIgsT As Double
@@ -229,13 +229,13 @@ Partial Public Class frmGSTR1_N
         strData = "Purchase Register"
         oWrite.WriteLine(strData)
 
-        ' These two strings only hold the range dates in dd-Mon-yyyy form for the heading line.
+        ' The range dates in dd-Mon-yyyy form for the heading line.
         d1 = Mid(txtFromDate.Text, 1, 2)
         d2 = Mid(txtFromDate.Text, 4, 2)
         d3 = Mid(txtFromDate.Text, 7, 4)
         cMonth = ReturnMonthName(d2)
         cMonth = Mid(cMonth, 1, 3)
-        xVchDt = d1 & "-" & cMonth & "-" & d3
+        xFromDt = d1 & "-" & cMonth & "-" & d3
 
 
         d1 = Mid(txtToDate.Text, 1, 2)
@@ -243,9 +243,9 @@ Partial Public Class frmGSTR1_N
         d3 = Mid(txtToDate.Text, 7, 4)
         cMonth = ReturnMonthName(d2)
         cMonth = Mid(cMonth, 1, 3)
-        xVchNo = d1 & "-" & cMonth & "-" & d3
+        xToDt = d1 & "-" & cMonth & "-" & d3
 
-        strData = "From Date :" & xVchDt & " To Date :" & xVchNo
+        strData = "From Date :" & xFromDt & " To Date :" & xToDt
         oWrite.WriteLine(strData)
         strData = "Vouchers of : B2B Invoices "
         oWrite.WriteLine(strData)
@@ -446,17 +446,17 @@ Partial Public Class frmGSTR1_N
         Dim xDis As Double
         Dim xDis1 As Double
         Dim xDisR As Double
-        Dim TrRate As Double
+        Dim TrQty As Double
         Dim xSP As Double
         Dim xIGST As Double
         Dim DAP As String
-        Dim Tax_Row As String
+        Dim xVType As String
         Dim BRecN As Integer
         Dim xVNum As String
         Dim xDisP As Double
         Dim TrDate As String
         Do While dr1.Read
-            Tax_Row = dr1.Item("VType").ToString
+            xVType = dr1.Item("VType").ToString
             ' RecNos is converted to Integer here, so a non-numeric value throws before any update
             ' is made for that row.
             BRecN = dr1.Item("RecNos").ToString
@@ -470,16 +470,16 @@ Partial Public Class frmGSTR1_N
 
             ' Received and issued quantities are added to form the quantity. Free quantities are
             ' read separately and never enter the gross.
-            TrRate = Val(dr1.Item("Tr_Qrec").ToString) + Val(dr1.Item("Tr_Qiss").ToString)
+            TrQty = Val(dr1.Item("Tr_Qrec").ToString) + Val(dr1.Item("Tr_Qiss").ToString)
             Free = Val(dr1.Item("Tr_RecFree").ToString) + Val(dr1.Item("Tr_IssFree").ToString)
 
             ' RET bills use Tr_Uiss as the quantity instead of the received plus issued sum.
             If BType = "RET" Then
-                TrRate = Val(dr1.Item("Tr_Uiss").ToString)
+                TrQty = Val(dr1.Item("Tr_Uiss").ToString)
             End If
 
             ' The query admits only SALE INVOICE rows, so Tr_SP is always the price used here.
-            If Tax_Row = "SALE INVOICE" Then
+            If xVType = "SALE INVOICE" Then
                 xSP = Val(dr1.Item("Tr_SP").ToString)
             Else
                 xSP = Val(dr1.Item("Tr_TrdCP").ToString)
@@ -503,9 +503,9 @@ Partial Public Class frmGSTR1_N
                 ' unit price first, then tax is backed out. Example: Tr_SP 1000, Tr_Dis 10 gives
                 ' xDisR 100, xDisP 900, and at IGST 3 xSp0 = 90000/103 = 873.7864 per unit.
                 xSp0 = Math.Round((xDisP * 100) / (xIGST + 100), 4)
-                xGross = xSp0 * TrRate
+                xGross = xSp0 * TrQty
             Else
-                xGross = xSP * TrRate
+                xGross = xSP * TrQty
                 xDisR = Math.Round(xGross * xDis / 100, 4)
                 xGross = xGross - xDisR
                 ' Dis2AP "P" makes Tr_Dis1 a percentage of the gross left after the first
@@ -515,7 +515,7 @@ Partial Public Class frmGSTR1_N
                 If DAP = "P" Then
                     xDis1 = Math.Round(xGross * xDis1 / 100, 2)
                 Else
-                    xDis1 = Math.Round(xDis1 * TrRate, 2)
+                    xDis1 = Math.Round(xDis1 * TrQty, 2)
                 End If
                 xGross = xGross - xDis1
                 TotDis = xDisR + xDis1

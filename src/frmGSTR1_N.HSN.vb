@@ -99,7 +99,7 @@ Partial Public Class frmGSTR1_N
                 ' is still added below.
                 If BType = "RET" Then Qty = Val(dr1("Tr_Uiss").ToString)
                 TaxType = dr1("Cn_LC").ToString
-                Rate = Val(New String(dr1("Tr_TrdCp").ToString.ToCharArray))
+                Rate = Val(dr1("Tr_TrdCp").ToString)
                 cVType = dr1("VType")
                 Dim xCnClConv = dr1("Cn_ClConv").ToString
                 Dim xBillSeries = dr1("Bill_Series").ToString
@@ -323,7 +323,7 @@ Partial Public Class frmGSTR1_N
                 ' Quantity here is pure weight issued plus received, as for the Excel sheet.
                 Qty = Val(dr1("Tr_PureWIss").ToString) + Val(dr1("Tr_PureWREc").ToString)
                 TaxType = dr1("Cn_LC").ToString
-                Rate = Val(New String(dr1("Tr_TrdCp").ToString.ToCharArray))
+                Rate = Val(dr1("Tr_TrdCp").ToString)
                 cVType = dr1("VType")
                 Dim xCnClConv = dr1("Cn_ClConv").ToString
                 Dim xBillSeries = dr1("Bill_Series").ToString

@@ -390,7 +390,7 @@ Partial Class frmGSTR1_N
             txtSubForm.Visible = False
         End If
     End Sub
-    Private Sub CurrcmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
         ' The check skips Close when the connection is not open.
         If CurrConn.State = ConnectionState.Open Then CurrConn.Close()
         Me.Close()

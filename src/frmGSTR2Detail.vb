@@ -201,14 +201,12 @@ Public Class frmGSTR2Detail
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpFromDate.ValueChanged
-        Dim SelectDate As Date = dtpFromDate.Value
-        txtFromDate.Text = Format$(SelectDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format$(dtpFromDate.Value, "dd/MM/yyyy")
         txtFromDate.Focus()
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpToDate.ValueChanged
-        Dim SelectDate As Date = dtpToDate.Value
-        txtToDate.Text = Format$(SelectDate, "dd/MM/yyyy")
+        txtToDate.Text = Format$(dtpToDate.Value, "dd/MM/yyyy")
         txtToDate.Focus()
     End Sub
 
@@ -491,14 +489,13 @@ Public Class frmGSTR2Detail
         ' below look at the file that SaveAs writes.
         SaveFileName = Path.Combine(xlApp.DefaultFilePath, "SPGSTRegister.xls")
 
-        Dim FileName1 As String = SaveFileName
         Dim filstream As FileStream
         Dim Overwrite As Boolean
         Overwrite = False
 
         ' check if file is already present or not
         Try
-            filstream = File.OpenWrite(FileName1)
+            filstream = File.OpenWrite(SaveFileName)
             filstream.Close()
         Catch ex As Exception
             Overwrite = False

@@ -129,13 +129,11 @@ Public Class frmGSTR3B
     ''' position.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(sender As Object, e As EventArgs) Handles dtpFromDate.ValueChanged
-        Dim ChkDt As Date = dtpFromDate.Value
-        txtFromDate.Text = Format(ChkDt, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
         txtFromDate.Focus()
     End Sub
     Private Sub dtpToDate_ValueChanged(sender As Object, e As EventArgs) Handles dtpToDate.ValueChanged
-        Dim ChkDt As Date = dtpToDate.Value
-        txtToDate.Text = Format(ChkDt, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
         txtToDate.Focus()
     End Sub
     Private Sub cmdOk_Click(sender As Object, e As EventArgs) Handles cmdOk.Click
@@ -287,9 +285,9 @@ Public Class frmGSTR3B
 
         ' These three must run before the 3.1 rows below, because those rows read tIgst, tCgst,
         ' tSgst, the taxable totals, tNillRated and tOtherRated, which only these calls fill.
-        Call CalculateTotalTaxInward()
-        Call CalculateNillRateInward()
-        Call CalculateOthersRateInward()
+        Call CalculateOutwardTax()
+        Call CalculateOutwardNilRated()
+        Call CalculateOutwardOtherRated()
 
         dgvGSTR.Rows.Add()
         Rno = Rno + 1
@@ -450,7 +448,7 @@ Public Class frmGSTR3B
         Rno = Rno + 1
         dgvGSTR.Item(1, Rno).Value = "(4) Inward supplies from ISD"
 
-        Call CalculateTotalTaxOutward()
+        Call CalculateInputTaxCredit()
 
         dgvGSTR.Rows.Add()
         Rno = Rno + 1
@@ -518,7 +516,7 @@ Public Class frmGSTR3B
         dgvGSTR.Item(2, Rno).Value = "2"
         dgvGSTR.Item(3, Rno).Value = "3"
 
-        Call CalculateNillRateOutward()
+        Call CalculateInwardNilRated()
 
         dgvGSTR.Rows.Add()
         Rno = Rno + 1
@@ -629,7 +627,7 @@ Public Class frmGSTR3B
     ''' 'SR' and Cn_ClConv is 'Y'. Rows with Cn_LC 'L' go to SGST and CGST. Every other value,
     ''' including empty, goes to IGST.
     ''' </summary>
-    Private Sub CalculateTotalTaxInward()
+    Private Sub CalculateOutwardTax()
         Dim BillNo, cLC As String
         Dim Rno As Integer
 
@@ -693,7 +691,7 @@ Public Class frmGSTR3B
     ''' Works on the line table Print_File and sums lines with Tr_IGST = 0 whose Cn_LC is 'C' or
     ''' 'L'. Matching credit-note lines are subtracted.
     ''' </summary>
-    Private Sub CalculateNillRateInward()
+    Private Sub CalculateOutwardNilRated()
         tNillRated = 0
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         strSQL = "SELECT * FROM Print_File WHERE VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Tr_IGST=0 AND Tr_Canc<>'Y' ORDER BY VchrDt,VchrNo "
@@ -721,10 +719,10 @@ Public Class frmGSTR3B
 
     End Sub
     ''' <summary>
-    ''' Reads the same rows as CalculateNillRateInward but keeps only lines whose Cn_LC is neither
+    ''' Reads the same rows as CalculateOutwardNilRated but keeps only lines whose Cn_LC is neither
     ''' 'C' nor 'L'. The two totals therefore never share a line.
     ''' </summary>
-    Private Sub CalculateOthersRateInward()
+    Private Sub CalculateOutwardOtherRated()
         tOtherRated = 0
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         strSQL = "SELECT * FROM Print_File WHERE VType='SALE INVOICE'  And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Tr_IGST=0 AND Tr_Canc<>'Y' ORDER BY VchrDt,VchrNo "
@@ -758,7 +756,7 @@ Public Class frmGSTR3B
     ''' are left out here and counted only by CalculateImportPurchase, so no purchase is counted in
     ''' both.
     ''' </summary>
-    Private Sub CalculateTotalTaxOutward()
+    Private Sub CalculateInputTaxCredit()
         Dim Rno As Integer
 
         Rno = 0
@@ -838,7 +836,7 @@ Public Class frmGSTR3B
     ''' Sums Taxable0 on purchase invoices, split into local ('L') and central ('C'). Other Cn_LC
     ''' values are dropped, and these sums are not rounded.
     ''' </summary>
-    Private Sub CalculateNillRateOutward()
+    Private Sub CalculateInwardNilRated()
         Dim cLC As String
 
         tNilRateLocal = 0
