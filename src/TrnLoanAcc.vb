@@ -719,8 +719,8 @@ Public Class trnLoanAcc
     End Sub
 
     Private Sub txtSearch_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSearch.TextChanged
-        Dim Variable As String
-        Variable = "%"
+        Dim Wildcard As String
+        Wildcard = "%"
 
 
         Try
@@ -729,7 +729,7 @@ Public Class trnLoanAcc
                 Call FillDataInGrid()
             Else
                 strSQL = "Select AccountNo,AccountDate,Pr_Name,Pr_Address,MoneyPaid,Trn_Type,Pr_Phone,City_Name,City_Pin,Pr_Code,NoOfPcs,Weight,ValueOfMetal From BankAccountMas_Detail Where Pr_Name Like ? Order By Pr_Name"
-                Call FillDataInGrid(Variable & UCase(txtSearch.Text) & Variable)
+                Call FillDataInGrid(Wildcard & UCase(txtSearch.Text) & Wildcard)
             End If
 
         Catch ex As Exception
@@ -737,9 +737,7 @@ Public Class trnLoanAcc
     End Sub
 
     Private Sub dtpOpenDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpOpenDate.ValueChanged
-        Dim D As Date
-        D = dtpOpenDate.Value
-        txtOpenDate.Text = Format(D, "dd/MM/yyyy")
+        txtOpenDate.Text = Format(dtpOpenDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub TabPage1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabPage1.Click
@@ -805,9 +803,7 @@ Public Class trnLoanAcc
     End Sub
 
     Private Sub dtpChqDt_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpChqDt.ValueChanged
-        Dim D As Date
-        D = dtpChqDt.Value
-        txtChqDt.Text = Format(D, "dd/MM/yyyy")
+        txtChqDt.Text = Format(dtpChqDt.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtOpenDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtOpenDate.KeyPress

@@ -113,11 +113,11 @@ Public Class trnAmtDrCr
     Sub Center_Form()
 
         Const Taskbar As Double = 0.15
-        Dim WSHeight As Integer = Screen.PrimaryScreen.WorkingArea.Size.Width
-        Dim WSWidth As Integer = Screen.PrimaryScreen.WorkingArea.Size.Height - (Screen.PrimaryScreen.WorkingArea.Size.Height * Taskbar)
+        Dim WSWidth As Integer = Screen.PrimaryScreen.WorkingArea.Size.Width
+        Dim WSHeight As Integer = Screen.PrimaryScreen.WorkingArea.Size.Height - (Screen.PrimaryScreen.WorkingArea.Size.Height * Taskbar)
         Me.WindowState = FormWindowState.Maximized
-        Me.Panel1.Left = CInt((WSHeight - Me.Panel1.Width) / 2)
-        Me.Panel1.Top = CInt((WSWidth - Me.Panel1.Height) / 2)
+        Me.Panel1.Left = CInt((WSWidth - Me.Panel1.Width) / 2)
+        Me.Panel1.Top = CInt((WSHeight - Me.Panel1.Height) / 2)
 
     End Sub
 
@@ -308,7 +308,7 @@ Public Class trnAmtDrCr
     Private Sub PartyValue()
         'Check for Valid Account Code number
         '************************************
-        Dim CrVal, DrVal As Double
+        Dim DrVal, CrVal As Double
         Dim msg As String = ""
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         CurrCmd = New OleDbCommand("Select * FROM Party_Detail WHERE Pr_Code=?", CurrConn)
@@ -322,14 +322,14 @@ Public Class trnAmtDrCr
             ' In the closing balance label, Pr_CAmtDr shows as DR and Pr_CAmtCr as CR, rounded to
             ' two places (1500.456 gives "1500.46 DR"). When both are positive, the CR text wins;
             ' when both are zero, the label is empty.
-            CrVal = Math.Round(Val(CurrDr!Pr_CAmtDr.ToString), 2)
-            DrVal = Math.Round(Val(CurrDr!Pr_CAmtCr.ToString), 2)
+            DrVal = Math.Round(Val(CurrDr!Pr_CAmtDr.ToString), 2)
+            CrVal = Math.Round(Val(CurrDr!Pr_CAmtCr.ToString), 2)
             GrpCode = CurrDr!Grp_Code.ToString
-            If CrVal > 0 Then
-                msg = CrVal.ToString & " DR"
-            End If
             If DrVal > 0 Then
-                msg = DrVal.ToString & " CR"
+                msg = DrVal.ToString & " DR"
+            End If
+            If CrVal > 0 Then
+                msg = CrVal.ToString & " CR"
             End If
             lblCBal.Text = msg
             ' An empty BillToBill counts as "Y".
@@ -350,8 +350,7 @@ Public Class trnAmtDrCr
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim startDate As DateTime = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(startDate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
         txtVoucherDate.Focus()
     End Sub
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
@@ -515,13 +514,13 @@ Public Class trnAmtDrCr
             End If
             CurrDr = CurrCmd.ExecuteReader
             If Not CurrDr.HasRows Then Exit Sub
-            Dim Balance, CurrAmount, AlreadyPaid, TagAmt As Double
+            Dim Balance, CurrAmount, AlreadyPaid, BillNet As Double
             Dim CumuCred As Double = 0
 
             While CurrDr.Read
-                TagAmt = Val(CurrDr.Item("Cn_Net").ToString)
+                BillNet = Val(CurrDr.Item("Cn_Net").ToString)
                 AlreadyPaid = Val(CurrDr.Item("Cn_Amtpay").ToString)
-                Balance = Math.Round(TagAmt - AlreadyPaid, 2)
+                Balance = Math.Round(BillNet - AlreadyPaid, 2)
                 ' For a new note, only bills with a balance are listed, with nothing adjusted. A
                 ' bill of 5000 with 1200 paid shows a balance of 3800. If the next bill's balance
                 ' is 1500, column 8 reads 3800 and then 5300.
@@ -531,7 +530,7 @@ Public Class trnAmtDrCr
                     Grid.Item(0, cRow).Value = CurrDr!Invoice_type.ToString
                     Grid.Item(1, cRow).Value = CurrDr!Vchrno
                     Grid.Item(2, cRow).Value = Format(CurrDr!Vchrdt, "dd/MM/yyyy")
-                    CumuCred = CumuCred + (TagAmt - AlreadyPaid)
+                    CumuCred = CumuCred + (BillNet - AlreadyPaid)
                     Grid.Item(3, cRow).Value = CurrDr!Cn_net
                     Dim xCnAmtPay As Double = CurrDr!Cn_Amtpay.ToString
                     Grid.Item(4, cRow).Value = Math.Round(xCnAmtPay, 2)
@@ -562,7 +561,7 @@ Public Class trnAmtDrCr
                             Grid.Item(0, cRow).Value = CurrDr!Invoice_type.ToString
                             Grid.Item(1, cRow).Value = CurrDr!Vchrno
                             Grid.Item(2, cRow).Value = Format(CurrDr!Vchrdt, "dd/MM/yyyy")
-                            CumuCred = CumuCred + (TagAmt - AlreadyPaid)
+                            CumuCred = CumuCred + (BillNet - AlreadyPaid)
                             Grid.Item(3, cRow).Value = CurrDr!Cn_net.ToString
                             Grid.Item(6, cRow).Value = Val(dr1!Tag_Amount.ToString)
                             Grid.Item(7, cRow).Value = Val(dr1.Item("Tag_Discount").ToString)
@@ -579,7 +578,7 @@ Public Class trnAmtDrCr
                             Grid.Item(0, cRow).Value = CurrDr!Invoice_type.ToString
                             Grid.Item(1, cRow).Value = CurrDr!Vchrno.ToString
                             Grid.Item(2, cRow).Value = Format(CurrDr!Vchrdt, "dd/MM/yyyy")
-                            CumuCred = CumuCred + (TagAmt - AlreadyPaid)
+                            CumuCred = CumuCred + (BillNet - AlreadyPaid)
 
                             Grid.Item(3, cRow).Value = CurrDr!Cn_net.ToString
                             Grid.Item(4, cRow).Value = CurrDr!Cn_Amtpay.ToString
@@ -859,7 +858,7 @@ Public Class trnAmtDrCr
 
             'Voucher Date check
             '*****************
-            If CDate(DateValue(dtpVoucherDate.Value)) < FinStart Or CDate(DateValue(dtpVoucherDate.Value)) > FinEnd Then
+            If DateValue(dtpVoucherDate.Value) < FinStart Or DateValue(dtpVoucherDate.Value) > FinEnd Then
                 MsgBox("Crossing Financial Year Limitations. Please Check?")
                 SaveFlag = "NO"
             End If
@@ -889,8 +888,8 @@ Public Class trnAmtDrCr
         Dim AlreadyPaid As Double
         Dim xTable As String = ""
         Dim TotalAmt As Double
-        Dim CDt As String
-        Dim BillNo As String
+        Dim BillCno As String
+        Dim BillDate As String
         Dim Amount As String
         Dim i As Integer
 
@@ -1079,12 +1078,12 @@ Public Class trnAmtDrCr
                 ' txtLCode.
                 Call GotPaPa(Me.txtTaxCode.Text)
                 SetCommand("insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR," & _
-                "LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Invoice_Type,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVtype & "', ?, ?, ?, '" & VoucherDate & "', '" & TaxableAmount.ToString & "', '" & "0" & "', ?, ?, '" & FinYear & "','" & "-" & "','" & "-" & "','" & VoucherDate & "','" & VoucherDate & "','" & "-" & "','" & VoucherDate & "','" & "0" & "','" & "0" & "','" & VoucherDate & "','" & "N" & "','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'" & cInvType & "','" & "1" & "','" & UserName & "','" & "STAG" & "')", txtControlNo.Text, Convert.ToString(GroupCode), txtTaxCode.Text, txtVoucherNo.Text, txtLCode.Text, Replace(txtNarration.Text, "'", ""))
+                "LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Invoice_Type,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVtype & "', ?, ?, ?, '" & VoucherDate & "', '" & TaxableAmount.ToString & "', '" & "0" & "', ?, ?, '" & FinYear & "','" & "-" & "','" & "-" & "','" & VoucherDate & "','" & VoucherDate & "','" & "-" & "','" & VoucherDate & "','" & "0" & "','" & "0" & "','" & VoucherDate & "','" & "N" & "','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'" & cInvType & "','" & "1" & "','" & UserName & "','" & "STAG" & "')", txtControlNo.Text, GroupCode, txtTaxCode.Text, txtVoucherNo.Text, txtLCode.Text, Replace(txtNarration.Text, "'", ""))
                 CurrCmd.ExecuteNonQuery()
             ElseIf cVtype = "DEBIT NOTE" Then
                 Call GotPaPa(Me.txtTaxCode.Text)
                 SetCommand("insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR," & _
-                "LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Invoice_Type,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVtype & "', ?, ?, ?, '" & VoucherDate & "', '" & "0" & "', '" & TaxableAmount.ToString & "', ?, ?, '" & FinYear & "','" & "-" & "','" & "-" & "','" & VoucherDate & "','" & VoucherDate & "','" & "-" & "','" & VoucherDate & "','" & "0" & "','" & "0" & "','" & VoucherDate & "','" & "N" & "','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'" & cInvType & "','" & "2" & "','" & UserName & "','" & "STAG" & "')", txtControlNo.Text, Convert.ToString(GroupCode), txtTaxCode.Text, txtVoucherNo.Text, txtLCode.Text, Replace(txtNarration.Text, "'", ""))
+                "LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Invoice_Type,Sr_No,User_Id,Entry_type) Values ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVtype & "', ?, ?, ?, '" & VoucherDate & "', '" & "0" & "', '" & TaxableAmount.ToString & "', ?, ?, '" & FinYear & "','" & "-" & "','" & "-" & "','" & VoucherDate & "','" & VoucherDate & "','" & "-" & "','" & VoucherDate & "','" & "0" & "','" & "0" & "','" & VoucherDate & "','" & "N" & "','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'" & cInvType & "','" & "2" & "','" & UserName & "','" & "STAG" & "')", txtControlNo.Text, GroupCode, txtTaxCode.Text, txtVoucherNo.Text, txtLCode.Text, Replace(txtNarration.Text, "'", ""))
                 CurrCmd.ExecuteNonQuery()
             End If
 
@@ -1100,12 +1099,12 @@ Public Class trnAmtDrCr
             If cVtype = "CREDIT NOTE" Then
                 Call GotPaPa(Me.txtLCode.Text)
                 SetCommand("insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR," & _
-                "LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Invoice_Type,User_Id,Entry_type) Values ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVtype & "', ?, ?, ?, '" & VoucherDate & "', '" & "0" & "', '" & TaxableAmount.ToString & "', ?, ?, '" & FinYear & "','" & "-" & "','" & "-" & "','" & VoucherDate & "','" & VoucherDate & "','" & "-" & "','" & VoucherDate & "','" & "0" & "','" & "0" & "','" & VoucherDate & "','" & "N" & "','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'" & cInvType & "','" & UserName & "','" & "STAG" & "')", txtControlNo.Text, Convert.ToString(GroupCode), txtLCode.Text, txtVoucherNo.Text, txtTaxCode.Text, txtNarration.Text)
+                "LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Invoice_Type,User_Id,Entry_type) Values ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVtype & "', ?, ?, ?, '" & VoucherDate & "', '" & "0" & "', '" & TaxableAmount.ToString & "', ?, ?, '" & FinYear & "','" & "-" & "','" & "-" & "','" & VoucherDate & "','" & VoucherDate & "','" & "-" & "','" & VoucherDate & "','" & "0" & "','" & "0" & "','" & VoucherDate & "','" & "N" & "','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'" & cInvType & "','" & UserName & "','" & "STAG" & "')", txtControlNo.Text, GroupCode, txtLCode.Text, txtVoucherNo.Text, txtTaxCode.Text, txtNarration.Text)
                 CurrCmd.ExecuteNonQuery()
             ElseIf cVtype = "DEBIT NOTE" Then
                 Call GotPaPa(Me.txtLCode.Text)
                 SetCommand("insert Into Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR," & _
-                 "LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Invoice_Type,User_Id,Entry_type) Values ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVtype & "', ?, ?, ?, '" & VoucherDate & "', '" & TaxableAmount.ToString & "', '" & "0" & "', ?, ?, '" & FinYear & "','" & "-" & "','" & "-" & "','" & VoucherDate & "','" & VoucherDate & "','" & "-" & "','" & VoucherDate & "','" & "0" & "','" & "0" & "','" & VoucherDate & "','" & "N" & "','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'" & cInvType & "','" & UserName & "','" & "STAG" & "')", txtControlNo.Text, Convert.ToString(GroupCode), txtLCode.Text, txtVoucherNo.Text, txtTaxCode.Text, txtNarration.Text)
+                 "LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,MainLedger,Pr_Cbal,Invoice_Type,User_Id,Entry_type) Values ('" & CompCode & "', ?, '" & CurrDate & "', '" & cVtype & "', ?, ?, ?, '" & VoucherDate & "', '" & TaxableAmount.ToString & "', '" & "0" & "', ?, ?, '" & FinYear & "','" & "-" & "','" & "-" & "','" & VoucherDate & "','" & VoucherDate & "','" & "-" & "','" & VoucherDate & "','" & "0" & "','" & "0" & "','" & VoucherDate & "','" & "N" & "','" & PaPaLedger & "'," & Math.Round(PartyCBAL, 2) & ",'" & cInvType & "','" & UserName & "','" & "STAG" & "')", txtControlNo.Text, GroupCode, txtLCode.Text, txtVoucherNo.Text, txtTaxCode.Text, txtNarration.Text)
                 CurrCmd.ExecuteNonQuery()
             End If
 
@@ -1116,14 +1115,14 @@ Public Class trnAmtDrCr
 
             For i = 0 To Grid.RowCount - 1
                 TotalAmt = 0 : CurrAmount = 0 : AlreadyPaid = 0 : Bal = 0
-                BillNo = Grid.Item(2, i).Value
+                BillDate = Grid.Item(2, i).Value
                 ' Grid dates are dd/MM/yyyy. The Mid calls swap day and month into the MM/dd/yyyy
                 ' form used for the other date literals.
-                BillNo = Mid(BillNo, 4, 2) & "/" & Mid(BillNo, 1, 2) & "/" & Mid(BillNo, 7, 4)
+                BillDate = Mid(BillDate, 4, 2) & "/" & Mid(BillDate, 1, 2) & "/" & Mid(BillDate, 7, 4)
                 TotalAmt = Val(Grid.Item(4, i).Value) 'Alreay Paid + Tagged Amount : Bill Balance at Bill Level
                 CurrAmount = Val(Grid.Item(6, i).Value) + Val(Grid.Item(7, i).Value)
                 AlreadyPaid = Val(Grid.Item(11, i).Value)
-                CDt = Grid.Item(12, i).Value
+                BillCno = Grid.Item(12, i).Value
                 Bal = TotalAmt + CurrAmount - AlreadyPaid 'Balance at Consolidate Level
                 ' Only rows with a non-zero Adjust Now create a tag, so a row holding only a
                 ' discount is not saved.
@@ -1136,10 +1135,10 @@ Public Class trnAmtDrCr
                     ' adjusted and 20 discount, TAG_AMOUNT is 320 and the bill's paid amount grows
                     ' by 320.
                     SetCommand("insert Into TagBills_Trn(COMPANY_CODE,CNO,VType,Vchrno,VchrDt,PR_CODE,TAG_AMOUNT,TAG_BILLNO,TAG_BILLAMT,TAG_BILLDT,TAG_BILLFinYr,TAG_BILLCNO,TAG_BILLTYPE,SLNO,Tag_BillSufix,Tag_Discount) " & _
-                    "Values ('" & CompCode & "', " & "?" & ", " & "'" & cVtype & "'" & ", " & "?" & ", " & "'" & VoucherDate & "'" & ", " & "?" & ", " & Val(Grid.Item(6, i).Value) + Val(Grid.Item(7, i).Value) & ", " & "?" & ", " & Val(Grid.Item(3, i).Value) & ", " & "?" & ", " & "?" & ", " & "?" & ", " & "?" & ", '" & i.ToString & "', ?," & Val(Grid.Item(7, i).Value) & ")", txtControlNo.Text, txtVoucherNo.Text, txtLCode.Text, Convert.ToString(Grid.Item(1, i).Value), BillNo, Convert.ToString(Grid.Item(10, i).Value), Convert.ToString(Grid.Item(12, i).Value), Convert.ToString(Grid.Item(13, i).Value), Convert.ToString(Grid.Item(0, i).Value))
+                    "Values ('" & CompCode & "', " & "?" & ", " & "'" & cVtype & "'" & ", " & "?" & ", " & "'" & VoucherDate & "'" & ", " & "?" & ", " & Val(Grid.Item(6, i).Value) + Val(Grid.Item(7, i).Value) & ", " & "?" & ", " & Val(Grid.Item(3, i).Value) & ", " & "?" & ", " & "?" & ", " & "?" & ", " & "?" & ", '" & i.ToString & "', ?," & Val(Grid.Item(7, i).Value) & ")", txtControlNo.Text, txtVoucherNo.Text, txtLCode.Text, Convert.ToString(Grid.Item(1, i).Value), BillDate, Convert.ToString(Grid.Item(10, i).Value), Convert.ToString(Grid.Item(12, i).Value), Convert.ToString(Grid.Item(13, i).Value), Convert.ToString(Grid.Item(0, i).Value))
                     CurrCmd.ExecuteNonQuery()
 
-                    SetCommand("Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+'" & Val(Grid.Item(6, i).Value) + Val(Grid.Item(7, i).Value) & "' Where Cno=? ", CDt)
+                    SetCommand("Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+'" & Val(Grid.Item(6, i).Value) + Val(Grid.Item(7, i).Value) & "' Where Cno=? ", BillCno)
                     CurrCmd.ExecuteNonQuery()
                 End If
             Next

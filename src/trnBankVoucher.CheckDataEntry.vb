@@ -80,7 +80,7 @@ Partial Public Class trnBankVoucher
 
             CurrDr.Close()
             Dim rCount As Integer
-            Dim cBank As String
+            Dim BillParty As String
 
             ' Starts at row 1, and rows with zero in column 6 are skipped. Column 1 is the bill
             ' number and column 12 the Cno value.
@@ -100,8 +100,8 @@ Partial Public Class trnBankVoucher
                     ' blocks the save.
                     If dr1.HasRows Then
                         dr1.Read()
-                        cBank = dr1("Pr_Code")
-                        If txtLCode.Text = cBank Then
+                        BillParty = dr1("Pr_Code")
+                        If txtLCode.Text = BillParty Then
                         Else
                             MsgBox("BillNo " & Grid.Item(1, rCount).Value & " Not Matched for Party Bill")
                             SaveFlag = "NO"

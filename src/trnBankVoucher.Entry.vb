@@ -322,15 +322,11 @@ Partial Public Class trnBankVoucher
     End Sub
 
     Private Sub dtpInvDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim Dt As Date
-        Dt = dtpVoucherDate.Value
         ' Keeps the text box in dd/MM/yyyy whenever the picker changes.
-        txtVoucherDate.Text = Format(Dt, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub dtpchequedate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpChqDate.ValueChanged
-        Dim Dt As Date
-        Dt = dtpChqDate.Value
-        txtChqDate.Text = Format(Dt, "dd/MM/yyyy")
+        txtChqDate.Text = Format(dtpChqDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress

@@ -164,7 +164,7 @@ Partial Public Class trnBankVoucher
         End Try
     End Sub
     Private Sub MoveFields()
-        Dim OldPr As String
+        Dim xCanno As String
         Dim xGrp As String = "005"
         ' The number is padded to six digits so it matches the stored Vchrno. For example "42"
         ' becomes "000042"; a longer entry keeps only its last six characters.
@@ -183,9 +183,9 @@ Partial Public Class trnBankVoucher
                 MessageBox.Show("This is Cancelled Voucher Cancelled by " & CurrDr.Item("User_Id").ToString & "")
                 ' The number is kept across Clear so the user still sees which voucher was
                 ' cancelled.
-                OldPr = txtVoucherNo.Text
+                xCanno = txtVoucherNo.Text
                 Call Clear()
-                txtVoucherNo.Text = OldPr
+                txtVoucherNo.Text = xCanno
                 cmdAdd.Focus()
             Else
                 Flag = 2
@@ -245,8 +245,8 @@ Partial Public Class trnBankVoucher
         Dim xA As Integer
         Dim xAdAmt As Double
         Dim xDAmt As Double
-        Dim xADisc As Double
-        Dim xDDisc As Double
+        Dim xCurrAmount As Double
+        Dim xCurrDisc As Double
         xAdAmt = 0
         xDAmt = 0
         txtDiscount.Text = "0"
@@ -257,13 +257,13 @@ Partial Public Class trnBankVoucher
         ' 1 are skipped.
         For xA = 0 To Grid.RowCount - 1
             If Grid.Item(1, xA).Value <> "" Then
-                xADisc = Val(Grid.Item(6, xA).Value)
-                xDDisc = Val(Grid.Item(7, xA).Value)
+                xCurrAmount = Val(Grid.Item(6, xA).Value)
+                xCurrDisc = Val(Grid.Item(7, xA).Value)
                 ' Val gives 0 for blank or non-numeric cells, so those cells add nothing.
-                If xADisc <> 0 Then
+                If xCurrAmount <> 0 Then
                     xAdAmt = xAdAmt + Val(Grid.Item(6, xA).Value)
                 End If
-                If xDDisc <> 0 Then
+                If xCurrDisc <> 0 Then
                     xDAmt = xDAmt + Val(Grid.Item(7, xA).Value)
                 End If
             Else

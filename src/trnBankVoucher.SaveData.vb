@@ -36,7 +36,7 @@ Partial Public Class trnBankVoucher
         End If
 
 
-        Dim xParty As String, xBill As String, xBnoType As String
+        Dim xParty As String, xBill As String, xBillCno As String
         Dim CurrBalance As Double
         Dim xBnoDate As String, xRecoDate As Date
         xRecoDate = dtpVoucherDate.Value.Date
@@ -262,7 +262,7 @@ Partial Public Class trnBankVoucher
                 xBnoDate = Grid.Item(2, i).Value
                 xBnoDate = Mid(xBnoDate, 4, 2) & "/" & Mid(xBnoDate, 1, 2) & "/" & Mid(xBnoDate, 7, 4)
                 xBillAmt = Val(Grid.Item(4, i).Value) : CurrAmount = Val(Grid.Item(6, i).Value) + Val(Grid.Item(7, i).Value) : xDiscAMt = Val(Grid.Item(11, i).Value)
-                xBnoType = Grid.Item(12, i).Value
+                xBillCno = Grid.Item(12, i).Value
                 CurrBalance = xBillAmt + CurrAmount - xDiscAMt
                 If Not Val(Grid.Item(6, i).Value) + Val(Grid.Item(7, i).Value) = 0 Then
                     xPartyAdj = Val(Grid.Item(6, i).Value) : CAmt = Val(Grid.Item(7, i).Value)
@@ -272,7 +272,7 @@ Partial Public Class trnBankVoucher
                     CurrCmd.CommandText = "insert Into TagBills_Trn (COMPANY_CODE,CNO,VType,Vchrno,VchrDt,PR_CODE,TAG_AMOUNT,TAG_BILLNO,TAG_BILLAMT,TAG_BILLDT,TAG_BILLFinYr,TAG_BILLCNO,TAG_BILLTYPE,SLNO,Tag_BillSufix,Tag_Discount) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & cVtype & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtLCode.Text & "', " & xPartyAdj & ", '" & Grid.Item(1, i).Value & "', " & Val(Grid.Item(3, i).Value) & ", '" & xBnoDate & "', '" & Grid.Item(10, i).Value & "', '" & Grid.Item(12, i).Value & "', '" & Grid.Item(13, i).Value & "', '" & i.ToString & "', '" & Grid.Item(0, i).Value & "'," & CAmt & ")"
                     CurrCmd.ExecuteNonQuery()
                     If cVtype = "CHEQUE RECEIVED" Then
-                        CurrCmd.CommandText = "SELECT Cn_Amtpay FROM Consolidate_Trn WHERE Cno='" & xBnoType & "' "
+                        CurrCmd.CommandText = "SELECT Cn_Amtpay FROM Consolidate_Trn WHERE Cno='" & xBillCno & "' "
                         dr1 = CurrCmd.ExecuteReader
                         If dr1.HasRows Then
                             dr1.Read()
@@ -281,12 +281,12 @@ Partial Public Class trnBankVoucher
                         End If
                         dr1.Close()
 
-                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+" & xPartyAdj + CAmt & " Where Cno='" & xBnoType & "' "
+                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+" & xPartyAdj + CAmt & " Where Cno='" & xBillCno & "' "
                         CurrCmd.ExecuteNonQuery()
 
                     ElseIf cVtype = "CHEQUE PAYMENT" Then
 
-                        CurrCmd.CommandText = "SELECT Cn_Amtpay FROM Consolidate_Trn WHERE Cno='" & xBnoType & "' "
+                        CurrCmd.CommandText = "SELECT Cn_Amtpay FROM Consolidate_Trn WHERE Cno='" & xBillCno & "' "
                         dr1 = CurrCmd.ExecuteReader
                         If dr1.HasRows Then
                             dr1.Read()
@@ -295,17 +295,17 @@ Partial Public Class trnBankVoucher
                         End If
                         dr1.Close()
 
-                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+" & xPartyAdj + CAmt & " Where Cno='" & xBnoType & "' "
+                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+" & xPartyAdj + CAmt & " Where Cno='" & xBillCno & "' "
                         CurrCmd.ExecuteNonQuery()
                     End If
 
-                    CurrCmd.CommandText = "SELECT Cn_Net,Cn_Amtpay FROM Consolidate_Trn WHERE Cno='" & xBnoType & "'"
+                    CurrCmd.CommandText = "SELECT Cn_Net,Cn_Amtpay FROM Consolidate_Trn WHERE Cno='" & xBillCno & "'"
                     CurrDr = CurrCmd.ExecuteReader
                     If CurrDr.HasRows Then
                         CurrDr.Read()
                         If (Val(CurrDr.Item("Cn_Net").ToString) - Val(CurrDr.Item("Cn_Amtpay").ToString)) = 0 Then
                             If Not CurrDr.IsClosed Then CurrDr.Close()
-                            CurrCmd.CommandText = "Update Consolidate_Trn set Tagged='Y' Where Cno='" & xBnoType & "'"
+                            CurrCmd.CommandText = "Update Consolidate_Trn set Tagged='Y' Where Cno='" & xBillCno & "'"
                             CurrCmd.ExecuteNonQuery()
                         End If
                     End If

@@ -127,9 +127,7 @@ Public Class trnCashPayKachhi
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim dt As New Date()
-        dt = CDate(dtpVoucherDate.Value)
-        txtVoucherDate.Text = Format(dt, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
@@ -408,18 +406,18 @@ Public Class trnCashPayKachhi
             CurrDr = CurrCmd.ExecuteReader()
             If CurrDr.HasRows Then
                 CurrDr.Read()
-                Dim Inp As Double
+                Dim xLabourAdjusted As Double
                 ' Adds this voucher's labour and fine silver to the purchase's running adjusted
                 ' totals, taking an edited voucher's old figures back first. CheckSale subtracts
                 ' those totals to show the remaining balance. If no purchase matches the reference
                 ' number, the voucher is still saved and no purchase row changes.
-                Inp = Val(CurrDr("LabourAdjusted").ToString) + Val(txtClearLabour.Text)
-                Dim Ins As Double
-                Ins = Val(CurrDr("FineSilverAdjusted").ToString) + Val(txtClearSilver.Text)
-                If Flag = 2 Then Inp = Inp - xOldLabour : Ins = Ins - xOldSilver
+                xLabourAdjusted = Val(CurrDr("LabourAdjusted").ToString) + Val(txtClearLabour.Text)
+                Dim xFineSilverAdjusted As Double
+                xFineSilverAdjusted = Val(CurrDr("FineSilverAdjusted").ToString) + Val(txtClearSilver.Text)
+                If Flag = 2 Then xLabourAdjusted = xLabourAdjusted - xOldLabour : xFineSilverAdjusted = xFineSilverAdjusted - xOldSilver
 
                 ' The reader is closed before this update runs, for the same one-reader rule.
-                CurrCmd.CommandText = "Update Consolidate_Trn Set LabourAdjusted=" & Inp & ",FineSilverAdjusted=" & Ins & " WHERE VType='KACHHI PURCHASE' And FIN_YR='" & FinYear & "' And VchrNo=? "
+                CurrCmd.CommandText = "Update Consolidate_Trn Set LabourAdjusted=" & xLabourAdjusted & ",FineSilverAdjusted=" & xFineSilverAdjusted & " WHERE VType='KACHHI PURCHASE' And FIN_YR='" & FinYear & "' And VchrNo=? "
                 CurrCmd.Parameters.Clear()
                 CurrCmd.Parameters.AddWithValue("?", txtRefNo.Text)
                 If CurrDr.IsClosed = False Then CurrDr.Close()
@@ -522,11 +520,9 @@ Public Class trnCashPayKachhi
         End If
 
         If Val(txtSilverRate.Text) > 0 Then
-            Dim nSilver As Double
             ' With a rate of zero or blank this step is skipped, and the adjusted silver keeps its
             ' earlier value.
-            nSilver = Math.Round(Val(txtSilverAmt.Text) / Val(txtSilverRate.Text), 4)
-            txtClearSilver.Text = nSilver
+            txtClearSilver.Text = Math.Round(Val(txtSilverAmt.Text) / Val(txtSilverRate.Text), 4)
         End If
     End Sub
 

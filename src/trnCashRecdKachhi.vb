@@ -116,9 +116,7 @@ Public Class trnCashRecdKachhi
       End If
    End Sub
    Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-      Dim sDate As Date
-      sDate = dtpVoucherDate.Value
-      txtVoucherDate.Text = Format(sDate, "dd/MM/yyyy")
+      txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
    End Sub
    Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
       If e.KeyChar = Chr(Keys.Enter) Then
@@ -455,10 +453,8 @@ Public Class trnCashRecdKachhi
 
       ' A zero or blank rate leaves the silver figure unchanged instead of dividing by zero.
       If Val(txtSilverRate.Text) > 0 Then
-         Dim xVal As Double
          ' Four decimal places are kept for fine silver weight.
-         xVal = Math.Round(Val(txtSilverAmt.Text) / Val(txtSilverRate.Text), 4)
-         txtClearSilver.Text = xVal
+         txtClearSilver.Text = Math.Round(Val(txtSilverAmt.Text) / Val(txtSilverRate.Text), 4)
       End If
 
    End Sub

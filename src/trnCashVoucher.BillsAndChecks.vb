@@ -56,8 +56,7 @@ Partial Public Class trnCashVoucher
                         ' 400 and 500 paid 0 show 600 then 1100 in column 8.
                         CumulBal = CumulBal + BillAmt - Amt_Pay
                         Grid.Item(3, cRow).Value = (CurrDr("Cn_net"))
-                        Dim allocatedposted As Double = Val(CurrDr("Cn_Amtpay").ToString)
-                        Grid.Item(4, cRow).Value = Math.Round(allocatedposted, 2)
+                        Grid.Item(4, cRow).Value = Math.Round(Val(CurrDr("Cn_Amtpay").ToString), 2)
                         Grid.Item(5, cRow).Value = Math.Round(Val(Grid.Item(3, cRow).Value) - Val(Grid.Item(4, cRow).Value), 2)
                         Grid.Item(6, cRow).Value = 0
                         Grid.Item(7, cRow).Value = 0
@@ -159,45 +158,45 @@ Partial Public Class trnCashVoucher
         Amount = 0
         TextAmount = 0
 
-        Dim PreviousBal As Double
-        Dim BillAmt As Double
-        Dim Amt_Pay As Double
-        Dim CurBalAmt As Double
+        Dim BillTotal As Double
+        Dim Bal As Double
+        Dim CurAmt As Double
+        Dim AdjAmount As Double
         Dim CumulBal As Double
         CumulBal = 0
 
         If txtAdjustedAmt.Text = "" Then txtAdjustedAmt.Text = 0
 
-        CurBalAmt = (Val(txtAmount.Text) - Val(txtAdjustedAmt.Text))
+        AdjAmount = (Val(txtAmount.Text) - Val(txtAdjustedAmt.Text))
 
         ' cRow must already point at the row being edited; right after ShowBill it equals the row
         ' count, one past the last row.
-        BillAmt = Val(Grid.Item(5, cRow).Value)
-        PreviousBal = Val(Grid.Item(3, cRow).Value)
+        Bal = Val(Grid.Item(5, cRow).Value)
+        BillTotal = Val(Grid.Item(3, cRow).Value)
 
-        Amt_Pay = Val(Grid.Item(6, cRow).Value)
+        CurAmt = Val(Grid.Item(6, cRow).Value)
 
         ' An amount above the bill balance is reset to zero and the cursor is put back on that
         ' cell.
-        If Amt_Pay > BillAmt Then
+        If CurAmt > Bal Then
 
             MsgBox("Current Amount is Greater Than Bill Balance")
             Grid.Item(6, cRow).Value = 0
             Grid.CurrentCell = Grid.Item(6, cRow)
 
-        ElseIf Amt_Pay = 0 Then
+        ElseIf CurAmt = 0 Then
             ' A blank current amount is filled with the smaller of the bill balance and the
             ' unallocated voucher amount, e.g. voucher 5000, already adjusted 3000, balance 2500
             ' gives 2000.
-            If CurBalAmt > BillAmt Then
-                Grid.Item(6, cRow).Value = BillAmt
+            If AdjAmount > Bal Then
+                Grid.Item(6, cRow).Value = Bal
             Else
-                Grid.Item(6, cRow).Value = CurBalAmt
+                Grid.Item(6, cRow).Value = AdjAmount
             End If
 
-        ElseIf BillAmt > CurBalAmt And Amt_Pay = 0 Then
+        ElseIf Bal > AdjAmount And CurAmt = 0 Then
 
-            Grid.Item(6, cRow).Value = CurBalAmt
+            Grid.Item(6, cRow).Value = AdjAmount
         End If
 
         ' Column 9 is what stays open on the bill after this voucher's amount and discount.

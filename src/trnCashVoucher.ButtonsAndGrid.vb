@@ -130,6 +130,7 @@ Partial Public Class trnCashVoucher
     Private Sub DeleteData()
         Dim xAmount As Double
         Dim xLcode As String
+        Dim xBillCno As String
         Dim xLcodes As New List(Of String)
         Dim xRow As Integer
         Dim iRow As Integer
@@ -187,10 +188,10 @@ Partial Public Class trnCashVoucher
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
                 Do While CurrDr.Read = True
-                    xLcode = CurrDr.Item("Tag_BillCno").ToString
+                    xBillCno = CurrDr.Item("Tag_BillCno").ToString
                     xAmount = Val(CurrDr.Item("Tag_Amount").ToString)
                     DelGrid.Rows.Add()
-                    DelGrid.Item(0, xRow).Value = xLcode
+                    DelGrid.Item(0, xRow).Value = xBillCno
                     DelGrid.Item(1, xRow).Value = xAmount
                     xRow += 1
                 Loop
@@ -202,12 +203,12 @@ Partial Public Class trnCashVoucher
             End If
             '-------------CONSOLIDATE TRN-----------------------------------------
             For iRow = 0 To DelGrid.Rows.Count - 1
-                xLcode = DelGrid.Item(0, iRow).Value
+                xBillCno = DelGrid.Item(0, iRow).Value
                 xAmount = Val(DelGrid.Item(1, iRow).Value)
                 CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]-? Where Cno=?"
                 CurrCmd.Parameters.Clear()
                 CurrCmd.Parameters.AddWithValue("@Amount", xAmount)
-                CurrCmd.Parameters.AddWithValue("@Cno", If(xLcode, ""))
+                CurrCmd.Parameters.AddWithValue("@Cno", If(xBillCno, ""))
                 CurrCmd.ExecuteNonQuery()
             Next
 

@@ -192,10 +192,10 @@ Partial Public Class trnCashVoucher
                 CurrCmd = New OleDbCommand("Select * FROM Party_Mas WHERE Pr_Code = ?", CurrConn)
                 CurrCmd.Parameters.AddWithValue("@PrCode", txtLCode.Text)
                 dr1 = CurrCmd.ExecuteReader()
-                Dim Cap As String
+                Dim GrpCode As String
                 If dr1.HasRows Then
                     dr1.Read()
-                    Cap = dr1!Grp_Code.ToString : BToB = "Y"
+                    GrpCode = dr1!Grp_Code.ToString : BToB = "Y"
                 End If
                 ' BToB is set to "Y" whether or not the party row exists, so ShowBill always runs
                 ' for a loaded voucher.
@@ -363,7 +363,7 @@ Partial Public Class trnCashVoucher
     Private Sub dtpInvDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
         ' Writes the date back in dd/MM/yyyy, the same ten-character form the text handler
         ' expects.
-        Dim dT As Date = dtpVoucherDate.Value : txtVoucherDate.Text = Format$(dT, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format$(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
 End Class

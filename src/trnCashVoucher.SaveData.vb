@@ -3,7 +3,7 @@ Partial Public Class trnCashVoucher
 
     Private Sub SaveData()
         Dim TgAmt, Net, Adj, Disc, cAmt, cDisc As Double
-        Dim Tagbillno As String
+        Dim TagBillDate As String
         Dim trans As String = ""
         Dim committed As Boolean = False
         VoucherDate = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
@@ -24,15 +24,15 @@ Partial Public Class trnCashVoucher
         CurrCmd.Transaction = CurrTrans
         Dim AT As String = "Y"
 
-        Dim Tcno, ContraName, ModifiedDate, ModifiedTime, Modifiedtime12, connCashCode As String
+        Dim Tcno, ContraName, ModifiedDate, ModifiedTime, Modifiedtime12, BillCno As String
         Dim TotalAmount, creditAmount As Double
 
-        Dim Tagged12 As String
+        Dim CashCard As String
 
         If ProcedureName = "IPD" Then
-            Tagged12 = "IPD"
+            CashCard = "IPD"
         Else
-            Tagged12 = "CASH"
+            CashCard = "CASH"
         End If
 
         If Flag = 2 Then
@@ -53,13 +53,13 @@ Partial Public Class trnCashVoucher
                 CurrCmd.Parameters.Clear()
                 CurrCmd.Parameters.AddWithValue("@Cno", txtControlNo.Text)
                 CurrCmd.Parameters.AddWithValue("@Vtype", cVtype)
-                CurrCmd.Parameters.AddWithValue("@VDate", CStr(VoucherDate))
+                CurrCmd.Parameters.AddWithValue("@VDate", VoucherDate)
                 CurrCmd.Parameters.AddWithValue("@VchrNo", txtVoucherNo.Text)
-                CurrCmd.Parameters.AddWithValue("@OldAmount", CStr(xOldVAmt))
+                CurrCmd.Parameters.AddWithValue("@OldAmount", xOldVAmt)
                 CurrCmd.Parameters.AddWithValue("@NewAmount", txtAmount.Text)
                 CurrCmd.Parameters.AddWithValue("@ModDate", ModifiedDate)
                 CurrCmd.Parameters.AddWithValue("@ModTime", ModifiedTime)
-                CurrCmd.Parameters.AddWithValue("@ModBy", CStr(UserName))
+                CurrCmd.Parameters.AddWithValue("@ModBy", UserName)
                 CurrCmd.ExecuteNonQuery()
                 CurrCmd.Parameters.Clear()
 
@@ -181,10 +181,10 @@ Partial Public Class trnCashVoucher
                 End If
 
                 If cVtype = "CASH PAYMENT" Then
-                    CurrCmd.CommandText = "Update Consolidate_Trn Set COMPANY_CODE='" & CompCode & "',CDT='" & CurrDate & "',FIN_YR='" & FinYear & "',Vtype='" & cVtype & "',PR_CODE='" & txtLCode.Text & "',VCHRDT='" & VoucherDate & "',CN_FORM='" & txtCashCode.Text & "',CN_NET='" & txtAmount.Text & "',Cn_Canc='N',CN_AMTPAY='" & Val(txtAdjustedAmt.Text) & "',CN_NARR='" & txtNarration.Text & "',Cn_Grno='-',Cn_Grdt='" & VoucherDate & "',AuthorisedYN='" & AT & "',Cash_Card='" & Tagged12 & "',cn_dbcr='DR',Cn_CashRcv='N' Where Cno='" & txtControlNo.Text & "' And Vchrno='" & txtVoucherNo.Text & "' And Fin_Yr='" & FinYear & "'"
+                    CurrCmd.CommandText = "Update Consolidate_Trn Set COMPANY_CODE='" & CompCode & "',CDT='" & CurrDate & "',FIN_YR='" & FinYear & "',Vtype='" & cVtype & "',PR_CODE='" & txtLCode.Text & "',VCHRDT='" & VoucherDate & "',CN_FORM='" & txtCashCode.Text & "',CN_NET='" & txtAmount.Text & "',Cn_Canc='N',CN_AMTPAY='" & Val(txtAdjustedAmt.Text) & "',CN_NARR='" & txtNarration.Text & "',Cn_Grno='-',Cn_Grdt='" & VoucherDate & "',AuthorisedYN='" & AT & "',Cash_Card='" & CashCard & "',cn_dbcr='DR',Cn_CashRcv='N' Where Cno='" & txtControlNo.Text & "' And Vchrno='" & txtVoucherNo.Text & "' And Fin_Yr='" & FinYear & "'"
                     CurrCmd.ExecuteNonQuery()
                 ElseIf cVtype = "CASH RECEIVED" Then
-                    CurrCmd.CommandText = "Update Consolidate_Trn Set COMPANY_CODE='" & CompCode & "',CDT='" & CurrDate & "',FIN_YR='" & FinYear & "',Vtype='" & cVtype & "',PR_CODE='" & txtLCode.Text & "',VCHRDT='" & VoucherDate & "',CN_FORM='" & txtCashCode.Text & "',CN_NET='" & txtAmount.Text & "',Cn_Canc='N',CN_AMTPAY='" & Val(txtAdjustedAmt.Text) & "',CN_NARR='" & txtNarration.Text & "',Cn_Grno='-',Cn_Grdt='" & VoucherDate & "',AuthorisedYN='" & AT & "',Cash_Card='" & Tagged12 & "',cn_dbcr='CR',Cn_CashRcv='N' Where Cno='" & txtControlNo.Text & "' And Vchrno='" & txtVoucherNo.Text & "' And Fin_Yr='" & FinYear & "'"
+                    CurrCmd.CommandText = "Update Consolidate_Trn Set COMPANY_CODE='" & CompCode & "',CDT='" & CurrDate & "',FIN_YR='" & FinYear & "',Vtype='" & cVtype & "',PR_CODE='" & txtLCode.Text & "',VCHRDT='" & VoucherDate & "',CN_FORM='" & txtCashCode.Text & "',CN_NET='" & txtAmount.Text & "',Cn_Canc='N',CN_AMTPAY='" & Val(txtAdjustedAmt.Text) & "',CN_NARR='" & txtNarration.Text & "',Cn_Grno='-',Cn_Grdt='" & VoucherDate & "',AuthorisedYN='" & AT & "',Cash_Card='" & CashCard & "',cn_dbcr='CR',Cn_CashRcv='N' Where Cno='" & txtControlNo.Text & "' And Vchrno='" & txtVoucherNo.Text & "' And Fin_Yr='" & FinYear & "'"
                     CurrCmd.ExecuteNonQuery()
                 End If
             Else
@@ -193,10 +193,10 @@ Partial Public Class trnCashVoucher
                 End If
 
                 If cVtype = "CASH PAYMENT" Then
-                    CurrCmd.CommandText = "insert Into Consolidate_Trn(COMPANY_CODE,CNO,CDT,FIN_YR,VTYPE,PR_CODE,VCHRNO,VCHRDT,CN_FORM,CN_NET,CN_DBCR,CN_CANC,CN_AMTPAY,CN_NARR,CN_GRNO,CN_GRDT,User_Id,AuthorisedYN,Cash_Card,Cn_CashRcv) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & FinYear & "', '" & cVtype & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtCashCode.Text & "', '" & txtAmount.Text & "', 'DR','N', '" & Val(txtAdjustedAmt.Text) & "', '" & txtNarration.Text & "', '-', '" & VoucherDate & "','" & UserName & "','" & AT & "','" & Tagged12 & "','N')"
+                    CurrCmd.CommandText = "insert Into Consolidate_Trn(COMPANY_CODE,CNO,CDT,FIN_YR,VTYPE,PR_CODE,VCHRNO,VCHRDT,CN_FORM,CN_NET,CN_DBCR,CN_CANC,CN_AMTPAY,CN_NARR,CN_GRNO,CN_GRDT,User_Id,AuthorisedYN,Cash_Card,Cn_CashRcv) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & FinYear & "', '" & cVtype & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtCashCode.Text & "', '" & txtAmount.Text & "', 'DR','N', '" & Val(txtAdjustedAmt.Text) & "', '" & txtNarration.Text & "', '-', '" & VoucherDate & "','" & UserName & "','" & AT & "','" & CashCard & "','N')"
                     CurrCmd.ExecuteNonQuery()
                 ElseIf cVtype = "CASH RECEIVED" Then
-                    CurrCmd.CommandText = "insert Into Consolidate_Trn(COMPANY_CODE,CNO,CDT,FIN_YR,VTYPE,PR_CODE,VCHRNO,VCHRDT,CN_FORM,CN_NET,CN_DBCR,CN_CANC,CN_AMTPAY,CN_NARR,CN_GRNO,CN_GRDT,User_Id,AuthorisedYN,Cash_Card,Cn_CashRcv) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & FinYear & "', '" & cVtype & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtCashCode.Text & "', '" & txtAmount.Text & "', 'CR','N', '" & Val(txtAdjustedAmt.Text) & "', '" & txtNarration.Text & "', '-', '" & VoucherDate & "','" & UserName & "','" & AT & "','" & Tagged12 & "','N')"
+                    CurrCmd.CommandText = "insert Into Consolidate_Trn(COMPANY_CODE,CNO,CDT,FIN_YR,VTYPE,PR_CODE,VCHRNO,VCHRDT,CN_FORM,CN_NET,CN_DBCR,CN_CANC,CN_AMTPAY,CN_NARR,CN_GRNO,CN_GRDT,User_Id,AuthorisedYN,Cash_Card,Cn_CashRcv) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & CurrDate & "', '" & FinYear & "', '" & cVtype & "', '" & txtLCode.Text & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtCashCode.Text & "', '" & txtAmount.Text & "', 'CR','N', '" & Val(txtAdjustedAmt.Text) & "', '" & txtNarration.Text & "', '-', '" & VoucherDate & "','" & UserName & "','" & AT & "','" & CashCard & "','N')"
                     CurrCmd.ExecuteNonQuery()
                 End If
             End If
@@ -272,12 +272,12 @@ Partial Public Class trnCashVoucher
                 CurrAmount = 0
                 Adj = 0
                 Net = 0
-                Tagbillno = Grid.Item(2, cnt).Value
-                Tagbillno = Mid(Tagbillno, 4, 2) & "/" & Mid(Tagbillno, 1, 2) & "/" & Mid(Tagbillno, 7, 4)
+                TagBillDate = Grid.Item(2, cnt).Value
+                TagBillDate = Mid(TagBillDate, 4, 2) & "/" & Mid(TagBillDate, 1, 2) & "/" & Mid(TagBillDate, 7, 4)
                 TgAmt = Val(Grid.Item(4, cnt).Value)
                 CurrAmount = Val(Grid.Item(6, cnt).Value)
                 Disc = Val(Grid.Item(11, cnt).Value)
-                connCashCode = Grid.Item(12, cnt).Value
+                BillCno = Grid.Item(12, cnt).Value
 
                 Net = TgAmt + CurrAmount - Disc
 
@@ -286,20 +286,20 @@ Partial Public Class trnCashVoucher
                     If Grid.Item(0, cnt).Value = "" And cVtype = "CASH PAYMENT" Then
                         Grid.Item(0, cnt).Value = "PB"
                     End If
-                    CurrCmd.CommandText = "insert Into TagBills_Trn(COMPANY_CODE,CNO,VType,Vchrno,VchrDt,PR_CODE,TAG_AMOUNT,TAG_BILLNO,TAG_BILLAMT,TAG_BILLDT,TAG_BILLFinYr,TAG_BILLCNO,TAG_BILLTYPE,SLNO,Tag_BillSufix,Tag_Discount) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & cVtype & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtLCode.Text & "', " & Val(Grid.Item(6, cnt).Value) & ", '" & Grid.Item(1, cnt).Value & "', " & Val(Grid.Item(3, cnt).Value) & ", '" & Tagbillno & "', '" & Grid.Item(10, cnt).Value & "', '" & Grid.Item(12, cnt).Value & "', '" & Grid.Item(13, cnt).Value & "', '" & cnt.ToString & "', '" & Grid.Item(0, cnt).Value & "'," & Val(Grid.Item(7, cnt).Value) & ")"
+                    CurrCmd.CommandText = "insert Into TagBills_Trn(COMPANY_CODE,CNO,VType,Vchrno,VchrDt,PR_CODE,TAG_AMOUNT,TAG_BILLNO,TAG_BILLAMT,TAG_BILLDT,TAG_BILLFinYr,TAG_BILLCNO,TAG_BILLTYPE,SLNO,Tag_BillSufix,Tag_Discount) Values ('" & CompCode & "', '" & txtControlNo.Text & "', '" & cVtype & "', '" & txtVoucherNo.Text & "', '" & VoucherDate & "', '" & txtLCode.Text & "', " & Val(Grid.Item(6, cnt).Value) & ", '" & Grid.Item(1, cnt).Value & "', " & Val(Grid.Item(3, cnt).Value) & ", '" & TagBillDate & "', '" & Grid.Item(10, cnt).Value & "', '" & Grid.Item(12, cnt).Value & "', '" & Grid.Item(13, cnt).Value & "', '" & cnt.ToString & "', '" & Grid.Item(0, cnt).Value & "'," & Val(Grid.Item(7, cnt).Value) & ")"
                     CurrCmd.ExecuteNonQuery()
 
                     If cVtype = "CASH RECEIVED" Then
                         'updating Consolidate Trn
-                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+'" & Val(Grid.Item(6, cnt).Value) + Val(Grid.Item(7, cnt).Value) & "' Where Cno='" & connCashCode & "'"
+                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+'" & Val(Grid.Item(6, cnt).Value) + Val(Grid.Item(7, cnt).Value) & "' Where Cno='" & BillCno & "'"
                         CurrCmd.ExecuteNonQuery()
                     ElseIf cVtype = "CASH PAYMENT" Then
-                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+'" & Val(Grid.Item(6, cnt).Value) + Val(Grid.Item(7, cnt).Value) & "' Where Cno='" & connCashCode & "'"
+                        CurrCmd.CommandText = "Update Consolidate_Trn set [Cn_Amtpay]=[Cn_Amtpay]+'" & Val(Grid.Item(6, cnt).Value) + Val(Grid.Item(7, cnt).Value) & "' Where Cno='" & BillCno & "'"
                         CurrCmd.ExecuteNonQuery()
                     End If
 
                     'check if bill is tagged completely
-                    CurrCmd.CommandText = "SELECT Cn_Net,Cn_Amtpay FROM Consolidate_Trn WHERE Cno='" & connCashCode & "'"
+                    CurrCmd.CommandText = "SELECT Cn_Net,Cn_Amtpay FROM Consolidate_Trn WHERE Cno='" & BillCno & "'"
                     CurrDr = CurrCmd.ExecuteReader()
                     If CurrDr.HasRows Then
                         CurrDr.Read()
@@ -308,7 +308,7 @@ Partial Public Class trnCashVoucher
                                 CurrDr.Close()
                             End If
 
-                            CurrCmd.CommandText = "Update Consolidate_Trn set Tagged='Y' Where Cno='" & connCashCode & "'"
+                            CurrCmd.CommandText = "Update Consolidate_Trn set Tagged='Y' Where Cno='" & BillCno & "'"
                             CurrCmd.ExecuteNonQuery()
                         End If
                     End If

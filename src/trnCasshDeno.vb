@@ -37,7 +37,7 @@ Public Class trnCasshDeno
                 ' An empty table gives a null Max, which counts as 0, so the first voucher number
                 ' is 1.
                 nVno = IIf(Not IsDBNull(CurrDr.Item("id")), CurrDr.Item("id"), 0)
-                nVno = (nVno + 1).ToString
+                nVno = nVno + 1
             Loop
         End If
 
@@ -80,8 +80,7 @@ Public Class trnCasshDeno
         End If
     End Sub
     Private Sub dtpVoucherDate_ValueChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim dt1 As Date = Me.dtpVoucherDate.Value
-        Me.txtVoucherDate.Text = Format(dt1, "dd/MM/yyyy")
+        Me.txtVoucherDate.Text = Format(Me.dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress

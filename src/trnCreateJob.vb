@@ -100,8 +100,7 @@ Public Class trnCreateJob
     End Sub
 
     Private Sub dtpDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpDate.ValueChanged
-        Dim dtm As Date = Me.dtpDate.Value
-        txtDate.Text = Format(dtm, "dd/MM/yyyy")
+        txtDate.Text = Format(Me.dtpDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtProcess_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtProcess.KeyPress
@@ -134,7 +133,7 @@ Public Class trnCreateJob
         ' month 3 is written '03/05/yyyy' here but shown as 05/03/yyyy. The value comes from
         ' dtpDate, so a typed date is saved only after Enter in txtDate has copied it into the
         ' picker.
-        Dim Dim_Date As String = Format(dtpDate.Value.Date, "MM/dd/yyyy")
+        Dim xStartDate As String = Format(dtpDate.Value.Date, "MM/dd/yyyy")
         If CurrConn.State = ConnectionState.Open Then
             CurrConn.Close()
         End If
@@ -151,9 +150,9 @@ Public Class trnCreateJob
         CurrDr = CurrCmd.ExecuteReader
         ' Whether a row with this JobNo already exists decides between UPDATE and INSERT.
         If CurrDr.HasRows = True Then
-            CurrCmd.CommandText = "Update Mfgr_Jobs Set JobName=?, StartDate='" & Dim_Date & "', MetalUsed=?, MetalWt=" & Val(txtWeight.Text) & ", Remark=?, JobClosed='N' WHERE JobNo=" & Val(txtRefNo.Text) & " "
+            CurrCmd.CommandText = "Update Mfgr_Jobs Set JobName=?, StartDate='" & xStartDate & "', MetalUsed=?, MetalWt=" & Val(txtWeight.Text) & ", Remark=?, JobClosed='N' WHERE JobNo=" & Val(txtRefNo.Text) & " "
         Else
-            CurrCmd.CommandText = "INSERT INTO Mfgr_Jobs (JobNo, JobName, StartDate, MetalUsed, MetalWt, Remark, JobClosed) VALUES (" & Val(txtRefNo.Text) & ", ?, '" & Dim_Date & "', ?, " & Val(txtWeight.Text) & ", ?, 'N') "
+            CurrCmd.CommandText = "INSERT INTO Mfgr_Jobs (JobNo, JobName, StartDate, MetalUsed, MetalWt, Remark, JobClosed) VALUES (" & Val(txtRefNo.Text) & ", ?, '" & xStartDate & "', ?, " & Val(txtWeight.Text) & ", ?, 'N') "
         End If
         ' The reader has to be closed before the same connection runs the UPDATE or INSERT,
         ' because an OleDb connection allows only one open reader.

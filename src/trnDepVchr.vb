@@ -33,7 +33,6 @@ Public Class trnDepVchr
     ''' </summary>
     Private Sub GetVchrNo()
         Dim VNo As Integer
-        Dim repVno As String
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         CurrCmd = New OleDbCommand("Select JOURNALV_NO FROM ParamFile WHERE Company_Code=? And Financial_Year=?", CurrConn)
         CurrCmd.Parameters.AddWithValue("?", CompCode)
@@ -44,8 +43,7 @@ Public Class trnDepVchr
             VNo = Val(CurrDr!JOURNALV_NO.ToString)
         End If
         VNo = VNo + 1
-        repVno = VNo.ToString
-        txtVoucherNo.Text = repVno
+        txtVoucherNo.Text = VNo.ToString
         txtVoucherNo.Text = Microsoft.VisualBasic.Right("0000000000" & Trim(txtVoucherNo.Text), 10)
         If CurrDr.IsClosed = False Then CurrDr.Close()
     End Sub
@@ -76,9 +74,7 @@ Public Class trnDepVchr
     ''' Keeps the text box in step with the picker in dd/MM/yyyy form.
     ''' </summary>
     Private Sub dtpInvDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim ADate As Date
-        ADate = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(ADate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 #End Region
 
@@ -198,9 +194,7 @@ Public Class trnDepVchr
             ' decides both.
             While rDr.Read
                 BuyVal = BuyVal + (Val(rDr!Tr_Qrec) * Val(rDr!Tr_TrdCp))
-                Dim pDate As String
-                pDate = Format(rDr!VchrDt, "dd/MM/yyyy")
-                dgv(2, ind).Value = pDate
+                dgv(2, ind).Value = Format(rDr!VchrDt, "dd/MM/yyyy")
                 ' A VchrDt that cannot be converted leaves Days blank. btnDep then reads it as 0
                 ' and applies the full annual amount.
                 Try
@@ -281,13 +275,13 @@ Public Class trnDepVchr
         Dim i As Integer
         Dim Amt, AmtDr, AmtCr, TotAmt As Double
         TotAmt = 0
-        Dim PrCode, VchrType As String
+        Dim PrCode, xControlNo As String
         ' Dates are written into the SQL text in MM/dd/yyyy form.
         Dim VDate As String = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
         Dim VSysDate As String = Format(Date.Now, "MM/dd/yyyy")
 
         ' This value goes into the CNO column of every line of this voucher.
-        VchrType = FinYear & CompCode & txtVoucherNo.Text & "Dep"
+        xControlNo = FinYear & CompCode & txtVoucherNo.Text & "Dep"
         If CurrConn.State = ConnectionState.Open Then CurrConn.Close()
         CurrConn.ConnectionString = CurrString
         CurrConn.Open()
@@ -315,7 +309,7 @@ Public Class trnDepVchr
                     CurrCmd.Parameters.Clear()
                     CurrCmd.CommandText = "INSERT INTO Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,FIN_YR,LD_CQ,LD_NRTN,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,User_id,Entry_Type) VALUES (?, ?, '" & VDate & "', '" & "JOURNAL VOUCHER" & "', ?, ?, ?, '" & VDate & "', " & AmtDr & ", " & AmtCr & " ,'-', ?,'-','-'," & i & ",'0','" & VDate & "','N',?,'STAG')"
                     CurrCmd.Parameters.AddWithValue("?", CompCode)
-                    CurrCmd.Parameters.AddWithValue("?", VchrType)
+                    CurrCmd.Parameters.AddWithValue("?", xControlNo)
                     CurrCmd.Parameters.AddWithValue("?", GroupCode)
                     CurrCmd.Parameters.AddWithValue("?", PrCode)
                     CurrCmd.Parameters.AddWithValue("?", txtVoucherNo.Text)
@@ -331,7 +325,7 @@ Public Class trnDepVchr
             CurrCmd.Parameters.Clear()
             CurrCmd.CommandText = "INSERT INTO Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,FIN_YR,LD_CQ,LD_NRTN,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,User_id,Entry_Type) VALUES (?, ?, '" & VDate & "', '" & "JOURNAL VOUCHER" & "', ?, ?, ?, '" & VDate & "', " & AmtDr & ", " & AmtCr & " ,'-', ?,'-','-'," & i & ",'0','" & VDate & "','N',?,'STAG')"
             CurrCmd.Parameters.AddWithValue("?", CompCode)
-            CurrCmd.Parameters.AddWithValue("?", VchrType)
+            CurrCmd.Parameters.AddWithValue("?", xControlNo)
             CurrCmd.Parameters.AddWithValue("?", GroupCode)
             CurrCmd.Parameters.AddWithValue("?", txtPrCode.Text)
             CurrCmd.Parameters.AddWithValue("?", txtVoucherNo.Text)

@@ -203,9 +203,8 @@ Public Class trnIssueMfgr
         End If
     End Sub
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim SelDate As Date = dtpVoucherDate.Value
         ' This keeps the text box showing what the save will use.
-        txtVoucherDate.Text = Format(SelDate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub txtCsCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsCode.KeyPress
         If e.KeyChar = Chr(Keys.Enter) Then
@@ -351,7 +350,7 @@ Public Class trnIssueMfgr
             Dim xPurity As Double
             Dim xPureWt As Double
             Dim xLabour As Double
-            Dim xWHouseCode As String
+            Dim xMakingPer As String
             Dim xNarr As String
 
             CurrCmd.CommandText = "Select Cno FROM  Consolidate_Trn Where Cno=? "
@@ -397,7 +396,7 @@ Public Class trnIssueMfgr
                     xPurity = Val(dgvIssue(3, RwNo).Value)
                     xPureWt = Val(dgvIssue(4, RwNo).Value)
                     xLabour = Val(dgvIssue(5, RwNo).Value)
-                    xWHouseCode = dgvIssue(6, RwNo).Value
+                    xMakingPer = dgvIssue(6, RwNo).Value
                     xNarr = UCase(CStr(dgvIssue(7, RwNo).Value))
                     ' Numeric values go into the SQL text after Val, which reads only the leading
                     ' number, so a cell of "12.5g" is stored as 12.5 and a non-numeric cell as 0.
@@ -413,7 +412,7 @@ Public Class trnIssueMfgr
                     CurrCmd.Parameters.AddWithValue("?", txtCsCode.Text)
                     CurrCmd.Parameters.AddWithValue("?", txtRefNo.Text)
                     CurrCmd.Parameters.AddWithValue("?", xItemCode & "")
-                    CurrCmd.Parameters.AddWithValue("?", xWHouseCode & "")
+                    CurrCmd.Parameters.AddWithValue("?", xMakingPer & "")
                     CurrCmd.Parameters.AddWithValue("?", dgvIssue(0, RwNo).Value)
                     CurrCmd.Parameters.AddWithValue("?", xNarr & "")
 

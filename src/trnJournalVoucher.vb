@@ -184,8 +184,7 @@ Public Class trnJournalVoucher
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim sDate As DateTime = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(sDate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
@@ -250,8 +249,7 @@ Public Class trnJournalVoucher
 
 
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim sDate As DateTime = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(sDate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
@@ -370,7 +368,7 @@ Public Class trnJournalVoucher
             For n = 0 To Grid.Rows.Count - 1
                 DbAmt = 0
                 CrAmt = 0
-                Dim pName As String = Grid.Item(0, n).Value
+                Dim xPrCode As String = Grid.Item(0, n).Value
                 DbAmt = Val(Grid.Item(2, n).Value)
                 CrAmt = Val(Grid.Item(3, n).Value)
                 Dim Narration As String
@@ -380,7 +378,7 @@ Public Class trnJournalVoucher
                 ' Rows with zero debit and zero credit are skipped. SLNO is the grid index, so
                 ' skipped rows leave gaps in it.
                 If DbAmt + CrAmt <> 0 Then
-                    GotPaPa(pName)
+                    GotPaPa(xPrCode)
                     CurrCmd.CommandText = "INSERT INTO Ledger_Trn (COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,FIN_YR,LD_CQ,LD_NRTN,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE,User_id,Entry_Type) " & _
                                           "VALUES (?, ?, '" & VoucherDate & "', 'JOURNAL VOUCHER', ?, ?, ?, '" & VoucherDate & "', " & DbAmt & ", " & CrAmt & " ,'-', ?,'-',?," & n & ",'0','" & VoucherDate & "','N',?,'STAG')"
                     CurrCmd.CommandType = CommandType.Text
@@ -388,7 +386,7 @@ Public Class trnJournalVoucher
                     AddText(CurrCmd, CompCode)
                     AddText(CurrCmd, xControlNo)
                     AddText(CurrCmd, GroupCode)
-                    AddText(CurrCmd, pName)
+                    AddText(CurrCmd, xPrCode)
                     AddText(CurrCmd, txtVoucherNo.Text)
                     AddText(CurrCmd, FinYear)
                     AddText(CurrCmd, Narration)

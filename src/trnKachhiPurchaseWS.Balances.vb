@@ -10,7 +10,6 @@ Partial Public Class trnKachhiPurchaseWS
     ''' non-numeric text as 0, so empty fields count as zero.
     ''' </summary>
     Private Sub CalculateFinalBalances()
-        Dim xAdjMF As Double
         Dim xNCF As Double
 
         ' Net silver due is what was to be received, minus what was received, plus the old
@@ -56,8 +55,7 @@ Partial Public Class trnKachhiPurchaseWS
         ' The rate must be positive before dividing. For example, 2000 / 60000 gives 0.0333 of
         ' silver cleared.
         If Val(txtSilverRate.Text) > 0 Then
-            xAdjMF = System.Math.Round(Val(txtLessSilver.Text) / Val(txtSilverRate.Text), 4)
-            Me.txtClearSilver.Text = xAdjMF
+            Me.txtClearSilver.Text = System.Math.Round(Val(txtLessSilver.Text) / Val(txtSilverRate.Text), 4)
         Else
             Me.txtClearSilver.Text = 0
         End If

@@ -222,15 +222,16 @@ Partial Public Class trnKachhiPurchaseWS
         tGross = 0.0
         tVAT = 0.0
         tMaking = 0.0
-        Dim cGross As Double
+        Dim cFineTotal As Double
         Dim cFineRecd As Double
         Dim cfineSilver As Double
         Dim cLotName As String
         Dim cMaking As Double
         Dim cPcsType As String
-        Dim cVatPercent As Double
-        Dim cDiscPercent As Double
-        Dim cDiscPYM As Double
+        Dim cTunch As Double
+        Dim cWstg As Double
+        Dim cPkgWt As Double
+        Dim cBadla As Double
         Dim cInputPurity As Double
         Dim r As Integer = 0
         Dim c As Integer = 0
@@ -247,13 +248,13 @@ Partial Public Class trnKachhiPurchaseWS
                 c = c + 1
                 cWeight = Val(dgvPurchase(1, r).Value)
                 cPcs = CInt(Val(dgvPurchase(2, r).Value))
-                cDiscPYM = Val(dgvPurchase(3, r).Value)
+                cPkgWt = Val(dgvPurchase(3, r).Value)
                 ' Recomputes net and fine for every row, so rows never passed through KeyUp are
                 ' still counted.
-                dgvPurchase(4, r).Value = Math.Round(cWeight - (cDiscPYM * cPcs), 3)
-                cVatPercent = Val(dgvPurchase(5, r).Value)
-                cDiscPercent = Val(dgvPurchase(6, r).Value)
-                dgvPurchase(7, r).Value = Math.Round(Val(dgvPurchase(4, r).Value) * (cVatPercent + cDiscPercent) / 100, 3)
+                dgvPurchase(4, r).Value = Math.Round(cWeight - (cPkgWt * cPcs), 3)
+                cTunch = Val(dgvPurchase(5, r).Value)
+                cWstg = Val(dgvPurchase(6, r).Value)
+                dgvPurchase(7, r).Value = Math.Round(Val(dgvPurchase(4, r).Value) * (cTunch + cWstg) / 100, 3)
                 cInputPurity = Val(dgvPurchase(8, r).Value)
                 cUnitRate = Val(dgvPurchase(9, r).Value)
                 cPcsType = dgvPurchase(10, r).Value
@@ -268,10 +269,10 @@ Partial Public Class trnKachhiPurchaseWS
                     cMaking = cUnitRate
                 End If
                 cLotName = dgvPurchase(11, r).Value
-                cGross = cGross + Val(dgvPurchase(7, r).Value)
+                cFineTotal = cFineTotal + Val(dgvPurchase(7, r).Value)
                 tMaking = tMaking + cMaking
             Next
-            txtFineSilverToRec.Text = cGross
+            txtFineSilverToRec.Text = cFineTotal
             txtMakingCharge.Text = tMaking
             'RECD
             r = 0
@@ -288,17 +289,17 @@ Partial Public Class trnKachhiPurchaseWS
                         cInputPurity = 0
                     End Try
                     Try
-                        cDiscPYM = Val(dgvRecd(4, r).Value.ToString)
+                        cBadla = Val(dgvRecd(4, r).Value.ToString)
                     Catch ex As Exception
-                        cDiscPYM = 0
+                        cBadla = 0
                     End Try
                     cInputPurity = Val(dgvRecd(3, r).Value)
                     ' Fine silver is weight times purity over 100, less the badla in col 4 taken
                     ' per thousand. For example, 1000 at purity 99 gives 990, and badla 5 takes
                     ' off 4.95, leaving 985.05.
                     cfineSilver = Math.Round(cWeight * cInputPurity / 100, 3)
-                    cfineSilver = Val(cfineSilver - ((cfineSilver * cDiscPYM) / 1000))
-                    dgvRecd(4, r).Value = Math.Round(cDiscPYM, 3)
+                    cfineSilver = cfineSilver - ((cfineSilver * cBadla) / 1000)
+                    dgvRecd(4, r).Value = Math.Round(cBadla, 3)
                     dgvRecd(5, r).Value = Math.Round(cfineSilver, 3)
                     cFineRecd = cFineRecd + Val(dgvRecd(5, r).Value)
                     tMaking = tMaking + cMaking

@@ -101,8 +101,8 @@ Partial Public Class trnKachhiPurchaseWS
             strSQL = "Select Max(Vchrno) as ID FROM Consolidate_Trn WHERE VType=? " & _
                 " And FIN_YR=?"
             CurrCmd = New OleDbCommand(strSQL, CurrConn)
-            CurrCmd.Parameters.AddWithValue("@VType", CStr(cVType))
-            CurrCmd.Parameters.AddWithValue("@FinYr", CStr(FinYear))
+            CurrCmd.Parameters.AddWithValue("@VType", cVType)
+            CurrCmd.Parameters.AddWithValue("@FinYr", FinYear)
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
                 CurrDr.Read()
@@ -151,8 +151,6 @@ Partial Public Class trnKachhiPurchaseWS
     ''' Keeps the text box in step with the picker, always in dd/MM/yyyy form.
     ''' </summary>
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim dtTemp As DateTime
-        dtTemp = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(dtTemp, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 End Class

@@ -105,10 +105,10 @@ Partial Public Class trnKachhiPurchaseWS
         Dim i, j, BatchId As Integer
         Dim ItemCode, MakingPer As String
         Dim Quantity, ItemPcs As Double
-        Dim GrossWt, PureWt, ItemRate As Double
+        Dim FineWt, PureWt, Wstg As Double
         Dim PkgWt, DPPrice As Double
         Dim xBatchQty, xBatchPcs As Double
-        Dim Salelabour As Double
+        Dim Labour As Double
 
         ' A voucher already saved on this form cannot be saved again until the form is reset.
         If Flag = 3 Then
@@ -156,13 +156,13 @@ Partial Public Class trnKachhiPurchaseWS
                     PkgWt = Val(dgvPurchase.Item(3, i).Value)
                     DPPrice = Val(dgvPurchase.Item(4, i).Value)
                     PureWt = Val(dgvPurchase.Item(5, i).Value)
-                    ItemRate = Val(dgvPurchase.Item(6, i).Value)
-                    GrossWt = Val(dgvPurchase.Item(7, i).Value)
-                    Salelabour = Val(dgvPurchase.Item(9, i).Value)
+                    Wstg = Val(dgvPurchase.Item(6, i).Value)
+                    FineWt = Val(dgvPurchase.Item(7, i).Value)
+                    Labour = Val(dgvPurchase.Item(9, i).Value)
                     MakingPer = dgvPurchase.Item(10, i).Value
                     ' Purchased items are receipts: TR_QREC holds the quantity and TR_QISS is 0.
                     ' SLNO is the grid row index.
-                    CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Tr_Metal,TR_QREC,TR_QISS,Tr_PCS,PkgWt,Tr_Purity,Tr_Wstg,Making_Charges,MakingPer,SLNO,Itm_Name2) VALUES ('" & CompCode & "','" & SqlText(xControlno) & "','" & CurrDate & "','" & cVType & "', '" & SqlText(txtCsCode.Text) & "','" & SqlText(txtRefNo.Text) & "','" & vDate & "','" & SqlText(ItemCode) & "','Silver'," & Quantity & ",'0'," & ItemPcs & "," & PkgWt & "," & PureWt & "," & ItemRate & "," & Salelabour & ",'" & SqlText(MakingPer) & "'," & i & ",'" & SqlText(dgvPurchase.Item(0, i).Value) & "') "
+                    CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Tr_Metal,TR_QREC,TR_QISS,Tr_PCS,PkgWt,Tr_Purity,Tr_Wstg,Making_Charges,MakingPer,SLNO,Itm_Name2) VALUES ('" & CompCode & "','" & SqlText(xControlno) & "','" & CurrDate & "','" & cVType & "', '" & SqlText(txtCsCode.Text) & "','" & SqlText(txtRefNo.Text) & "','" & vDate & "','" & SqlText(ItemCode) & "','Silver'," & Quantity & ",'0'," & ItemPcs & "," & PkgWt & "," & PureWt & "," & Wstg & "," & Labour & ",'" & SqlText(MakingPer) & "'," & i & ",'" & SqlText(dgvPurchase.Item(0, i).Value) & "') "
                     If CurrDr.IsClosed = False Then CurrDr.Close()
                     CurrCmd.CommandType = CommandType.Text
                     CurrCmd.ExecuteNonQuery()
@@ -173,12 +173,12 @@ Partial Public Class trnKachhiPurchaseWS
                     CurrDr = CurrCmd.ExecuteReader
                     If CurrDr.HasRows = True Then
                         CurrDr.Read()
-                        CurrCmd.CommandText = "Update Batch_Trn Set Company_Code='" & CompCode & "',Cno='" & SqlText(xControlno) & "',Cdt='" & CurrDate & "',VType='" & cVType & "',Pr_Code='" & SqlText(txtCsCode.Text) & "',VchrNo='" & SqlText(txtRefNo.Text) & "',VchrDt='" & vDate & "',Bt_Metal='Silver',Itm_Code='" & SqlText(ItemCode) & "',Bt_QREC=" & Quantity & ",Bt_QISS='0',Bt_PCS=" & ItemPcs & ",PkgWt=" & PkgWt & ",Bt_Purity=" & PureWt & ",Bt_Wstg=" & ItemRate & ",Bt_PureWt=" & GrossWt & ",Making_Charges=" & Salelabour & ",MakingPer='" & SqlText(MakingPer) & "',SLNO=" & i & ",Itm_Name2='" & SqlText(dgvPurchase.Item(0, i).Value) & "' Where Itm_Code='" & SqlText(ItemCode) & "' And Cno='" & SqlText(xControlno) & "'"
+                        CurrCmd.CommandText = "Update Batch_Trn Set Company_Code='" & CompCode & "',Cno='" & SqlText(xControlno) & "',Cdt='" & CurrDate & "',VType='" & cVType & "',Pr_Code='" & SqlText(txtCsCode.Text) & "',VchrNo='" & SqlText(txtRefNo.Text) & "',VchrDt='" & vDate & "',Bt_Metal='Silver',Itm_Code='" & SqlText(ItemCode) & "',Bt_QREC=" & Quantity & ",Bt_QISS='0',Bt_PCS=" & ItemPcs & ",PkgWt=" & PkgWt & ",Bt_Purity=" & PureWt & ",Bt_Wstg=" & Wstg & ",Bt_PureWt=" & FineWt & ",Making_Charges=" & Labour & ",MakingPer='" & SqlText(MakingPer) & "',SLNO=" & i & ",Itm_Name2='" & SqlText(dgvPurchase.Item(0, i).Value) & "' Where Itm_Code='" & SqlText(ItemCode) & "' And Cno='" & SqlText(xControlno) & "'"
                         If CurrDr.IsClosed = False Then CurrDr.Close()
                         CurrCmd.CommandType = CommandType.Text
                         CurrCmd.ExecuteNonQuery()
                     Else
-                        CurrCmd.CommandText = "INSERT INTO Batch_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Bt_Metal,Itm_Code,Bt_QREC,Bt_QISS,Bt_PCS,PkgWt,Bt_Purity,Bt_Wstg,Bt_PureWt,Making_Charges,MakingPer,SLNO,Itm_Name2) VALUES ('" & CompCode & "','" & SqlText(xControlno) & "','" & CurrDate & "','" & cVType & "','" & SqlText(txtCsCode.Text) & "','" & SqlText(txtRefNo.Text) & "','" & vDate & "','Silver','" & SqlText(ItemCode) & "'," & Quantity & ",'0'," & ItemPcs & "," & PkgWt & "," & PureWt & "," & ItemRate & "," & GrossWt & "," & Salelabour & ",'" & SqlText(MakingPer) & "'," & i & ",'" & SqlText(dgvPurchase.Item(0, i).Value) & "') "
+                        CurrCmd.CommandText = "INSERT INTO Batch_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Bt_Metal,Itm_Code,Bt_QREC,Bt_QISS,Bt_PCS,PkgWt,Bt_Purity,Bt_Wstg,Bt_PureWt,Making_Charges,MakingPer,SLNO,Itm_Name2) VALUES ('" & CompCode & "','" & SqlText(xControlno) & "','" & CurrDate & "','" & cVType & "','" & SqlText(txtCsCode.Text) & "','" & SqlText(txtRefNo.Text) & "','" & vDate & "','Silver','" & SqlText(ItemCode) & "'," & Quantity & ",'0'," & ItemPcs & "," & PkgWt & "," & PureWt & "," & Wstg & "," & FineWt & "," & Labour & ",'" & SqlText(MakingPer) & "'," & i & ",'" & SqlText(dgvPurchase.Item(0, i).Value) & "') "
                         If CurrDr.IsClosed = False Then CurrDr.Close()
                         CurrCmd.CommandType = CommandType.Text
                         CurrCmd.ExecuteNonQuery()

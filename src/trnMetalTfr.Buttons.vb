@@ -28,9 +28,9 @@ Partial Public Class trnMetalTfr
     ''' </summary>
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim xCs As Integer
-        Dim xWeight, xCBQty, xCBWt, xCBPure, xCTp, xTaxPer, xTax, xTotal As Double
+        Dim xWeight, xCBQty, xCBWt, xCBPure, xPurity, xRatePer, xTax, xRate As Double
         Dim xItCode As String
-        Dim xQt, xWt, xMC, xNe As Double
+        Dim xBatchWt, xBatchQty, xMC, xBatchPureWt As Double
         ' Both dates are placed in the SQL as quoted text in month/day/year order.
         CurrDate = Format(Now.Date, "MM/dd/yyyy")
         vDate = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
@@ -91,8 +91,7 @@ Partial Public Class trnMetalTfr
                 CurrDr = CurrCmd.ExecuteReader
                 If CurrDr.HasRows Then
                     CurrDr.Read()
-                    Dim xdbId As String = CStr(CurrDr("ID"))
-                    txtCsCode.Text = xdbId
+                    txtCsCode.Text = CStr(CurrDr("ID"))
                 End If
             End If
             If CurrDr.IsClosed = False Then CurrDr.Close()
@@ -135,26 +134,26 @@ Partial Public Class trnMetalTfr
                     MetalName = ItemGrid.Item(2, i).Value
                     xCs = Val(ItemGrid.Item(3, i).Value)
                     xWeight = Val(ItemGrid.Item(4, i).Value)
-                    xCTp = Val(ItemGrid.Item(5, i).Value)
+                    xPurity = Val(ItemGrid.Item(5, i).Value)
                     xAlloy = Val(ItemGrid.Item(6, i).Value)
                     xPureWt = Val(ItemGrid.Item(7, i).Value)
-                    xTotal = Val(ItemGrid.Item(8, i).Value)
-                    xTaxPer = (ItemGrid.Item(9, i).Value)
+                    xRate = Val(ItemGrid.Item(8, i).Value)
+                    xRatePer = (ItemGrid.Item(9, i).Value)
                     xItCode = ItemGrid.Item(11, i).Value
                     ' Val keeps the leading number: a cell "17A" gives "17". The batch id then
                     ' goes into the SQL unquoted.
                     xBtId = Val(ItemGrid.Item(12, i).Value)
                     xCp = Val(ItemGrid.Item(13, i).Value)
-                    xNe = Val(ItemGrid.Item(14, i).Value)
-                    xQt = Val(ItemGrid.Item(15, i).Value)
-                    xWt = Val(ItemGrid.Item(16, i).Value)
+                    xBatchPureWt = Val(ItemGrid.Item(14, i).Value)
+                    xBatchWt = Val(ItemGrid.Item(15, i).Value)
+                    xBatchQty = Val(ItemGrid.Item(16, i).Value)
                     ' The serial follows the grid position, so skipped rows leave gaps. If row 0
                     ' is empty, row 1 is saved with SrlNo 2.
                     SlNo = i + 1
 
                     If xWeight <> 0 Then
                         If CurrDr.IsClosed = False Then CurrDr.Close()
-                        CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Itm_Pack,Tr_Metal,Tr_QIss,Tr_WIss,Tr_Purity,Tr_Wstg,Tr_TrdCp,Making_Charges,Tr_Tax,Tr_Dis,Tr_RatePer,MakingPer,Tr_WRec,Tr_QRec,Tr_PureWRec,Tr_PureWIss,SrlNo,BatchId,BatchWt,BatchQty,BatchPureWt)" & " VALUES ('" & CompCode & "',?,'" & CurrDate & "','" & cVType & "', ?,?,'" & vDate & "',?,?, ?, " & xCs & ", " & xWeight & ", " & xCTp & ", " & xAlloy & ", " & xTotal & "," & xMC & ", " & xTax & ",'0', " & xTaxPer & ", '" & 0 & "', " & 0 & ", " & 0 & "," & 0 & "," & xPureWt & "," & i + 1 & "," & xBtId & "," & xQt & "," & xWt & "," & xNe & ")"
+                        CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Itm_Pack,Tr_Metal,Tr_QIss,Tr_WIss,Tr_Purity,Tr_Wstg,Tr_TrdCp,Making_Charges,Tr_Tax,Tr_Dis,Tr_RatePer,MakingPer,Tr_WRec,Tr_QRec,Tr_PureWRec,Tr_PureWIss,SrlNo,BatchId,BatchWt,BatchQty,BatchPureWt)" & " VALUES ('" & CompCode & "',?,'" & CurrDate & "','" & cVType & "', ?,?,'" & vDate & "',?,?, ?, " & xCs & ", " & xWeight & ", " & xPurity & ", " & xAlloy & ", " & xRate & "," & xMC & ", " & xTax & ",'0', " & xRatePer & ", '" & 0 & "', " & 0 & ", " & 0 & "," & 0 & "," & xPureWt & "," & i + 1 & "," & xBtId & "," & xBatchWt & "," & xBatchQty & "," & xBatchPureWt & ")"
                         CurrCmd.Parameters.Clear()
                         CurrCmd.Parameters.AddWithValue("?", If(xControlNo, ""))
                         CurrCmd.Parameters.AddWithValue("?", txtCsCode.Text)
@@ -204,7 +203,7 @@ Partial Public Class trnMetalTfr
                             If CurrDr.IsClosed = False Then CurrDr.Close()
                             ' With no batch row, a new one is created whose balances are this
                             ' line's quantity, weight and pure weight.
-                            CurrCmd.CommandText = "INSERT INTO Batch_Trn (Company_Code,Cno,Cdt,VType,Itm_Code,Pr_Code,VchrNo,VchrDt,Bt_Metal,Bt_QBal,Bt_WBal,Bt_PureWt,Bt_Purity,Bt_Wstg,Bt_Cp,SrlNo)" & " VALUES ('" & CompCode & "',?,'" & CurrDate & "','" & cVType & "',?, ?,?,'" & vDate & "', ?, " & xCs & ", " & xWeight & "," & xPureWt & ", " & xCTp & ", " & 0 & ", " & xCp & ", " & i + 1 & ")"
+                            CurrCmd.CommandText = "INSERT INTO Batch_Trn (Company_Code,Cno,Cdt,VType,Itm_Code,Pr_Code,VchrNo,VchrDt,Bt_Metal,Bt_QBal,Bt_WBal,Bt_PureWt,Bt_Purity,Bt_Wstg,Bt_Cp,SrlNo)" & " VALUES ('" & CompCode & "',?,'" & CurrDate & "','" & cVType & "',?, ?,?,'" & vDate & "', ?, " & xCs & ", " & xWeight & "," & xPureWt & ", " & xPurity & ", " & 0 & ", " & xCp & ", " & i + 1 & ")"
                             CurrCmd.Parameters.Clear()
                             CurrCmd.Parameters.AddWithValue("?", If(xControlNo, ""))
                             CurrCmd.Parameters.AddWithValue("?", If(xItCode, ""))
@@ -254,8 +253,7 @@ xNext:
     End Sub
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
-        Dim xLocn As System.Windows.Forms.DialogResult = MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-        If xLocn = Windows.Forms.DialogResult.Yes Then
+        If MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             DeleteEntries()
             MessageBox.Show("Records Delete!")
         End If

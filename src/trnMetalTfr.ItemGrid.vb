@@ -48,7 +48,7 @@ Partial Public Class trnMetalTfr
     End Sub
     Private Sub FillItemInGrid(ByVal ColItemCode As String)
 
-        If CurrConn.State = 0 Then
+        If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
         CurrCmd = New OleDb.OleDbCommand("SELECT * FROM Item_Mas WHERE Itm_Code=?", CurrConn)
@@ -94,11 +94,11 @@ Partial Public Class trnMetalTfr
         ItemGrid.Rows(cRow).Cells(cCol).Selected = True
     End Sub
     Private Sub CalculateTotals()
-        Dim GrWt, AmtAmount As Double
-        Dim ItemManu, Pcs, Qty As Integer
-        Dim StrRemarks As String
+        Dim RatePer, AmtAmount As Double
+        Dim ItemCount, Pcs, Qty As Integer
+        Dim ItmCode As String
         Dim PerPcMk, AmtMk As Double
-        Dim AmtVol, MakingRate As Double
+        Dim AmtVol, MetalRate As Double
         Dim PcWt, Purity As Double
         ' Totals are rebuilt from the whole grid on every call, so they must start at zero to
         ' avoid counting rows twice.
@@ -110,10 +110,10 @@ Partial Public Class trnMetalTfr
 
         Try
             For i = 0 To ItemGrid.Rows.Count - 1
-                StrRemarks = ""
+                ItmCode = ""
                 ' Rows with no item name are skipped and not counted in the item total.
                 If ItemGrid.Item(0, i).Value = "" Then Continue For
-                ItemManu += 1
+                ItemCount += 1
                 Unit = ItemGrid.Item(1, i).Value
                 MetalName = ItemGrid.Item(2, i).Value
                 Qty = Val(ItemGrid.Item(3, i).Value)
@@ -121,25 +121,25 @@ Partial Public Class trnMetalTfr
                 Purity = Val(ItemGrid.Item(5, i).Value)
                 xAlloy = Val(ItemGrid.Item(6, i).Value)
                 xPureWt = Val(ItemGrid.Item(7, i).Value)
-                MakingRate = Val(ItemGrid.Item(8, i).Value)
+                MetalRate = Val(ItemGrid.Item(8, i).Value)
                 ' Column 9 is read without Val, so it must hold a number; otherwise the Catch
                 ' below reports the error and the totals are not written.
-                GrWt = ItemGrid.Item(9, i).Value
-                StrRemarks = ItemGrid.Item(11, i).Value
+                RatePer = ItemGrid.Item(9, i).Value
+                ItmCode = ItemGrid.Item(11, i).Value
                 xBtId = Val(ItemGrid.Item(12, i).Value)
                 xCp = Val(ItemGrid.Item(13, i).Value)
                 If MetalName = "GOLD" Then
-                    ' Gold making rate is scaled by purity plus wastage percent. Example: rate
+                    ' Gold metal rate is scaled by purity plus wastage percent. Example: rate
                     ' 5000, purity 91.6, wastage 2 gives 5000 * 93.6 / 100 = 4680.
-                    MakingRate = MakingRate * (Purity + xAlloy) / 100
+                    MetalRate = MetalRate * (Purity + xAlloy) / 100
                     ' Column 9 holds the weight the rate is quoted for (10 g gold, 1000 g silver,
                     ' 1 otherwise), so dividing turns it into a per-gram rate. Example: 4680 * 8 g
                     ' / 10 = 3744.
-                    AmtAmount = Math.Round((MakingRate * PcWt) / GrWt, 2)
+                    AmtAmount = Math.Round((MetalRate * PcWt) / RatePer, 2)
                 ElseIf MetalName = "SILVER" Then
-                    AmtAmount = Math.Round((MakingRate * PcWt) / GrWt, 2)
+                    AmtAmount = Math.Round((MetalRate * PcWt) / RatePer, 2)
                 Else
-                    AmtAmount = Math.Round((MakingRate * PcWt), 2)
+                    AmtAmount = Math.Round((MetalRate * PcWt), 2)
                 End If
                 ' Pure weight is piece weight times purity plus wastage. Example: 8 g * 93.6 / 100
                 ' = 7.488, shown as 7.49.
@@ -147,13 +147,13 @@ Partial Public Class trnMetalTfr
                 tGross = tGross + AmtAmount
                 ' Only rows carrying an item code in column 11 get their pure weight and amount
                 ' columns written back.
-                If StrRemarks <> "" Then
+                If ItmCode <> "" Then
                     ItemGrid.Item(7, i).Value = Math.Round(AmtVol, 2).ToString()
                     ItemGrid.Item(10, i).Value = Math.Round(AmtAmount + AmtMk + PerPcMk, 2).ToString()
                 End If
             Next i
 
-            txtItems.Text = ItemManu.ToString()
+            txtItems.Text = ItemCount.ToString()
             txtPcs.Text = Pcs
             txtGross.Text = tGross
         Catch ex As Exception
@@ -162,7 +162,7 @@ Partial Public Class trnMetalTfr
 
     End Sub
     Private Sub GetMetalRate()
-        If CurrConn.State = 0 Then
+        If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
         ' DateValue drops the time part on both sides, so a rate saved at any time of day matches

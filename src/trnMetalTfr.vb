@@ -235,9 +235,8 @@ Partial Public Class trnMetalTfr
 
     End Sub
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim xDate As Date = Me.dtpVoucherDate.Value
         ' Keeps the text box in the same dd/MM/yyyy format used everywhere on this form.
-        Me.txtVoucherDate.Text = Format(xDate, "dd/MM/yyyy")
+        Me.txtVoucherDate.Text = Format(Me.dtpVoucherDate.Value, "dd/MM/yyyy")
 
     End Sub
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress

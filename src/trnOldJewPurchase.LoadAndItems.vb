@@ -148,8 +148,7 @@ Partial Public Class trnOldJewPurchase
         CalculateTotals()
     End Sub
     Private Sub dtpVoucherDate_ValueChanged(sender As Object, e As EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim xDate As DateTime = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub txtVoucherDate_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtVoucherDate.KeyPress
         If (e.KeyChar = ChrW(Keys.Return)) Then
@@ -217,9 +216,9 @@ Partial Public Class trnOldJewPurchase
         ItemGrid.Rows(cRow).Cells(cCol).Selected = True
     End Sub
     Private Sub CalculateTotals()
-        Dim Qty, Net, Making, Rate, TotAmt, MakingAmt, xTot, TaxRate, MakingRate, xPureQty As Double
+        Dim Qty, xRate, Making, xRatePer, TotAmt, MakingAmt, xTot, xPurity, xWstg, xPureQty As Double
         Dim tItems, tPcs, Pcs As Integer
-        Dim TaxAmt As Object
+        Dim xLineAmt As Object
         Dim xCode As String
         tGross = 0
         tTax = 0
@@ -235,36 +234,36 @@ Partial Public Class trnOldJewPurchase
                 MetalName = ItemGrid.Item(2, i).Value
                 Pcs = Val(ItemGrid.Item(3, i).Value)
                 Qty = Val(ItemGrid.Item(4, i).Value)
-                TaxRate = Val(ItemGrid.Item(5, i).Value)
-                MakingRate = Val(ItemGrid.Item(6, i).Value)
-                Net = Val(ItemGrid.Item(7, i).Value)
-                Rate = ItemGrid.Item(8, i).Value
+                xPurity = Val(ItemGrid.Item(5, i).Value)
+                xWstg = Val(ItemGrid.Item(6, i).Value)
+                xRate = Val(ItemGrid.Item(7, i).Value)
+                xRatePer = ItemGrid.Item(8, i).Value
                 xCode = ItemGrid.Item(11, i).Value
 
                 ' Gold value is Tr_TrdCp scaled by (purity + wastage) / 100, times weight, divided
                 ' by rate-per. For example, 5000 at purity 91.6 and wastage 0 gives 4580, and 10 g
                 ' at rate-per 1 gives 45800.
                 If (MetalName = "GOLD") Then
-                    Net = Net * (TaxRate + MakingRate) / 100
-                    TaxAmt = System.Math.Round(((Net * Qty) / Rate), 2)
+                    xRate = xRate * (xPurity + xWstg) / 100
+                    xLineAmt = System.Math.Round(((xRate * Qty) / xRatePer), 2)
                 ElseIf (MetalName = "SILVER") Then
-                    TaxAmt = System.Math.Round(((Net * Qty) / Rate), 2)
+                    xLineAmt = System.Math.Round(((xRate * Qty) / xRatePer), 2)
                 Else
-                    TaxAmt = System.Math.Round((Net * Qty), 2)
+                    xLineAmt = System.Math.Round((xRate * Qty), 2)
                 End If
 
                 ' Pure weight is weight × (purity + wastage) / 100, so 10 g at 91.6 + 0 gives
                 ' 9.16.
-                xPureQty = (Qty * (TaxRate + MakingRate)) / 100
-                TotAmt = TotAmt + TaxAmt
-                MakingAmt = System.Math.Round(((TaxAmt * Making) / 100), 2)
+                xPureQty = (Qty * (xPurity + xWstg)) / 100
+                TotAmt = TotAmt + xLineAmt
+                MakingAmt = System.Math.Round(((xLineAmt * Making) / 100), 2)
                 tPcs = tPcs + Pcs
-                tGross = tGross + TaxAmt
+                tGross = tGross + xLineAmt
 
                 ' Columns 9 and 10 are written only for rows that carry an item code in column 11.
                 If (xCode <> "") Then
                     ItemGrid.Item(9, i).Value = System.Math.Round(xPureQty, 2).ToString
-                    ItemGrid.Item(10, i).Value = System.Math.Round((TaxAmt + xTot + MakingAmt), 2).ToString
+                    ItemGrid.Item(10, i).Value = System.Math.Round((xLineAmt + xTot + MakingAmt), 2).ToString
                 End If
 GoNext:
             Next

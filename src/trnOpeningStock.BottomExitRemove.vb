@@ -9,7 +9,7 @@ Partial Public Class trnOpeningStock
             "SELECT * FROM Consolidate_Trn WHERE VType= ? And Fin_Yr= ? ORDER BY [VchrNo]Desc", CurrConn)
         ' OLE DB binds ? by position, not name, so these must stay in VType, Fin_Yr order.
         CurrCmd.Parameters.AddWithValue("@VType", If(cVType, ""))
-        CurrCmd.Parameters.AddWithValue("@FinYr", If(CStr(FinYear), ""))
+        CurrCmd.Parameters.AddWithValue("@FinYr", If(FinYear, ""))
 
         CurrDr = CurrCmd.ExecuteReader
         ' Descending order makes the first row the newest voucher; with no rows the current number

@@ -156,11 +156,9 @@ Partial Public Class trnOpeningStock
         CalculateTotals()
     End Sub
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim D As System.DateTime
-        D = dtpVoucherDate.Value
         ' Keeps the text box in dd/MM/yyyy whenever the picker is set, including when a saved
         ' voucher is loaded.
-        txtVoucherDate.Text = Format(D, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
@@ -250,11 +248,11 @@ Partial Public Class trnOpeningStock
         Try
             Dim xItems, xQty As Integer
             Dim xItemQty As Integer
-            Dim xWstg, xTouch, xNetRec, xRate As Double
+            Dim xWstg, xRate, xNetRec, xRatePer As Double
             Dim tPurity As Double
             Dim xUnitValue As Object
             Dim xValue As Double
-            Dim xWithTax As Double
+            Dim xRowPureWt As Double
             Dim xWithDisc As Double
             Dim xVatPer As Double
             Dim xVatAmt As Double
@@ -272,11 +270,11 @@ Partial Public Class trnOpeningStock
                 xNetRec = Val(ItemGrid.Item(4, i).Value)
                 tPurity = Val(ItemGrid.Item(5, i).Value)
                 xWstg = Val(ItemGrid.Item(6, i).Value)
-                xTouch = Val(ItemGrid.Item(7, i).Value)
+                xRate = Val(ItemGrid.Item(7, i).Value)
                 ' Column 8 is converted directly rather than through Val, so it must hold a
                 ' number. A blank cell raises an error, the loop stops and the message below is
                 ' shown.
-                xRate = ItemGrid.Item(8, i).Value
+                xRatePer = ItemGrid.Item(8, i).Value
                 xItemCode = ItemGrid.Item(11, i).Value
 
                 'Calculation Formula 
@@ -286,22 +284,22 @@ Partial Public Class trnOpeningStock
                 If ApplyTounch = "Y" Then
                     ' The rate is scaled by the same purity plus wastage, and only when a purity
                     ' is entered: rate 60000 with 91.6 and 2 becomes 56160.
-                    If tPurity > 0 Then xTouch = xTouch * (tPurity + xWstg) / 100
+                    If tPurity > 0 Then xRate = xRate * (tPurity + xWstg) / 100
                 End If
                 If ApplyTounch = "Y" Then
                     ' When touch applies, pure weight is the net weight times purity plus wastage
                     ' over 100: net 10, purity 91.6 and wastage 2 give 9.36.
-                    xWithTax = xNetRec * (tPurity + xWstg) / 100
+                    xRowPureWt = xNetRec * (tPurity + xWstg) / 100
                 Else
-                    xWithTax = xNetRec
+                    xRowPureWt = xNetRec
                 End If
 
                 ' Formula 1 treats the rate as quoted per column 8 units, so 56160 x 10 g / 10
                 ' gives 56160. Other formulas multiply rate by weight directly.
                 If CalFormula = 1 Then
-                    xUnitValue = Math.Round((xTouch * xNetRec / xRate), 2)
+                    xUnitValue = Math.Round((xRate * xNetRec / xRatePer), 2)
                 Else
-                    xUnitValue = Math.Round((xTouch * xNetRec), 2)
+                    xUnitValue = Math.Round((xRate * xNetRec), 2)
                 End If
                 xGross = xGross + xUnitValue
 
@@ -312,7 +310,7 @@ Partial Public Class trnOpeningStock
                 ' Pure weight and line value are written back only for rows that carry an item
                 ' code in column 11. Other rows still add to the totals.
                 If xItemCode <> "" Then
-                    ItemGrid.Item(9, i).Value = Math.Round(xWithTax, 2).ToString
+                    ItemGrid.Item(9, i).Value = Math.Round(xRowPureWt, 2).ToString
                     ItemGrid.Item(10, i).Value = Math.Round(xUnitValue + xMakingValue + xVatAmt, 2).ToString
                 End If
                 i = i + 1

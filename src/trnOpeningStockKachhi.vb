@@ -36,13 +36,9 @@ Public Class trnOpeningStockKachhi
         ' Panels are centred in the top 85% of the working area. For example, a height of 1080
         ' gives 918, so a 490-high panel gets Top 214.
         Dim Y_Resolution As Integer = Screen.PrimaryScreen.WorkingArea.Size.Height - (Screen.PrimaryScreen.WorkingArea.Size.Height * 0.15)
-        Dim X_Pos As Integer
-        Dim Y_Pos As Integer
         Me.WindowState = FormWindowState.Maximized
-        X_Pos = (X_Resolution - Me.Panel1.Width) / 2
-        Me.Panel1.Left = X_Pos
-        Y_Pos = (Y_Resolution - Me.Panel1.Height) / 2
-        Me.Panel1.Top = Y_Pos
+        Me.Panel1.Left = (X_Resolution - Me.Panel1.Width) / 2
+        Me.Panel1.Top = (Y_Resolution - Me.Panel1.Height) / 2
     End Sub
 
     ''' <summary>

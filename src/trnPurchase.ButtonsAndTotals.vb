@@ -19,7 +19,7 @@ Partial Public Class trnPurchase
         CurrCmd.Parameters.AddWithValue("@Cno", xControlNo & "")
         CurrCmd.ExecuteNonQuery()
         Try
-            Dim xWt As Double, xGen As Double
+            Dim xGemWt As Double, xGemBal As Double
             ' DeleteGrid columns are read as 0 item code, 1 pieces, 2 weight, 3 pure weight, 4
             ' serial number and 5 gem weight. A row with a blank code or zero weight leaves all of
             ' that item's balances untouched, pieces included.
@@ -32,7 +32,7 @@ Partial Public Class trnPurchase
                     Qty = Val(DeleteGrid.Item(2, i).Value)
                     xPureWt = Val(DeleteGrid.Item(3, i).Value)
                     SlNo = Val(DeleteGrid.Item(4, i).Value)
-                    xWt = Val(DeleteGrid.Item(5, i).Value)
+                    xGemWt = Val(DeleteGrid.Item(5, i).Value)
                     If Qty = 0 Then
                     Else
                         CurrCmd = New OleDb.OleDbCommand("Select * FROM Item_Mas Where Itm_Code=? ", CurrConn)
@@ -42,17 +42,17 @@ Partial Public Class trnPurchase
                             CurrDr.Read()
                             ' Each balance is reduced by the purchased amount and rounded to two
                             ' places, so a weight balance of 125.40 less 10.25 becomes 115.15.
-                            Dim xPB As Double = Math.Round(Val(CurrDr.Item("Itm_QBal").ToString) - xPcs, 2)
-                            Dim xQty As Double = Math.Round(Val(CurrDr.Item("Itm_WBal").ToString) - Qty, 2)
-                            Dim xPWt As Double = Math.Round(Val(CurrDr.Item("Itm_PureWt").ToString) - xPureWt, 2)
-                            xGen = Math.Round(Val(CurrDr.Item("Itm_GemBal").ToString) - xWt, 2)
+                            Dim xQtyBal As Double = Math.Round(Val(CurrDr.Item("Itm_QBal").ToString) - xPcs, 2)
+                            Dim xWtBal As Double = Math.Round(Val(CurrDr.Item("Itm_WBal").ToString) - Qty, 2)
+                            Dim xPureWtBal As Double = Math.Round(Val(CurrDr.Item("Itm_PureWt").ToString) - xPureWt, 2)
+                            xGemBal = Math.Round(Val(CurrDr.Item("Itm_GemBal").ToString) - xGemWt, 2)
                             ' The reader is closed before the UPDATE runs on the same connection.
                             If CurrDr.IsClosed = False Then CurrDr.Close()
                             CurrCmd = New OleDb.OleDbCommand("UPDATE Item_Mas SET Itm_QBal=?, Itm_WBal=?,Itm_PureWt=?,Itm_GemBal=? WHERE Itm_Code=?", CurrConn)
-                            CurrCmd.Parameters.AddWithValue("@QBal", xPB)
-                            CurrCmd.Parameters.AddWithValue("@WBal", xQty)
-                            CurrCmd.Parameters.AddWithValue("@PureWt", xPWt)
-                            CurrCmd.Parameters.AddWithValue("@GemBal", xGen)
+                            CurrCmd.Parameters.AddWithValue("@QBal", xQtyBal)
+                            CurrCmd.Parameters.AddWithValue("@WBal", xWtBal)
+                            CurrCmd.Parameters.AddWithValue("@PureWt", xPureWtBal)
+                            CurrCmd.Parameters.AddWithValue("@GemBal", xGemBal)
                             CurrCmd.Parameters.AddWithValue("@Itm_Code", xCode)
                             CurrCmd.ExecuteNonQuery()
                         End If

@@ -177,8 +177,7 @@ Partial Public Class trnPurchase
         While CurrDr.Read
             cboTaxType.Items.Add(CurrDr("Tax_Name"))
         End While
-        Dim xMsg As String = cboTaxType.Items(0)
-        cboTaxType.Text = xMsg
+        cboTaxType.Text = cboTaxType.Items(0)
     End Sub
 
     Private Sub txtVoucherNo_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherNo.KeyPress
@@ -361,8 +360,7 @@ Partial Public Class trnPurchase
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim xDate As Date = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress

@@ -178,12 +178,12 @@ Partial Public Class trnPurchase
     End Sub
     Private Sub CalculateTotals()
         tGross = 0 : tVat = 0 : tMaking = 0 : tVatable = 0
-        Dim xGrWt, xRate, xTotal, xVatPer, xMCDisc As Double
+        Dim xGrWt, xRate, xTotal, xVatPer, xStoneRate As Double
         Dim xItems As Integer, xPcs As Integer, xPcs1 As Integer, xFTotal As Double, xTot As Double
-        Dim xTotValue1 As Double
-        Dim xMC, xMcPer, xOthQty, xVatAmt As Double
-        Dim xMCValue, xVatVal, xDisPer, xDisVal As String
-        Dim xNet, xMCTunch As Double
+        Dim xStoneAmt As Double
+        Dim xMC, xRatePer, xStoneWt, xVatAmt As Double
+        Dim xMakingType, xItmCode, xDisPer, xDisVal As String
+        Dim xPurity, xWstg As Double
         Dim xTotPureWt As Double = 0
         Dim xTotGrWt As Double = 0
         ' The discount the percentage gave on the last run, so that clearing the percentage
@@ -205,7 +205,7 @@ Partial Public Class trnPurchase
         i = 0
         Try
             For i = 0 To ItemGrid.Rows.Count - 1
-                xVatVal = ""
+                xItmCode = ""
                 ' Rows with an empty column 0 are skipped. They count toward nothing, including
                 ' the item count.
                 If ItemGrid(0, i).Value = "" Then Continue For
@@ -223,28 +223,28 @@ Partial Public Class trnPurchase
 
                 xPcs = Val(ItemGrid(3, i).Value)
                 xGrWt = Val(ItemGrid(4, i).Value)
-                xNet = Val(ItemGrid(5, i).Value)
-                xMCTunch = Val(ItemGrid(6, i).Value)
+                xPurity = Val(ItemGrid(5, i).Value)
+                xWstg = Val(ItemGrid(6, i).Value)
                 xRate = Val(ItemGrid(7, i).Value)
-                xMcPer = ItemGrid(8, i).Value
+                xRatePer = ItemGrid(8, i).Value
                 xMC = Val(ItemGrid(12, i).Value)
-                xMCValue = ItemGrid(13, i).Value
+                xMakingType = ItemGrid(13, i).Value
                 xVatPer = Val(ItemGrid(14, i).Value)
-                xVatVal = ItemGrid(17, i).Value
+                xItmCode = ItemGrid(17, i).Value
 
-                xOthQty = Val(ItemGrid(10, i).Value)
-                xMCDisc = Val(ItemGrid(11, i).Value)
+                xStoneWt = Val(ItemGrid(10, i).Value)
+                xStoneRate = Val(ItemGrid(11, i).Value)
                 ' One header discount percentage applies to every row, rounded to 2 places.
                 xDisPer = Math.Round(Val(txtDisPer.Text), 2)
                 If ApplyTounch = "Y" Then
                     ' Pure weight: 10 g gross at 91.6 % with tounch gives 9.16 g, and 0.2 g
                     ' wastage then leaves 8.96 g.
-                    xPureWt = xGrWt * xNet / 100
+                    xPureWt = xGrWt * xPurity / 100
                 Else
                     xPureWt = xGrWt
                 End If
                 If ApplyWastage = "Y" Then
-                    xPureWt = xPureWt - xMCTunch
+                    xPureWt = xPureWt - xWstg
                 End If
 
                 If CalFormula = 1 Then
@@ -253,17 +253,17 @@ Partial Public Class trnPurchase
                     ' Column 8 is the unit the rate is quoted per. A rate of 60000 per 10 g on
                     ' 8.96 g gives 53760; GetMetalRate defaults it to 10 for gold and 1000 for
                     ' silver.
-                    xTotal = Math.Round((xRate * xPureWt) / xMcPer, 2)
+                    xTotal = Math.Round((xRate * xPureWt) / xRatePer, 2)
                 End If
 
-                xTotValue1 = xOthQty * xMCDisc
-                xTotal = xTotal + xTotValue1
+                xStoneAmt = xStoneWt * xStoneRate
+                xTotal = xTotal + xStoneAmt
 
-                If xMCValue = "PCS" Then
+                If xMakingType = "PCS" Then
                     xMC = xMC * xPcs
-                ElseIf xMCValue = "GM" Then
+                ElseIf xMakingType = "GM" Then
                     xMC = xMC * xGrWt
-                ElseIf xMCValue = "%" Then
+                ElseIf xMakingType = "%" Then
                     ' A percentage making charge is taken on metal value after the column 10 ×
                     ' column 11 extra has been added, and before discount.
                     xMC = Math.Round(xMC * xTotal / 100, 2)
@@ -300,8 +300,8 @@ Partial Public Class trnPurchase
                         xLTaxable3 = xTot
                         ' A local supplier's tax is halved into SGST and CGST, each rounded. 3 %
                         ' of 1078 is 32.34, so each half is 16.17.
-                        xSGSTTax3 = Math.Round(CDbl(xVatAmt / 2), 2)
-                        xCGSTTax3 = Math.Round(CDbl(xVatAmt / 2), 2)
+                        xSGSTTax3 = Math.Round(xVatAmt / 2, 2)
+                        xCGSTTax3 = Math.Round(xVatAmt / 2, 2)
                     End If
                 End If
                 If xPartyType = "C" Then
@@ -310,7 +310,7 @@ Partial Public Class trnPurchase
                     End If
                     If xVatPer = 3 Then
                         xIgstAmt3 = xTot
-                        xIgstTax3 = Math.Round(CDbl(xIgstAmt3 * xVatPer / 100), 2)
+                        xIgstTax3 = Math.Round(xIgstAmt3 * xVatPer / 100, 2)
                     End If
                 End If
 
@@ -336,7 +336,7 @@ Partial Public Class trnPurchase
                 tSGSTTax3 = Math.Round(tSGSTTax3 + xSGSTTax3, 2)
                 tCGSTTax3 = Math.Round(tCGSTTax3 + xCGSTTax3, 2)
 
-                If xVatVal <> "" Then
+                If xItmCode <> "" Then
                     ItemGrid(15, i).Value = Math.Round(xPureWt, 3).ToString
                     ItemGrid(16, i).Value = Math.Round(xTotal + xMC + xVatAmt, 2).ToString
 

@@ -17,7 +17,7 @@ Partial Public Class trnPurchase
         Dim stockStoneWt As Double
         Dim tTaxable As Double
         Dim tTax As Double
-        Dim TaxCode As String
+        Dim HsnCode As String
         Dim stotalwRec As Double
         Dim stockWBal As Double
 
@@ -298,7 +298,7 @@ Partial Public Class trnPurchase
                     Tax = Val(ItemGrid.Item(14, i).Value)
                     xPureWt = Val(ItemGrid.Item(15, i).Value)
                     xCode = ItemGrid.Item(17, i).Value
-                    TaxCode = ItemGrid.Item(19, i).Value
+                    HsnCode = ItemGrid.Item(19, i).Value
                     SlNo = i + 1
                     ' Worked example: rate 5000 × quantity 10.5 gives taxable 52500.00; at 3% tax
                     ' the tax is 1575.00.
@@ -320,7 +320,7 @@ Partial Public Class trnPurchase
                         AddTextParameter(MetalName)
                         AddTextParameter(MakingPer)
                         AddTextParameter(xsubItemCode)
-                        AddTextParameter(TaxCode)
+                        AddTextParameter(HsnCode)
                         If Not CurrDr.IsClosed Then CurrDr.Close()
                         CurrCmd.CommandType = CommandType.Text
                         CurrCmd.ExecuteNonQuery()

@@ -53,7 +53,7 @@ Public Class trnPurchaseWS
             dgvPurchase.RowHeadersWidth = Convert.ToInt32(SizeF.Width + 20)
         End If
         Dim b As Brush = SystemBrushes.ControlText
-        e.Graphics.DrawString(strRowNumber, Me.Font, b, CInt(e.RowBounds.Location.X + 15), CSng(e.RowBounds.Location.Y + ((e.RowBounds.Height - SizeF.Height) / 2.0)))
+        e.Graphics.DrawString(strRowNumber, Me.Font, b, e.RowBounds.Location.X + 15, CSng(e.RowBounds.Location.Y + ((e.RowBounds.Height - SizeF.Height) / 2.0)))
     End Sub
     ''' <summary>
     ''' OLE DB binds "?" placeholders by position, not by name, so values must be passed in the same
@@ -145,9 +145,7 @@ Public Class trnPurchaseWS
         End If
     End Sub
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim vDate As Date
-        vDate = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(vDate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub txtCsCode_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsCode.KeyPress
         If e.KeyChar = Chr(13) Then
@@ -231,11 +229,9 @@ Public Class trnPurchaseWS
         Do While CurrDr.Read = True
             cboTaxType.Items.Add(CurrDr("Tax_Name"))
         Loop
-        Dim strTax As String
         ' Needs at least one matching Tax_mas row, because Items(0) throws on an empty list. The
         ' first tax name in Tax_Name order becomes the default.
-        strTax = cboTaxType.Items(0)
-        cboTaxType.Text = strTax
+        cboTaxType.Text = cboTaxType.Items(0)
     End Sub
 
     Private Sub dgvPurchase_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgvPurchase.KeyPress
@@ -509,16 +505,15 @@ Public Class trnPurchaseWS
             Call DeleteRecord()
         End If
 
-        Dim xLrate, xCrate As Double
-        ' By the parameter order below, xCrate lands in CN_LocalTaxableAmt and xLrate in
-        ' CN_IGSTTaxableAmt. So the gross goes to the IGST column for a "C" party and to the local
+        Dim xIgstTaxable, xLocalTaxable As Double
+        ' The gross goes to the IGST taxable column for a "C" party and to the local taxable
         ' column otherwise.
         If xPartyType = "C" Then
-            xLrate = Val(txtGross.Text)
-            xCrate = 0
+            xIgstTaxable = Val(txtGross.Text)
+            xLocalTaxable = 0
         Else
-            xLrate = 0
-            xCrate = Val(txtGross.Text)
+            xIgstTaxable = 0
+            xLocalTaxable = Val(txtGross.Text)
         End If
 
         If CurrConn.State = ConnectionState.Closed Then
@@ -557,10 +552,10 @@ Public Class trnPurchaseWS
 
             If CurrDr.HasRows = True Then
                 CurrCmd.CommandText = "Update Consolidate_Trn Set Company_Code=?,Cno=?,Cdt=?,VType=?,VchrNo=?,VchrDt=?,Fin_Yr=?,Pr_Code=?,CN_LocalTaxableAmt=?,CN_IGSTTaxableAmt=?,CN_SGSTamt=?,CN_CGSTamt=?,CN_IGSTamt=?,CN_LC=?,CN_CANC='N',Cn_Net=?,CN_DBCR='CR',CN_PERSON=?,Cn_GstNo=?,Cn_Form=?,Cn_Se=?,Cn_PurRef=?,Cn_Narr=? WHERE Cno=?"
-                SetParams(CurrCmd, CompCode, xControlno, CurrDate, cVType, txtVchrNo.Text, vDate, FinYear, txtCsCode.Text, xCrate, xLrate, txtSGSTAmt.Text, txtCGSTAmt.Text, txtIGSTAmt.Text, xPartyType, txtNetValue.Text, txtCsName.Text, txtGSTno.Text, xTrnCode, txtRoundOff.Text, txtRefNo.Text, txtRemark.Text, xControlno)
+                SetParams(CurrCmd, CompCode, xControlno, CurrDate, cVType, txtVchrNo.Text, vDate, FinYear, txtCsCode.Text, xLocalTaxable, xIgstTaxable, txtSGSTAmt.Text, txtCGSTAmt.Text, txtIGSTAmt.Text, xPartyType, txtNetValue.Text, txtCsName.Text, txtGSTno.Text, xTrnCode, txtRoundOff.Text, txtRefNo.Text, txtRemark.Text, xControlno)
             Else
                 CurrCmd.CommandText = "INSERT INTO Consolidate_Trn (Company_Code,Cno,Cdt,VType,VchrNo,VchrDt,Fin_Yr,Pr_Code,CN_LocalTaxableAmt,CN_IGSTTaxableAmt,CN_SGSTamt,CN_CGSTamt,CN_IGSTamt,CN_LC,CN_CANC,Cn_Net,CN_DBCR,CN_PERSON,Cn_GstNo,Cn_Form,Cn_Se,Cn_PurRef,Cn_Narr) VALUES (?,?,?,?,?,?,?,?,?,?,?,?,?,?,'N',?,'CR',?,?,?,?,?,?) "
-                SetParams(CurrCmd, CompCode, xControlno, CurrDate, cVType, txtVchrNo.Text, vDate, FinYear, txtCsCode.Text, xCrate, xLrate, txtSGSTAmt.Text, txtCGSTAmt.Text, txtIGSTAmt.Text, xPartyType, txtNetValue.Text, txtCsName.Text, txtGSTno.Text, xTrnCode, txtRoundOff.Text, txtRefNo.Text, txtRemark.Text)
+                SetParams(CurrCmd, CompCode, xControlno, CurrDate, cVType, txtVchrNo.Text, vDate, FinYear, txtCsCode.Text, xLocalTaxable, xIgstTaxable, txtSGSTAmt.Text, txtCGSTAmt.Text, txtIGSTAmt.Text, xPartyType, txtNetValue.Text, txtCsName.Text, txtGSTno.Text, xTrnCode, txtRoundOff.Text, txtRefNo.Text, txtRemark.Text)
             End If
             If CurrDr.IsClosed = False Then CurrDr.Close()
 

@@ -26,16 +26,14 @@ Public Class trnRecvMfgr
 
     End Sub
     Public Sub Center_Form()
-        Dim XMax, XMid, YMax, YMid As Integer
+        Dim XMax, YMax As Integer
         XMax = Screen.PrimaryScreen.WorkingArea.Size.Width
         ' 15% of the height is left out. For example, 800 pixels gives a YMax of 680.
         YMax = Screen.PrimaryScreen.WorkingArea.Size.Height - Screen.PrimaryScreen.WorkingArea.Size.Height * 0.15
 
         Me.WindowState = FormWindowState.Maximized
-        XMid = (XMax - Me.Panel1.Width) / 2
-        YMid = (YMax - Me.Panel1.Height) / 2
-        Me.Panel1.Left = XMid
-        Me.Panel1.Top = YMid
+        Me.Panel1.Left = (XMax - Me.Panel1.Width) / 2
+        Me.Panel1.Top = (YMax - Me.Panel1.Height) / 2
     End Sub
     Private Sub ShowRunningProcess()
         Dim nRow As Integer = 0
@@ -83,8 +81,7 @@ Public Class trnRecvMfgr
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim dt As Date = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(dt, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
 
     End Sub
 

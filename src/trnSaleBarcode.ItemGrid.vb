@@ -71,30 +71,30 @@ Partial Public Class trnSaleBarcode
     ''' </summary>
     Private Sub CalculateTotals()
         Dim tItemWt As Double
-        Dim tRate As Double
-        Dim tPcs As Integer
+        Dim GrossWt As Double
+        Dim ItemCount As Integer
         Dim tItemPcs As Integer
         Dim ItemPcs As Integer
         Dim Making As Double
         Dim Rate As Double, Amt As Double
         Dim MakingType As String
-        Dim MakingChg As Double
+        Dim ItemStoneWt As Double
         Dim Polish As Double
         Dim Tax As Double
         Dim Tax1 As Double
 
-        Dim CardLess As Double, CardLessPer As Double
+        Dim ItemStoneRate As Double, DisPer As Double
 
         Dim ItmCode As String
-        Dim MkgAmt3 As Double
+        Dim RatePer As Double
         Dim tPolishAmt As Double
         Dim ItemDisAmt As Double
         Dim tItemAmount As Double
-        Dim OStWt As Double
+        Dim ItemStoneAmt As Double
         Dim TotMaking As Double = 0
 
         Dim ItemTaxable As Double
-        Dim TotOStWt As Double
+        Dim Mrp As Double
 
         'Init value
         tGross = 0
@@ -125,8 +125,8 @@ Partial Public Class trnSaleBarcode
                 xCGSTTax3 = 0
                 xLTaxable3 = 0
 
-                ' tPcs counts rows, not pieces. Pieces from column 7 go to tItemPcs.
-                tPcs = tPcs + 1
+                ' ItemCount counts rows, not pieces. Pieces from column 7 go to tItemPcs.
+                ItemCount = ItemCount + 1
                 Making = 0
                 tMakChg = 0
                 tMaking = 0
@@ -142,23 +142,23 @@ Partial Public Class trnSaleBarcode
                 Finally
                     cRow = FocusRow
                 End Try
-                tRate = Val(ItemGrid.Item(5, i).Value)
+                GrossWt = Val(ItemGrid.Item(5, i).Value)
                 tItemWt = Val(ItemGrid.Item(6, i).Value)
                 ' Net weight is derived from column 5, which CheckItem fills with gross weight.
                 ' For example, 10 g at 91.6 purity gives 9.16 g, written back to column 6.
                 If ChangeGoldWt = "Y" Then
-                    tItemWt = Math.Round(tRate * PurityPer / 100, 4)
+                    tItemWt = Math.Round(GrossWt * PurityPer / 100, 4)
                     ItemGrid.Item(6, i).Value = tItemWt
                 End If
                 ItemPcs = Val(ItemGrid.Item(7, i).Value)
-                MakingChg = Val(ItemGrid.Item(9, i).Value)
-                CardLess = Val(ItemGrid.Item(10, i).Value)
+                ItemStoneWt = Val(ItemGrid.Item(9, i).Value)
+                ItemStoneRate = Val(ItemGrid.Item(10, i).Value)
                 Rate = Val(ItemGrid.Item(11, i).Value)
-                CardLessPer = Val(ItemGrid.Item(16, i).Value)
+                DisPer = Val(ItemGrid.Item(16, i).Value)
 
                 ' A header discount percent above zero replaces every row's own percent from
                 ' column 16.
-                If Val(txtDisPer.Text) > 0 Then CardLessPer = Val(txtDisPer.Text)
+                If Val(txtDisPer.Text) > 0 Then DisPer = Val(txtDisPer.Text)
 
                 Making = Val(ItemGrid.Item(12, i).Value)
                 MakingType = ItemGrid.Item(13, i).Value
@@ -167,10 +167,10 @@ Partial Public Class trnSaleBarcode
 
                 ItmCode = ItemGrid.Item(19, i).Value
 
-                ' MkgAmt3 is always 1 here, so the CalFormula 1 branch divides by 1.
-                MkgAmt3 = 1
+                ' RatePer is always 1 here, so the CalFormula 1 branch divides by 1.
+                RatePer = 1
 
-                TotOStWt = Val(ItemGrid.Item(15, i).Value)
+                Mrp = Val(ItemGrid.Item(15, i).Value)
                 ' Column 28 keeps the unscaled daily rate, so rerunning totals does not compound
                 ' the purity factor. For example, 6000 at 91.6 gives 5496, stored in column 11.
                 If ChangeGoldRt = "Y" And MetalName = "GOLD" And Flag = 1 And Val(ItemGrid.Item(28, i).Value) > 0 Then
@@ -182,7 +182,7 @@ Partial Public Class trnSaleBarcode
                 If CalFormula = 1 Then
                     ' The metal amount is rate times weight, rounded to paise. For example, 5496 ×
                     ' 9.16 = 50343.36.
-                    tItemAmount = Math.Round(Rate * tItemWt / MkgAmt3, 2)
+                    tItemAmount = Math.Round(Rate * tItemWt / RatePer, 2)
                 Else
                     tItemAmount = Math.Round(Rate * tItemWt, 2)
                 End If
@@ -199,13 +199,13 @@ Partial Public Class trnSaleBarcode
                 ' Polish is taken on the metal amount before the stone value is added below.
                 ' Making by "%" is also computed before that point.
                 tPolishAmt = Math.Round(tItemAmount * Polish / 100, 2)
-                OStWt = MakingChg * CardLess
+                ItemStoneAmt = ItemStoneWt * ItemStoneRate
 
                 ' The stone value (column 9 × column 10) is added before the discount, so the
                 ' discount covers it.
-                tItemAmount = tItemAmount + OStWt
+                tItemAmount = tItemAmount + ItemStoneAmt
 
-                ItemDisAmt = Math.Round(tItemAmount * CardLessPer / 100, 2)
+                ItemDisAmt = Math.Round(tItemAmount * DisPer / 100, 2)
 
                 ItemTaxable = tItemAmount + tMaking + tPolishAmt - ItemDisAmt
 
@@ -222,10 +222,10 @@ Partial Public Class trnSaleBarcode
                 ' A positive column 15 replaces the weight-based amount with column 15 × pieces.
                 ' Polish is then left out of this row's taxable value but is still added to
                 ' tPolish.
-                If TotOStWt > 0 Then
+                If Mrp > 0 Then
 
-                    tItemAmount = TotOStWt * ItemPcs
-                    ItemDisAmt = Math.Round(tItemAmount * CardLessPer / 100, 2)
+                    tItemAmount = Mrp * ItemPcs
+                    ItemDisAmt = Math.Round(tItemAmount * DisPer / 100, 2)
                     ItemTaxable = tItemAmount + tMaking - ItemDisAmt
 
                 End If
@@ -274,7 +274,7 @@ Partial Public Class trnSaleBarcode
             txtMakingCharge.Text = TotMaking
             txtPolishChg.Text = tPolish
 
-            txtItems.Text = tPcs.ToString
+            txtItems.Text = ItemCount.ToString
             txtPcs.Text = tItemPcs
             txtGross.Text = tGross
             txtItemDiscount.Text = tDisc
@@ -445,10 +445,8 @@ Partial Public Class trnSaleBarcode
                 End If
             End If
 
-            Dim Amt1 As Double
             ' Column 7 pieces come from PerPcWt times net weight.
-            Amt1 = PerPcWt * Val(ItemGrid.Item(6, cRow).Value)
-            ItemGrid.Item(7, cRow).Value = Amt1.ToString
+            ItemGrid.Item(7, cRow).Value = (PerPcWt * Val(ItemGrid.Item(6, cRow).Value)).ToString
 
             If Flag = 1 Then
                 GetMetalRate()
@@ -520,9 +518,7 @@ Partial Public Class trnSaleBarcode
                     End If
                 End If
 
-                Dim Amt1 As Double
-                Amt1 = PerPcWt * Val(ItemGrid.Item(6, cRow).Value)
-                ItemGrid.Item(7, cRow).Value = Amt1.ToString
+                ItemGrid.Item(7, cRow).Value = (PerPcWt * Val(ItemGrid.Item(6, cRow).Value)).ToString
 
                 If Flag = 1 Then
                     GetMetalRate()
@@ -591,12 +587,12 @@ Partial Public Class trnSaleBarcode
     ''' xChecked becomes True only when every row with an item code has a metal name.
     ''' </summary>
     Private Sub CheckEntery()
-        Dim xBarCode As String
+        Dim xRowItemCode As String
         xChecked = False
         ' Shares the field i with CalculateTotals.
         For i = 0 To ItemGrid.Rows.Count - 1
-            xBarCode = ItemGrid.Item(19, i).Value
-            If xBarCode = "" Then Continue For
+            xRowItemCode = ItemGrid.Item(19, i).Value
+            If xRowItemCode = "" Then Continue For
             MetalName = ItemGrid.Item(3, i).Value
             If MetalName = "" Then
                 Call MsgBox("Please select the correct metal..", )

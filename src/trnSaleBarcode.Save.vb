@@ -46,20 +46,20 @@ Partial Public Class trnSaleBarcode
         Dim Itc As Double
         Dim Its As Double
         Dim LinkLedger As String
-        Dim Tot_Wast As Double
+        Dim MakingAmt As Double
         Dim TTaxAmount As Double = 0
         Dim xIGSTTAX As Double = 0
         Dim XIGSTAXABLE As Double = 0
         Dim TIgstAmount As Double = 0
         Dim xCGSTTAX As Double = 0
         Dim CGSTAXABLE As Double = 0
-        Dim ActGWt As Double
+        Dim ItemAmount As Double
         Dim TCgstAmount As Double = 0
         Dim xSGSTTAX As Double = 0
         Dim SGSTAXABLE As Double = 0
         Dim XTAXABLE As Double = 0
         Dim xTotTax As Double = 0
-        Dim Itot_Wast, StonrAMt, IDiscount, FinalAmt, xTaxAMt As Double
+        Dim PolishAmt, StonrAMt, IDiscount, FinalAmt, xTaxAMt As Double
 
         ' The voucher date must fall between FinStart and FinEnd; otherwise nothing is written.
         If dtpVoucherDate.Value < FinStart Or dtpVoucherDate.Value > FinEnd Then
@@ -314,36 +314,36 @@ Partial Public Class trnSaleBarcode
                     ' Metal value is rate × net weight. XRatePer is set to 1 above, so both
                     ' branches give the same result. For example, 5496 × 10.5 gives 57708.
                     If CalFormula = 1 Then
-                        ActGWt = Math.Round(Xrate * xNWt / XRatePer, 2)
+                        ItemAmount = Math.Round(Xrate * xNWt / XRatePer, 2)
                     Else
-                        ActGWt = Math.Round(Xrate * xNWt, 2)
+                        ItemAmount = Math.Round(Xrate * xNWt, 2)
                     End If
                     ' Making charge by slab type: PCS is per piece, GM is per gram of net weight,
                     ' and % is a percent of the metal value. For example, 12% of 57708 gives
                     ' 6924.96.
                     If xSlabType = "PCS" Then
-                        Tot_Wast = xMakingRate * XCQty
+                        MakingAmt = xMakingRate * XCQty
                     ElseIf xSlabType = "GM" Then
-                        Tot_Wast = xMakingRate * xNWt
+                        MakingAmt = xMakingRate * xNWt
                     ElseIf xSlabType = "%" Then
-                        Tot_Wast = Math.Round(xMakingRate * ActGWt / 100, 2)
+                        MakingAmt = Math.Round(xMakingRate * ItemAmount / 100, 2)
                     End If
 
                     ' Polish is charged on the metal value before the stone value is added, so
                     ' stones carry no polish charge. For example, 2% of 57708 gives 1154.16.
-                    Itot_Wast = Math.Round((ActGWt * xPolishPer) / 100, 2)
+                    PolishAmt = Math.Round((ItemAmount * xPolishPer) / 100, 2)
 
                     StonrAMt = (xStoneWt * xStoneRate)
-                    ActGWt = ActGWt + StonrAMt
+                    ItemAmount = ItemAmount + StonrAMt
 
                     ' The item discount percent is taken after the stone value is added, so it
                     ' includes the stones.
-                    IDiscount = Math.Round((ActGWt * XDis) / 100, 2)
+                    IDiscount = Math.Round((ItemAmount * XDis) / 100, 2)
 
-                    FinalAmt = ActGWt + Tot_Wast + Itot_Wast - IDiscount
+                    FinalAmt = ItemAmount + MakingAmt + PolishAmt - IDiscount
 
                     If Not Val(txtDisAmt.Text) = 0 Then
-                        FinalAmt = ActGWt + Tot_Wast + Itot_Wast + Val(txtDisAmt.Text)
+                        FinalAmt = ItemAmount + MakingAmt + PolishAmt + Val(txtDisAmt.Text)
                     End If
                     ' Line tax is the line amount × the GST rate. The SGST and CGST rates are half
                     ' each, so 3 gives 1.5 and 1.5.

@@ -404,7 +404,6 @@ Partial Public Class trnSaleBarcode
             cboTaxType.Items.Add(CurrDr!Tax_Name)
         Loop
         ' At least one matching Tax_mas row is needed, because Items(0) throws on an empty list.
-        Dim sFromCombo As String = cboTaxType.Items(0)
-        cboTaxType.Text = sFromCombo
+        cboTaxType.Text = cboTaxType.Items(0)
     End Sub
 End Class

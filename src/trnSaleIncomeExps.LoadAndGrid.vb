@@ -197,11 +197,11 @@ Partial Public Class trnSaleIncomeExps
     ''' added, changed or removed.
     ''' </summary>
     Private Sub CalculateTotals()
-        Dim xqty, xGrsAmount, xtaxableamt, xDisPer, xGstPer As Double
-        Dim xGross, xGrossAmt, xGrossQty As Double
+        Dim xAmt, xRowDisc, xtaxableamt, xDisPer, xGstPer As Double
+        Dim xGross, xGrossAmt, xTotRowDisc As Double
         xGross = 0
         xGrossAmt = 0
-        xGrossQty = 0
+        xTotRowDisc = 0
         'IGST AMT
         xIGSTAmt0 = 0
         xIgstAmt_25 = 0
@@ -345,17 +345,17 @@ Partial Public Class trnSaleIncomeExps
                 ' Column 3 is both the line amount and part of the gross total, column 5 is the
                 ' rate and column 6 is the discount percent. Val reads a blank or non-numeric cell
                 ' as 0 and only accepts '.' as the decimal point.
-                xqty = Val(Grid.Item(3, i).Value)
+                xAmt = Val(Grid.Item(3, i).Value)
 
                 xGrossAmt = xGrossAmt + Val(Grid.Item(3, i).Value)
                 xGstPer = Val(Grid.Item(5, i).Value)
                 xIgstPer = Val(Grid.Item(5, i).Value)
                 xDisPer = Val(Grid.Item(6, i).Value)
-                xGrsAmount = xqty * xDisPer / 100
-                xGrossQty = xGrossQty + xGrsAmount
+                xRowDisc = xAmt * xDisPer / 100
+                xTotRowDisc = xTotRowDisc + xRowDisc
                 ' The discount is a percentage of the column 3 amount and is taken off before tax,
                 ' rounded to two decimals. For example, 1000 at 10% gives 100 off and 900 taxable.
-                xtaxableamt = Math.Round(xqty - xGrsAmount, 2)
+                xtaxableamt = Math.Round(xAmt - xRowDisc, 2)
                 xGross = xGross + xtaxableamt
 
                 ' For "L" the row's rate is split into two equal halves, both charged on the same
@@ -512,7 +512,7 @@ Partial Public Class trnSaleIncomeExps
 
         ' The taxable amount subtracts the per-row discounts taken off above and the discount in
         ' txtDisAmt.
-        txtTaxableAmt.Text = Math.Round(Val(txtGrossAmt.Text) - xGrossQty - Val(txtDisAmt.Text), 2)
+        txtTaxableAmt.Text = Math.Round(Val(txtGrossAmt.Text) - xTotRowDisc - Val(txtDisAmt.Text), 2)
 
         tTaxableIGST = Math.Round(tIGSTAmt0 + tIgstAmt_25 + tIgstAmt3 + tIGSTAmt5 + tIGSTAmt12 + tIGSTAmt18 + tIGSTAmt28, 2)
         txtIGST.Text = Math.Round(tIGSTTax5 + tIgstTax_25 + tIgstTax3 + tIGSTTax12 + tIGSTTax18 + tIGSTTax28, 2)
@@ -523,7 +523,7 @@ Partial Public Class trnSaleIncomeExps
 
         ' Before round off, the invoice is gross less the row discounts plus the taxes minus
         ' txtDisAmt. With TaxType "L" the IGST total is 0; otherwise SGST and CGST are 0.
-        txtInvAmt.Text = Val(txtGrossAmt.Text) - xGrossQty + Val(txtIGST.Text) + Val(txtSGST.Text) + Val(txtCGST.Text) - Val(txtDisAmt.Text)
+        txtInvAmt.Text = Val(txtGrossAmt.Text) - xTotRowDisc + Val(txtIGST.Text) + Val(txtSGST.Text) + Val(txtCGST.Text) - Val(txtDisAmt.Text)
 
         'Round Off calcution
         txtRoundOff.Text = Math.Round(Math.Round(Val(txtInvAmt.Text), 0) - Math.Round(Val(txtInvAmt.Text), 2), 2)

@@ -237,13 +237,13 @@ Partial Public Class trnSaleKachhiWS
         Dim tWeight As Double
         Dim tWeightT As Double
         Dim rWeightT As Double
-        Dim rSC As Double
-        Dim rAmount As Double
+        Dim rBadla As Double
+        Dim rFineWt As Double
         Dim tDiff As Double
         Dim tIssueAmount As Double = 0.0
         tMaking = 0.0
         Dim tRecdAmount As Double = 0.0
-        Dim rSTaxp As Double
+        Dim rFineRate As Double
 
         Dim tRows As Integer
         Dim tPcs As Integer
@@ -251,16 +251,16 @@ Partial Public Class trnSaleKachhiWS
 
         Dim MCDV As Double
         Dim tMakingCal As Double
-        Dim rIGSTP As Double
-        Dim rVATP1 As Double
+        Dim tTunch As Double
+        Dim tWastage As Double
 
         Dim rPCODE As String
 
-        Dim tRate As Double
-        Dim tMCDV As Double
+        Dim tPackingWt As Double
+        Dim tFineRate As Double
 
         Dim rWeight As Double
-        Dim rRate As Double
+        Dim rTunch As Double
         Dim rPcs As Integer
 
         Dim i As Integer = 0
@@ -274,15 +274,15 @@ Partial Public Class trnSaleKachhiWS
                 tRows += 1
                 tWeight = Val(dgvSale(1, i).Value)
                 tPcs = Val(dgvSale(2, i).Value)
-                tRate = Val(dgvSale(3, i).Value)
+                tPackingWt = Val(dgvSale(3, i).Value)
                 ' Both derived columns are recomputed here so totals never rely on the KeyUp
                 ' handlers having run.
-                dgvSale(4, i).Value = Math.Round(tWeight - tRate * tPcs, 3)
-                tMCDV = Val(dgvSale(8, i).Value)
-                rIGSTP = Val(dgvSale(5, i).Value)
-                rVATP1 = Val(dgvSale(6, i).Value)
+                dgvSale(4, i).Value = Math.Round(tWeight - tPackingWt * tPcs, 3)
+                tFineRate = Val(dgvSale(8, i).Value)
+                tTunch = Val(dgvSale(5, i).Value)
+                tWastage = Val(dgvSale(6, i).Value)
 
-                dgvSale(7, i).Value = Math.Round(Val(dgvSale(4, i).Value) * (rIGSTP + rVATP1) / 100, 3)
+                dgvSale(7, i).Value = Math.Round(Val(dgvSale(4, i).Value) * (tTunch + tWastage) / 100, 3)
 
 
                 MCDV = Val(dgvSale(9, i).Value)
@@ -307,7 +307,7 @@ Partial Public Class trnSaleKachhiWS
 
                 tWeightT += Val(dgvSale(7, i).Value)
                 ' Column 7 fine weight times the column 8 rate, e.g. 8 × 6000 = 48000.
-                tIssueAmount += Val(dgvSale(7, i).Value) * tMCDV
+                tIssueAmount += Val(dgvSale(7, i).Value) * tFineRate
                 tMaking += tMakingCal
             Next
 
@@ -334,33 +334,33 @@ Partial Public Class trnSaleKachhiWS
                     rPcs = Val(dgvRecd(1, i).Value)
                     rWeight = Val(dgvRecd(2, i).Value.ToString)
                     Try
-                        rRate = Val(dgvRecd(3, i).Value.ToString)
+                        rTunch = Val(dgvRecd(3, i).Value.ToString)
                     Catch ex As Exception
-                        rRate = 0
+                        rTunch = 0
                     End Try
 
                     Try
-                        rSC = Val(dgvRecd(4, i).Value.ToString)
+                        rBadla = Val(dgvRecd(4, i).Value.ToString)
                     Catch ex As Exception
-                        rSC = 0
+                        rBadla = 0
                     End Try
 
-                    rRate = Val(dgvRecd(3, i).Value)
-                    ' Fine metal received, e.g. weight 200 at rate 100 gives 200. The next line
+                    rTunch = Val(dgvRecd(3, i).Value)
+                    ' Fine metal received, e.g. weight 200 at tunch 100 gives 200. The next line
                     ' takes off the per-thousand deduction from column 4.
-                    rAmount = System.Math.Round(rWeight * rRate / 100, 3)
-                    rAmount = Val(rAmount - rAmount * rSC / 1000)
+                    rFineWt = System.Math.Round(rWeight * rTunch / 100, 3)
+                    rFineWt = Val(rFineWt - rFineWt * rBadla / 1000)
 
-                    rSTaxp = Val(dgvRecd(8, i).Value)
-                    dgvRecd(4, i).Value = Math.Round(rSC, 3)
-                    dgvRecd(5, i).Value = Math.Round(rAmount, 3)
+                    rFineRate = Val(dgvRecd(8, i).Value)
+                    dgvRecd(4, i).Value = Math.Round(rBadla, 3)
+                    dgvRecd(5, i).Value = Math.Round(rFineWt, 3)
 
 
                     rWeightT += Val(dgvRecd(5, i).Value)
 
 
                     ' Value of received fine metal at the column 8 rate.
-                    tRecdAmount += rAmount * rSTaxp
+                    tRecdAmount += rFineWt * rFineRate
 
                     ' This adds the last sale row's tMakingCal once for every filled received row,
                     ' so the labour total depends on both grids.

@@ -161,7 +161,7 @@ Partial Public Class trnSaleKachhiWS
             dgvSale.RowHeadersWidth = Convert.ToInt32((size.Width + 20))
         End If
         Dim b As Brush = SystemBrushes.ControlText
-        e.Graphics.DrawString(str, Font, b, e.RowBounds.Location.X + 15, CType((e.RowBounds.Location.Y + (e.RowBounds.Height - size.Height) / 2), Single))
+        e.Graphics.DrawString(str, Font, b, e.RowBounds.Location.X + 15, e.RowBounds.Location.Y + (e.RowBounds.Height - size.Height) / 2)
     End Sub
     Private Sub ClearFields()
         txtVoucherDate.Clear()
@@ -231,10 +231,9 @@ Partial Public Class trnSaleKachhiWS
         End If
     End Sub
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim ST As Date = dtpVoucherDate.Value
         ' Keeps the typed date in the same dd/MM/yyyy form that cmdAdd_Click uses for today's
         ' date.
-        txtVoucherDate.Text = Format(ST, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub txtCsCode_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsCode.KeyPress
         If e.KeyChar = Chr(13) Then

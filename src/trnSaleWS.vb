@@ -106,13 +106,11 @@ Public Class trnSaleWS
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
-        Dim ValidDate As Date
         If e.KeyChar = ChrW(13) Then
             Call ConvertDate(txtVoucherDate.Text)
             txtVoucherDate.Text = ReturnDate
             If IsDate(xValidDate) Then
-                ValidDate = xValidDate
-                dtpVoucherDate.Value = ValidDate
+                dtpVoucherDate.Value = xValidDate
             Else
                 MsgBox("Eh? Error in date.")
                 txtVoucherDate.Focus()
@@ -124,8 +122,7 @@ Public Class trnSaleWS
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim d As Date = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(d, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtCsCode_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtCsCode.KeyPress
@@ -192,8 +189,7 @@ Public Class trnSaleWS
         While CurrDr.Read
             cboTaxType.Items.Add(CurrDr.Item("Tax_Name"))
         End While
-        Dim x As String = cboTaxType.Items(0)
-        cboTaxType.Text = x
+        cboTaxType.Text = cboTaxType.Items(0)
     End Sub
 
     Private Sub dgvPurchase_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles dgvPurchase.KeyPress
@@ -444,7 +440,7 @@ Public Class trnSaleWS
 
         Dim xIGST As Double
         Dim xLocal As Double
-        Dim xIGSTTax As Double
+        Dim xGSTPer As Double
 
         If xPartyType = "C" Then
             xIGST = Val(txtGross.Text)
@@ -494,9 +490,9 @@ Public Class trnSaleWS
                     xItemCode = dgvPurchase.Item(5, X).Value
                     xQty = Val(dgvPurchase.Item(1, X).Value)
                     xRate = Val(dgvPurchase.Item(2, X).Value)
-                    xIGSTTax = dgvPurchase.Item(4, X).Value
+                    xGSTPer = dgvPurchase.Item(4, X).Value
 
-                    CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Tr_Metal,Tr_PQiss,Tr_PQrec,TR_TRDCP,SLNO,Itm_Name2,Tr_Canc,Tr_Igst) VALUES ('" & CompCode & "','" & SqlText(xControlno) & "','" & CurrDate & "','" & cVType & "', '" & SqlText(txtCsCode.Text) & "','" & SqlText(txtVchrNo.Text) & "','" & vDate & "','" & SqlText(xItemCode) & "','Silver'," & xQty & "," & 0 & "," & xRate & "," & X & ",'" & SqlText(dgvPurchase.Item(0, X).Value) & "','N'," & xIGSTTax & ") "
+                    CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Tr_Metal,Tr_PQiss,Tr_PQrec,TR_TRDCP,SLNO,Itm_Name2,Tr_Canc,Tr_Igst) VALUES ('" & CompCode & "','" & SqlText(xControlno) & "','" & CurrDate & "','" & cVType & "', '" & SqlText(txtCsCode.Text) & "','" & SqlText(txtVchrNo.Text) & "','" & vDate & "','" & SqlText(xItemCode) & "','Silver'," & xQty & "," & 0 & "," & xRate & "," & X & ",'" & SqlText(dgvPurchase.Item(0, X).Value) & "','N'," & xGSTPer & ") "
                     If CurrDr.IsClosed = False Then CurrDr.Close()
                     CurrCmd.CommandType = CommandType.Text
                     CurrCmd.ExecuteNonQuery()

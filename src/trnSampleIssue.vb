@@ -303,10 +303,10 @@ Public Class trnSampleIssue
         Dim Itotal As Integer, TotPcs As Integer, LineTotal As Double
         Dim Amount1 As Double, Amount2 As Double
         Dim xAlloy As Double, PureWT As Double
-        Dim WastPer As Double, MCrate As Double
+        Dim xStoneRate As Double, xStoneWt As Double
+        Dim xTotalGrWt As Double = 0
         Dim xTotalPureWt As Double = 0
-        Dim xNetAmt As Double = 0
-        Dim TaxPer As Double, roundOff As Double
+        Dim xVat As Double, xPayable As Double
         tGross = 0 : tVat = 0 : tMaking = 0
         i = 0
 
@@ -334,8 +334,8 @@ Public Class trnSampleIssue
                 MakingPer = ItemGrid.Item(14, i).Value
                 Tax = Val(ItemGrid.Item(15, i).Value)
                 ICode = ItemGrid.Item(18, i).Value
-                MCrate = Val(ItemGrid.Item(11, i).Value)
-                WastPer = Val(ItemGrid.Item(12, i).Value)
+                xStoneWt = Val(ItemGrid.Item(11, i).Value)
+                xStoneRate = Val(ItemGrid.Item(12, i).Value)
 
 
                 If Not Purity > 0 Then GoTo Line1
@@ -356,7 +356,7 @@ Line2:
 
                 ' Column 11 times column 12 (stone weight times stone rate, per the grid headers)
                 ' is added to the metal amount; for example, 0.5 × 4000 adds 2000.
-                Amount2 = MCrate * WastPer
+                Amount2 = xStoneWt * xStoneRate
 
                 Amount1 = Amount1 + Amount2
                 ' Making is charged per piece for PCS, per unit of weight for GM, and as a flat
@@ -369,29 +369,27 @@ Line2:
 
                 LineTotal = Amount1 + Making
 
-                ' TaxPer holds a tax amount here: the percent from hidden column 15 applied to
-                ' metal, stone and making together.
-                TaxPer = Math.Round(LineTotal * Tax / 100, 2)
+                ' xVat is the tax amount: the percent from hidden column 15 applied to metal,
+                ' stone and making together.
+                xVat = Math.Round(LineTotal * Tax / 100, 2)
                 ' Pure weight is weight times (purity + wastage) / 100; for example, 10 at 91.6
                 ' and 1 gives 9.26.
                 PureWT = Qty * (Purity + xAlloy) / 100
 
-                ' xTotalPureWt adds raw weights and ends up in txtGrWt. xNetAmt adds pure weights
-                ' and ends up in txtPureWt.
-                xTotalPureWt = xTotalPureWt + Qty
+                xTotalGrWt = xTotalGrWt + Qty
                 TotPcs = TotPcs + xPcs
                 tGross = tGross + Amount1
-                tVat = tVat + TaxPer
+                tVat = tVat + xVat
                 tVatable = tVatable + LineTotal
                 tMaking = tMaking + Making
-                xNetAmt = xNetAmt + PureWT
+                xTotalPureWt = xTotalPureWt + PureWT
 
 
                 ' Pure weight and line amount are written back only for rows that have an item
                 ' code in column 18.
                 If Not ICode = "" Then
                     ItemGrid.Item(16, i).Value = Math.Round(PureWT, 2).ToString
-                    ItemGrid.Item(17, i).Value = Math.Round((Amount1 + Making + TaxPer), 2).ToString
+                    ItemGrid.Item(17, i).Value = Math.Round((Amount1 + Making + xVat), 2).ToString
 
                 End If
 
@@ -401,15 +399,15 @@ Line2:
             txtItems.Text = Itotal.ToString
             txtPcs.Text = TotPcs
             txtGross.Text = tGross
-            txtPureWt.Text = xNetAmt
-            txtGrWt.Text = xTotalPureWt
+            txtPureWt.Text = xTotalPureWt
+            txtGrWt.Text = xTotalGrWt
 
             ' Net payable is gross + making + others, rounded to a whole unit, and Round Off holds
             ' the difference. For example, 12345.67 gives 12346 and 0.33, and 12345.40 gives 12345
             ' and -0.4. Math.Round sends halves to the even number, so 12344.50 gives 12344.
-            roundOff = Math.Round(Val(txtGross.Text) + Val(txtMakingCharge.Text) + Val(txtOthers.Text), 2)
-            txtRoundOff.Text = Math.Round((Math.Round(roundOff, 0) - Math.Round(roundOff, 2)), 2)
-            txtInvAmt.Text = Math.Round(roundOff, 0)
+            xPayable = Math.Round(Val(txtGross.Text) + Val(txtMakingCharge.Text) + Val(txtOthers.Text), 2)
+            txtRoundOff.Text = Math.Round((Math.Round(xPayable, 0) - Math.Round(xPayable, 2)), 2)
+            txtInvAmt.Text = Math.Round(xPayable, 0)
 
             Exit Sub
         Catch ex As Exception
@@ -1063,9 +1061,7 @@ Line2:
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim xDate As Date
-        xDate = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
 
 
     End Sub

@@ -268,7 +268,7 @@ Public Class trnSampleKachhi
         Dim tItems As Integer = 0
         Dim tPcs, xPcs As Integer
         Dim xQty, xStnWt, xStnValue As Double
-        Dim LastStone As Double = 0
+        Dim xTotalPureWt As Double = 0
         tGross = 0 : tVat = 0 : tMaking = 0
         Dim xRate, GrsAmt, xPayable, xDivBy, xTunch, xWstg, xVatable, xVat, xMaking, xPurewt As Double
         Dim MakingPer, xVatItm As String
@@ -340,7 +340,7 @@ Public Class trnSampleKachhi
                 xPurewt = xQty * (xTunch + xWstg) / 100
                 xTotalGrWt = xTotalGrWt + xQty
                 tPcs = tPcs + xPcs : tGross = tGross + GrsAmt : tVat = tVat + xVat : tVatable = tVatable + xVatable
-                tMaking = tMaking + xMaking : LastStone = LastStone + xPurewt
+                tMaking = tMaking + xMaking : xTotalPureWt = xTotalPureWt + xPurewt
                 ' Pure weight and amount are written back only for rows with an item code in
                 ' column 18. Rows without one still count in the totals.
                 If xVatItm <> "" Then
@@ -351,8 +351,7 @@ Public Class trnSampleKachhi
             txtMakingCharge.Text = tMaking
             txtItems.Text = tItems.ToString : txtPcs.Text = tPcs
             txtGross.Text = tGross
-            ' LastStone holds the summed pure weight, not stone figures.
-            txtPureWt.Text = LastStone
+            txtPureWt.Text = xTotalPureWt
             txtGrWt.Text = xTotalGrWt
             xPayable = System.Math.Round(Val(txtGross.Text) + Val(txtMakingCharge.Text) + Val(txtOthers.Text), 2)
             ' Round-off is the rounded net minus the two-decimal payable, so it is negative when
@@ -580,7 +579,7 @@ Public Class trnSampleKachhi
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        Dim xRatePer, ItemDesc As String
+        Dim xStoneName, ItemDesc As String
         Dim xStnWt, xStnRate, xGemBal As Double
         Dim SGSTTaxableAmt As Double = 0
         Dim SGSTamt As Double = 0
@@ -705,10 +704,10 @@ Public Class trnSampleKachhi
                 ' Column 10 is the Stone column, and its text is saved as StoneName through the
                 ' tenth parameter. The Per/Gm divisor goes to Tr_RatePer, and the rate as entered
                 ' goes to Tr_TrdCp, so a reload restores both columns.
-                xRatePer = ItemGrid.Item(10, i).Value
+                xStoneName = ItemGrid.Item(10, i).Value
                 xStnWt = Val(ItemGrid.Item(11, i).Value)
                 xStnRate = Val(ItemGrid.Item(12, i).Value)
-                If xRatePer = "" Then xRatePer = "-" Else xRatePer = VB.UCase(xRatePer)
+                If xStoneName = "" Then xStoneName = "-" Else xStoneName = VB.UCase(xStoneName)
                 Making = Val(ItemGrid.Item(13, i).Value)
                 MakingPer = ItemGrid.Item(14, i).Value
                 Tax = 0
@@ -735,7 +734,7 @@ Public Class trnSampleKachhi
                         AddParam(Unit)
                         AddParam(MetalName)
                         AddParam(MakingPer)
-                        AddParam(xRatePer)
+                        AddParam(xStoneName)
                         AddParam(ItemDesc)
                         AddParam(xHsnCode)
                         If CurrDr.IsClosed = False Then CurrDr.Close()
@@ -777,7 +776,7 @@ Public Class trnSampleKachhi
                         AddParam(Unit)
                         AddParam(MetalName)
                         AddParam(MakingPer)
-                        AddParam(xRatePer)
+                        AddParam(xStoneName)
                         AddParam(ItemDesc)
                         AddParam(xHsnCode)
                         If CurrDr.IsClosed = False Then CurrDr.Close()
@@ -921,8 +920,7 @@ Public Class trnSampleKachhi
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim objResult As DateTime = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(objResult, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress

@@ -82,10 +82,8 @@ Public Class trnServices
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
                 While CurrDr.Read
-                    Dim StrVno As Object
                     Try
-                        StrVno = IIf(Not IsDBNull(CurrDr("id")), CurrDr("id"), 0)
-                        x = StrVno
+                        x = IIf(Not IsDBNull(CurrDr("id")), CurrDr("id"), 0)
                     Catch ex As Exception
                         x = 0
                     End Try
@@ -135,8 +133,7 @@ Public Class trnServices
     End Sub
 
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim dateValue As Date = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(dateValue, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
@@ -569,7 +566,7 @@ Public Class trnServices
                     End If
 
                     CurrCmd = New OleDbCommand("SELECT * FROM Service_Mas WHERE Code=?", CurrConn)
-                    CurrCmd.Parameters.AddWithValue("@Code", CStr(ccCode))
+                    CurrCmd.Parameters.AddWithValue("@Code", ccCode)
                     CurrDr = CurrCmd.ExecuteReader
                     If CurrDr.HasRows Then
                         CurrDr.Read()

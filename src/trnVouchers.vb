@@ -31,7 +31,7 @@ Public Class trnVouchers
         Me.cmbFrom.AutoCompleteMode = AutoCompleteMode.SuggestAppend
         cmbFrom.AutoCompleteSource = AutoCompleteSource.CustomSource
 
-        Call FillSeCurrConndParty()
+        Call FillSecondParty()
         Call GetVchrNo()
 
         txtVoucherNo.Focus()
@@ -40,7 +40,7 @@ Public Class trnVouchers
     ''' Sale vouchers and credit notes list parties of group 003. Purchase vouchers and debit notes
     ''' list those of group 004.
     ''' </summary>
-    Private Sub FillSeCurrConndParty()
+    Private Sub FillSecondParty()
         cmbFrom.Items.Clear()
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         If pType = "SALE VOUCHER" Or pType = "CREDIT NOTE" Then
@@ -76,7 +76,7 @@ Public Class trnVouchers
             Do While CurrDr.Read()
                 ' Max returns one row even when nothing matches, and its null counts as 0.
                 id = IIf(Not IsDBNull(CurrDr("id")), CurrDr("id"), 0)
-                id = (id + 1).ToString
+                id = id + 1
             Loop
         End If
         If Not CurrDr.IsClosed Then CurrDr.Close()
@@ -118,9 +118,7 @@ Public Class trnVouchers
     ''' copied into the picker.
     ''' </summary>
     Private Sub dtpVoucherDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpVoucherDate.ValueChanged
-        Dim dt As Date
-        dt = dtpVoucherDate.Value
-        txtVoucherDate.Text = Format(dt, "dd/MM/yyyy")
+        txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub txtVoucherDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtVoucherDate.KeyPress
         If e.KeyChar = Chr(13) Then
@@ -520,10 +518,9 @@ Public Class trnVouchers
     ''' Deletes by type and voucher number, not by Cno, and outside any transaction.
     ''' </summary>
     Private Sub CmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
-        Dim msgboxresult As Integer
+        Dim msgboxresult As DialogResult
         msgboxresult = MessageBox.Show("Do U Want to Delete the Record", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-        ' 6 is DialogResult.Yes.
-        If msgboxresult = 6 Then
+        If msgboxresult = Windows.Forms.DialogResult.Yes Then
             txtVoucherNo.Text = Microsoft.VisualBasic.Right("000000" & Microsoft.VisualBasic.Trim(txtVoucherNo.Text), 6)
             If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             If Not CurrDr.IsClosed Then CurrDr.Close()
