@@ -161,9 +161,9 @@ Public Class ExcelConnection
             Catch p_exCOM As System.Runtime.InteropServices.COMException
                 'setting the error message.
                 'This exception comes when the Excel application is not installed and external.
-                If p_exCOM.ErrorCode() = CInt(-2147221164) Then
+                If p_exCOM.ErrorCode() = -2147221164 Then
                     a_sErrorMessage = "Error in export: Please install Microsoft Office (Excel) to use the Export to Excel feature."
-                ElseIf p_exCOM.ErrorCode() = CInt(-2146827284) Then
+                ElseIf p_exCOM.ErrorCode() = -2146827284 Then
                     a_sErrorMessage = "Error in export: Excel allows only 65,536 maximum rows in a sheet."
                 Else
                     a_sErrorMessage = "Error in export: " & p_exCOM.Message & System.Environment.NewLine & " Error: " & p_exCOM.ErrorCode()

@@ -20,11 +20,10 @@ Partial Public Class MainForm
         ' Shows the executable's last write time as its version marker.
         Ver.Text = System.IO.File.GetLastWriteTime(Application.ExecutablePath)
 
-        ' Xpoint holds the vertical offset and Ypoint the horizontal one, so the box sits 70
-        ' pixels up from the bottom and 600 in from the right.
-        Dim Xpoint As Integer = Me.Height - frGroupBox.Height - 70
-        Dim Ypoint As Integer = Me.Width - frGroupBox.Width - 600
-        frGroupBox.Location = New System.Drawing.Point(Ypoint, Xpoint)
+        ' The box sits 70 pixels up from the bottom and 600 in from the right.
+        Dim yPoint As Integer = Me.Height - frGroupBox.Height - 70
+        Dim xPoint As Integer = Me.Width - frGroupBox.Width - 600
+        frGroupBox.Location = New System.Drawing.Point(xPoint, yPoint)
 
         ' Sets SrlNo, which UpdateFirstTimeSoftware writes as SecNo on first run, so it must run
         ' first.

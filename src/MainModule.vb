@@ -1321,7 +1321,7 @@ Module MainModule
         CorrCmd.Transaction = CorrTrans
         CorrCmd.Parameters.AddWithValue("@LedgerCode", If(xLedgerCode, ""))
 
-        Dim xCrAmount, xDrAmount, dOldCrAmount, dOldDrAmount As Double
+        Dim xOpDrAmount, xOpCrAmount, dOldCrAmount, dOldDrAmount As Double
         Try
             ' Get opening balance from Party_mas.
             CorrCmd.CommandText = "SELECT * FROM Party_Mas WHERE Pr_Code=?"
@@ -1329,8 +1329,8 @@ Module MainModule
             CorrDr = CorrCmd.ExecuteReader()
             If CorrDr.HasRows Then
                 CorrDr.Read()
-                xCrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalDr")), CorrDr("Pr_ObalDr"), 0)
-                xDrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalCr")), CorrDr("Pr_ObalCr"), 0)
+                xOpDrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalDr")), CorrDr("Pr_ObalDr"), 0)
+                xOpCrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalCr")), CorrDr("Pr_ObalCr"), 0)
                 If CorrDr("Pr_Under").ToString = "" Then
                     PaPaLedger = xLedgerCode
                 Else
@@ -1360,8 +1360,8 @@ Module MainModule
                 End Try
 
                 ' Add deb/cre balance with previous period closing balance to achive new closing balance. 
-                dPrDrAmount = xCrAmount + dPrAmtDr
-                dPrCrAmount = xDrAmount + dPrAmtCr
+                dPrDrAmount = xOpDrAmount + dPrAmtDr
+                dPrCrAmount = xOpCrAmount + dPrAmtCr
                 dClosingBal = dPrDrAmount - dPrCrAmount
 
                 If dClosingBal >= 0 Then
@@ -1422,7 +1422,7 @@ Module MainModule
         Dim Xvchno As String = "  "
         dPrCrAmount = 0
         dPrDrAmount = 0
-        Dim xCrAmount, xDrAmount As Double
+        Dim xOpDrAmount, xOpCrAmount As Double
         Dim dGrpDr As Double
         Dim dGrpCr As Double = 0
         dGrpDr = 0
@@ -1441,8 +1441,8 @@ Module MainModule
             CorrDr = CorrCmd.ExecuteReader()
             If CorrDr.HasRows Then
                 CorrDr.Read()
-                xCrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalDr")), CorrDr("Pr_ObalDr"), 0)
-                xDrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalCr")), CorrDr("Pr_ObalCr"), 0)
+                xOpDrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalDr")), CorrDr("Pr_ObalDr"), 0)
+                xOpCrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalCr")), CorrDr("Pr_ObalCr"), 0)
                 If CorrDr("Pr_Under").ToString = "" Then
                     PaPaLedger = xLedgerCode
                 Else
@@ -1472,8 +1472,8 @@ Module MainModule
                 End Try
 
                 ' Add deb/cre balance with previous period closing balance to achive new closing balance. 
-                dPrDrAmount = xCrAmount + dPrAmtDr
-                dPrCrAmount = xDrAmount + dPrAmtCr
+                dPrDrAmount = xOpDrAmount + dPrAmtDr
+                dPrCrAmount = xOpCrAmount + dPrAmtCr
                 dClosingBal = dPrDrAmount - dPrCrAmount
 
                 If dClosingBal >= 0 Then
@@ -1683,10 +1683,10 @@ Module MainModule
         EYear = NYear
 
         Do While CurrDr.Read
-            Dim SaleInvoice As Double = 0
-            Dim SaleTax As Double = 0
-            Dim CrNote As Double = 0
-            Dim CrTax As Double = 0
+            Dim PurcInvoice As Double = 0
+            Dim PurcTax As Double = 0
+            Dim PurcReturn As Double = 0
+            Dim PurcReturnTax As Double = 0
             Dim MonName As String = ReturnMonthName(NMonth)
             Try
                 If CompCode <> "000" Then
@@ -1695,10 +1695,10 @@ Module MainModule
                     CurrCmd = New OleDbCommand("SELECT SUM(CN_NET) As Exp1 FROM Consolidate_Trn WHERE Month(Vchrdt)=" & NMonth & " AND Year(Vchrdt)=" & NYear & " AND VType='PURCHASE INVOICE' ", CurrConn)
                 End If
 
-                SaleInvoice = CurrCmd.ExecuteScalar
-                SaleInvoice = Math.Round(SaleInvoice / 100000, 2)
+                PurcInvoice = CurrCmd.ExecuteScalar
+                PurcInvoice = Math.Round(PurcInvoice / 100000, 2)
             Catch ex As Exception
-                SaleInvoice = 0
+                PurcInvoice = 0
             End Try
             Try
                 If CompCode <> "000" Then
@@ -1706,10 +1706,10 @@ Module MainModule
                 Else
                     CurrCmd = New OleDbCommand("SELECT SUM(CN_TAX) As Exp1 FROM Consolidate_Trn WHERE Month(Vchrdt)=" & NMonth & " AND Year(Vchrdt)=" & NYear & " AND VType='PURCHASE INVOICE' ", CurrConn)
                 End If
-                SaleTax = CurrCmd.ExecuteScalar
-                SaleTax = Math.Round(SaleTax / 100000, 2)
+                PurcTax = CurrCmd.ExecuteScalar
+                PurcTax = Math.Round(PurcTax / 100000, 2)
             Catch ex As Exception
-                SaleTax = 0
+                PurcTax = 0
             End Try
 
             ' Purchase Return
@@ -1719,10 +1719,10 @@ Module MainModule
                 Else
                     CurrCmd = New OleDbCommand("SELECT SUM(CN_NET) As Exp1 FROM Consolidate_Trn WHERE Month(Vchrdt)=" & NMonth & " AND Year(Vchrdt)=" & NYear & " AND VType='PURCHASE RETURN' ", CurrConn)
                 End If
-                CrNote = CurrCmd.ExecuteScalar
-                CrNote = Math.Round(CrNote / 100000, 2)
+                PurcReturn = CurrCmd.ExecuteScalar
+                PurcReturn = Math.Round(PurcReturn / 100000, 2)
             Catch ex As Exception
-                CrNote = 0
+                PurcReturn = 0
             End Try
             Try
                 If CompCode <> "000" Then
@@ -1730,12 +1730,12 @@ Module MainModule
                 Else
                     CurrCmd = New OleDbCommand("SELECT SUM(CN_TAX) As Exp1 FROM Consolidate_Trn WHERE Month(Vchrdt)=" & NMonth & " AND Year(Vchrdt)=" & NYear & " AND VType='PURCHASE RETURN' ", CurrConn)
                 End If
-                CrTax = CurrCmd.ExecuteScalar
-                CrTax = Math.Round(CrTax / 100000, 2)
+                PurcReturnTax = CurrCmd.ExecuteScalar
+                PurcReturnTax = Math.Round(PurcReturnTax / 100000, 2)
             Catch ex As Exception
-                CrTax = 0
+                PurcReturnTax = 0
             End Try
-            CurrCmd = New OleDbCommand("INSERT INTO Tempfile (Company_Name,TFLD0,TFLD1,TN1,TN2,TN3,TN4,TN5,TN6,TN7,TN8,TN9) VALUES ('" & CompName & "','" & MonName & "','" & NYear.ToString & "'," & SaleInvoice & "," & SaleTax & "," & SaleInvoice - SaleTax & "," & CrNote & "," & CrTax & "," & CrNote - CrTax & "," & SaleInvoice - SaleTax - (CrNote - CrTax) & "," & SaleTax - CrTax & "," & No1 & ")", TCn)
+            CurrCmd = New OleDbCommand("INSERT INTO Tempfile (Company_Name,TFLD0,TFLD1,TN1,TN2,TN3,TN4,TN5,TN6,TN7,TN8,TN9) VALUES ('" & CompName & "','" & MonName & "','" & NYear.ToString & "'," & PurcInvoice & "," & PurcTax & "," & PurcInvoice - PurcTax & "," & PurcReturn & "," & PurcReturnTax & "," & PurcReturn - PurcReturnTax & "," & PurcInvoice - PurcTax - (PurcReturn - PurcReturnTax) & "," & PurcTax - PurcReturnTax & "," & No1 & ")", TCn)
             CurrCmd.ExecuteNonQuery()
             No1 = No1 + 1
             NMonth = NMonth + 1
@@ -1959,10 +1959,9 @@ Module MainModule
                 SmptpMail.Credentials = New NetworkCredential(From, Password)
                 SmptpMail.Port = cPort
                 '
-                Dim strD As String = From.ToString()
-                Dim sArr As String() = strD.Split("@")
+                Dim sArr As String() = From.Split("@")
                 '@ is splitting reference
-                Dim sFinal As String() = sArr(1).ToString().Split(".")
+                Dim sFinal As String() = sArr(1).Split(".")
                 '    depending upon your domain name it will get the name from splitting @ and . characters
 
                 Select Case UCase$(sFinal(0))

@@ -60,7 +60,7 @@ Public Class SelectHelp
         ' Fill appends to an existing table, so the old rows are cleared first; otherwise each
         ' keystroke would add its matches below the previous list.
         ds.Tables(TblName).Clear()
-        Search(txtSearch.Text.ToString)
+        Search(txtSearch.Text)
     End Sub
     Private Sub Search(ByVal SearchString As String)
         Dim key As String

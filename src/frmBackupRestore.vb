@@ -24,11 +24,9 @@ Public Class frmBackupRestore
         Else
             Directory.CreateDirectory(FolderName)
         End If
-        Dim strBakkupFile As String
         ' The name is the database plus the day in dd-MM-yyyy form, so a second backup on the same
         ' day reuses the same .bak and zip names.
-        strBakkupFile = myDataBaseName & " " & DateTime.Now.ToString("dd-MM-yyyy")
-        txtBackupFileName.Text = strBakkupFile
+        txtBackupFileName.Text = myDataBaseName & " " & DateTime.Now.ToString("dd-MM-yyyy")
         txtBackupPath.Text = FolderName
     End Sub
     Public Sub Center_Form()

@@ -91,14 +91,12 @@ Public Class frmDirecotry
             txtSearch.Select(txtSearch.Text.Length, 0)
             txtSearch.Focus()
         End If
-        If e.KeyData = 8 Then
-            '8 Backspace
-            '46 Delete
+        If e.KeyData = Keys.Back Then
             txtSearch.Focus()
             txtSearch.Select(txtSearch.Text.Length, 0)
         End If
         ' KeyData also holds modifier keys, so only a plain Delete clears the search text.
-        If e.KeyData = 46 Then
+        If e.KeyData = Keys.Delete Then
             txtSearch.Text = ""
             txtSearch.Focus()
         End If

@@ -125,16 +125,13 @@ Public Class frmGetCompanyYear
         ApplPath = ""
         DataPath = ""
 
-        Dim path As String = xpath
-        Dim patharr As String() = path.Split(New Char() {"\"c})
+        Dim patharr As String() = xpath.Split(New Char() {"\"c})
 
         Dim i, xCount As Integer
 
-        Dim text As String = xpath
-        Dim search As String = "bin"
         Dim result As Integer = 0
 
-        result = text.IndexOf(search)
+        result = xpath.IndexOf("bin")
 
         xCount = patharr.Length - 1
 

@@ -105,15 +105,11 @@ Public Class frmGetDates
     ''' cmdOk_Click requires.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim ShowDate As Date
-        ShowDate = dtpFromDate.Value
-        txtFromDate.Text = Format(ShowDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim ShowDate As Date
-        ShowDate = dtpToDate.Value
-        txtToDate.Text = Format(ShowDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtFromDate_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFromDate.KeyPress
@@ -278,8 +274,8 @@ Public Class frmGetDates
         ' MM/dd/yyyy literal. Other databases get DateValue('...') on the date's text in the
         ' current culture.
         If DatabaseType = "SQL" Or DatabaseType = "SQLEXPRESS" Then
-            FromDate = Format(CDate(dtpFromDate.Value.Date), "MM/dd/yyyy")
-            ToDate = Format(CDate(dtpToDate.Value.Date), "MM/dd/yyyy")
+            FromDate = Format(dtpFromDate.Value.Date, "MM/dd/yyyy")
+            ToDate = Format(dtpToDate.Value.Date, "MM/dd/yyyy")
             FromDateString = "'" & FromDate & "'"
             ToDateString = "'" & ToDate & "'"
         Else

@@ -32,10 +32,10 @@ Public Class frmGoldMixing
         ' ''Create a dataadapter
         Dim da As New OleDbDataAdapter("Select Karat,GoldGm,AlloyGm,Total FROM Mixing_Mas ORDER BY [Karat]Desc ", CurrConn)
         Dim ds As New DataSet
-        Dim dr As OleDbCommandBuilder
+        Dim cb As OleDbCommandBuilder
         ' ''        ' ''Create a commandbuilder
 
-        dr = New OleDbCommandBuilder(da)
+        cb = New OleDbCommandBuilder(da)
         ' ''        ' ''Clear any previous data 
         ds.Clear()
         ' ''        ' ''Fill the dataset with data

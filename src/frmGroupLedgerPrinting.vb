@@ -17,18 +17,14 @@ Public Class frmGroupLedgerPrinting
     End Sub
 
     Private Sub dtpFromDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim DTKEY As Date
-        DTKEY = dtpFromDate.Value
         ' Setting the picker from the text box also fires this handler, which rewrites the text as
         ' dd/MM/yyyy.
-        txtFromDate.Text = Format(DTKEY, "dd/MM/yyyy")
+        txtFromDate.Text = Format(dtpFromDate.Value, "dd/MM/yyyy")
         txtFromDate.Focus()
     End Sub
 
     Private Sub dtpToDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim DTKEY As Date
-        DTKEY = dtpToDate.Value
-        txtToDate.Text = Format(DTKEY, "dd/MM/yyyy")
+        txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
         txtToDate.Focus()
     End Sub
 
@@ -545,10 +541,10 @@ Public Class frmGroupLedgerPrinting
                         "TFLD14,TFLD15,TN30) " & _
                         "Values " & _
                         "(?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)", TCn)
-                    TCmd.Parameters.AddWithValue("@Company_Name", Convert.ToString(CompName))
-                    TCmd.Parameters.AddWithValue("@TFLD0", Convert.ToString(CompAddress))
-                    TCmd.Parameters.AddWithValue("@TFLD1", Convert.ToString(CompDlNo))
-                    TCmd.Parameters.AddWithValue("@TFLD2", Convert.ToString(CompTin))
+                    TCmd.Parameters.AddWithValue("@Company_Name", CompName)
+                    TCmd.Parameters.AddWithValue("@TFLD0", CompAddress)
+                    TCmd.Parameters.AddWithValue("@TFLD1", CompDlNo)
+                    TCmd.Parameters.AddWithValue("@TFLD2", CompTin)
                     TCmd.Parameters.AddWithValue("@TFLD3", Convert.ToString(dgv(0, nSno).Value))
                     TCmd.Parameters.AddWithValue("@TFLD4", Convert.ToString(dgv(1, nSno).Value))
                     TCmd.Parameters.AddWithValue("@TFLD5", Convert.ToString(dgv(2, nSno).Value))
@@ -556,18 +552,18 @@ Public Class frmGroupLedgerPrinting
                     TCmd.Parameters.AddWithValue("@TN2", Val(dgv(4, nSno).Value))
                     TCmd.Parameters.AddWithValue("@TN3", Val(dgv(5, nSno).Value))
                     TCmd.Parameters.AddWithValue("@TFLD6", Convert.ToString(dgv(6, nSno).Value))
-                    TCmd.Parameters.AddWithValue("@TFLD7", Convert.ToString(LName))
+                    TCmd.Parameters.AddWithValue("@TFLD7", LName)
                     ' TFLD8 joins narration, cheque number and cheque date with spaces. TFLD9 and
                     ' TFLD10 repeat the cheque parts on their own.
                     TCmd.Parameters.AddWithValue("@TFLD8", Convert.ToString(dgv(8, nSno).Value + " " + dgv(9, nSno).Value + " " + _
                         dgv(10, nSno).Value))
                     TCmd.Parameters.AddWithValue("@TFLD9", Convert.ToString(dgv(9, nSno).Value))
                     TCmd.Parameters.AddWithValue("@TFLD10", Convert.ToString(dgv(10, nSno).Value))
-                    TCmd.Parameters.AddWithValue("@TFLD11", Convert.ToString(Replace(LedName, "'", "")))
-                    TCmd.Parameters.AddWithValue("@TFLD12", Convert.ToString(LedCode))
-                    TCmd.Parameters.AddWithValue("@TFLD13", Convert.ToString(LedAddress))
-                    TCmd.Parameters.AddWithValue("@TFLD14", Convert.ToString(LedPhone & ""))
-                    TCmd.Parameters.AddWithValue("@TFLD15", Convert.ToString(LedPan & ""))
+                    TCmd.Parameters.AddWithValue("@TFLD11", Replace(LedName, "'", ""))
+                    TCmd.Parameters.AddWithValue("@TFLD12", LedCode)
+                    TCmd.Parameters.AddWithValue("@TFLD13", LedAddress)
+                    TCmd.Parameters.AddWithValue("@TFLD14", LedPhone & "")
+                    TCmd.Parameters.AddWithValue("@TFLD15", LedPan & "")
                     ' Stores the grid row index with each TempFile row so each line keeps its
                     ' place in the ledger.
                     TCmd.Parameters.AddWithValue("@TN30", nSno.ToString)

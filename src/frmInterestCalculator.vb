@@ -70,15 +70,11 @@ Public Class frmInterestCalculator
     ''' dd/MM/yyyy each time.
     ''' </summary>
     Private Sub dtpFromDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpFromDate.ValueChanged
-        Dim xDate As Date
-        xDate = Me.dtpFromDate.Value
-        txtFromDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtFromDate.Text = Format(Me.dtpFromDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpToDate_ValueChanged(sender As System.Object, e As System.EventArgs) Handles dtpToDate.ValueChanged
-        Dim xDate As Date
-        xDate = Me.dtpToDate.Value
-        txtToDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtToDate.Text = Format(Me.dtpToDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtFromDate_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFromDate.KeyPress

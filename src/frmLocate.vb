@@ -68,7 +68,7 @@ Partial Public Class frmLocate
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            txtReportPath.Text = FolderBrowserDialog1.SelectedPath.ToString()
+            txtReportPath.Text = FolderBrowserDialog1.SelectedPath
             xReportPath = txtReportPath.Text
         End If
     End Sub

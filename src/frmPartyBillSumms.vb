@@ -63,7 +63,7 @@ Public Class frmPartyBillSumms
             ToDateString = "DateValue('" & ToDate & "')"
         End If
 
-        Dim iCnt As Double = 0
+        Dim RunningTotal As Double = 0
         Dim BillAmt As Double
         Dim TcsOn As Double = 0
         Dim TcsOnAmt As Double = 0
@@ -102,8 +102,8 @@ Public Class frmPartyBillSumms
             ' Val gives 0 for null or non-numeric amounts, so such bills add nothing to the
             ' running total.
             BillAmt = Val(CurrDr("Cn_Net").ToString)
-            iCnt = iCnt + BillAmt
-            dgv.Item(3, xRow).Value = iCnt
+            RunningTotal = RunningTotal + BillAmt
+            dgv.Item(3, xRow).Value = RunningTotal
             dgv.Item(4, xRow).Value = Val(CurrDr("TcsOn").ToString)
             TcsOn = Val(CurrDr("TcsOn").ToString)
             dgv.Item(5, xRow).Value = Val(CurrDr("TCSPer").ToString)
@@ -111,7 +111,7 @@ Public Class frmPartyBillSumms
             ' Rows are highlighted once the running total reaches 5,000,000, and every later row
             ' stays highlighted. TCS Ded On gets that bill's own net, not the total. Example:
             ' totals of 4,800,000 plus a 300,000 bill give 5,100,000, and the row shows 300,000.
-            If iCnt >= 5000000 Then
+            If RunningTotal >= 5000000 Then
                 dgv.Rows(xRow).DefaultCellStyle.BackColor = Color.Aqua
                 TcsOnAmt = Val(CurrDr("Cn_Net").ToString)
                 dgv.Item(7, xRow).Value = TcsOnAmt

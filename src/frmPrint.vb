@@ -28,9 +28,8 @@ Public Class frmPrint
         PapOrient = "P"
         Dim MyDefPrinter As String = ""
         myPrinter = "Dot Matrix"
-        Dim myDefWinPrinter As String = DefaultPrinterName
         ' Only sets the text; the printer list stays empty until Button4 fills it.
-        comboInstalledPrinters.Text = myDefWinPrinter
+        comboInstalledPrinters.Text = DefaultPrinterName
         If ReportName = "SALE INVOICE" Then
             lblBillFormat.Visible = True
             cmbBillformat.Visible = True

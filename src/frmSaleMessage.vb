@@ -16,7 +16,7 @@ Public Class frmSaleMessage
         CurrDr.Close()
         ' The Branch row whose Company_Code matches CompCode fills the bank boxes.
         CurrCmd = New OleDb.OleDbCommand("SELECT * FROM Branch Where Company_Code=?", CurrConn)
-        CurrCmd.Parameters.AddWithValue("@Company_Code", CStr(CompCode))
+        CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode)
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then
             CurrDr.Read()
@@ -89,7 +89,7 @@ Public Class frmSaleMessage
         CurrCmd.Parameters.AddWithValue("@BankName", txtBankName.Text)
         CurrCmd.Parameters.AddWithValue("@AcNumber", txtAcno.Text)
         CurrCmd.Parameters.AddWithValue("@IFSC", txtIFSC.Text)
-        CurrCmd.Parameters.AddWithValue("@Company_Code", CStr(CompCode))
+        CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode)
         CurrCmd.ExecuteNonQuery()
         ' This is reached only when both updates run without throwing.
         MsgBox("Message Saved.")

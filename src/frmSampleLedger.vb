@@ -17,13 +17,12 @@ Public Class frmSampleLedger
             CurrCmd = cmd
         End If
         CurrDr = CurrCmd.ExecuteReader
-        Dim j As Integer : Dim tdt As String
+        Dim j As Integer
         Do While CurrDr.Read = True
             dgv.Rows.Add()
-            tdt = Format(CurrDr("Vchrdt"), "dd/MM/yyyy")
             ' j always points at the row just added, since the grid was cleared first; the Amount
             ' columns stay blank.
-            dgv.Item(0, j).Value = tdt : dgv.Item(1, j).Value = CurrDr("VchrNo").ToString : dgv.Item(2, j).Value = CurrDr("Tr_Wiss").ToString : dgv.Item(4, j).Value = CurrDr("Tr_Wrec").ToString
+            dgv.Item(0, j).Value = Format(CurrDr("Vchrdt"), "dd/MM/yyyy") : dgv.Item(1, j).Value = CurrDr("VchrNo").ToString : dgv.Item(2, j).Value = CurrDr("Tr_Wiss").ToString : dgv.Item(4, j).Value = CurrDr("Tr_Wrec").ToString
             dgv.Item(6, j).Value = CurrDr("Itm_Name").ToString : dgv.Item(7, j).Value = CurrDr("Tr_Metal").ToString : dgv.Item(8, j).Value = CurrDr("Cno").ToString : dgv.Item(9, j).Value = CurrDr("Pr_Name").ToString
             j += 1
         Loop

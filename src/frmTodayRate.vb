@@ -71,9 +71,7 @@ Public Class frmTodayRate
     End Sub
 
     Private Sub dtpDate_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.ValueChanged
-        Dim xDate As Date
-        xDate = dtpDate.Value()
-        txtDate.Text = Format(xDate, "dd/MM/yyyy")
+        txtDate.Text = Format(dtpDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub txtDate_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDate.KeyPress

@@ -387,13 +387,13 @@ Public Class masGroup
         Dim SearchText As String = UCase(Trim(txtSearch.Text))
         Dim cnt, Totcnt As Integer
 
-        Dim xvoucher As String
+        Dim namePrefix As String
         Try
             If txtSearch.Text <> "" Then
                 Totcnt = Len(SearchText)
                 For cnt = 0 To (Grid.RowCount - 1)
-                    xvoucher = Strings.Left(UCase(Grid.Item(0, cnt).Value), Totcnt)
-                    If xvoucher = SearchText Then
+                    namePrefix = Strings.Left(UCase(Grid.Item(0, cnt).Value), Totcnt)
+                    If namePrefix = SearchText Then
                         Dim CurrencyManagerObj As CurrencyManager
                         ' Moving the CurrencyManager position changes the current row, which
                         ' raises CellEnter and refills the fields through GridToText.

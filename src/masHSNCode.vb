@@ -20,16 +20,14 @@ Public Class masHSNCode
     End Sub
 
     Public Sub Center_Form()
-        Dim ScreenWidth, ScreenHeight, IPLeft, IPTop As Integer
+        Dim ScreenWidth, ScreenHeight As Integer
         ScreenWidth = Screen.PrimaryScreen.WorkingArea.Size.Width
         ' With a working area of 1366x768, the height is 652.8, rounded to 653. The panel then
         ' sits at left 338 and top 78, since 78.5 rounds to even.
         ScreenHeight = Screen.PrimaryScreen.WorkingArea.Size.Height - (Screen.PrimaryScreen.WorkingArea.Size.Height * 0.15)
         Me.WindowState = FormWindowState.Maximized
-        IPLeft = (ScreenWidth - Panel1.Width) / 2
-        Panel1.Left = IPLeft
-        IPTop = (ScreenHeight - Panel1.Height) / 2
-        Panel1.Top = IPTop
+        Panel1.Left = (ScreenWidth - Panel1.Width) / 2
+        Panel1.Top = (ScreenHeight - Panel1.Height) / 2
 
     End Sub
 
@@ -154,23 +152,23 @@ Public Class masHSNCode
 
     Private Sub txtHSNCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHSNCode.TextChanged
 
-        Dim me_compare, me_xx As String
+        Dim me_compare, me_typed As String
         Dim CTR, me_cmp_len As Integer
         Dim CurrencyMgr As CurrencyManager
         ' Typed text is matched case-insensitively against the start of each code, and the first
         ' match wins. Because rows are sorted by code, typing "71" selects the lowest code that
         ' starts with "71".
-        me_xx = UCase(Trim(txtHSNCode.Text))
+        me_typed = UCase(Trim(txtHSNCode.Text))
         Try
 
             ' This test uses the untrimmed text, so spaces alone give an empty prefix that matches
             ' row 0.
             If txtHSNCode.Text <> "" Then
-                me_cmp_len = Len(me_xx)
+                me_cmp_len = Len(me_typed)
                 For CTR = 0 To Grid.RowCount - 1
                     me_compare = UCase(Grid.Item(0, CTR).Value)
                     me_compare = Microsoft.VisualBasic.Left(me_compare, me_cmp_len)
-                    If me_compare = me_xx Then
+                    If me_compare = me_typed Then
                         CurrencyMgr = CType(Me.BindingContext.Item(Me.Grid.DataSource), CurrencyManager)
                         ' Moving the position only changes the selected row; the text boxes are
                         ' filled only by a grid click.

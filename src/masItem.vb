@@ -57,7 +57,7 @@ Public Class masItem
         ' In IHELP mode the form sits 10 px in from the lower right of MainForm, and the row
         ' starting with IName is preselected.
         If ProcedureName = "IHELP" Then
-            Me.Location = New Point(CInt(MainForm.Width - Me.Width - 10), CInt(MainForm.Height - Me.Height - 10))
+            Me.Location = New Point(MainForm.Width - Me.Width - 10, MainForm.Height - Me.Height - 10)
             TabControl1.Focus()
             mItemName = IName
             GetFirstItem()
@@ -78,13 +78,9 @@ Public Class masItem
         ' Uses 85% of the working-area height. On a 1920x1080 area the height is 918, so the
         ' 958x550 panel is placed at left 481, top 184.
         Dim ScreenHeight As Integer = CInt(System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Size.Height - System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Size.Height * 0.15)
-        Dim myNewLeft As Integer
-        Dim myNewTop As Integer
         Me.WindowState = FormWindowState.Maximized
-        myNewLeft = CInt((ScreenWidth - Panel1.Width) / 2)
-        myNewTop = CInt((ScreenHeight - Panel1.Height) / 2)
-        Panel1.Left = myNewLeft
-        Panel1.Top = myNewTop
+        Panel1.Left = CInt((ScreenWidth - Panel1.Width) / 2)
+        Panel1.Top = CInt((ScreenHeight - Panel1.Height) / 2)
     End Sub
     Private Sub FillMetal()
         cmbMetal.Items.Clear()
@@ -879,24 +875,24 @@ Public Class masItem
     End Sub
 
     Private Sub LinkLabel1_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
-        Dim myfilter As String
+        Dim imageFile As String
         Try
             Dim myImage As FileDialog = New OpenFileDialog
             myImage.Filter = "Image File (*.jpg;*.bmp;*.gif;*.png;*.*)|*.jpg;*.bmp;*.gif;*.png;*.*"
             If myImage.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                myfilter = myImage.FileName
+                imageFile = myImage.FileName
                 ' Bitmap throws ArgumentException when the file is not a readable image.
-                Dim bm As New Bitmap(myfilter)
+                Dim bm As New Bitmap(imageFile)
                 picItem.SizeMode = PictureBoxSizeMode.StretchImage
                 picItem.Image = bm
                 picItem.Image = System.Drawing.Image.FromFile(myImage.FileName)
             End If
             myImage = Nothing
         Catch ae As ArgumentException
-            myfilter = " "
-            MessageBox.Show(ae.Message.ToString)
+            imageFile = " "
+            MessageBox.Show(ae.Message)
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 

@@ -282,8 +282,7 @@ Public Class masOne
         Else
             Dim k As Integer
             k = MessageBox.Show("Do U Want to Delete the Record", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
-            ' 6 is DialogResult.Yes.
-            If k = 6 Then
+            If k = Windows.Forms.DialogResult.Yes Then
                 If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
                 If Not CurrDr.IsClosed Then CurrDr.Close()
                 ' Deletion matches on code alone, so every row in TblName with this code is

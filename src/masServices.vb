@@ -46,13 +46,10 @@ Public Class masServices
         ' The bottom tenth of the screen is kept out of the centring, e.g. a height of 768 gives
         ' 691 and a top of (691 - 435) / 2 = 128.
         Dim ScreenHeight As Integer = Screen.PrimaryScreen.WorkingArea.Size.Height - (Screen.PrimaryScreen.WorkingArea.Size.Height * 0.1)
-        Dim FormTopPosition, FormLeftPostion As Integer
         ' The form is maximised first so the panel is centred within the whole working area.
         Me.WindowState = Windows.Forms.FormWindowState.Maximized
-        FormLeftPostion = (ScreenWidth - Panel1.Width) / 2
-        FormTopPosition = (ScreenHeight - Panel1.Height) / 2
-        Panel1.Left = FormLeftPostion
-        Panel1.Top = FormTopPosition
+        Panel1.Left = (ScreenWidth - Panel1.Width) / 2
+        Panel1.Top = (ScreenHeight - Panel1.Height) / 2
     End Sub
 
     Private Sub ClearFields()
@@ -300,7 +297,7 @@ Public Class masServices
             If Grid.SelectedCells.Count > 0 Then
                 row = Grid.CurrentCell.RowIndex
                 col = Grid.CurrentCell.ColumnIndex
-                Dim selectedCol As DataGridViewRow = Grid.CurrentRow
+                Dim selectedRow As DataGridViewRow = Grid.CurrentRow
                 ' Moving past the first or last row throws, and the swallowed exception leaves the
                 ' selection where it was.
                 Grid.CurrentCell = Grid.Item(col, row + i)

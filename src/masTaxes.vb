@@ -537,9 +537,9 @@ Public Class masTaxes
         ' The list is reloaded each time focus arrives, so newly added parties appear. Only
         ' parties in group '007' are offered.
         Dim daparty As New OleDb.OleDbDataAdapter("Select Pr_Name FROM Party_Mas Where Grp_Code='007' Order By Pr_Name", CurrConn)
-        Dim dsZone As New DataSet
-        daparty.Fill(dsZone, "Pr_Name")
-        cmbTaxRelate.DataSource = dsZone.Tables("Pr_Name").DefaultView
+        Dim dsParty As New DataSet
+        daparty.Fill(dsParty, "Pr_Name")
+        cmbTaxRelate.DataSource = dsParty.Tables("Pr_Name").DefaultView
         cmbTaxRelate.DisplayMember = "Pr_Name"
     End Sub
 

@@ -253,16 +253,16 @@ Public Class masTwo
         ' Typing jumps the grid to the first row whose name starts with the typed text, ignoring
         ' case. The grid is sorted by name, so typing "MU" lands on the first name starting with
         ' MU. Empty text leaves the position alone.
-        Dim EmpCode As String = UCase(Trim(txtName.Text))
+        Dim SearchText As String = UCase(Trim(txtName.Text))
         Try
             If (txtName.Text <> "") Then
                 Dim a As Integer
-                Dim b As Integer = Len(EmpCode)
+                Dim b As Integer = Len(SearchText)
                 Dim ch As String
                 For a = 0 To Grid.RowCount - 1
                     ch = UCase(Grid.Item(1, a).Value)
                     ch = Microsoft.VisualBasic.Left(ch, b)
-                    If ch = EmpCode Then
+                    If ch = SearchText Then
                         ' The position is moved through the binding's CurrencyManager, so the
                         ' grid's current row follows. The text boxes are not refilled here.
                         Dim cm As CurrencyManager = DirectCast(Me.BindingContext(Grid.DataSource), CurrencyManager)

@@ -27,7 +27,7 @@ Public Class utlCompanySetup
     Private DestinationDataPath As String
     Private ProdKey, ProdID, InstDate, FinishDate As String
     Private Sub frmCompanySetup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim SYr, EYr, xSYr, xEYr As String
+        Dim sDay, sMonth, sYear, sDateText As String
         Dim Str1 As String = "" : Dim Str2 As String = "" : Dim Str3 As String = ""
         fillState()
         LogoBox.Image = My.Resources.noImage
@@ -86,33 +86,33 @@ Public Class utlCompanySetup
             End If
             CurrDr.Close()
 
-            ' This splits dd/MM/yyyy into day (SYr), month (EYr) and year (xSYr), then rebuilds it
-            ' in the order DateValue expects. For "01/04/2023", "A" gives "04/01/2023" and any
-            ' other value gives "01/04/2023".
-            SYr = Mid$(txtSTART_DATE.Text, 1, 2)
-            EYr = Mid$(txtSTART_DATE.Text, 4, 2)
-            xSYr = Mid$(txtSTART_DATE.Text, 7, 4)
-            xEYr = EYr & "/" & SYr & "/" & xSYr
+            ' This splits dd/MM/yyyy into day, month and year, then rebuilds it in the order
+            ' DateValue expects. For "01/04/2023", "A" gives "04/01/2023" and any other value
+            ' gives "01/04/2023".
+            sDay = Mid$(txtSTART_DATE.Text, 1, 2)
+            sMonth = Mid$(txtSTART_DATE.Text, 4, 2)
+            sYear = Mid$(txtSTART_DATE.Text, 7, 4)
+            sDateText = sMonth & "/" & sDay & "/" & sYear
             If SysDateFormate = "A" Then
-                xEYr = EYr & "/" & SYr & "/" & xSYr
+                sDateText = sMonth & "/" & sDay & "/" & sYear
             Else
-                xEYr = SYr & "/" & EYr & "/" & xSYr
+                sDateText = sDay & "/" & sMonth & "/" & sYear
             End If
-            If Len(xEYr) = 10 Then dtpStartDate.Value = DateValue(xEYr)
+            If Len(sDateText) = 10 Then dtpStartDate.Value = DateValue(sDateText)
 
-            SYr = Mid$(txtEND_DATE.Text, 1, 2)
-            EYr = Mid$(txtEND_DATE.Text, 4, 2)
-            xSYr = Mid$(txtEND_DATE.Text, 7, 4)
+            sDay = Mid$(txtEND_DATE.Text, 1, 2)
+            sMonth = Mid$(txtEND_DATE.Text, 4, 2)
+            sYear = Mid$(txtEND_DATE.Text, 7, 4)
             If SysDateFormate = "A" Then
-                xEYr = EYr & "/" & SYr & "/" & xSYr
+                sDateText = sMonth & "/" & sDay & "/" & sYear
             Else
-                xEYr = SYr & "/" & EYr & "/" & xSYr
+                sDateText = sDay & "/" & sMonth & "/" & sYear
             End If
 
             ' Only a full 10-character date is parsed. Anything shorter sets the end picker to
             ' today.
-            If Len(xEYr) = 10 Then
-                dtpEndDate.Value = DateValue(xEYr)
+            If Len(sDateText) = 10 Then
+                dtpEndDate.Value = DateValue(sDateText)
             Else
                 dtpEndDate.Value = DateValue(CStr(Now))
             End If
@@ -315,13 +315,11 @@ Public Class utlCompanySetup
     ''' depends on.
     ''' </summary>
     Private Sub dtpStartDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpStartDate.ValueChanged
-        Dim str As Date = dtpStartDate.Value
-        txtSTART_DATE.Text = Format(str, "dd/MM/yyyy")
+        txtSTART_DATE.Text = Format(dtpStartDate.Value, "dd/MM/yyyy")
     End Sub
 
     Private Sub dtpEndDate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpEndDate.ValueChanged
-        Dim str As Date = dtpEndDate.Value
-        txtEND_DATE.Text = Format(str, "dd/MM/yyyy")
+        txtEND_DATE.Text = Format(dtpEndDate.Value, "dd/MM/yyyy")
     End Sub
 
     ''' <summary>
@@ -373,9 +371,9 @@ Public Class utlCompanySetup
             oFd = Nothing
         Catch ex As System.ArgumentException
             ImageFilename = " "
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         Catch ex As Exception
-            MessageBox.Show(ex.Message.ToString)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -411,7 +409,7 @@ Public Class utlCompanySetup
         If e.KeyChar = Chr(13) Then
             ' ConvertDate sets ReturnDate and xValidDate. The text is replaced before the check,
             ' and focus stays on the box until the date is valid.
-            ConvertDate(CStr(txtSTART_DATE.Text))
+            ConvertDate(txtSTART_DATE.Text)
             txtSTART_DATE.Text = ReturnDate
             If IsDate(xValidDate) Then
                 dtpStartDate.Value = CDate(xValidDate)
@@ -426,7 +424,7 @@ Public Class utlCompanySetup
 
     Private Sub txtEND_DATE_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEND_DATE.KeyPress
         If e.KeyChar = Chr(13) Then
-            ConvertDate(CStr(txtEND_DATE.Text))
+            ConvertDate(txtEND_DATE.Text)
             txtEND_DATE.Text = ReturnDate
             If IsDate(xValidDate) Then
                 dtpEndDate.Value = CDate(xValidDate)

@@ -41,7 +41,7 @@ Public Class utlInventoryAuditor
         Dim CItem As New OleDb.OleDbDataAdapter("Select Itm_Code,Itm_Name,Itm_Pack,Itm_QBal,Itm_WBal,Itm_PureWt From Item_Mas WHERE Itm_Code IN (SELECT Itm_Code FROM Item_Trn) Order by Itm_Name", CurrConn)
         Dim dsCitem As New DataSet
         Dim dGridCitem As OleDbCommandBuilder = New OleDbCommandBuilder(CItem)
-        Dim SQuery, Puer As String
+        Dim ItemName, ItemPack As String
         Dim CAQty, CAWt, CAPuer, tQty, TWt, tPuer As Double
         Dim qty, Wt, Puer1, Qnty, Weight, Purew As Double
         dsCitem.Clear()
@@ -69,8 +69,8 @@ Public Class utlInventoryAuditor
             ' SELECT order: Itm_Code, Itm_Name, Itm_Pack.
             For i = 0 To dgv2.RowCount() - 2
                 Icode = dgv2.Item(0, i).Value.ToString
-                SQuery = dgv2.Item(1, i).Value.ToString
-                Puer = dgv2.Item(2, i).Value.ToString
+                ItemName = dgv2.Item(1, i).Value.ToString
+                ItemPack = dgv2.Item(2, i).Value.ToString
                 CurrCmd = New OleDbCommand("Select * FROM Batch_Trn WHERE Itm_Code=?", CurrConn) : AddParam(CurrCmd, Icode) : CurrCmd.ExecuteNonQuery()
                 oDr = CurrCmd.ExecuteReader()
                 CAQty = 0 : CAWt = 0 : CAPuer = 0
@@ -91,7 +91,7 @@ Public Class utlInventoryAuditor
                 oDr = CurrCmd.ExecuteReader()
                 tQty = 0 : qty = 0
                 TWt = 0 : Wt = 0 : tPuer = 0 : Puer1 = 0 : Qnty = 0 : Weight = 0 : Purew = 0
-                Dim issuestontes, receivestones, systemWT As Double
+                Dim issuestontes, receivestones, StoneBal As Double
                 receivestones = 0 : issuestontes = 0
 
                 Do While oDr.Read
@@ -104,7 +104,7 @@ Public Class utlInventoryAuditor
                     Puer1 = Puer1 + Val(oDr("Tr_PureWIss").ToString)
 
                     ' StoneWt is summed over the receipt rows and over the issue rows; the
-                    ' difference reaches Itm_GemBal through systemWT.
+                    ' difference reaches Itm_GemBal through StoneBal.
                     If Val(oDr("Tr_Qrec").ToString) > 0 Then
                         receivestones = receivestones + Val(oDr("StoneWt").ToString)
                     End If
@@ -117,7 +117,7 @@ Public Class utlInventoryAuditor
                 tQty = Qnty - qty
                 TWt = Weight - Wt
                 tPuer = Purew - Puer1
-                systemWT = receivestones - issuestontes
+                StoneBal = receivestones - issuestontes
                 ' Compared at 3 decimals but shown at 2, so a listed row can look equal. For
                 ' example, 1.234 and 1.231 both display as 1.23.
                 If (Math.Round(tQty, 3) <> Math.Round(CAQty, 3)) Or (Math.Round(TWt, 3) <> Math.Round(CAWt, 3)) _
@@ -125,8 +125,8 @@ Public Class utlInventoryAuditor
                     dgv.Rows.Add()
                     ' l is the count of listed mismatches and the index of the row just added.
                     dgv.Item(0, l).Value = Icode
-                    dgv.Item(1, l).Value = SQuery
-                    dgv.Item(2, l).Value = Puer
+                    dgv.Item(1, l).Value = ItemName
+                    dgv.Item(2, l).Value = ItemPack
                     dgv.Item(3, l).Value = Math.Round(CAQty, 2).ToString
                     dgv.Item(4, l).Value = Math.Round(tQty, 2).ToString
                     dgv.Item(5, l).Value = Math.Round(CAWt, 2).ToString
@@ -137,7 +137,7 @@ Public Class utlInventoryAuditor
                     l = l + 1
                 End If
                 ' Balances are written for every item, whether or not it was listed as different.
-                CurrCmd = New OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & tQty & ", Itm_WBal=" & TWt & ",Itm_PureWt=" & tPuer & ",Itm_GemBal=" & systemWT & _
+                CurrCmd = New OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & tQty & ", Itm_WBal=" & TWt & ",Itm_PureWt=" & tPuer & ",Itm_GemBal=" & StoneBal & _
                                            " WHERE Itm_Code=? ", CurrConn) : AddParam(CurrCmd, Icode) : CurrCmd.ExecuteNonQuery()
 
                 Try : ProgressBar1.Value += 1
@@ -250,7 +250,7 @@ Public Class utlInventoryAuditor
     ''' </summary>
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
-        Dim CurrQ, TotQ, INQty, OutQty, InFree, OutFree, CState, trcnv As Double
+        Dim CurrQ, TotQ, INQty, OutQty, IssFree, RecFree, CState, trcnv As Double
         Dim ICode, trtype As String
         Dim rowcount As Integer = 0
         CBal = "BAL" + CompCode
@@ -289,25 +289,23 @@ Public Class utlInventoryAuditor
                     trtype = dr1("VType").ToString
                     INQty = Val(dr1("Tr_Qrec").ToString)
                     OutQty = Val(dr1("Tr_Qiss").ToString)
-                    ' InFree holds the issue-side free quantity and is added to issues; OutFree
-                    ' holds the receipt-side one and is added to receipts.
-                    InFree = Val(dr1("Tr_IssFree").ToString)
-                    OutFree = Val(dr1("Tr_RecFree").ToString)
+                    IssFree = Val(dr1("Tr_IssFree").ToString)
+                    RecFree = Val(dr1("Tr_RecFree").ToString)
                     If trtype = "PURCHASE INVOICE" Or trtype = "ESTIMATE PURCHASE" Or trtype = "CREDIT NOTE" Or trtype = "PURCHASE CHALLAN" _
                        Or trtype = "PURCHASE STOCK TRANSFER" Or _
                      trtype = "CREDIT NOTE" Or trtype = "SALE STK TFR RTN" Or trtype = "ADD" Or trtype = "STOCK ADJUSTMENT" And INQty > 0 Then
-                        CurrQ = CurrQ + INQty + OutFree
+                        CurrQ = CurrQ + INQty + RecFree
                     ElseIf trtype = "SALE INVOICE" Or _
                         trtype = "ESTIMATE" Or trtype = "RETAIL INVOICE" Or trtype = "DEBIT NOTE" _
                     Or trtype = "SALE CHALLAN" Or trtype = "SAMPLE ISSUED" Or trtype = "STOCK TRANSFER" Or _
                    trtype = "DEBIT NOTE" Or trtype = "PURCHASE STK TFR RTN" Or trtype = "BKGEXP" Or trtype = "LESS" _
                    Or trtype = "STOCK ADJUSTMENT" And OutQty > 0 Then
-                        TotQ = TotQ + OutQty + InFree
+                        TotQ = TotQ + OutQty + IssFree
                     ElseIf trtype = "OPENING STOCK" Then
-                        ' Only OutFree is divided by trcnv, by operator precedence. With INQty 10,
-                        ' OutFree 4 and trcnv 2 this adds 12. A zero OutFree adds nothing; a zero
-                        ' trcnv with a nonzero OutFree gives an infinite Double rather than an exception.
-                        CurrQ = Math.Round(CurrQ + INQty + If(OutFree = 0, 0.0, OutFree / trcnv), 2)
+                        ' Only RecFree is divided by trcnv, by operator precedence. With INQty 10,
+                        ' RecFree 4 and trcnv 2 this adds 12. A zero RecFree adds nothing; a zero
+                        ' trcnv with a nonzero RecFree gives an infinite Double rather than an exception.
+                        CurrQ = Math.Round(CurrQ + INQty + If(RecFree = 0, 0.0, RecFree / trcnv), 2)
                     End If
                 Loop : dr1.Close()
 
@@ -334,7 +332,7 @@ Public Class utlInventoryAuditor
     ''' difference as a STOCK ADJUSTMENT dated today.
     ''' </summary>
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim CurrQ, TotQ, INQty, OutQty, InFree, OutFree, CState, trcnv As Double
+        Dim CurrQ, TotQ, INQty, OutQty, IssFree, RecFree, CState, trcnv As Double
         Dim ICode, trtype, trws, trcanc As String
         Dim trdt As String = DateValue(Date.Now)
         Dim rowcount As Integer = 0
@@ -365,22 +363,22 @@ Public Class utlInventoryAuditor
                     trtype = dr1("VType").ToString
                     INQty = Val(dr1("Tr_Qrec").ToString)
                     OutQty = Val(dr1("Tr_Qiss").ToString)
-                    InFree = Val(dr1("Tr_IssFree").ToString)
-                    OutFree = Val(dr1("Tr_RecFree").ToString)
+                    IssFree = Val(dr1("Tr_IssFree").ToString)
+                    RecFree = Val(dr1("Tr_RecFree").ToString)
                     If trtype = "PURCHASE INVOICE" Or trtype = "ESTIMATE PURCHASE" Or trtype = "CREDIT NOTE" Or trtype = "PURCHASE CHALLAN" _
                        Or trtype = "PURCHASE STOCK TRANSFER" Or _
                      trtype = "CREDIT NOTE" Or trtype = "SALE STK TFR RTN" Or trtype = "ADD" Or trtype = "STOCK ADJUSTMENT" And INQty > 0 Then
-                        CurrQ = CurrQ + INQty + OutFree
+                        CurrQ = CurrQ + INQty + RecFree
                     ElseIf trtype = "SALE INVOICE" Or _
                         trtype = "ESTIMATE" Or trtype = "RETAIL INVOICE" Or trtype = "DEBIT NOTE" _
                     Or trtype = "SALE CHALLAN" Or trtype = "SAMPLE ISSUED" Or trtype = "STOCK TRANSFER" Or _
                    trtype = "DEBIT NOTE" Or trtype = "PURCHASE STK TFR RTN" Or trtype = "BKGEXP" Or trtype = "LESS" _
                    Or trtype = "STOCK ADJUSTMENT" And OutQty > 0 Then
-                        TotQ = TotQ + OutQty + InFree
+                        TotQ = TotQ + OutQty + IssFree
                     ElseIf trtype = "OPENING STOCK" Then
-                        ' Same precedence as the opening-stock rule in Button4_Click: only OutFree
-                        ' is divided by the conversion factor, and a zero OutFree adds nothing.
-                        CurrQ = Math.Round(CurrQ + INQty + If(OutFree = 0, 0.0, OutFree / trcnv), 2)
+                        ' Same precedence as the opening-stock rule in Button4_Click: only RecFree
+                        ' is divided by the conversion factor, and a zero RecFree adds nothing.
+                        CurrQ = Math.Round(CurrQ + INQty + If(RecFree = 0, 0.0, RecFree / trcnv), 2)
                     End If
                 End If
             Loop

@@ -47,8 +47,8 @@ Public Class utlSetupBox
         ' the number boxes stay blank. Setup_Box below is keyed by company only, so those settings
         ' are shared across years.
         CurrCmd = New OleDb.OleDbCommand("SELECT * FROM ParamFile WHERE Company_Code=? And Financial_Year=? ", CurrConn)
-        CurrCmd.Parameters.AddWithValue("@Company_Code", CStr(CompCode))
-        CurrCmd.Parameters.AddWithValue("@Financial_Year", CStr(FinYear))
+        CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode)
+        CurrCmd.Parameters.AddWithValue("@Financial_Year", FinYear)
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows = True Then
             CurrDr.Read()
@@ -87,7 +87,7 @@ Public Class utlSetupBox
             CurrDr.Close()
         End If
         CurrCmd = New OleDb.OleDbCommand("SELECT * FROM Setup_Box WHERE Company_Code=?", CurrConn)
-        CurrCmd.Parameters.AddWithValue("@Company_Code", CStr(CompCode))
+        CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode)
         CurrDr = CurrCmd.ExecuteReader
         ' If a column is null, the value falls back to a default: tounch and wastage default to Y,
         ' the other flags to N, the formula to 1, the port to 465 and the backup path to
@@ -238,7 +238,7 @@ Public Class utlSetupBox
 
     Private Sub cmdBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBrowse.Click
         FolderBrowserDialog1.ShowDialog()
-        txtBackupPath.Text = FolderBrowserDialog1.SelectedPath.ToString
+        txtBackupPath.Text = FolderBrowserDialog1.SelectedPath
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -367,14 +367,14 @@ Public Class utlSetupBox
         CurrCmd.Parameters.AddWithValue("@CREDITNOTE_E_NO", txtCrnStkNoExp.Text)
         CurrCmd.Parameters.AddWithValue("@RSR_NO", txtRSRNo.Text)
         CurrCmd.Parameters.AddWithValue("@IncomeInvNo", txtIncVNo.Text)
-        CurrCmd.Parameters.AddWithValue("@Company_Code", CStr(CompCode))
-        CurrCmd.Parameters.AddWithValue("@Financial_Year", CStr(FinYear))
+        CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode)
+        CurrCmd.Parameters.AddWithValue("@Financial_Year", FinYear)
         CurrCmd.CommandType = CommandType.Text
         CurrCmd.ExecuteNonQuery()
 
         CurrCmd.CommandText = "SELECT * FROM Setup_Box WHERE Company_Code=?"
         CurrCmd.Parameters.Clear()
-        CurrCmd.Parameters.AddWithValue("@Company_Code", CStr(CompCode))
+        CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode)
         CurrCmd.CommandType = CommandType.Text
         CurrCmd.ExecuteNonQuery()
         CurrDr = CurrCmd.ExecuteReader
@@ -385,7 +385,7 @@ Public Class utlSetupBox
             CurrCmd.CommandText = "UPDATE Setup_Box SET STATE=?,BACKUP_PATH=?,BILL_FORMATNO=?,Retail_Bill_FormatNo=?,pop=?,smtp=?,DisplayName=? ,YourID=?,MailPassword=?,YourMailID=?,Port=?,PurcGSTManual=?,ApplyTounchGoldSale=?,ApplyTounchGoldPurc=?,SaleFormula=?,PurchaseFormula=?,AllowNegSale=?,ChangeGoldRate=?,ChangeGoldWt=?,EnableBarCode=?,ApplyWastageGoldPur=? ,ApplyWastageGoldSale=? WHERE Company_Code=?"
             CurrCmd.Parameters.Clear()
             AddSetupBoxValues()
-            CurrCmd.Parameters.AddWithValue("@Company_Code", CStr(CompCode))
+            CurrCmd.Parameters.AddWithValue("@Company_Code", CompCode)
 
         Else
             CurrCmd.CommandText = "INSERT INTO Setup_Box (STATE,BACKUP_PATH,BILL_FORMATNO,Retail_Bill_FormatNo,POP,SMTP,DisplayName,YourID,MailPassword,YourMailID,Port,PurcGSTManual,ApplyTounchGoldSale,ApplyTounchGoldPurc,SaleFormula,PurchaseFormula,AllowNegSale,ChangeGoldRate,ChangeGoldWt,EnableBarCode,ApplyWastageGoldPur,ApplyWastageGoldSale) VALUES (?,?,?,?,?,?,? ,?,?,?,?,?,?,?,?,?,?,?,?,?,?,?)"
