@@ -1894,17 +1894,17 @@ Module MainModule
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
 
 
-        If Len(PartysPAN) < 10 Then
+        If Len(xPartyPANno) < 10 Then
             strSQL = "Select VchrDt,VchrNo,Cn_Net,TCSOn,TCSPer,TCSAmt,Pr_Name FROM Cons_Party WHERE Vtype='" & VchrType & "' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Pr_Code=? And TCSApply='Y' Order By VchrDt,VchrNo "
         Else
             strSQL = "Select VchrDt,VchrNo,Cn_Net,TCSOn,TCSPer,TCSAmt,Pr_Name FROM Cons_Party WHERE Vtype='" & VchrType & "' And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Pr_PANNo=? And TCSApply='Y' Order By VchrDt,VchrNo "
         End If
 
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
-        If Len(PartysPAN) < 10 Then
-            CurrCmd.Parameters.AddWithValue("@PartyCode", If(LCode, ""))
+        If Len(xPartyPANno) < 10 Then
+            CurrCmd.Parameters.AddWithValue("@PartyCode", If(xPrCd, ""))
         Else
-            CurrCmd.Parameters.AddWithValue("@PartyPAN", If(PartysPAN, ""))
+            CurrCmd.Parameters.AddWithValue("@PartyPAN", If(xPartyPANno, ""))
         End If
         CurrCmd.ExecuteNonQuery()
         CurrDr = CurrCmd.ExecuteReader()

@@ -164,6 +164,16 @@ Public Class RetailTests
                    f.cmdDelete.PerformClick()
                    Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
                    Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas WHERE Itm_Code='G001'")))
+                   ' TCS follows the supplier typed into the box, whose purchases this year pass 50 lakh,
+                   ' not the one the party list chose last.
+                   AddParty("SUP2", "DELHI BULLION", "006", "NEW DELHI", "")
+                   Session.Scalar("INSERT INTO Consolidate_Trn (Cno,COMPANY_CODE,VType,VchrNo,VchrDt,Fin_Yr,Pr_Code,Cn_Net,TCSApply) VALUES ('TCS1','001','PURCHASE INVOICE','B-1',?,?,'SUP2',6000000,'Y')", New Date(2026, 6, 1), FinYear)
+                   LCode = "SUP1"
+                   f.txtCsCode.Text = "SUP2"
+                   Hit(f, "txtCsCode_KeyPress")
+                   f.txtInvAmt.Text = "72100"
+                   f.GetType().GetMethod("CheckTCS", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, Nothing)
+                   Assert.Equal("72.1", f.txtTCSAmt.Text)
                    Ui.CloseAll()
                End Sub)
     End Sub
