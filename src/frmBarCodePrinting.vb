@@ -50,9 +50,10 @@ Public Class frmBarCodePrinting
 
         Dim mBC As String
         ' Str gives non-negative numbers a leading space, so code 12, gross 5.5, net 5 and karat
-        ' 22 join as " 12 5.5 5 22", which becomes "125.5522".
+        ' 22 join as " 12 5.5 5 22", which becomes "12-5.5-5-22". The dashes keep code 1 at 25.5 g
+        ' from joining to the same barcode.
         mBC = Str(Val((dgv.Item(0, cRow).Value))) + Str(Val(dgv.Item(2, cRow).Value)) + Str(Val(dgv.Item(3, cRow).Value)) + Str(Val(dgv.Item(4, cRow).Value))
-        mBC = Replace(mBC, " ", "", 1, Compare:=vbBinaryCompare)
+        mBC = Replace(Trim(mBC), " ", "-", 1, Compare:=vbBinaryCompare)
         dgv.Item(5, cRow).Value = mBC
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         Dim mItem, mName, mSpec As String
