@@ -342,8 +342,10 @@ Partial Public Class trnSaleBarcode
 
                     FinalAmt = ItemAmount + MakingAmt + PolishAmt - IDiscount
 
+                    ' The bill discount is shared among the lines by their amounts, so the lines'
+                    ' taxable values add up to the bill's.
                     If Not Val(txtDisAmt.Text) = 0 Then
-                        FinalAmt = ItemAmount + MakingAmt + PolishAmt + Val(txtDisAmt.Text)
+                        FinalAmt = FinalAmt - Math.Round(Val(txtDisAmt.Text) * FinalAmt / (Val(txtGross.Text) + Val(txtMakingCharge.Text) + Val(txtPolishChg.Text) - Val(txtItemDiscount.Text)), 2)
                     End If
                     ' Line tax is the line amount × the GST rate. The SGST and CGST rates are half
                     ' each, so 3 gives 1.5 and 1.5.

@@ -593,6 +593,18 @@ Public Class RetailTests
                    f.cmdDelete.PerformClick()
                    Assert.Equal(0, Session.Rows("SELECT * FROM Cash_Trn").Rows.Count)
                    Ui.CloseAll()
+                   ' Lines of 80000 and 90000 again, the customer paying 174070: a bill discount of 1000 is shared
+                   ' between the lines, so their taxable values add up to the bill's 169000.
+                   f = Sale("9800000002", "SHYAM LAL")
+                   SaleLine(f, "150", "100", "SILVER")
+                   f.txtInvAmt.Text = "174070"
+                   Hit(f, "txtInvAmt_KeyPress")
+                   Assert.Equal("1000", f.txtDisAmt.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(169000.0, CDbl(Session.Scalar("SELECT CN_SGSTTaxableAmt FROM Consolidate_Trn")))
+                   Assert.Equal(169000.0, CDbl(Session.Scalar("SELECT Sum(Tr_TaxableAmt) FROM Item_Trn")))
+                   Assert.Equal(79529.41, CDbl(Session.Scalar("SELECT Tr_TaxableAmt FROM Item_Trn WHERE SLNO=1")))
+                   Ui.CloseAll()
                End Sub)
     End Sub
 
