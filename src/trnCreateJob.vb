@@ -144,37 +144,43 @@ Public Class trnCreateJob
         ' creates it through GetRefNumber.
         CurrCmd.Connection = CurrConn
         CurrCmd.Transaction = CurrTrans
-        CurrCmd.CommandText = "Select * FROM Mfgr_Jobs Where JobNo=" & Val(txtRefNo.Text) & " "
-        CurrCmd.CommandType = CommandType.Text
-        CurrCmd.ExecuteNonQuery()
-        CurrDr = CurrCmd.ExecuteReader
-        ' Whether a row with this JobNo already exists decides between UPDATE and INSERT.
-        If CurrDr.HasRows = True Then
-            CurrCmd.CommandText = "Update Mfgr_Jobs Set JobName=?, StartDate='" & xStartDate & "', MetalUsed=?, MetalWt=" & Val(txtWeight.Text) & ", Remark=?, JobClosed='N' WHERE JobNo=" & Val(txtRefNo.Text) & " "
-        Else
-            CurrCmd.CommandText = "INSERT INTO Mfgr_Jobs (JobNo, JobName, StartDate, MetalUsed, MetalWt, Remark, JobClosed) VALUES (" & Val(txtRefNo.Text) & ", ?, '" & xStartDate & "', ?, " & Val(txtWeight.Text) & ", ?, 'N') "
-        End If
-        ' The reader has to be closed before the same connection runs the UPDATE or INSERT,
-        ' because an OleDb connection allows only one open reader.
-        If CurrDr.IsClosed = False Then
-            CurrDr.Close()
-        End If
-        ' OleDb binds ? placeholders by position, not by name. These three must stay in the order
-        ' JobName, MetalUsed, Remark, which is the order of the ? marks in both the UPDATE and the
-        ' INSERT.
-        CurrCmd.Parameters.Clear()
-        CurrCmd.Parameters.AddWithValue("@JobName", txtProcess.Text)
-        CurrCmd.Parameters.AddWithValue("@MetalUsed", cmbMetal.Text)
-        CurrCmd.Parameters.AddWithValue("@Remark", txtRemark.Text)
-        CurrCmd.CommandType = CommandType.Text
-        CurrCmd.ExecuteNonQuery()
-        CurrCmd.Parameters.Clear()
-        Flag = 3
-        CurrTrans.Commit()
-        MsgBox("The PROCESS has been saved.")
-        CurrConn.Close()
-        ' After a save the form is cleared and given the next new job number.
-        cmdAdd_Click(sender, e)
+        Try
+            CurrCmd.CommandText = "Select * FROM Mfgr_Jobs Where JobNo=" & Val(txtRefNo.Text) & " "
+            CurrCmd.CommandType = CommandType.Text
+            CurrCmd.ExecuteNonQuery()
+            CurrDr = CurrCmd.ExecuteReader
+            ' Whether a row with this JobNo already exists decides between UPDATE and INSERT.
+            If CurrDr.HasRows = True Then
+                CurrCmd.CommandText = "Update Mfgr_Jobs Set JobName=?, StartDate='" & xStartDate & "', MetalUsed=?, MetalWt=" & Val(txtWeight.Text) & ", Remark=?, JobClosed='N' WHERE JobNo=" & Val(txtRefNo.Text) & " "
+            Else
+                CurrCmd.CommandText = "INSERT INTO Mfgr_Jobs (JobNo, JobName, StartDate, MetalUsed, MetalWt, Remark, JobClosed) VALUES (" & Val(txtRefNo.Text) & ", ?, '" & xStartDate & "', ?, " & Val(txtWeight.Text) & ", ?, 'N') "
+            End If
+            ' The reader has to be closed before the same connection runs the UPDATE or INSERT,
+            ' because an OleDb connection allows only one open reader.
+            If CurrDr.IsClosed = False Then
+                CurrDr.Close()
+            End If
+            ' OleDb binds ? placeholders by position, not by name. These three must stay in the order
+            ' JobName, MetalUsed, Remark, which is the order of the ? marks in both the UPDATE and the
+            ' INSERT.
+            CurrCmd.Parameters.Clear()
+            CurrCmd.Parameters.AddWithValue("@JobName", txtProcess.Text)
+            CurrCmd.Parameters.AddWithValue("@MetalUsed", cmbMetal.Text)
+            CurrCmd.Parameters.AddWithValue("@Remark", txtRemark.Text)
+            CurrCmd.CommandType = CommandType.Text
+            CurrCmd.ExecuteNonQuery()
+            CurrCmd.Parameters.Clear()
+            Flag = 3
+            CurrTrans.Commit()
+            MsgBox("The PROCESS has been saved.")
+            CurrConn.Close()
+            ' After a save the form is cleared and given the next new job number.
+            cmdAdd_Click(sender, e)
+        Catch ex As Exception
+            CurrTrans.Rollback()
+            CurrConn.Close()
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click

@@ -510,6 +510,17 @@ Public Class WholesaleTests
                    Assert.Equal("CHAIN MAKING", r("JobName"))
                    Assert.Equal(500.0, CDbl(r("MetalWt")))
                    Assert.Equal("N", r("JobClosed"))
+                   ' On a company database without the jobs table the save says what failed and keeps the
+                   ' entry; once Change Data has made the table, the same entry saves.
+                   Session.Scalar("DROP TABLE Mfgr_Jobs")
+                   f.txtProcess.Text = "RING MAKING"
+                   f.cmdSave.PerformClick()
+                   Assert.Single(Messages.Where(Function(m) m = "The PROCESS has been saved."))
+                   Assert.Contains(Messages, Function(m) m.Contains("Mfgr_Jobs"))
+                   Assert.Equal("RING MAKING", f.txtProcess.Text)
+                   Ui.Menu(Of MainForm)(Function(m) m.mnuChgData)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal("RING MAKING", Session.Scalar("SELECT JobName FROM Mfgr_Jobs WHERE JobNo=2"))
                    Ui.CloseAll()
                End Sub)
     End Sub
