@@ -93,38 +93,43 @@ Public Class trnRecvMfgr
         dClsDate = Format(dtpVoucherDate.Value.Date, "MM/dd/yyyy")
 
         nRow = 0
-        While nRow <= dgvProcess.Rows.Count - 1
-            Dim dBalance As Double
-            ' Only ticked rows are closed. Unticked rows are left untouched.
-            If dgvProcess.Item(0, nRow).Value = True Then
-                xProcessNo = dgvProcess.Item(1, nRow).Value
-                ' The return weight typed in column 6 is what gets stored as FinishMetalWt. Val
-                ' gives 0 for blank or non-numeric text.
-                dBalance = Val(dgvProcess.Item(6, nRow).Value)
+        Try
+            While nRow <= dgvProcess.Rows.Count - 1
+                Dim dBalance As Double
+                ' Only ticked rows are closed. Unticked rows are left untouched.
+                If dgvProcess.Item(0, nRow).Value = True Then
+                    xProcessNo = dgvProcess.Item(1, nRow).Value
+                    ' The return weight typed in column 6 is what gets stored as FinishMetalWt. Val
+                    ' gives 0 for blank or non-numeric text.
+                    dBalance = Val(dgvProcess.Item(6, nRow).Value)
 
-                If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-                strSQL = "Select * From Mfgr_Jobs WHERE Jobno=" & Val(xProcessNo) & " "
-                CurrCmd = New OleDb.OleDbCommand(strSQL, CurrConn)
-                CurrDr = CurrCmd.ExecuteReader()
-                ' The update runs only when the job number still exists in Mfgr_Jobs.
-                If CurrDr.HasRows = True Then
-                    'Update Closing Balances
+                    If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+                    strSQL = "Select * From Mfgr_Jobs WHERE Jobno=" & Val(xProcessNo) & " "
+                    CurrCmd = New OleDb.OleDbCommand(strSQL, CurrConn)
+                    CurrDr = CurrCmd.ExecuteReader()
+                    ' The update runs only when the job number still exists in Mfgr_Jobs.
+                    If CurrDr.HasRows = True Then
+                        'Update Closing Balances
 
-                    CurrCmd = New OleDb.OleDbCommand("UPDATE Mfgr_Jobs SET FinishMetalWt=" & dBalance & ",CloseDate='" & dClsDate & "',JobClosed='Y' WHERE Jobno=" & Val(xProcessNo) & " ", CurrConn)
-                    CurrCmd.ExecuteNonQuery()
+                        CurrCmd = New OleDb.OleDbCommand("UPDATE Mfgr_Jobs SET FinishMetalWt=" & dBalance & ",CloseDate='" & dClsDate & "',JobClosed='Y' WHERE Jobno=" & Val(xProcessNo) & " ", CurrConn)
+                        CurrCmd.ExecuteNonQuery()
+                    End If
+                    CurrDr.Close()
+                    CurrConn.Close()
+
+
                 End If
-                CurrDr.Close()
-                CurrConn.Close()
-
-
-            End If
-            nRow = nRow + 1
-        End While
+                nRow = nRow + 1
+            End While
 
 
 
-        ' This message appears even when no row was ticked.
-        MsgBox("Done...")
+            ' This message appears even when no row was ticked.
+            MsgBox("Done...")
+        Catch ex As Exception
+            CurrConn.Close()
+            MessageBox.Show(ex.Message)
+        End Try
 
 
     End Sub

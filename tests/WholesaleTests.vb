@@ -575,6 +575,12 @@ Public Class WholesaleTests
                    Assert.Equal("N", r.Rows(1)("JobClosed"))
                    f = Ui.Menu(Of trnRecvMfgr)(Function(m) m.mnureceiveMfgr)
                    Assert.Equal({"RING"}, f.dgvProcess.Rows.Cast(Of DataGridViewRow).Where(Function(x) x.Cells(1).Value IsNot Nothing).Select(Function(x) x.Cells(2).Value.ToString).ToArray())
+                   ' A database error while closing (here the jobs table is gone) is told to the user.
+                   Session.Scalar("DROP TABLE Mfgr_Jobs")
+                   f.dgvProcess(0, 0).Value = True
+                   f.cmdSave.PerformClick()
+                   Assert.Contains(Messages, Function(m) m.Contains("Mfgr_Jobs"))
+                   Assert.Single(Messages.Where(Function(m) m = "Done..."))
                    Ui.CloseAll()
                End Sub)
     End Sub
