@@ -510,6 +510,17 @@ Public Class WholesaleTests
                    Assert.Equal("CHAIN MAKING", r("JobName"))
                    Assert.Equal(500.0, CDbl(r("MetalWt")))
                    Assert.Equal("N", r("JobClosed"))
+                   ' On a company database without the jobs table the save says what failed and keeps the
+                   ' entry; once Change Data has made the table, the same entry saves.
+                   Session.Scalar("DROP TABLE Mfgr_Jobs")
+                   f.txtProcess.Text = "RING MAKING"
+                   f.cmdSave.PerformClick()
+                   Assert.Single(Messages.Where(Function(m) m = "The PROCESS has been saved."))
+                   Assert.Contains(Messages, Function(m) m.Contains("Mfgr_Jobs"))
+                   Assert.Equal("RING MAKING", f.txtProcess.Text)
+                   Ui.Menu(Of MainForm)(Function(m) m.mnuChgData)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal("RING MAKING", Session.Scalar("SELECT JobName FROM Mfgr_Jobs WHERE JobNo=2"))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -564,6 +575,12 @@ Public Class WholesaleTests
                    Assert.Equal("N", r.Rows(1)("JobClosed"))
                    f = Ui.Menu(Of trnRecvMfgr)(Function(m) m.mnureceiveMfgr)
                    Assert.Equal({"RING"}, f.dgvProcess.Rows.Cast(Of DataGridViewRow).Where(Function(x) x.Cells(1).Value IsNot Nothing).Select(Function(x) x.Cells(2).Value.ToString).ToArray())
+                   ' A database error while closing (here the jobs table is gone) is told to the user.
+                   Session.Scalar("DROP TABLE Mfgr_Jobs")
+                   f.dgvProcess(0, 0).Value = True
+                   f.cmdSave.PerformClick()
+                   Assert.Contains(Messages, Function(m) m.Contains("Mfgr_Jobs"))
+                   Assert.Single(Messages.Where(Function(m) m = "Done..."))
                    Ui.CloseAll()
                End Sub)
     End Sub
