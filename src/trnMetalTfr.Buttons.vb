@@ -46,11 +46,6 @@ Partial Public Class trnMetalTfr
                 xControlNo = FinYear & txtCsCode.Text & UCase(txtVoucherNo.Text) & "STFR"
             End If
         End If
-        If Flag = 2 Then
-            ' DeleteEntries runs before BeginTransaction below, so its Item_Trn delete and stock
-            ' restore are not part of the rollback in the Catch.
-            DeleteEntries()
-        End If
         ' The connection is reopened before BeginTransaction, and CurrCmd is given the
         ' transaction. OleDb rejects commands on a connection with a pending transaction unless
         ' they carry it.
@@ -61,6 +56,9 @@ Partial Public Class trnMetalTfr
         CurrCmd.Connection = CurrConn
         CurrCmd.Transaction = CurrTrans
         Try
+            ' An edit first deletes the old lines and restores their stock on this transaction,
+            ' so the rollback in the Catch undoes that too.
+            If Flag = 2 Then DeleteEntries()
             CurrCmd.CommandText = ("Select * FROM  Party_Mas Where Pr_Code=? ")
             CurrCmd.Parameters.Clear()
             CurrCmd.Parameters.AddWithValue("?", txtCsCode.Text)
@@ -268,8 +266,8 @@ xNext:
         Dim xQt, xReStg, xWeight, xAlloy, xCTp As Double
         Dim xBtId As Integer
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-        CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn) : CurrCmd.Parameters.AddWithValue("?", If(xControlNo, "")) : CurrCmd.ExecuteNonQuery()
-        CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn) : CurrCmd.Parameters.AddWithValue("?", If(xControlNo, "")) : CurrCmd.ExecuteNonQuery()
+        CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn, CurrTrans) : CurrCmd.Parameters.AddWithValue("?", If(xControlNo, "")) : CurrCmd.ExecuteNonQuery()
+        CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn, CurrTrans) : CurrCmd.Parameters.AddWithValue("?", If(xControlNo, "")) : CurrCmd.ExecuteNonQuery()
         Try
             ' DeleteGrid columns: 0 item code, 1 quantity, 2 weight, 3 pure weight, 4 serial, 5
             ' purity, 6 wastage, 7 restage, 8 batch id.
@@ -289,7 +287,7 @@ xNext:
                     xBtId = Val(DeleteGrid.Item(8, i).Value)
 
                     If xWeight <> 0 Then
-                        CurrCmd = New OleDbCommand("Select * FROM Item_Mas Where Itm_Code='" & xItCode & "' ", CurrConn)
+                        CurrCmd = New OleDbCommand("Select * FROM Item_Mas Where Itm_Code='" & xItCode & "' ", CurrConn, CurrTrans)
                         CurrDr = CurrCmd.ExecuteReader
                         If CurrDr.HasRows Then
                             CurrDr.Read()
@@ -299,7 +297,7 @@ xNext:
                             Dim xCBWt As Double = Math.Round(Val(CurrDr("Itm_WBal").ToString) + xWeight, 2)
                             Dim xCBPure As Double = Math.Round(Val(CurrDr("Itm_PureWt").ToString) + xPureWt, 2)
                             If CurrDr.IsClosed = False Then CurrDr.Close()
-                            CurrCmd = New OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & xCBQty & ", Itm_WBal=" & xCBWt & ",Itm_PureWt=" & xCBPure & " WHERE Itm_Code='" & xItCode & "'", CurrConn)
+                            CurrCmd = New OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & xCBQty & ", Itm_WBal=" & xCBWt & ",Itm_PureWt=" & xCBPure & " WHERE Itm_Code='" & xItCode & "'", CurrConn, CurrTrans)
                             CurrCmd.ExecuteNonQuery()
                         End If
                         CurrCmd.CommandText = "Select * FROM Batch_Trn Where BatchId=" & xBtId & " "
@@ -310,7 +308,7 @@ xNext:
                             Dim xCBWt As Double = Math.Round(Val(CurrDr("Bt_WBal").ToString) + xWeight, 2)
                             Dim xCBPure As Double = Math.Round(Val(CurrDr("Bt_PureWt").ToString) + xPureWt, 2)
                             If CurrDr.IsClosed = False Then CurrDr.Close()
-                            CurrCmd = New OleDbCommand("UPDATE Batch_Trn SET Bt_QBal=" & xCBQty & ", Bt_WBal=" & xCBWt & ",Bt_PureWt=" & xCBPure & " Where BatchId=" & xBtId & " ", CurrConn)
+                            CurrCmd = New OleDbCommand("UPDATE Batch_Trn SET Bt_QBal=" & xCBQty & ", Bt_WBal=" & xCBWt & ",Bt_PureWt=" & xCBPure & " Where BatchId=" & xBtId & " ", CurrConn, CurrTrans)
                             CurrCmd.ExecuteNonQuery()
                         End If
                     End If

@@ -176,10 +176,6 @@ Partial Public Class trnOpeningStock
                 xControlNo = FinYear & "OS" & UCase(txtVoucherNo.Text) & "OPEN"
             End If
         End If
-        ' In edit mode the voucher's old item rows are deleted and their pieces and weights taken
-        ' off the item and batch balances first, so the loop below adds them back once and not on
-        ' top of the old amounts.
-        If Flag = 2 Then DeleteEntries()
         If CurrConn.State = ConnectionState.Open Then CurrConn.Close()
         CurrConn.ConnectionString = CurrString
         CurrConn.Open()
@@ -190,6 +186,10 @@ Partial Public Class trnOpeningStock
         CurrCmd.Transaction = CurrTrans
 
         Try
+            ' In edit mode the voucher's old item rows are deleted and their pieces and weights
+            ' taken off the item and batch balances first, on this transaction, so the loop below
+            ' adds them back once and not on top of the old amounts, and a rollback undoes both.
+            If Flag = 2 Then DeleteEntries()
             CurrCmd.CommandText = "Select Cno FROM  Consolidate_Trn Where Cno='" & SqlText(xControlNo) & "' "
             CurrCmd.CommandType = CommandType.Text
             CurrCmd.ExecuteNonQuery()
@@ -351,11 +351,11 @@ Partial Public Class trnOpeningStock
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         ' Item_Trn, Ledger_Trn and Consolidate_Trn rows of the control number are removed before
         ' the balances are reduced.
-        CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno='" & SqlText(xControlNo) & "'", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno='" & SqlText(xControlNo) & "'", CurrConn, CurrTrans)
         CurrCmd.ExecuteNonQuery()
-        CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno='" & SqlText(xControlNo) & "'", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno='" & SqlText(xControlNo) & "'", CurrConn, CurrTrans)
         CurrCmd.ExecuteNonQuery()
-        CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn, CurrTrans)
         CurrCmd.Parameters.AddWithValue("?", If(xControlNo, ""))
         CurrCmd.ExecuteNonQuery()
         Try
@@ -370,7 +370,7 @@ Partial Public Class trnOpeningStock
                     xPureWt = Val(DeleteGrid.Item(3, i).Value)
                     SlNo = Val(DeleteGrid.Item(4, i).Value)
                     If Qty <> 0 Then
-                        CurrCmd = New OleDb.OleDbCommand("Select * FROM Item_Mas Where Itm_Code='" & SqlText(xCode) & "' ", CurrConn)
+                        CurrCmd = New OleDb.OleDbCommand("Select * FROM Item_Mas Where Itm_Code='" & SqlText(xCode) & "' ", CurrConn, CurrTrans)
                         CurrDr = CurrCmd.ExecuteReader()
                         Dim p As Double, q As Double, r As Double
                         If CurrDr.HasRows = True Then
@@ -382,7 +382,7 @@ Partial Public Class trnOpeningStock
                             r = Math.Round(Val(CurrDr.Item("Itm_PureWt").ToString) - xPureWt, 2)
                             If CurrDr.IsClosed = False Then CurrDr.Close()
                             CurrCmd = New OleDb.OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & p & ", Itm_WBal=" & q & ",Itm_PureWt=" & r & " " &
-                            "WHERE Itm_Code='" & SqlText(xCode) & "'", CurrConn)
+                            "WHERE Itm_Code='" & SqlText(xCode) & "'", CurrConn, CurrTrans)
                             CurrCmd.ExecuteNonQuery()
                         End If
 
@@ -397,7 +397,7 @@ Partial Public Class trnOpeningStock
                             If CurrDr.IsClosed = False Then CurrDr.Close()
                             CurrCmd = New OleDb.OleDbCommand("UPDATE Batch_Trn SET Bt_QBal=" & p & ", Bt_WBal=" & q & ",Bt_PureWt=" & r & " " & _
                                  "Where Itm_Code='" & SqlText(xCode) & "' And Pr_Code='" & SqlText(txtCsCode.Text) & "' And VchrNo='" & SqlText(txtVoucherNo.Text) & "' " & _
-                                 "And SlNo=" & SlNo & " ", CurrConn)
+                                 "And SlNo=" & SlNo & " ", CurrConn, CurrTrans)
                             CurrCmd.ExecuteNonQuery()
                         End If
                     End If
@@ -405,8 +405,8 @@ Partial Public Class trnOpeningStock
                 If CurrDr.IsClosed = False Then CurrDr.Close()
             Next
         Catch ex As Exception
-            ' No transaction wraps this method. Item_Mas and Batch_Trn rows updated before an
-            ' error stay updated, and the loop stops at the error.
+            ' Item_Mas and Batch_Trn rows updated before an error stay updated, and the loop stops
+            ' at the error.
             MsgBox(ex.Message)
         End Try
     End Sub

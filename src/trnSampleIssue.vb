@@ -510,10 +510,10 @@ Line2:
         If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
         ' Header and lines are deleted first. The stock reversal below then works only from
         ' DeleteGrid, not from the database.
-        CurrCmd = New OleDb.OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn)
+        CurrCmd = New OleDb.OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn, CurrTrans)
         CurrCmd.Parameters.AddWithValue("?", xControlNo & "")
         CurrCmd.ExecuteNonQuery()
-        CurrCmd = New OleDb.OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn)
+        CurrCmd = New OleDb.OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn, CurrTrans)
         CurrCmd.Parameters.AddWithValue("?", xControlNo & "")
         CurrCmd.ExecuteNonQuery()
 
@@ -538,7 +538,7 @@ Line2:
 
                     ' Rows with zero loaded weight move no stock.
                     If Not Qty = 0 Then
-                        CurrCmd = New OleDb.OleDbCommand("Select * FROM Item_Mas Where Itm_Code=? ", CurrConn)
+                        CurrCmd = New OleDb.OleDbCommand("Select * FROM Item_Mas Where Itm_Code=? ", CurrConn, CurrTrans)
                         CurrCmd.Parameters.AddWithValue("?", xCode & "")
                         CurrDr = CurrCmd.ExecuteReader
                         If CurrDr.HasRows = True Then
@@ -549,7 +549,7 @@ Line2:
                             xGemBal = Math.Round(Val(CurrDr.Item("Itm_GemBal").ToString) - xStone, 2)
 
                             If Not CurrDr.IsClosed Then CurrDr.Close()
-                            CurrCmd = New OleDb.OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & xItemBalPcs & ", Itm_WBal=" & xItemBalQty & ",Itm_PureWt=" & xItemBalWt & ",Itm_GemBal=" & xGemBal & " WHERE Itm_Code=?", CurrConn)
+                            CurrCmd = New OleDb.OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & xItemBalPcs & ", Itm_WBal=" & xItemBalQty & ",Itm_PureWt=" & xItemBalWt & ",Itm_GemBal=" & xGemBal & " WHERE Itm_Code=?", CurrConn, CurrTrans)
                             CurrCmd.Parameters.AddWithValue("?", xCode & "")
                             CurrCmd.ExecuteNonQuery()
                         End If
@@ -705,26 +705,25 @@ Line2:
             MsgBox("This voucher is already saved.")
             Exit Sub
         End If
-        ' A voucher that was loaded or put into Modify first has its stored header and lines
-        ' deleted and its stock reversed from DeleteGrid. The save below then rewrites the whole
-        ' voucher rather than patching rows.
-        If Flag = 2 Then DeleteEntries()
-
         ' The shared connection is reopened from CurrString before the transaction, so whatever
         ' state the lookups above left it in does not carry into the save.
         If CurrConn.State = ConnectionState.Open Then CurrConn.Close()
         CurrConn.ConnectionString = CurrString
         CurrConn.Open()
-        ' Every command in the Try reuses CurrCmd, which is bound here to the transaction. OleDb
-        ' rejects a command on a connection with a pending transaction unless that command carries
-        ' the transaction, so any new command added below must also be given CurrTrans.
+        ' The commands in the Try reuse CurrCmd, which is bound here to the transaction, or are
+        ' made with CurrTrans as in DeleteEntries. OleDb rejects a command on a connection with a
+        ' pending transaction unless that command carries the transaction, so any new command
+        ' added below must also be given CurrTrans.
         CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
         CurrCmd.Connection = CurrConn
         CurrCmd.Transaction = CurrTrans
         Dim xRefNo As String, mRecNo As Double
 
         Try
-
+            ' A voucher that was loaded or put into Modify first has its stored header and lines
+            ' deleted and its stock reversed from DeleteGrid, on this transaction. The save below
+            ' then rewrites the whole voucher rather than patching rows.
+            If Flag = 2 Then DeleteEntries()
 
             'UPDATE HEADER
             CurrCmd.Parameters.Clear()
@@ -933,8 +932,6 @@ Line2:
 
         Catch ex As Exception
 
-            ' Rollback covers only the commands run on CurrTrans after BeginTransaction; the work
-            ' done by DeleteEntries above ran before that point.
             CurrTrans.Rollback()
             CurrConn.Close()
             MessageBox.Show(ex.Message)

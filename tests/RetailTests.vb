@@ -351,6 +351,13 @@ Public Class RetailTests
                    f.txtVoucherNo.Text = "1"
                    Hit(f, "txtVoucherNo_KeyPress")
                    Assert.False(f.cmdSave.Enabled)
+                   ' A modified save that fails (its PerGm emptied) undoes the old line's delete and stock change too.
+                   f.cmdEdit.PerformClick()
+                   f.ItemGrid(8, 0).Value = ""
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                   Assert.Equal(50.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   Assert.Equal(50.0, CDbl(Session.Scalar("SELECT Bt_WBal FROM Batch_Trn")))
                    f.cmdAdd.PerformClick()
                    Assert.True(f.cmdSave.Enabled)
                    Ui.CloseAll()
@@ -586,6 +593,14 @@ Public Class RetailTests
                        Dim f = Approval(item)
                        f.txtVoucherNo.Text = "1"
                        Hit(f, "txtRefNo_KeyPress")
+                       ' A modified save that fails (its Per / Gm emptied) undoes the old line's delete and stock move too.
+                       Dim saved = CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas"))
+                       f.cmdEdit.PerformClick()
+                       f.ItemGrid(9, 0).Value = ""
+                       f.cmdSave.PerformClick()
+                       Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                       Assert.Equal(saved, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                       Hit(f, "txtRefNo_KeyPress")
                        f.cmdDelete.PerformClick()
                        Dim im = One("SELECT * FROM Item_Mas")
                        Assert.Equal(100.0, CDbl(im("Itm_WBal")))
@@ -619,6 +634,13 @@ Public Class RetailTests
                    Hit(f, "ItemGrid_KeyPress")
                    f.cmdSave.PerformClick()
                    f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   ' A modified save that fails (its PerGm emptied) undoes the old line's delete and stock return too.
+                   f.cmdEdit.PerformClick()
+                   f.ItemGrid(9, 0).Value = ""
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                   Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Hit(f, "txtVoucherNo_KeyPress")
                    f.cmdDelete.PerformClick()
                    Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
