@@ -273,7 +273,7 @@ xNext:
             ' purity, 6 wastage, 7 restage, 8 batch id.
             For i = 0 To DeleteGrid.Rows.Count - 1
                 xItCode = ""
-                If ItemGrid.Item(0, i).Value = "" Then
+                If DeleteGrid.Item(0, i).Value = "" Then
                     GoTo xNext
                 Else
                     xItCode = DeleteGrid.Item(0, i).Value

@@ -459,6 +459,14 @@ Public Class RetailTests
                    Dim im = One("SELECT * FROM Item_Mas")
                    Assert.Equal(90.0, CDbl(im("Itm_WBal")))
                    Assert.Equal(90.84, CDbl(im("Itm_PureWt")))
+                   ' Modify, remove the line and save: the removed line's metal comes back to stock.
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdEdit.PerformClick()
+                   f.ItemGrid.CurrentCell = f.ItemGrid(0, 0)
+                   f.cmdRemove.PerformClick()
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Ui.CloseAll()
                End Sub)
     End Sub
