@@ -623,6 +623,9 @@ Line2:
             End If
             CurrDr.Close()
 
+            ' FillGridItems fills rows from 0, so both grids start empty as in MoveFields.
+            ItemGrid.Rows.Clear()
+            DeleteGrid.Rows.Clear()
             FillGridItems()
             txtCsCode.Focus()
 

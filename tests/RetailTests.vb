@@ -412,6 +412,27 @@ Public Class RetailTests
                    Dim im = One("SELECT * FROM Item_Mas")
                    Assert.Equal(95.0, CDbl(im("Itm_WBal")))
                    Assert.Equal(95.42, CDbl(im("Itm_PureWt")))
+                   ' A two-line voucher 2, then voucher 1 viewed after it by number: deleting voucher 1 returns only its own 5 g.
+                   f.cmdAdd.PerformClick()
+                   f.txtCsCode.Text = "A1"
+                   Hit(f, "txtCsCode_KeyPress")
+                   For r = 0 To 1
+                       If f.ItemGrid.Rows.Count = r Then f.ItemGrid.Rows.Add()
+                       f.ItemGrid.CurrentCell = f.ItemGrid(1, r)
+                       PickFirstItem()
+                       Hit(f, "ItemGrid_KeyPress")
+                       Cells(f.ItemGrid, r, 4, "1", 5, "2", 6, "91.6", 7, "0", 8, "7000")
+                       f.ItemGrid.CurrentCell = f.ItemGrid(22, r)
+                       Hit(f, "ItemGrid_KeyPress")
+                   Next
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(91.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   f.txtVoucherNo.Text = "2"
+                   Hit(f, "txtRefNo_KeyPress")
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtRefNo_KeyPress")
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(96.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Ui.CloseAll()
                End Sub)
     End Sub
