@@ -361,6 +361,13 @@ Public Class RetailTests
                    f.txtVoucherNo.Text = "1"
                    Hit(f, "txtVoucherNo_KeyPress")
                    Assert.False(f.cmdSave.Enabled)
+                   ' A modified save that fails (its PerGm emptied) undoes the old line's delete and stock change too.
+                   f.cmdEdit.PerformClick()
+                   f.ItemGrid(8, 0).Value = ""
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                   Assert.Equal(50.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   Assert.Equal(50.0, CDbl(Session.Scalar("SELECT Bt_WBal FROM Batch_Trn")))
                    f.cmdAdd.PerformClick()
                    Assert.True(f.cmdSave.Enabled)
                    Ui.CloseAll()
@@ -415,6 +422,27 @@ Public Class RetailTests
                    Dim im = One("SELECT * FROM Item_Mas")
                    Assert.Equal(95.0, CDbl(im("Itm_WBal")))
                    Assert.Equal(95.42, CDbl(im("Itm_PureWt")))
+                   ' A two-line voucher 2, then voucher 1 viewed after it by number: deleting voucher 1 returns only its own 5 g.
+                   f.cmdAdd.PerformClick()
+                   f.txtCsCode.Text = "A1"
+                   Hit(f, "txtCsCode_KeyPress")
+                   For r = 0 To 1
+                       If f.ItemGrid.Rows.Count = r Then f.ItemGrid.Rows.Add()
+                       f.ItemGrid.CurrentCell = f.ItemGrid(1, r)
+                       PickFirstItem()
+                       Hit(f, "ItemGrid_KeyPress")
+                       Cells(f.ItemGrid, r, 4, "1", 5, "2", 6, "91.6", 7, "0", 8, "7000")
+                       f.ItemGrid.CurrentCell = f.ItemGrid(22, r)
+                       Hit(f, "ItemGrid_KeyPress")
+                   Next
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(91.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   f.txtVoucherNo.Text = "2"
+                   Hit(f, "txtRefNo_KeyPress")
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtRefNo_KeyPress")
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(96.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -462,6 +490,14 @@ Public Class RetailTests
                    Dim im = One("SELECT * FROM Item_Mas")
                    Assert.Equal(90.0, CDbl(im("Itm_WBal")))
                    Assert.Equal(90.84, CDbl(im("Itm_PureWt")))
+                   ' Modify, remove the line and save: the removed line's metal comes back to stock.
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdEdit.PerformClick()
+                   f.ItemGrid.CurrentCell = f.ItemGrid(0, 0)
+                   f.cmdRemove.PerformClick()
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -618,6 +654,14 @@ Public Class RetailTests
                        Dim f = Approval(item)
                        f.txtVoucherNo.Text = "1"
                        Hit(f, "txtRefNo_KeyPress")
+                       ' A modified save that fails (its Per / Gm emptied) undoes the old line's delete and stock move too.
+                       Dim saved = CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas"))
+                       f.cmdEdit.PerformClick()
+                       f.ItemGrid(9, 0).Value = ""
+                       f.cmdSave.PerformClick()
+                       Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                       Assert.Equal(saved, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                       Hit(f, "txtRefNo_KeyPress")
                        f.cmdDelete.PerformClick()
                        Dim im = One("SELECT * FROM Item_Mas")
                        Assert.Equal(100.0, CDbl(im("Itm_WBal")))
@@ -651,6 +695,13 @@ Public Class RetailTests
                    Hit(f, "ItemGrid_KeyPress")
                    f.cmdSave.PerformClick()
                    f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   ' A modified save that fails (its PerGm emptied) undoes the old line's delete and stock return too.
+                   f.cmdEdit.PerformClick()
+                   f.ItemGrid(9, 0).Value = ""
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                   Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Hit(f, "txtVoucherNo_KeyPress")
                    f.cmdDelete.PerformClick()
                    Assert.Equal(0, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
