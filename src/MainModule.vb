@@ -1331,6 +1331,8 @@ Module MainModule
                 CorrDr.Read()
                 xOpDrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalDr")), CorrDr("Pr_ObalDr"), 0)
                 xOpCrAmount = IIf(Not IsDBNull(CorrDr("Pr_ObalCr")), CorrDr("Pr_ObalCr"), 0)
+                dOldDrAmount = IIf(Not IsDBNull(CorrDr("Pr_CAmtDr")), CorrDr("Pr_CAmtDr"), 0)
+                dOldCrAmount = IIf(Not IsDBNull(CorrDr("Pr_CAmtCr")), CorrDr("Pr_CAmtCr"), 0)
                 If CorrDr("Pr_Under").ToString = "" Then
                     PaPaLedger = xLedgerCode
                 Else

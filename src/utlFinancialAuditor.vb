@@ -43,9 +43,12 @@ Public Class utlFinancialAuditor
             FillTable(OldLedgers, "SELECT Pr_Code,Pr_Name,Pr_CAmtDr,Pr_CAmtCr FROM Party_Mas ORDER BY Pr_Name")
             FillTable(OldGroups, "SELECT Grp_Code,Grp_Name,Grp_Dr,Grp_Cr FROM Group_Mas ORDER BY Grp_Name")
 
-            ' CorrectLedgerBalance adds each ledger's closing balance to its group, so the groups
-            ' start from zero and end as the sums of their ledgers.
+            ' CorrectLedgerBalance takes each ledger's stored closing balance off its group and adds
+            ' the new one, so the groups and the ledgers' closings start from zero and the groups
+            ' end as the sums of their ledgers.
             CurrCmd = New OleDbCommand("UPDATE Group_Mas SET Grp_Dr=0,Grp_Cr=0", CurrConn)
+            CurrCmd.ExecuteNonQuery()
+            CurrCmd = New OleDbCommand("UPDATE Party_Mas SET Pr_CAmtDr=0,Pr_CAmtCr=0", CurrConn)
             CurrCmd.ExecuteNonQuery()
 
             ProgressBar1.Visible = True
