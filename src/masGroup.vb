@@ -73,6 +73,7 @@ Public Class masGroup
         Dim xPrimSec As String
         Try
             Dim n As Integer = Grid.CurrentRow.Index 'find current row number
+            Flag = 2
             ' A DBNull cell falls back to a fixed default: "-" for name and type, "P" for level,
             ' "0" for code.
             txtName.Text = IIf(Not IsDBNull(Grid.Item(0, n).Value), Grid.Item(0, n).Value, "-")
@@ -350,8 +351,9 @@ Public Class masGroup
         End If
 
         ' The proposed code is Max(Grp_Id)+1, padded to three digits: max 41 gives "042", an empty
-        ' table gives "001", and 1233 keeps only "233". This runs on every focus and overwrites
-        ' any code already shown, including one loaded from the grid.
+        ' table gives "001", and 1233 keeps only "233". A code loaded from the grid (Flag 2) is
+        ' kept, so saving updates that group.
+        If Flag = 2 Then Exit Sub
         CurrCmd = New OleDbCommand("SELECT Max(Grp_Id) as id from Group_Mas", CurrConn)
         CurrDr = CurrCmd.ExecuteReader
         If CurrDr.HasRows Then

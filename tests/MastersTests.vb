@@ -234,6 +234,14 @@ Public Class MastersTests
                    Assert.Equal("S", r("Grp_Ps"))
                    Assert.Equal("005", r("Grp_Under"))
                    Assert.Contains("Record Save", Messages)
+                   ' A group picked from the grid keeps its code when the code box is entered, so saving updates it.
+                   Dim groups As Long = CLng(Session.Scalar("Select Count(*) from Group_Mas"))
+                   Pick(f.Grid, 0, "LOANS TO STAFF")
+                   f.txtCode.Focus()
+                   f.txtName.Text = "STAFF LOANS"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(groups, CLng(Session.Scalar("Select Count(*) from Group_Mas")))
+                   Assert.Equal("STAFF LOANS", Session.Scalar("Select Grp_Name from Group_Mas Where Grp_Code=?", r("Grp_Code")))
                    Ui.CloseAll()
                End Sub)
     End Sub
