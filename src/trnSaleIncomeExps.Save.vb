@@ -350,7 +350,7 @@ Partial Public Class trnSaleIncomeExps
         Catch ex As Exception
             MessageBox.Show(ex.Message)
             CurrCmd.Parameters.Clear()
-            CurrTrans.Rollback()
+            If CurrTrans IsNot Nothing AndAlso CurrTrans.Connection IsNot Nothing Then CurrTrans.Rollback()
             CurrConn.Close()
             Exit Sub
         End Try
