@@ -53,6 +53,7 @@ Public Class frmBackupRestore
             SqlCon.Open()
         Catch ex As Exception
             SqlString = "Data Source=" & myServerName & ";Initial Catalog=" & myDataBaseName & ";User ID=" & myUserId & ";Password=" & myPassword & ";Timeout=30;MultipleActiveResultSets=True"
+            SqlCon.ConnectionString = SqlString
             SqlCon.Open()
         End Try
 
