@@ -184,6 +184,12 @@ Public Class UtilitiesTests
                    Assert.Equal(CDbl(Session.Scalar("SELECT Sum(Pr_CAmtDr) FROM Party_Mas WHERE Grp_Code='005'")), CDbl(Session.Scalar("SELECT Grp_Dr FROM Group_Mas WHERE Grp_Code='005'")))
                    Assert.Equal({"Ledger", "P1", "0.00", "400.00"}, {f.dgv.Item(0, 0).Value, f.dgv.Item(1, 0).Value, f.dgv.Item(3, 0).Value, f.dgv.Item(5, 0).Value})
                    Assert.StartsWith("Work Done.", Ui.Messages.Last())
+                   ' Correcting the ledger again, or running the auditor again, leaves the group's total as it is.
+                   CorrectLedgerBalance("P1")
+                   Assert.Equal(CDbl(Session.Scalar("SELECT Sum(Pr_CAmtDr) FROM Party_Mas WHERE Grp_Code='005'")), CDbl(Session.Scalar("SELECT Grp_Dr FROM Group_Mas WHERE Grp_Code='005'")))
+                   f.Button2.PerformClick()
+                   Assert.Equal(CDbl(Session.Scalar("SELECT Sum(Pr_CAmtDr) FROM Party_Mas WHERE Grp_Code='005'")), CDbl(Session.Scalar("SELECT Grp_Dr FROM Group_Mas WHERE Grp_Code='005'")))
+                   Assert.Equal(400.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='P1'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -228,6 +234,10 @@ Public Class UtilitiesTests
                    Assert.False(Application.OpenForms.OfType(Of utlCheckDatabase).Any())
                    Session.Scalar("INSERT INTO Ledger_Trn (Company_Code,Cno,Vtype,Pr_Code,Vchrno,Vchrdt,Ld_AmtDr,Ld_AmtCr) VALUES ('001','J1','JOURNAL VOUCHER','CASH','1','2026-05-10',10,0)")
                    Assert.Equal("CASH", Session.Scalar("SELECT PR_NAME FROM Party_Ledger WHERE Cno='J1'"))
+                   ' The recreated Cons_Party gives a cash bill its own customer and its bill type.
+                   Session.Scalar("INSERT INTO Consolidate_Trn (Company_Code,Cno,Fin_Yr,Vtype,Pr_Code,Vchrno,Vchrdt,Cn_Net,Cn_Canc,Bill_Type) VALUES ('001','S1','2627','SALE INVOICE','CASH','000001','2026-05-10',100,'N','TI')")
+                   Session.Scalar("INSERT INTO Cash_Trn (Company_Code,Cno,Fin_Yr,Vchrno,Name) VALUES ('001','S1','2627','000001','SITA DEVI')")
+                   Assert.Equal({"SITA DEVI", "TI"}, Session.Rows("SELECT NAME,Bill_Type FROM Cons_Party WHERE Cno='S1'").Rows.Cast(Of DataRow).SelectMany(Function(r) {r(0).ToString, r(1).ToString}))
                    Ui.CloseAll()
                End Sub)
     End Sub
