@@ -238,6 +238,10 @@ Public Class UtilitiesTests
                    Session.Scalar("INSERT INTO Consolidate_Trn (Company_Code,Cno,Fin_Yr,Vtype,Pr_Code,Vchrno,Vchrdt,Cn_Net,Cn_Canc,Bill_Type) VALUES ('001','S1','2627','SALE INVOICE','CASH','000001','2026-05-10',100,'N','TI')")
                    Session.Scalar("INSERT INTO Cash_Trn (Company_Code,Cno,Fin_Yr,Vchrno,Name) VALUES ('001','S1','2627','000001','SITA DEVI')")
                    Assert.Equal({"SITA DEVI", "TI"}, Session.Rows("SELECT NAME,Bill_Type FROM Cons_Party WHERE Cno='S1'").Rows.Cast(Of DataRow).SelectMany(Function(r) {r(0).ToString, r(1).ToString}))
+                   ' The other recreated views keep the columns the screens read through them.
+                   For Each q As String In {"SELECT BillToBill FROM Party_Detail", "SELECT User_Id FROM Party_Ledger", "SELECT Bill_Type,Invoice_Type,Tr_IssFree,Tr_RecFree,Tr_Uiss,Tr_Conv,SrlNo FROM Print_File", "SELECT Company_Code FROM BankAccountMas_Detail"}
+                       Session.Rows(q)
+                   Next
                    Ui.CloseAll()
                End Sub)
     End Sub

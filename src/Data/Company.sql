@@ -848,8 +848,8 @@ CREATE TABLE Zone_Mas (
 -- ---------------------------------------------------------------------------------------------
 -- Views (Access saved queries). utlCheckDatabase (menu only) drops and re-creates these with its
 -- own CREATE VIEW text; here they are that text in SQLite form, created beforehand because the
--- ordinary screens read them. Columns the code reads through a view although utlCheckDatabase's
--- text lacks them are added at the end of the select list, each marked "read by the code".
+-- ordinary screens read them. Columns the code reads through a view, which utlCheckDatabase also
+-- lists at the end of its select list, are at the end here too, each marked "read by the code".
 -- ---------------------------------------------------------------------------------------------
 
 CREATE VIEW BankAccountMas_Detail AS SELECT BankAccount_Mas.AccountNo, BankAccount_Mas.AccountDate, Party_Mas.PR_NAME, Party_Mas.PR_ADDRESS, BankAccount_Mas.MoneyPaid, BankAccount_Mas.Trn_Type, Party_Mas.PR_PHONE, Party_Mas.CITY_NAME, Party_Mas.CITY_PIN, BankAccount_Mas.Pr_Code, BankAccount_Mas.NoOfPcs, BankAccount_Mas.Weight, BankAccount_Mas.ValueOfMetal, BankAccount_Mas.InterestRate, BankAccount_Mas.Period, BankAccount_Mas.PeriodType, BankAccount_Mas.Status, BankAccount_Mas.ClosingDate, BankAccount_Mas.FirstVNo, BankAccount_Mas.Cum_Amt_Period, BankAccount_Mas.Calculation_Days, BankAccount_Mas.LastInttDate, BankAccount_Mas.NoOfInst, BankAccount_Mas.InttAmount, BankAccount_Mas.PicPath, BankAccount_Mas.ChqNo, BankAccount_Mas.ChqDate, BankAccount_Mas.BankName, BankAccount_Mas.FileCharges, BankAccount_Mas.Remark, BankAccount_Mas.Id,
