@@ -354,6 +354,7 @@ Public Class rptBalanceSheet
                     dgvGrid.Item(8, xRightSide).Value = "H"
                     xRightSide = xRightSide + 1
                 ElseIf xGrpType = "Assets" And xCheck < 0 Then
+                    xRow = Me.dgvGrid.RowCount - 1
                     If xLeftSide <= xRow Then
                         dgvGrid.Rows.Add()
                     End If
@@ -371,6 +372,7 @@ Public Class rptBalanceSheet
                     dgvGrid.Item(8, xRightSide).Value = "H"
                     xRightSide = xRightSide + 1
                 ElseIf xGrpType = "Liabilities" And xCheck < 0 Then
+                    xRow = Me.dgvGrid.RowCount - 1
                     If xLeftSide <= xRow Then
                         dgvGrid.Rows.Add()
                     End If
@@ -391,6 +393,7 @@ Public Class rptBalanceSheet
                     dgvGrid.Item(8, xRightSide).Value = "H"
                     xRightSide = xRightSide + 1
                 ElseIf xGrpType = "Liabilities" Then
+                    xRow = Me.dgvGrid.RowCount - 1
                     If xLeftSide <= xRow Then
                         dgvGrid.Rows.Add()
                     End If
@@ -467,6 +470,7 @@ Public Class rptBalanceSheet
                         xLibAsAmtD = xLibAsAmtD + xCheck
                         xRightSide = xRightSide + 1
                     ElseIf xGrpType = "Liabilities" Then
+                        xRow = Me.dgvGrid.RowCount - 1
                         If xLeftSide <= xRow Then
                             dgvGrid.Rows.Add()
                         End If
