@@ -387,10 +387,11 @@ Public Class rptGSTVchrWise
             Dim fileTemp As System.IO.FileStream = System.IO.File.OpenWrite(sPath)
             fileTemp.Close()
         Catch ex As Exception
-            blnFileOpen = False
+            blnFileOpen = True
         End Try
-        ' An existing file of that name is removed first so SaveAs writes a fresh copy.
-        If System.IO.File.Exists(sPath) Then
+        ' An existing file of that name is removed first so SaveAs writes a fresh copy, unless it
+        ' is open and cannot be written.
+        If System.IO.File.Exists(sPath) And Not blnFileOpen Then
             System.IO.File.Delete(sPath)
         End If
         Try
@@ -398,6 +399,7 @@ Public Class rptGSTVchrWise
         Catch ex As Exception
             MsgBox("The file name : " & sPath & " is already open. Please enter new name.")
             sPath = InputBox("Enter File Name")
+            oWB.SaveAs(sPath)
         End Try
         oXL.Workbooks.Open(sPath)
         oXL.Visible = True

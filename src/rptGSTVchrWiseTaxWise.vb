@@ -335,6 +335,7 @@ Public Class rptGSTVchrWiseTaxWise
         Catch ex As Exception
             MsgBox("The file name : " & sPath & " is already open. Please enter new name.")
             sPath = InputBox("Enter File Name")
+            oWB.SaveAs(sPath)
         End Try
         oXL.Workbooks.Open(sPath)
         oXL.Visible = True

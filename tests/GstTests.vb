@@ -269,6 +269,17 @@ Public Class GstTests
                                  "PURCHASE INVOICE: |P-1|RAJ TRADERS|08BBBBB1111B1Z1|8240|0|0|8000|120|120|RAJASTHAN|08 / |P-2|DELHI GEMS|07CCCCC2222C1Z2|12360|12000|360|0|0|0|DELHI|07",
                                  "DEBIT NOTE: |1|MUMBAI BUYER||309||||||MAHARASHTRA|27",
                                  "CREDIT NOTE: |1|RAJ TRADERS|08BBBBB1111B1Z1|515||||||RAJASTHAN|08"}, shown)
+                   ' The register's file is still open elsewhere: the workbook is saved under the name the user types.
+                   Dim sale = Report(Of rptGSTVchrWise)(Function(m) m.mnuGSTSale)
+                   File.Delete("SPGSTRegister2.xls")
+                   Using held As New FileStream("SPGSTRegister.xls", FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                       Ui.OnModal = Sub(box) box.Controls.OfType(Of TextBox)().First().Text = "SPGSTRegister2.xls"
+                       sale.btxExcel.PerformClick()
+                   End Using
+                   Assert.Contains("The file name : SPGSTRegister.xls is already open. Please enter new name.", Ui.Messages)
+                   Using wb As New XLWorkbook(New MemoryStream(File.ReadAllBytes("SPGSTRegister2.xls")))
+                       Assert.Equal("RAJ TRADERS", wb.Worksheet(1).Cell(2, 4).Value.ToString())
+                   End Using
                    Ui.CloseAll()
                End Sub)
     End Sub
