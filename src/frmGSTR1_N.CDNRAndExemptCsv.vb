@@ -52,8 +52,8 @@ Partial Public Class frmGSTR1_N
         Do While CurrDr.Read = True
             pGstNo = CurrDr!Pr_GstNo.ToString
             xPName = CurrDr!Pr_Name.ToString
-            ' A name holding a comma or a quote is quoted, with inner quotes doubled, so it stays
-            ' in one CSV field.
+            ' A name holding a comma or a quote is quoted, with inner quotes doubled. The header
+            ' has no name column, so the name is not written to this file.
             If xPName.IndexOfAny(New Char() {","c, """"c}) >= 0 Then xPName = """" & xPName.Replace("""", """""") & """"
             ' Upper-cased before the length check so the written GSTIN is consistent in case.
             pGstNo = UCase(pGstNo)
@@ -79,8 +79,8 @@ Partial Public Class frmGSTR1_N
             ' The document-type column is 'D' only for a debit note and 'C' otherwise.
             If xVType = "DEBIT NOTE" Then xNature = "D" Else xNature = "C"
             xDoctor = CurrDr!Cn_Doctor.ToString
-            ' The fixed prefix "GST" is put before the original invoice number, which fills both
-            ' invoice-number columns.
+            ' The fixed prefix "GST" is put before the original invoice number written in the
+            ' invoice-number column.
             xAgstInv = "GST" & CurrDr!CN_AgnstInv.ToString
             ' If the date cannot be read or formatted, the exception is swallowed. xAgstInvDt then
             ' keeps the value it had before this row: the previous note's date, or empty on the
@@ -251,46 +251,46 @@ Partial Public Class frmGSTR1_N
                     ' Str always uses '.' as the decimal point whatever the culture, and puts a
                     ' leading space before non-negative numbers.
                     xTaxableValue = Str(tSGSTAmt0 + tIGSTAmt0)
-                    strTemp = pGstNo & "," & xAgstInv & "," & xPName & ",," & xAgstInv & "," & xAgstInvDt & "," & xNature & "," & xState & ",N,Regular,"
+                    strTemp = pGstNo & "," & xAgstInv & "," & xAgstInvDt & "," & xVNo & "," & xVdt & "," & xNature & ",," & xState & ","
                     ' The rate column is written as a literal matching the bucket, not taken from
                     ' the data.
-                    strTemp = strTemp & Str(xInvAmt) & ",0," & xTaxableValue & ",N"
+                    strTemp = strTemp & Str(xInvAmt) & ",0," & xTaxableValue & ",,N"
                     objWriter.WriteLine(strTemp)
                 End If
                 If tIgstAmt_25 + tSGSTAmt_25 <> 0 Then
                     xTaxableValue = Str(tSGSTAmt_25 + tIgstAmt_25)
-                    strTemp = pGstNo & "," & xAgstInv & "," & xPName & ",," & xAgstInv & "," & xAgstInvDt & "," & xNature & "," & xState & ",N,Regular,"
-                    strTemp = strTemp & Str(xInvAmt) & ",.25," & xTaxableValue & ",N"
+                    strTemp = pGstNo & "," & xAgstInv & "," & xAgstInvDt & "," & xVNo & "," & xVdt & "," & xNature & ",," & xState & ","
+                    strTemp = strTemp & Str(xInvAmt) & ",.25," & xTaxableValue & ",,N"
                     objWriter.WriteLine(strTemp)
                 End If
                 If tIgstAmt3 + tSGSTAmt3 <> 0 Then
                     xTaxableValue = Str(tSGSTAmt3 + tIgstAmt3)
-                    strTemp = pGstNo & "," & xAgstInv & "," & xPName & ",," & xAgstInv & "," & xAgstInvDt & "," & xNature & "," & xState & ",N,Regular,"
-                    strTemp = strTemp & Str(xInvAmt) & ",3," & xTaxableValue & ",N"
+                    strTemp = pGstNo & "," & xAgstInv & "," & xAgstInvDt & "," & xVNo & "," & xVdt & "," & xNature & ",," & xState & ","
+                    strTemp = strTemp & Str(xInvAmt) & ",3," & xTaxableValue & ",,N"
                     objWriter.WriteLine(strTemp)
                 End If
                 If tIGSTAmt5 + tSGSTAmt5 <> 0 Then
                     xTaxableValue = Str(tSGSTAmt5 + tIGSTAmt5)
-                    strTemp = pGstNo & "," & xAgstInv & "," & xPName & ",," & xAgstInv & "," & xAgstInvDt & "," & xNature & "," & xState & ",N,Regular,"
-                    strTemp = strTemp & Str(xInvAmt) & ",5," & xTaxableValue & ",N"
+                    strTemp = pGstNo & "," & xAgstInv & "," & xAgstInvDt & "," & xVNo & "," & xVdt & "," & xNature & ",," & xState & ","
+                    strTemp = strTemp & Str(xInvAmt) & ",5," & xTaxableValue & ",,N"
                     objWriter.WriteLine(strTemp)
                 End If
                 If tIGSTAmt12 + tSGSTAmt12 <> 0 Then
                     xTaxableValue = Str(tSGSTAmt12 + tIGSTAmt12)
-                    strTemp = pGstNo & "," & xAgstInv & "," & xPName & ",," & xAgstInv & "," & xAgstInvDt & "," & xNature & "," & xState & ",N,Regular,"
-                    strTemp = strTemp & Str(xInvAmt) & ",12," & xTaxableValue & ",N"
+                    strTemp = pGstNo & "," & xAgstInv & "," & xAgstInvDt & "," & xVNo & "," & xVdt & "," & xNature & ",," & xState & ","
+                    strTemp = strTemp & Str(xInvAmt) & ",12," & xTaxableValue & ",,N"
                     objWriter.WriteLine(strTemp)
                 End If
                 If tIGSTAmt18 + tSGSTAmt18 <> 0 Then
                     xTaxableValue = Str(tSGSTAmt18 + tIGSTAmt18)
-                    strTemp = pGstNo & "," & xAgstInv & "," & xPName & ",," & xAgstInv & "," & xAgstInvDt & "," & xNature & "," & xState & ",N,Regular,"
-                    strTemp = strTemp & Str(xInvAmt) & ",18," & xTaxableValue & ",N"
+                    strTemp = pGstNo & "," & xAgstInv & "," & xAgstInvDt & "," & xVNo & "," & xVdt & "," & xNature & ",," & xState & ","
+                    strTemp = strTemp & Str(xInvAmt) & ",18," & xTaxableValue & ",,N"
                     objWriter.WriteLine(strTemp)
                 End If
                 If tIGSTAmt28 + tSGSTAmt28 <> 0 Then
                     xTaxableValue = Str(tSGSTAmt28 + tIGSTAmt28)
-                    strTemp = pGstNo & "," & xAgstInv & "," & xPName & ",," & xAgstInv & "," & xAgstInvDt & "," & xNature & "," & xState & ",N,Regular,"
-                    strTemp = strTemp & Str(xInvAmt) & ",28," & xTaxableValue & ",N"
+                    strTemp = pGstNo & "," & xAgstInv & "," & xAgstInvDt & "," & xVNo & "," & xVdt & "," & xNature & ",," & xState & ","
+                    strTemp = strTemp & Str(xInvAmt) & ",28," & xTaxableValue & ",,N"
                     objWriter.WriteLine(strTemp)
                 End If
             End If

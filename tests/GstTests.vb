@@ -194,6 +194,13 @@ Public Class GstTests
                    Exec("UPDATE Party_Mas SET Pr_Name='DELHI GEMS, KAROL BAGH' WHERE Pr_Code='P2'")
                    Gstr1(False)
                    Assert.Equal("07CCCCC2222C1Z2,""DELHI GEMS, KAROL BAGH"",000002,12-Apr-2026, 20600,07-DELHI,N,,Regular B2B,,3, 20000,0", csv("B2B")(2))
+                   ' A sale return converted into the return: its line fills the header's columns, the note's own number and date included.
+                   Exec("INSERT INTO Consolidate_Trn (Cno,Cdt,VType,VchrNo,VchrDt,Fin_Yr,Pr_Code,Cn_Net,Cn_Canc,Company_Code,Bill_Series,Cn_ClConv,Cn_LC,CN_AgnstInv,CN_AgnstInvDt) " &
+                        "VALUES ('CN21','4/25/2026','CREDIT NOTE','000021','4/25/2026',?,'P1',1030,'N','001','SR','Y','L','JW000001','4/10/2026')", FinYear)
+                   Exec("INSERT INTO Item_Trn (Company_Code,Cno,VType,VchrNo,VchrDt,Itm_Code,Tr_Igst,Tr_TaxableAmt,Tr_TaxAmt,Tr_Canc) VALUES ('001','CN21','CREDIT NOTE','000021','4/25/2026','1',3,1000,30,'N')")
+                   Gstr1(False)
+                   Assert.Equal({"GSTIN/UIN of Recipient,Invoice/Advance Receipt Number,Invoice/Advance Receipt date,Note/Refunt Voucher Number,Note/Refunt Voucher date,Document Type,Reason for issuing document,Place of Supply,Note/Refunt Voucher Value,Rate,Taxable Value,Cess Amount,Pre GST",
+                                 "08BBBBB1111B1Z1,GSTJW000001,10-Apr-2026,000021,25-Apr-2026,C,,08-RAJASTHAN, 1030,3, 1000,,N"}, csv("CDNR"))
                    Ui.CloseAll()
                End Sub)
     End Sub
