@@ -234,8 +234,10 @@ Public Class masGroup
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        ' The grid is reloaded even when the save failed. Rebinding resets the current row.
+        ' The grid is reloaded even when the save failed. Rebinding resets the current row; as at
+        ' load, the code box then proposes a new code until a group is picked.
         Call FillDataInGrid()
+        Flag = 0
         cmdAdd.Focus()
     End Sub
 
@@ -271,6 +273,7 @@ Public Class masGroup
             MessageBox.Show("Record Delete!")
         End If
         Call FillDataInGrid()
+        Flag = 0
     End Sub
 
     Private Sub cmdRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRefresh.Click

@@ -242,6 +242,9 @@ Public Class MastersTests
                    f.cmdSave.PerformClick()
                    Assert.Equal(groups, CLng(Session.Scalar("Select Count(*) from Group_Mas")))
                    Assert.Equal("STAFF LOANS", Session.Scalar("Select Grp_Name from Group_Mas Where Grp_Code=?", r("Grp_Code")))
+                   ' After the save reloads the grid, the code box proposes a new code again, as at load.
+                   f.txtCode.Focus()
+                   Assert.Equal(0L, CLng(Session.Scalar("Select Count(*) from Group_Mas Where Grp_Code=?", f.txtCode.Text)))
                    Ui.CloseAll()
                End Sub)
     End Sub
