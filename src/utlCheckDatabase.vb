@@ -564,7 +564,7 @@ Public Class utlCheckDatabase
         End If
 
         If DoesTableExist("Mfgr_Jobs") = False Then
-            CurrCmd = New OleDbCommand("CREATE TABLE Mfgr_Jobs (JobNo Numeric, JobName Varchar(255), StartDate DateTime, MetalUsed Varchar(50),MetalWt Numeric(18,2), Remark Varchar(100),JobClosed Varchar(1), EndDate DateTime)", CurrConn)
+            CurrCmd = New OleDbCommand("CREATE TABLE Mfgr_Jobs (JobNo Numeric, JobName Varchar(255), StartDate DateTime, MetalUsed Varchar(50),MetalWt Numeric(18,2), Remark Varchar(100),JobClosed Varchar(1), EndDate DateTime, CloseDate DateTime, FinishMetalWt Double)", CurrConn)
             CurrCmd.ExecuteNonQuery()
         End If
 

@@ -581,6 +581,14 @@ Public Class WholesaleTests
                    f.cmdSave.PerformClick()
                    Assert.Contains(Messages, Function(m) m.Contains("Mfgr_Jobs"))
                    Assert.Single(Messages.Where(Function(m) m = "Done..."))
+                   ' The table that Change Data makes takes the closing date and return weight.
+                   Ui.Menu(Of MainForm)(Function(m) m.mnuChgData)
+                   Exec("INSERT INTO Mfgr_Jobs (JobNo,JobName,StartDate,MetalUsed,MetalWt,JobClosed) VALUES (3,'BANGLE',?,'SILVER',60,'N')", New Date(2026, 5, 3))
+                   f = Ui.Menu(Of trnRecvMfgr)(Function(m) m.mnureceiveMfgr)
+                   f.dgvProcess(0, 0).Value = True
+                   f.dgvProcess(6, 0).Value = "58"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(58.0, CDbl(Session.Scalar("SELECT FinishMetalWt FROM Mfgr_Jobs WHERE JobNo=3 AND JobClosed='Y'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
