@@ -344,9 +344,15 @@ Public Class ReportsTests
 
     ''' <summary>The rows of the newest workbook the Excel stand-in saved where it shows one.</summary>
     Friend Shared Function ShownSheet() As List(Of String)
-        Threading.Thread.Sleep(800)
         Dim dir As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Excel")
-        Dim file As String = IO.Directory.GetFiles(dir).OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
+        Dim file As String
+        ' The stand-in saves a shown workbook again 300 ms after its last change, later on a busy
+        ' machine, so the newest file is read once it has not been written for a second.
+        For wait As Integer = 1 To 20
+            Threading.Thread.Sleep(800)
+            file = IO.Directory.GetFiles(dir).OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last()
+            If Date.Now - IO.File.GetLastWriteTime(file) > TimeSpan.FromSeconds(1) Then Exit For
+        Next
         Dim app As New Microsoft.Office.Interop.Excel.Application
         Dim ws As Object = app.Workbooks.Open(file).Worksheets(1)
         Dim rows As New List(Of String)
