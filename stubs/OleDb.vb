@@ -50,6 +50,9 @@ Namespace Global.System.Data.OleDb
         Friend Identity As String = ""
         Private users As Integer
         Private columnTypes As OleDbJetSql.ColumnTypes
+        ' A Jet query over a join takes INSERT and UPDATE; here an INSTEAD OF trigger on the view does that. A
+        ' view dropped and created again under its name (Update Changed Database) gets its triggers back.
+        Private ReadOnly viewTriggers As New Dictionary(Of String, List(Of String))(StringComparer.OrdinalIgnoreCase)
 
         Private Sub New(path As String)
             Key = path
@@ -208,6 +211,20 @@ Namespace Global.System.Data.OleDb
         Friend Function Run(st As OleDbJetSql.Statement, params As OleDbParameterCollection, wantRows As Boolean, ByRef affected As Integer) As OleDbDataReader
             SyncLock Gate
                 If st.Ddl Then columnTypes = Nothing
+                Dim view As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(st.Sql, "^\s*(DROP|CREATE)\s+VIEW\s+\[?(\w+)", Text.RegularExpressions.RegexOptions.IgnoreCase)
+                If view.Success AndAlso view.Groups(1).Value.ToUpperInvariant() = "DROP" Then
+                    Dim kept As New List(Of String)
+                    Using c As Global.Mono.Data.Sqlite.SqliteCommand = Sqlite.CreateCommand()
+                        c.CommandText = "SELECT sql FROM sqlite_master WHERE type='trigger' AND tbl_name=@v COLLATE NOCASE"
+                        c.Parameters.Add(New Global.Mono.Data.Sqlite.SqliteParameter("@v", view.Groups(2).Value))
+                        Using r As Global.Mono.Data.Sqlite.SqliteDataReader = c.ExecuteReader()
+                            While r.Read()
+                                kept.Add(r.GetString(0))
+                            End While
+                        End Using
+                    End Using
+                    If kept.Count > 0 Then viewTriggers(view.Groups(2).Value) = kept
+                End If
                 Using cmd As New Global.Mono.Data.Sqlite.SqliteCommand(st.Sql, Sqlite)
                     For i As Integer = 0 To st.Markers - 1
                         Dim v As Object = OleDbJetSql.ParamValue(params(i).Value, st.KeepText(i))
@@ -231,6 +248,12 @@ Namespace Global.System.Data.OleDb
                             End Using
                         Else
                             affected = cmd.ExecuteNonQuery()
+                            If view.Success AndAlso view.Groups(1).Value.ToUpperInvariant() = "CREATE" AndAlso viewTriggers.ContainsKey(view.Groups(2).Value) Then
+                                For Each trigger As String In viewTriggers(view.Groups(2).Value)
+                                    RunRaw(trigger)
+                                Next
+                                viewTriggers.Remove(view.Groups(2).Value)
+                            End If
                             Return Nothing
                         End If
                     Catch ex As Global.Mono.Data.Sqlite.SqliteException

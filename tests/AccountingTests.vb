@@ -405,6 +405,8 @@ Public Class AccountingTests
         Ui.Run(Sub()
                    Session.Start()
                    PartyWithBill("P1", "005", "SALE INVOICE", "INV1", 1000)
+                   ' Accounts are opened through the view that Update Changed Database makes again.
+                   Ui.Menu(Of MainForm)(Function(m) m.mnuChgData)
                    Dim f = Ui.Menu(Of trnLoanAcc)(Function(m) m.mnuLoanAccount)
                    Assert.Equal("000001", C(f, "txtAcNo").Text)
                    C(f, "txtCsCode").Text = "P1"
