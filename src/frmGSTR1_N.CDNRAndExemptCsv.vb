@@ -52,9 +52,6 @@ Partial Public Class frmGSTR1_N
         Do While CurrDr.Read = True
             pGstNo = CurrDr!Pr_GstNo.ToString
             xPName = CurrDr!Pr_Name.ToString
-            ' A name holding a comma or a quote is quoted, with inner quotes doubled. The header
-            ' has no name column, so the name is not written to this file.
-            If xPName.IndexOfAny(New Char() {","c, """"c}) >= 0 Then xPName = """" & xPName.Replace("""", """""") & """"
             ' Upper-cased before the length check so the written GSTIN is consistent in case.
             pGstNo = UCase(pGstNo)
             xVNo = CurrDr!VchrNo.ToString
