@@ -70,8 +70,10 @@ Partial Public Class frmGSTR1_N
 
             xVdt = (d1 & "-" & cMonth & "-" & d3)
             xInvAmt = Val(CurrDr!Cn_Net.ToString)
-            ' Place of supply is written as state code, a hyphen, then state name.
+            ' Place of supply is written as state code, a hyphen, then state name. A name holding a
+            ' comma or a quote is quoted, with inner quotes doubled, so it stays in its own column.
             xState = CurrDr!State_Code.ToString & "-" & CurrDr!State_Name.ToString
+            If xState.IndexOfAny(New Char() {","c, """"c}) >= 0 Then xState = """" & xState.Replace("""", """""") & """"
             xVType = CurrDr!VType.ToString
             ' The document-type column is 'D' only for a debit note and 'C' otherwise.
             If xVType = "DEBIT NOTE" Then xNature = "D" Else xNature = "C"

@@ -201,6 +201,10 @@ Public Class GstTests
                    Gstr1(False)
                    Assert.Equal({"GSTIN/UIN of Recipient,Invoice/Advance Receipt Number,Invoice/Advance Receipt date,Note/Refunt Voucher Number,Note/Refunt Voucher date,Document Type,Reason for issuing document,Place of Supply,Note/Refunt Voucher Value,Rate,Taxable Value,Cess Amount,Pre GST",
                                  "08BBBBB1111B1Z1,GSTJW000001,10-Apr-2026,000021,25-Apr-2026,C,,08-RAJASTHAN, 1030,3, 1000,,N"}, csv("CDNR"))
+                   ' A state name holding a comma stays in the place-of-supply field.
+                   Exec("UPDATE City_Mas SET State_Name='RAJASTHAN, WEST' WHERE City_Code='2'")
+                   Gstr1(False)
+                   Assert.Equal("08BBBBB1111B1Z1,GSTJW000001,10-Apr-2026,000021,25-Apr-2026,C,,""08-RAJASTHAN, WEST"", 1030,3, 1000,,N", csv("CDNR")(1))
                    Ui.CloseAll()
                End Sub)
     End Sub
