@@ -764,7 +764,7 @@ Public Class utlCheckDatabase
         Try
             ' Item_Trn is the driving table, so every line is kept even without a header, party or
             ' item match. Tr_HsnCode and Item_Mas.Itm_HSNCode both appear here, and the loop below
-            ' copies the second into the first.
+            ' copies the second into the first where a line has none.
             CurrCmd = New OleDbCommand("CREATE VIEW Tax_Calculator As SELECT City_Mas.State_Code, City_Mas.State_Name, Consolidate_Trn.INVOICE_TYPE, Consolidate_Trn.CN_CLCONV, Consolidate_Trn.CN_LC, Consolidate_Trn.BILL_SERIES, Consolidate_Trn.BILL_SUFIX, Consolidate_Trn.Bill_Type, Consolidate_Trn.Cn_Net, Item_Trn.COMPANY_CODE, Item_Trn.CNO, Item_Trn.VTYPE, Item_Trn.VCHRNO, Item_Trn.VCHRDT, Item_Trn.TR_QISS, Item_Trn.Tr_IssFree, Item_Trn.TR_QREC, Item_Trn.TR_RecFree, Item_Trn.TR_UISS, Item_Trn.TR_UREC, Item_Trn.TR_SP, Item_Trn.TR_CANC, Item_Trn.Tr_IGST, Item_Trn.Tr_TaxableAmt, Item_Trn.Tr_TaxAmt, Item_Trn.Tr_HsnCode, Item_Trn.RecNos, Item_Trn.Tr_Incl, Item_Trn.Tr_Dis, Item_Trn.Tr_Dis1, Item_Trn.Dis2AP, Item_Mas.Metal_Name, Party_Mas.City_Name, Party_Mas.CITY_CODE, Party_Mas.Pr_GstNo, Item_Mas.Itm_HSNCode, Item_Trn.Tr_Wiss, Item_Trn.Tr_Wrec, Item_Trn.TR_TRDCP, Item_Trn.Tr_PureWRec, Item_Trn.Tr_PureWIss FROM (((City_Mas RIGHT JOIN Party_Mas ON City_Mas.City_Code = Party_Mas.CITY_CODE) RIGHT JOIN Consolidate_Trn ON Party_Mas.PR_CODE = Consolidate_Trn.PR_CODE) RIGHT JOIN Item_Trn ON Consolidate_Trn.CNO = Item_Trn.CNO) LEFT JOIN Item_Mas ON Item_Trn.ITM_CODE = Item_Mas.ITM_CODE ", CurrConn)
             CurrCmd.ExecuteNonQuery()
         Catch ex As Exception
@@ -784,18 +784,17 @@ Public Class utlCheckDatabase
         ' reader stays open until the last item row has been processed.
         While CurrDr.Read
             strcode = CurrDr("Itm_Code").ToString
-            ' ToString turns a DBNull HSN code into an empty string. Lines of an item without a
-            ' code are therefore set to an empty string rather than left as they were.
+            ' ToString turns a DBNull HSN code into an empty string. Only lines without a code of
+            ' their own are filled, so an item without a code leaves them empty.
             StrQr = CurrDr("Itm_HsnCode").ToString
             ' OleDb binds each ? placeholder by position and ignores the names given to
             ' AddWithValue. The HSN code must therefore be added before the item code, matching
             ' the order SET then WHERE.
-            CurrCmd = New OleDbCommand("UPDATE Item_Trn SET Tr_HsnCode=? WHERE Itm_Code=? ", CurrConn)
+            CurrCmd = New OleDbCommand("UPDATE Item_Trn SET Tr_HsnCode=? WHERE Itm_Code=? And (Tr_HsnCode Is Null Or Tr_HsnCode='') ", CurrConn)
             CurrCmd.Parameters.AddWithValue("@HsnCode", StrQr)
             CurrCmd.Parameters.AddWithValue("@ItmCode", strcode)
-            ' There is no voucher-type or date filter. Every Item_Trn row with this item code is
-            ' overwritten with the current master code on every start, whatever code the line held
-            ' before.
+            ' There is no voucher-type or date filter. Every Item_Trn row with this item code and
+            ' no HSN code gets the current master code; a line's own code is kept.
             CurrCmd.ExecuteNonQuery()
         End While
         ' Closed only after the last item row has been read.

@@ -228,7 +228,11 @@ Public Class UtilitiesTests
                    Start()
                    Session.Scalar("DROP VIEW Party_Ledger")
                    Session.Scalar("DROP TABLE tblBarCode")
+                   ' Lines keep an HSN code of their own; only a line without one takes its item's code.
+                   Session.Scalar("INSERT INTO Item_Mas (Company_Code,Itm_Code,Itm_Name,Itm_HSNCode) VALUES ('001','H1','GOLD RING','7113'),('001','H2','SILVER BAR','')")
+                   Session.Scalar("INSERT INTO Item_Trn (Company_Code,Cno,Itm_Code,SlNo,Tr_HsnCode) VALUES ('001','H','H1',1,'7114'),('001','H','H1',2,''),('001','H','H2',3,'7106')")
                    Ui.Menu(Of MainForm)(Function(m) m.mnuChgData)
+                   Assert.Equal({"7114", "7113", "7106"}, Session.Rows("SELECT Tr_HsnCode FROM Item_Trn WHERE Cno='H' ORDER BY SlNo").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
                    Assert.Empty(Ui.Messages)
                    Assert.Equal(2L, Session.Scalar("SELECT Count(*) FROM sqlite_master WHERE name IN ('Party_Ledger','tblBarCode')"))
                    Assert.False(Application.OpenForms.OfType(Of utlCheckDatabase).Any())
