@@ -1586,13 +1586,15 @@ Module MainModule
             CurrCmd = New OleDbCommand("Select * From CONSOLIDATE_TRN Where (Vchrdt BETWEEN " & rFinStart & " And " & rFinEnd & ") Order by VchrDt", CurrConn)
         End If
         CurrDr = CurrCmd.ExecuteReader
-        CurrDr.Read()
-        FTDate = CurrDr("VchrDt")
+        ' The list runs month by month from the first voucher's month (the year's start when it has
+        ' none) up to March of the financial year.
+        If CurrDr.Read() Then FTDate = CurrDr("VchrDt") Else FTDate = FinStart
+        CurrDr.Close()
         NMonth = Month(FTDate)
         NYear = Year(FTDate)
-        EYear = NYear
+        EYear = Year(FinStart)
 
-        Do While CurrDr.Read
+        Do
             Dim SaleInvoice As Double = 0
             Dim SaleTax As Double = 0
             Dim CrNote As Double = 0
