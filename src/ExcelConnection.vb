@@ -12,13 +12,13 @@ Public Class ExcelConnection
             ExcelCon = New System.Data.OleDb.OleDbConnection("provider=Microsoft.Jet.OLEDB.4.0; data source='" & PrmPathExcelFile & " '; Extended Properties=Excel 8.0;")
 
             Try
-                ' A failed Open is only written to the console. The schema call below then throws,
-                ' and the outer handler closes the connection without telling the caller.
+                ' A failed Open is shown to the user. The schema call below then throws, and the
+                ' outer handler closes the connection, leaving the grid as it was.
                 ExcelCon.Open()
             Catch OleEx As System.Data.OleDb.OleDbException
-                Console.WriteLine(OleEx.Message)
+                MessageBox.Show(OleEx.Message)
             Catch Ex As System.Exception
-                Console.WriteLine(Ex.Message)
+                MessageBox.Show(Ex.Message)
             End Try
 
             Dim dt As New DataTable
