@@ -183,8 +183,8 @@ Public Class frmBackupRestore
         End Try
     End Sub
     ''' <summary>
-    ''' WITH REPLACE overwrites an existing database of that name. Errors are shown here and not
-    ''' passed back to the caller.
+    ''' WITH REPLACE overwrites an existing database of that name. Errors are passed back to the
+    ''' caller, which shows them and does not report the restore complete.
     ''' </summary>
     Public Sub RestoreDatabase(backupFilePath As String, databaseName As String, connectionString As String)
         Try
@@ -202,7 +202,7 @@ Public Class frmBackupRestore
                 MessageBox.Show("Database restored successfully!")
             End Using
         Catch ex As Exception
-            MessageBox.Show(String.Format("Error: {0}", ex.Message))
+            Throw
         End Try
     End Sub
 End Class
