@@ -1680,13 +1680,15 @@ Module MainModule
         End If
 
         CurrDr = CurrCmd.ExecuteReader
-        CurrDr.Read()
-        FTDate = DateValue(CurrDr("VchrDt"))
+        ' The list runs month by month from the first voucher's month (the year's start when it has
+        ' none) up to March of the financial year.
+        If CurrDr.Read() Then FTDate = DateValue(CurrDr("VchrDt")) Else FTDate = FinStart
+        CurrDr.Close()
         NMonth = Month(FTDate)
         NYear = Year(FTDate)
-        EYear = NYear
+        EYear = Year(FinStart)
 
-        Do While CurrDr.Read
+        Do
             Dim PurcInvoice As Double = 0
             Dim PurcTax As Double = 0
             Dim PurcReturn As Double = 0
