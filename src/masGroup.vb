@@ -328,18 +328,20 @@ Public Class masGroup
 
     ''' <summary>
     ''' The list is queried again on every focus and holds only primary groups, so a parent is
-    ''' always a primary group.
+    ''' always a primary group. The parent shown before the rebinding is shown again after it.
     ''' </summary>
     Private Sub cmbMainHead_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbMainHead.GotFocus
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
+        Dim xHead As String = cmbMainHead.Text
         Dim oDataAdapter As OleDbDataAdapter
         oDataAdapter = New OleDbDataAdapter("SELECT Grp_Name FROM Group_Mas WHERE Grp_PS='P' ORDER By Grp_Name", CurrConn)
         Dim ds As New DataSet
         oDataAdapter.Fill(ds, "Group_Mas")
         cmbMainHead.DataSource = ds.Tables("Group_Mas").DefaultView
         cmbMainHead.DisplayMember = "Grp_Name"
+        cmbMainHead.Text = xHead
     End Sub
 
     Private Sub cmbMainHead_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbMainHead.KeyPress

@@ -239,9 +239,11 @@ Public Class MastersTests
                    Pick(f.Grid, 0, "LOANS TO STAFF")
                    f.txtCode.Focus()
                    f.txtName.Text = "STAFF LOANS"
+                   f.cmbMainHead.Focus() ' its list is loaded again, and the parent shown stays
                    f.cmdSave.PerformClick()
                    Assert.Equal(groups, CLng(Session.Scalar("Select Count(*) from Group_Mas")))
                    Assert.Equal("STAFF LOANS", Session.Scalar("Select Grp_Name from Group_Mas Where Grp_Code=?", r("Grp_Code")))
+                   Assert.Equal("005", Session.Scalar("Select Grp_Under from Group_Mas Where Grp_Code=?", r("Grp_Code")))
                    ' After the save reloads the grid, the code box proposes a new code again, as at load.
                    f.txtCode.Focus()
                    Assert.Equal(0L, CLng(Session.Scalar("Select Count(*) from Group_Mas Where Grp_Code=?", f.txtCode.Text)))
