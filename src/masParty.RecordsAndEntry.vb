@@ -472,10 +472,9 @@ Partial Public Class masParty
 
     Private Sub txtAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAddress.KeyPress
         If e.KeyChar = Chr(13) Then
-            ' Removes the carriage return the Enter may leave in a multiline box and doubles
-            ' single quotes. Each further Enter doubles them again.
+            ' Removes the carriage return the Enter may leave in a multiline box. Quotes are
+            ' left as typed; Save doubles them for its SQL.
             txtAddress.Text = Replace(txtAddress.Text, Chr(13), "")
-            txtAddress.Text = Replace(txtAddress.Text, "'", "''")
             txtAddress.Text = Trim(txtAddress.Text)
             cmbCity.Select(cmbCity.Text.Length, 0)
             cmbCity.Focus()

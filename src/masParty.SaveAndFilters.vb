@@ -79,9 +79,9 @@ Partial Public Class masParty
             TCS = "N"
         End If
         If txtCode.Text = "" Then txtCode.Text = "-" Else txtCode.Text = UCase(Replace(txtCode.Text, "'", "''"))
-        If txtName.Text = "" Then txtName.Text = "-" Else txtName.Text = Replace(txtName.Text, "'", "''")
+        If txtName.Text = "" Then txtName.Text = "-"
         txtName.Text = UCase(txtName.Text)
-        If txtAddress.Text = "" Then txtAddress.Text = "-" Else txtAddress.Text = Replace(txtAddress.Text, "'", "''")
+        If txtAddress.Text = "" Then txtAddress.Text = "-"
         txtAddress.Text = Trim(UCase(txtAddress.Text))
         If txtObal.Text = "" Or Not IsNumeric(txtObal.Text) Then txtObal.Text = "0"
         If cmbCity.Text = "" Then cmbCity.Text = "-" Else cmbCity.Text = Replace(cmbCity.Text, "'", "''")
@@ -92,7 +92,7 @@ Partial Public Class masParty
         If txtLicNo.Text = "" Then txtLicNo.Text = "-" Else txtLicNo.Text = Replace(txtLicNo.Text, "'", "''")
         If txtGSTNo.Text = "" Then txtGSTNo.Text = "-" Else txtGSTNo.Text = Replace(txtGSTNo.Text, "'", "''")
         If txtEmail.Text = "" Then txtEmail.Text = "-" Else txtEmail.Text = Replace(txtEmail.Text, "'", "''")
-        If txtContact.Text = "" Then txtContact.Text = "-" Else txtContact.Text = Replace(txtContact.Text, "'", "''")
+        If txtContact.Text = "" Then txtContact.Text = "-"
         If txtMobNo.Text = "" Then txtMobNo.Text = "-" Else txtMobNo.Text = Replace(txtMobNo.Text, "'", "''")
 
         If cmbODbCr.Text = "DR" Then Dr = Val(txtObal.Text) : Cr = 0
@@ -122,7 +122,7 @@ Partial Public Class masParty
             Exit Sub
         End If
         If txtGSTNo.Text <> "" Then
-            CurrCmd = New OleDbCommand("SELECT Pr_GstNo,Pr_Name FROM Party_Mas WHERE Pr_GstNo='" & txtGSTNo.Text & "' And Pr_Name<>'" & txtName.Text & "' And Grp_Code='" & GroupCode & "'", CurrConn)
+            CurrCmd = New OleDbCommand("SELECT Pr_GstNo,Pr_Name FROM Party_Mas WHERE Pr_GstNo='" & txtGSTNo.Text & "' And Pr_Name<>'" & Replace(txtName.Text, "'", "''") & "' And Grp_Code='" & GroupCode & "'", CurrConn)
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows And Flag = 1 Then
                 CurrDr.Read()
@@ -182,13 +182,13 @@ Partial Public Class masParty
                 End If
                 If Not CurrDr.IsClosed Then CurrDr.Close()
 
-                CurrCmd = New OleDbCommand("INSERT INTO Party_Mas (Company_Code,PR_CODE,PR_NAME,PR_ADDRESS,City_Name,CITY_PIN,PR_PHONE,PR_FAX,Pr_Email,PR_OBALdr,PR_OBALcr,PR_CONT,Pr_Mobile,PR_LICENCE,Pr_GstNo,GRP_CODE,PR_PS,PR_UNDER,Pr_PanNo,Pr_AadharNo,Pr_SilverOpen,Pr_GoldOpen,Pr_SilverOpenK,Pr_GoldOpenK,Pr_ObalDrK,Pr_ObalCrK,TCSNotApply,City_Code) VALUES ('" & CompCode & "','" & txtCode.Text & "','" & txtName.Text & "','" & txtAddress.Text & "','" & cmbCity.Text & "','" & txtPin.Text & "','" & txtPhone.Text & "','" & txtFax.Text & "','" & txtEmail.Text & "','" & Dr & "','" & Cr & "','" & txtContact.Text & "','" & txtMobNo.Text & "','" & txtLicNo.Text & "','" & txtGSTNo.Text & "','" & GroupCode & "','" & pStatus & "','" & Replace(txtUnder.Text, "'", "''") & "','" & Replace(txtPanNo.Text, "'", "''") & "','" & Replace(txtAadhar.Text, "'", "''") & "'," & Val(Me.txtSilverOpen.Text) & "," & Val(Me.txtGoldOpen.Text) & "," & Val(Me.txtSilverOpenK.Text) & "," & Val(Me.txtGoldOpenK.Text) & "," & DrK & "," & CrK & ",'" & TCS & "','" & CityCode & "')", CurrConn) : CurrCmd.ExecuteNonQuery()
+                CurrCmd = New OleDbCommand("INSERT INTO Party_Mas (Company_Code,PR_CODE,PR_NAME,PR_ADDRESS,City_Name,CITY_PIN,PR_PHONE,PR_FAX,Pr_Email,PR_OBALdr,PR_OBALcr,PR_CONT,Pr_Mobile,PR_LICENCE,Pr_GstNo,GRP_CODE,PR_PS,PR_UNDER,Pr_PanNo,Pr_AadharNo,Pr_SilverOpen,Pr_GoldOpen,Pr_SilverOpenK,Pr_GoldOpenK,Pr_ObalDrK,Pr_ObalCrK,TCSNotApply,City_Code) VALUES ('" & CompCode & "','" & txtCode.Text & "','" & Replace(txtName.Text, "'", "''") & "','" & Replace(txtAddress.Text, "'", "''") & "','" & cmbCity.Text & "','" & txtPin.Text & "','" & txtPhone.Text & "','" & txtFax.Text & "','" & txtEmail.Text & "','" & Dr & "','" & Cr & "','" & Replace(txtContact.Text, "'", "''") & "','" & txtMobNo.Text & "','" & txtLicNo.Text & "','" & txtGSTNo.Text & "','" & GroupCode & "','" & pStatus & "','" & Replace(txtUnder.Text, "'", "''") & "','" & Replace(txtPanNo.Text, "'", "''") & "','" & Replace(txtAadhar.Text, "'", "''") & "'," & Val(Me.txtSilverOpen.Text) & "," & Val(Me.txtGoldOpen.Text) & "," & Val(Me.txtSilverOpenK.Text) & "," & Val(Me.txtGoldOpenK.Text) & "," & DrK & "," & CrK & ",'" & TCS & "','" & CityCode & "')", CurrConn) : CurrCmd.ExecuteNonQuery()
                 MessageBox.Show("Record Saved.")
             End If
             If Flag = 2 Then
                 If Not CurrDr.IsClosed Then CurrDr.Close()
 
-                CurrCmd = New OleDbCommand("UPDATE Party_Mas SET PR_CODE='" & txtCode.Text & "',PR_NAME='" & txtName.Text & "',PR_ADDRESS='" & txtAddress.Text & "',City_Name='" & cmbCity.Text & "',CITY_PIN='" & txtPin.Text & "',PR_PHONE='" & txtPhone.Text & "',PR_FAX='" & txtFax.Text & "',Pr_Email='" & txtEmail.Text & "',PR_OBALdr='" & Dr & "',PR_OBALcr='" & Cr & "',PR_CONT='" & txtContact.Text & "',PR_Mobile='" & txtMobNo.Text & "',PR_LICENCE='" & txtLicNo.Text & "',Pr_GstNo='" & txtGSTNo.Text & "',GRP_CODE='" & GroupCode & "',PR_PS='" & pStatus & "',PR_UNDER='" & Replace(txtUnder.Text, "'", "''") & "',Pr_PanNo='" & Replace(txtPanNo.Text, "'", "''") & "',Pr_AadharNo='" & Replace(txtAadhar.Text, "'", "''") & "',Pr_SilverOpen=" & Val(txtSilverOpen.Text) & ",Pr_GoldOpen=" & Val(txtGoldOpen.Text) & ",Pr_SilverOpenK=" & Val(txtSilverOpenK.Text) & ",Pr_GoldOpenK=" & Val(txtGoldOpenK.Text) & ",Pr_ObalDrK=" & DrK & ",Pr_ObalCrK=" & CrK & ",TCSNotApply='" & TCS & "',City_Code='" & CityCode & "' WHERE Pr_Code='" & txtCode.Text & "'", CurrConn) : CurrCmd.ExecuteNonQuery()
+                CurrCmd = New OleDbCommand("UPDATE Party_Mas SET PR_CODE='" & txtCode.Text & "',PR_NAME='" & Replace(txtName.Text, "'", "''") & "',PR_ADDRESS='" & Replace(txtAddress.Text, "'", "''") & "',City_Name='" & cmbCity.Text & "',CITY_PIN='" & txtPin.Text & "',PR_PHONE='" & txtPhone.Text & "',PR_FAX='" & txtFax.Text & "',Pr_Email='" & txtEmail.Text & "',PR_OBALdr='" & Dr & "',PR_OBALcr='" & Cr & "',PR_CONT='" & Replace(txtContact.Text, "'", "''") & "',PR_Mobile='" & txtMobNo.Text & "',PR_LICENCE='" & txtLicNo.Text & "',Pr_GstNo='" & txtGSTNo.Text & "',GRP_CODE='" & GroupCode & "',PR_PS='" & pStatus & "',PR_UNDER='" & Replace(txtUnder.Text, "'", "''") & "',Pr_PanNo='" & Replace(txtPanNo.Text, "'", "''") & "',Pr_AadharNo='" & Replace(txtAadhar.Text, "'", "''") & "',Pr_SilverOpen=" & Val(txtSilverOpen.Text) & ",Pr_GoldOpen=" & Val(txtGoldOpen.Text) & ",Pr_SilverOpenK=" & Val(txtSilverOpenK.Text) & ",Pr_GoldOpenK=" & Val(txtGoldOpenK.Text) & ",Pr_ObalDrK=" & DrK & ",Pr_ObalCrK=" & CrK & ",TCSNotApply='" & TCS & "',City_Code='" & CityCode & "' WHERE Pr_Code='" & txtCode.Text & "'", CurrConn) : CurrCmd.ExecuteNonQuery()
                 MessageBox.Show("Record Saved.")
             End If
             If GroupCode <> oGroup Then

@@ -290,6 +290,21 @@ Public Class MastersTests
                    Assert.Equal("1", r("City_Code"))
                    Assert.Equal(0.0, CDbl(r("Pr_OBalDrK")))
                    Assert.Equal(0.0, CDbl(r("Pr_SilverOpenK")))
+                   ' Quotes typed in the name and address are kept as typed, however often Enter is
+                   ' pressed in the address and though a first save is refused.
+                   f.cmdAdd.PerformClick()
+                   code = f.txtCode.Text
+                   f.txtName.Text = "D'Souza Traders"
+                   f.txtAddress.Text = "4 D'Souza Lane"
+                   Enter(f.txtAddress) : Enter(f.txtAddress)
+                   f.txtGSTNo.Text = "08ABCDE1234F1Z5"
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("The SAME TIN NO is exist with RAM LAL", Messages)
+                   f.txtGSTNo.Text = "08PQRST1234F1Z5"
+                   f.cmdSave.PerformClick()
+                   r = Session.Rows("Select * from Party_Mas Where Pr_Code=?", code).Rows(0)
+                   Assert.Equal("D'SOUZA TRADERS", r("Pr_Name"))
+                   Assert.Equal("4 D'SOUZA LANE", r("Pr_Address"))
                    Ui.CloseAll()
                End Sub)
     End Sub
