@@ -219,13 +219,9 @@ Partial Public Class masParty
                 Grid.CurrentCell = Grid.Item(c.ColumnIndex + 1, c.RowIndex)
             End If
             ' Handled stops the grid's own Enter move, so the cell moves only one step, to the
-            ' next column or wrapping to column 0 of the next row. The form then closes without
-            ' calling CorrectLedgerBalance.
+            ' next column or wrapping to column 0 of the next row. Grid_KeyPress then picks the
+            ' account or goes on to the opening balance.
             e.Handled = True
-
-            LCode = txtCode.Text
-            LName = txtName.Text
-            Me.Close()
         End If
     End Sub
 

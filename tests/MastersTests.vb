@@ -305,6 +305,10 @@ Public Class MastersTests
                    r = Session.Rows("Select * from Party_Mas Where Pr_Code=?", code).Rows(0)
                    Assert.Equal("D'SOUZA TRADERS", r("Pr_Name"))
                    Assert.Equal("4 D'SOUZA LANE", r("Pr_Address"))
+                   ' Enter on the grid of the master screen goes on to the opening balance; the screen stays open.
+                   Pick(f.Grid, 0, "OLDK")
+                   Enter(f.Grid)
+                   Assert.False(f.IsDisposed)
                    Ui.CloseAll()
                End Sub)
     End Sub
