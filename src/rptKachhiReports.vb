@@ -109,8 +109,8 @@ Public Class rptKachhiReports
         txtToDate.Text = Format(dtpToDate.Value, "dd/MM/yyyy")
     End Sub
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
-        ' Only the length is tested here, so any 10-character text passes; DateValue below raises
-        ' if it is not a real date.
+        ' Only the length is tested here; a 10-character text that is not a real date is refused
+        ' below, before DateValue reads it.
         If Len(txtFromDate.Text) <> "10" Then
             MsgBox("Enter correct date.")
             txtFromDate.Focus()
@@ -130,6 +130,7 @@ Public Class rptKachhiReports
         If SysDateFormate = "A" Then
             NewDt = d2 & "/" & d1 & "/" & d3
         End If
+        If Not IsDate(NewDt) Then MsgBox("Enter correct date.") : txtFromDate.Focus() : Exit Sub
         dtpFromDate.Value = DateValue(NewDt)
         d1 = Mid(txtToDate.Text, 1, 2)
         d2 = Mid(txtToDate.Text, 4, 2)
@@ -138,6 +139,7 @@ Public Class rptKachhiReports
         If SysDateFormate = "A" Then
             NewDt = d2 & "/" & d1 & "/" & d3
         End If
+        If Not IsDate(NewDt) Then MsgBox("Enter correct date.") : txtToDate.Focus() : Exit Sub
         dtpToDate.Value = DateValue(NewDt)
 
         ' SQL Server gets a quoted MM/dd/yyyy literal; any other database gets the date wrapped in

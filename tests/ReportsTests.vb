@@ -600,6 +600,10 @@ Public Class ReportsTests
                    s.txtToDate.Text = "31/05/2026"
                    s.cmdOk.PerformClick()
                    Assert.Equal("S1|RAM LAL|500|47500|300|10000|37800", String.Join("|", Enumerable.Range(1, 7).Select(Function(c) s.dgv(c, 0).Value)))
+                   ' A ten-character text that is no date is refused.
+                   s.txtToDate.Text = "31/02/2026"
+                   s.cmdOk.PerformClick()
+                   Assert.Equal("Enter correct date.", Messages.Last())
                    EnterOnRow(f, f.dgv, 0, "dgv_KeyPress")
                    ' Enter opens the bill in the kachhi purchase form.
                    Assert.Equal(FinYear & "RAMK1KACHHI PURCHASE", LedgerCno)
