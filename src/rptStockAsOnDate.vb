@@ -74,6 +74,8 @@ Public Class rptStockAsOnDate
             d3 = Mid(txtToDate.Text, 7, 4)
             NewDt = d1 + "/" + d2 + "/" + d3
             If SysDateFormate = "A" Then NewDt = d2 & "/" & d1 & "/" & d3
+            If Not IsDate(NewDt) Then MsgBox("Enter correct date.") : txtToDate.Focus() : Exit Sub
+            dtpToDate.Value = DateValue(NewDt)
             ' SQL Server gets a quoted MM/dd/yyyy literal; any other database type gets a
             ' DateValue() call on the picker's date.
             If DatabaseType = "SQL" Or DatabaseType = "SQLEXPRESS" Then
@@ -83,8 +85,7 @@ Public Class rptStockAsOnDate
                 ToDate = DateValue(dtpToDate.Value)
                 ToDateString = "DateValue('" & ToDate & "')"
             End If
-            ' The query date is taken from dtpToDate, not from the text box; the text is only
-            ' checked for a length of 10.
+            ' The query date is taken from dtpToDate, set above from the typed text.
             dToDate = dtpToDate.Value
             If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             strSQL = "SELECT Itm_Code,Itm_Name,Itm_Pack,Itm_Cbal FROM Item_Detail ORDER BY Itm_Name"

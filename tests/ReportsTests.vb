@@ -338,6 +338,14 @@ Public Class ReportsTests
                    Assert.Equal("GOLD RING|GMS|2.00|1.00|1.00|20.000|8.000|12.000", Cells(f.dgv, 0).Substring(0, 48))
                    f.btxExcel.PerformClick()
                    Assert.Equal("GOLD RING|GMS|2|1|1|20|8|12|0|0|0", ShownSheet()(1))
+                   ' A date typed and not entered is the one counted up to; one that is no date is refused.
+                   f.rbtAll.Checked = True
+                   f.txtToDate.Text = "01/06/2026"
+                   f.cmdOk.PerformClick()
+                   Assert.Equal("GOLD RING|GMS|3.00|2.00|1.00|25.000|10.000|15.000|0.000|0.000|0.000", Cells(f.dgv, 0))
+                   f.txtToDate.Text = "31/02/2026"
+                   f.cmdOk.PerformClick()
+                   Assert.Equal("Enter correct date.", Messages.Last())
                    Ui.CloseAll()
                End Sub)
     End Sub
