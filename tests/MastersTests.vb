@@ -239,9 +239,11 @@ Public Class MastersTests
                    Pick(f.Grid, 0, "LOANS TO STAFF")
                    f.txtCode.Focus()
                    f.txtName.Text = "STAFF LOANS"
+                   f.cmbMainHead.Focus() ' its list is loaded again, and the parent shown stays
                    f.cmdSave.PerformClick()
                    Assert.Equal(groups, CLng(Session.Scalar("Select Count(*) from Group_Mas")))
                    Assert.Equal("STAFF LOANS", Session.Scalar("Select Grp_Name from Group_Mas Where Grp_Code=?", r("Grp_Code")))
+                   Assert.Equal("005", Session.Scalar("Select Grp_Under from Group_Mas Where Grp_Code=?", r("Grp_Code")))
                    ' After the save reloads the grid, the code box proposes a new code again, as at load.
                    f.txtCode.Focus()
                    Assert.Equal(0L, CLng(Session.Scalar("Select Count(*) from Group_Mas Where Grp_Code=?", f.txtCode.Text)))
@@ -288,6 +290,25 @@ Public Class MastersTests
                    Assert.Equal("1", r("City_Code"))
                    Assert.Equal(0.0, CDbl(r("Pr_OBalDrK")))
                    Assert.Equal(0.0, CDbl(r("Pr_SilverOpenK")))
+                   ' Quotes typed in the name and address are kept as typed, however often Enter is
+                   ' pressed in the address and though a first save is refused.
+                   f.cmdAdd.PerformClick()
+                   code = f.txtCode.Text
+                   f.txtName.Text = "D'Souza Traders"
+                   f.txtAddress.Text = "4 D'Souza Lane"
+                   Enter(f.txtAddress) : Enter(f.txtAddress)
+                   f.txtGSTNo.Text = "08ABCDE1234F1Z5"
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("The SAME TIN NO is exist with RAM LAL", Messages)
+                   f.txtGSTNo.Text = "08PQRST1234F1Z5"
+                   f.cmdSave.PerformClick()
+                   r = Session.Rows("Select * from Party_Mas Where Pr_Code=?", code).Rows(0)
+                   Assert.Equal("D'SOUZA TRADERS", r("Pr_Name"))
+                   Assert.Equal("4 D'SOUZA LANE", r("Pr_Address"))
+                   ' Enter on the grid of the master screen goes on to the opening balance; the screen stays open.
+                   Pick(f.Grid, 0, "OLDK")
+                   Enter(f.Grid)
+                   Assert.False(f.IsDisposed)
                    Ui.CloseAll()
                End Sub)
     End Sub
