@@ -252,14 +252,25 @@ xNext:
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         If MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
-            DeleteEntries()
-            MessageBox.Show("Records Delete!")
+            ' The delete and the stock return share one transaction, so an error part way undoes
+            ' both and is shown instead of the success message.
+            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+            CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
+            Try
+                DeleteEntries()
+                CurrTrans.Commit()
+                MessageBox.Show("Records Delete!")
+            Catch ex As Exception
+                CurrTrans.Rollback()
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
 
     ''' <summary>
     ''' Deletes the voucher's rows, then adds each DeleteGrid row's quantity, weight and
     ''' pure weight back to its item and batch. It is the reverse of the stock step in the save.
+    ''' Its commands carry CurrTrans, and an error is passed on to the caller, which rolls back.
     ''' </summary>
     Private Sub DeleteEntries()
         Dim xItCode As String
@@ -317,7 +328,7 @@ xNext:
                 If CurrDr.IsClosed = False Then CurrDr.Close()
             Next
         Catch exp As Exception
-
+            Throw
         End Try
     End Sub
 

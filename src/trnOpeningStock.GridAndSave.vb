@@ -342,8 +342,18 @@ Partial Public Class trnOpeningStock
         A = MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1)
         ' A holds the DialogResult number, which is compared with vbYes.
         If A = vbYes Then
-            DeleteEntries()
-            MessageBox.Show("Records Delete!")
+            ' The delete and the balance changes share one transaction, so an error part way
+            ' undoes both and is shown instead of the success message.
+            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+            CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
+            Try
+                DeleteEntries()
+                CurrTrans.Commit()
+                MessageBox.Show("Records Delete!")
+            Catch ex As Exception
+                CurrTrans.Rollback()
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
 
@@ -405,9 +415,9 @@ Partial Public Class trnOpeningStock
                 If CurrDr.IsClosed = False Then CurrDr.Close()
             Next
         Catch ex As Exception
-            ' Item_Mas and Batch_Trn rows updated before an error stay updated, and the loop stops
-            ' at the error.
-            MsgBox(ex.Message)
+            ' The error goes on to the caller, whose rollback also undoes the Item_Mas and
+            ' Batch_Trn rows updated before it.
+            Throw
         End Try
     End Sub
 

@@ -518,7 +518,7 @@ Line2:
         CurrCmd.ExecuteNonQuery()
 
         Dim xStone As Double, xGemBal As Double
-        ' Any error in the loop ends it silently, leaving later rows unreversed.
+        ' An error in the loop is passed on to the caller, which rolls back the transaction.
         Try
 
             For i = 0 To (DeleteGrid.Rows.Count - 1)
@@ -560,7 +560,7 @@ Line2:
 
         Catch ex As Exception
 
-            Exit Sub
+            Throw
         End Try
     End Sub
     Private Sub txtRemark_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtRemark.KeyPress
@@ -967,9 +967,18 @@ Line2:
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         If MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             ' This deletes the header and lines of the voucher on screen and reverses its stock
-            ' from DeleteGrid; the screen is not cleared.
-            DeleteEntries()
-            MessageBox.Show("Records Delete!")
+            ' from DeleteGrid, on one transaction, so an error part way undoes both and is shown
+            ' instead of the success message; the screen is not cleared.
+            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+            CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
+            Try
+                DeleteEntries()
+                CurrTrans.Commit()
+                MessageBox.Show("Records Delete!")
+            Catch ex As Exception
+                CurrTrans.Rollback()
+                MessageBox.Show(ex.Message)
+            End Try
         End If
 
     End Sub

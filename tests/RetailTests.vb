@@ -708,6 +708,27 @@ Public Class RetailTests
                    Dim im = One("SELECT * FROM Item_Mas")
                    Assert.Equal(100.0, CDbl(im("Itm_WBal")))
                    Assert.Equal(100.0, CDbl(im("Itm_PureWt")))
+                   ' An item code with an apostrophe makes the old line's stock return fail: a modified save
+                   ' and a delete are then undone whole, and neither takes the stock out twice or says done.
+                   Session.Scalar("UPDATE Item_Mas SET Itm_Code='G''101'")
+                   f.cmdAdd.PerformClick()
+                   f.txtCsCode.Text = "K1"
+                   Hit(f, "txtCsCode_KeyPress")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Cells(f.ItemGrid, 0, 2, "GOLD", 3, "1", 4, "10", 5, "91.6", 6, "0")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(10, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   f.cmdSave.PerformClick()
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdEdit.PerformClick()
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdDelete.PerformClick()
+                   Assert.NotEqual("Records Delete!", Messages.Last())
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
