@@ -311,6 +311,7 @@ xNext:
                             CurrCmd = New OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & xCBQty & ", Itm_WBal=" & xCBWt & ",Itm_PureWt=" & xCBPure & " WHERE Itm_Code='" & xItCode & "'", CurrConn, CurrTrans)
                             CurrCmd.ExecuteNonQuery()
                         End If
+                        If CurrDr.IsClosed = False Then CurrDr.Close()
                         CurrCmd.CommandText = "Select * FROM Batch_Trn Where BatchId=" & xBtId & " "
                         CurrDr = CurrCmd.ExecuteReader
                         If CurrDr.HasRows Then

@@ -278,6 +278,8 @@ Partial Public Class trnOpeningStock
                             CurrCmd.CommandType = CommandType.Text
                             CurrCmd.ExecuteNonQuery()
                         End If
+                        ' The item reader is still open when the code is not in Item_Mas.
+                        If CurrDr.IsClosed = False Then CurrDr.Close()
                         CurrCmd.CommandText = "Select * FROM Batch_Trn Where Itm_Code='" & SqlText(xCode) & "' And Pr_Code='" & SqlText(txtCsCode.Text) & "' And VchrNo='" & SqlText(txtVoucherNo.Text) & "' " & _
                                                 "And SlNo=" & SlNo & " "
                         CurrDr = CurrCmd.ExecuteReader()
@@ -396,6 +398,7 @@ Partial Public Class trnOpeningStock
                             CurrCmd.ExecuteNonQuery()
                         End If
 
+                        If CurrDr.IsClosed = False Then CurrDr.Close()
                         CurrCmd.CommandText = "Select * FROM Batch_Trn Where Itm_Code='" & SqlText(xCode) & "' And Pr_Code='" & SqlText(txtCsCode.Text) & "' And VchrNo='" & SqlText(txtVoucherNo.Text) & "' " & _
                                                 "And SlNo=" & SlNo & " "
                         CurrDr = CurrCmd.ExecuteReader()
