@@ -303,9 +303,9 @@ Public Class utlInventoryAuditor
                         TotQ = TotQ + OutQty + IssFree
                     ElseIf trtype = "OPENING STOCK" Then
                         ' Only RecFree is divided by trcnv, by operator precedence. With INQty 10,
-                        ' RecFree 4 and trcnv 2 this adds 12. A zero RecFree adds nothing; a zero
-                        ' trcnv with a nonzero RecFree gives an infinite Double rather than an exception.
-                        CurrQ = Math.Round(CurrQ + INQty + If(RecFree = 0, 0.0, RecFree / trcnv), 2)
+                        ' RecFree 4 and trcnv 2 this adds 12. A zero RecFree adds nothing; a zero or
+                        ' empty trcnv counts as 1, so RecFree is added as it is.
+                        CurrQ = Math.Round(CurrQ + INQty + If(RecFree = 0, 0.0, RecFree / If(trcnv = 0, 1, trcnv)), 2)
                     End If
                 Loop : dr1.Close()
 
@@ -377,8 +377,9 @@ Public Class utlInventoryAuditor
                         TotQ = TotQ + OutQty + IssFree
                     ElseIf trtype = "OPENING STOCK" Then
                         ' Same precedence as the opening-stock rule in Button4_Click: only RecFree
-                        ' is divided by the conversion factor, and a zero RecFree adds nothing.
-                        CurrQ = Math.Round(CurrQ + INQty + If(RecFree = 0, 0.0, RecFree / trcnv), 2)
+                        ' is divided by the conversion factor, a zero RecFree adds nothing, and a
+                        ' zero or empty factor counts as 1.
+                        CurrQ = Math.Round(CurrQ + INQty + If(RecFree = 0, 0.0, RecFree / If(trcnv = 0, 1, trcnv)), 2)
                     End If
                 End If
             Loop
