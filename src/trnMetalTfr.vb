@@ -122,6 +122,7 @@ Partial Public Class trnMetalTfr
         cmdSave.Enabled = True
     End Sub
     Private Sub ClearFields()
+        xControlNo = ""
         txtVoucherNo.Clear()
         txtVoucherDate.Clear()
         txtCsCode.Text = ""

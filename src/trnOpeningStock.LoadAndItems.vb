@@ -54,6 +54,7 @@ Partial Public Class trnOpeningStock
         Flag = 1
     End Sub
     Private Sub ClearFields()
+        xControlNo = ""
         txtVoucherNo.Clear()
         txtVoucherDate.Clear()
         txtGross.Clear()

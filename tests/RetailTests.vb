@@ -370,6 +370,16 @@ Public Class RetailTests
                    Assert.Equal(50.0, CDbl(Session.Scalar("SELECT Bt_WBal FROM Batch_Trn")))
                    f.cmdAdd.PerformClick()
                    Assert.True(f.cmdSave.Enabled)
+                   ' That new voucher is saved as voucher 2 beside voucher 1, not over its header.
+                   f.ItemGrid.Rows.Add()
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Cells(f.ItemGrid, 0, 3, "1", 4, "10", 5, "91.6", 6, "0", 7, "7000")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(9, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Consolidate_Trn WHERE VchrNo IN ('000001','000002')").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -498,6 +508,18 @@ Public Class RetailTests
                    f.cmdRemove.PerformClick()
                    f.cmdSave.PerformClick()
                    Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' A new voucher after it is saved as voucher 2 beside voucher 1, not over its header.
+                   f.cmdAdd.PerformClick()
+                   f.txtCsCode.Text = "K1"
+                   Hit(f, "txtCsCode_KeyPress")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
+                   PickFirstItem()
+                   Hit(f, "ItemGrid_KeyPress")
+                   Cells(f.ItemGrid, 0, 2, "GOLD", 3, "1", 4, "10", 5, "91.6", 6, "0", 8, "7000")
+                   f.ItemGrid.CurrentCell = f.ItemGrid(10, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Consolidate_Trn WHERE VchrNo IN ('000001','000002')").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
