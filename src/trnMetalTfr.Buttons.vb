@@ -252,14 +252,25 @@ xNext:
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         If MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
-            DeleteEntries()
-            MessageBox.Show("Records Delete!")
+            ' The delete and the stock return share one transaction, so an error part way undoes
+            ' both and is shown instead of the success message.
+            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+            CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
+            Try
+                DeleteEntries()
+                CurrTrans.Commit()
+                MessageBox.Show("Records Delete!")
+            Catch ex As Exception
+                CurrTrans.Rollback()
+                MessageBox.Show(ex.Message)
+            End Try
         End If
     End Sub
 
     ''' <summary>
     ''' Deletes the voucher's rows, then adds each DeleteGrid row's quantity, weight and
     ''' pure weight back to its item and batch. It is the reverse of the stock step in the save.
+    ''' Its commands carry CurrTrans, and an error is passed on to the caller, which rolls back.
     ''' </summary>
     Private Sub DeleteEntries()
         Dim xItCode As String
@@ -300,6 +311,7 @@ xNext:
                             CurrCmd = New OleDbCommand("UPDATE Item_Mas SET Itm_QBal=" & xCBQty & ", Itm_WBal=" & xCBWt & ",Itm_PureWt=" & xCBPure & " WHERE Itm_Code='" & xItCode & "'", CurrConn, CurrTrans)
                             CurrCmd.ExecuteNonQuery()
                         End If
+                        If CurrDr.IsClosed = False Then CurrDr.Close()
                         CurrCmd.CommandText = "Select * FROM Batch_Trn Where BatchId=" & xBtId & " "
                         CurrDr = CurrCmd.ExecuteReader
                         If CurrDr.HasRows Then
@@ -317,7 +329,7 @@ xNext:
                 If CurrDr.IsClosed = False Then CurrDr.Close()
             Next
         Catch exp As Exception
-
+            Throw
         End Try
     End Sub
 
