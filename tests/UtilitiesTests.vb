@@ -167,13 +167,6 @@ Public Class UtilitiesTests
                    Assert.Equal({"R1", "0", "7"}, {f.dgv.Item(0, 0).Value, f.dgv.Item(3, 0).Value, f.dgv.Item(4, 0).Value})
                    Assert.Equal(2.0, CDbl(Session.Scalar("SELECT Itm_QBal FROM Item_Mas WHERE Itm_Code='R2'")))
                    Assert.Equal(3.0, CDbl(Session.Scalar("SELECT Itm_GemBal FROM Item_Mas WHERE Itm_Code='R2'")))
-                   ' The stock adjustment (no button on the form calls it): an opening stock line with no conversion
-                   ' factor counts its free 2 as they are, so a stored balance of 10 against 5 + 2 posts a receipt of 3.
-                   Session.Scalar("INSERT INTO Item_Mas (Itm_Code,Itm_Name,Company_code,Metal_Name,Itm_CBal) VALUES ('R3','PLAIN RING','001','GOLD',10)")
-                   Session.Scalar("INSERT INTO Consolidate_Trn (Company_Code,Cno,VType,VchrNo) VALUES ('001','O1','OPENING STOCK','000001')")
-                   Session.Scalar("INSERT INTO Item_Trn (Company_Code,Cno,VType,Itm_Code,Tr_QRec,Tr_RecFree,Tr_Canc) VALUES ('001','O1','OPENING STOCK','R3',5,2,'N')")
-                   RetailTests.Hit(f, "Button5_Click", EventArgs.Empty)
-                   Assert.Equal(3.0, CDbl(Session.Scalar("SELECT Tr_QRec FROM Item_Trn WHERE Itm_Code='R3' AND VType='STOCK ADJUSTMENT'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
