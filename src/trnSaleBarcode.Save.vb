@@ -320,7 +320,8 @@ Partial Public Class trnSaleBarcode
                     End If
                     ' Making charge by slab type: PCS is per piece, GM is per gram of net weight,
                     ' and % is a percent of the metal value. For example, 12% of 57708 gives
-                    ' 6924.96.
+                    ' 6924.96. A blank or other slab type gives no making charge.
+                    MakingAmt = 0
                     If xSlabType = "PCS" Then
                         MakingAmt = xMakingRate * XCQty
                     ElseIf xSlabType = "GM" Then

@@ -641,6 +641,17 @@ Public Class RetailTests
                    Assert.Equal(169000.0, CDbl(Session.Scalar("SELECT Sum(Tr_TaxableAmt) FROM Item_Trn")))
                    Assert.Equal(79529.41, CDbl(Session.Scalar("SELECT Tr_TaxableAmt FROM Item_Trn WHERE SLNO=1")))
                    Ui.CloseAll()
+                   ' A silver line with no making type after the gold line's making of 5000 is saved at
+                   ' its metal value alone, as the screen totals it.
+                   f = Sale("9800000003", "MOHAN LAL")
+                   SaleLine(f, "150", "100", "SILVER")
+                   f.ItemGrid(13, 1).Value = ""
+                   f.ItemGrid.CurrentCell = f.ItemGrid(16, 1)
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("95000", f.txtTaxableAmt.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(15000.0, CDbl(Session.Scalar("SELECT i.Tr_TaxableAmt FROM Item_Trn i, Cash_Trn c WHERE i.Cno=c.Cno AND c.Name='MOHAN LAL' AND i.SLNO=2")))
+                   Ui.CloseAll()
                End Sub)
     End Sub
 
