@@ -194,12 +194,6 @@ Public Class trnServices
 
         CName = "CASH"
         TAmount = Val(txtTotalAmount.Text)
-        ' In edit mode the old rows and ledger postings are deleted here, before the transaction
-        ' begins at the reopen below, so a rollback does not bring them back.
-        If Flag = 2 Then            '   EDIT MODE
-            Call DeleteEntries()
-            Call DeleteLedgerEntries()
-        End If
 
         Today = DateValue(CStr(System.DateTime.Now))
 
@@ -223,6 +217,12 @@ Public Class trnServices
         CurrCmd.Transaction = CurrTrans
 
         Try
+            ' In edit mode the old rows and ledger postings are deleted on this transaction, so a
+            ' failed save brings them back.
+            If Flag = 2 Then            '   EDIT MODE
+                Call DeleteEntries()
+                Call DeleteLedgerEntries()
+            End If
             If Flag = 1 Then
                 ' Cno is FinYear, CompCode, the six-digit voucher number and "SERV" joined
                 ' together. Edited bills keep the Cno loaded by MoveFields.
@@ -421,14 +421,14 @@ Public Class trnServices
         If CurrConn.State = ConnectionState.Closed Then
             CurrConn.Open()
         End If
-        CurrCmd = New OleDbCommand("Delete from Consolidate_Trn WHERE Cno=? And Vchrno=? And VType='SERVICES' And Fin_Yr=? And Company_Code=?", CurrConn)
+        CurrCmd = New OleDbCommand("Delete from Consolidate_Trn WHERE Cno=? And Vchrno=? And VType='SERVICES' And Fin_Yr=? And Company_Code=?", CurrConn, CurrTrans)
         CurrCmd.Parameters.AddWithValue("@Cno", txtCno.Text)
         CurrCmd.Parameters.AddWithValue("@VchrNo", txtVoucherNo.Text)
         CurrCmd.Parameters.AddWithValue("@FinYr", FinYear)
         CurrCmd.Parameters.AddWithValue("@CompCode", CompCode)
         CurrCmd.ExecuteNonQuery()
         ' Item rows are matched without Fin_Yr.
-        CurrCmd = New OleDbCommand("Delete from Item_Trn WHERE Cno=? And Vchrno=? And VType='SERVICE' And Company_Code=?", CurrConn)
+        CurrCmd = New OleDbCommand("Delete from Item_Trn WHERE Cno=? And Vchrno=? And VType='SERVICE' And Company_Code=?", CurrConn, CurrTrans)
         CurrCmd.Parameters.AddWithValue("@Cno", txtCno.Text)
         CurrCmd.Parameters.AddWithValue("@VchrNo", txtVoucherNo.Text)
         CurrCmd.Parameters.AddWithValue("@CompCode", CompCode)
@@ -446,7 +446,7 @@ Public Class trnServices
             If CurrConn.State = ConnectionState.Closed Then
                 CurrConn.Open()
             End If
-            CurrCmd = New OleDbCommand("Select * FROM Ledger_trn Where Cno=? and Company_Code=?", CurrConn)
+            CurrCmd = New OleDbCommand("Select * FROM Ledger_trn Where Cno=? and Company_Code=?", CurrConn, CurrTrans)
             CurrCmd.Parameters.AddWithValue("@Cno", txtCno.Text)
             CurrCmd.Parameters.AddWithValue("@CompCode", CompCode)
             CurrDr = CurrCmd.ExecuteReader
@@ -457,7 +457,7 @@ Public Class trnServices
                     LdAmtCr = Val(CurrDr("Ld_Amtcr").ToString)
                     CorrectLedgerBalance(PrCode)    'correct bal
                 End While
-                CurrCmd = New OleDbCommand("Delete FROM Ledger_Trn Where Cno=? and Company_Code=?", CurrConn)
+                CurrCmd = New OleDbCommand("Delete FROM Ledger_Trn Where Cno=? and Company_Code=?", CurrConn, CurrTrans)
                 CurrCmd.Parameters.AddWithValue("@Cno", txtCno.Text)
                 CurrCmd.Parameters.AddWithValue("@CompCode", CompCode)
                 CurrCmd.ExecuteNonQuery()

@@ -532,6 +532,14 @@ Public Class RetailTests
                    ' The bill goes to the viewer at once (an MDI child of the program's main window).
                    Assert.Equal("SERVICE CHARGES", ReportName)
                    Assert.Equal(ct("Cno"), LedgerCno)
+                   ' An edited bill whose save fails (the ledgers' table gone) keeps its old lines and postings.
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdEdit.PerformClick()
+                   Session.Scalar("DROP TABLE Party_Mas")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn WHERE VType='SERVICE'").Rows.Count)
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
