@@ -342,6 +342,9 @@ Public Class trnServices
             CurrCmd.Parameters.AddWithValue("@FinYr", FinYear)
             CurrCmd.ExecuteNonQuery()
             CurrTrans.Commit()
+            ' The two ledgers' balances are corrected again now that their postings are saved.
+            CorrectLedgerBalance("CS")
+            CorrectLedgerBalance("S005")
             Console.WriteLine("The records has been saved.")
 
             CurrConn.Close()
@@ -380,6 +383,9 @@ Public Class trnServices
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         Call DeleteEntries()
         Call DeleteLedgerEntries()
+        ' The two ledgers' balances are corrected again now that their postings are gone.
+        CorrectLedgerBalance("CS")
+        CorrectLedgerBalance("S005")
         MsgBox("Service Bill Deleted.")
         Call CmdAdd_Click(sender, e)
     End Sub

@@ -528,6 +528,8 @@ Public Class RetailTests
                    Assert.Equal("P1", One("SELECT * FROM Item_Trn WHERE VType='SERVICE'")("Itm_Code"))
                    Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Ld_AmtDr FROM Ledger_Trn WHERE Pr_Code='CS'")))
                    Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='S005'")))
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='CS'")))
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='S005'")))
                    Assert.Equal("SERVICE CHARGES", Session.Scalar("SELECT Message2 FROM Sale_Message"))
                    ' The bill goes to the viewer at once (an MDI child of the program's main window).
                    Assert.Equal("SERVICE CHARGES", ReportName)
@@ -793,6 +795,7 @@ Public Class RetailTests
                    For Each t In {"Consolidate_Trn", "Item_Trn", "Ledger_Trn"}
                        Assert.Equal(0, Session.Rows("SELECT * FROM " & t).Rows.Count)
                    Next
+                   Assert.Equal(0.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='CS'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
