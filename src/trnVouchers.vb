@@ -334,16 +334,6 @@ Public Class trnVouchers
             End If
             If Not CurrDr.IsClosed Then CurrDr.Close()
 
-            '----------------- Now delete from Ledger_Trn Table ----
-            If Flag = 2 Then
-                If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-                CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno=?", CurrConn)
-                CurrCmd.Parameters.AddWithValue("@Cno", If(xControlNo, ""))
-                '---- because after modification it does not match with the source
-                CurrCmd.ExecuteNonQuery()
-            End If
-            '---------------- End here for deleting ------------------------------------
-
             Try
                 ' The command is reused from the party lookups. It is given the reopened
                 ' connection and the new transaction, because OLE DB will not run a command
@@ -354,6 +344,18 @@ Public Class trnVouchers
                 CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
                 CurrCmd.Connection = CurrConn
                 CurrCmd.Transaction = CurrTrans
+
+                '----------------- Now delete from Ledger_Trn Table ----
+                ' A modified voucher's ledger rows are deleted on this transaction, so a failed
+                ' save brings them back.
+                If Flag = 2 Then
+                    If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+                    CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno=?", CurrConn, CurrTrans)
+                    CurrCmd.Parameters.AddWithValue("@Cno", If(xControlNo, ""))
+                    '---- because after modification it does not match with the source
+                    CurrCmd.ExecuteNonQuery()
+                End If
+                '---------------- End here for deleting ------------------------------------
                 '----------------- Now delete from FILE Table First
                 CurrCmd.Parameters.Clear()
                 ' Inside the transaction the ledger pair is always rebuilt from nothing. For a new
@@ -495,8 +497,8 @@ Public Class trnVouchers
                 CurrTrans.Commit()
                 CurrConn.Close()
 
-                ' Flag 3 marks a saved voucher. Saving again keeps xControlNo and skips the delete
-                ' outside the transaction, so the header is updated rather than inserted twice.
+                ' Flag 3 marks a saved voucher. Saving again keeps xControlNo, so the header is
+                ' updated rather than inserted twice.
                 Flag = 3
                 MsgBox("Voucher Saved...")
                 ' Balances are corrected only after the commit, for the party, the From party and

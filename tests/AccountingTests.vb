@@ -248,6 +248,12 @@ Public Class AccountingTests
                    f.cmdDelete.PerformClick()
                    Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='P1'")))
                    Assert.Equal(250.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='SALES'")))
+                   ' The first voucher modified, its save failing (the vouchers' table gone): its ledger pair stays.
+                   C(f, "txtVoucherNo").Text = "8"
+                   Key(C(f, "txtVoucherNo"))
+                   Session.Scalar("DROP TABLE Consolidate_Trn")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(2L, Session.Scalar("SELECT Count(*) FROM Ledger_Trn WHERE Cno LIKE '000008%'"))
                    Ui.CloseAll()
                End Sub)
     End Sub
