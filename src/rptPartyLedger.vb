@@ -118,8 +118,10 @@ Public Class RptPartyLedger
                     CurrDr.Read()
                     txtLcode.Text = CurrDr!Pr_Code.ToString
                     LblPrName.Text = CurrDr!Pr_Name.ToString
+                    CurrDr.Close()
                     txtFromDate.Focus()
                 Else
+                    CurrDr.Close()
                     MessageBox.Show("No Code Exist")
                     txtLcode.Clear()
                     txtLcode.Focus()
