@@ -433,19 +433,19 @@ Public Class frmGroupLedgerPrinting
                 End While
                 ' The balance before the period is the opening balance plus every earlier entry.
                 ' For example, OBalDr 500 with earlier Dr 200 and Cr 900 gives -200, shown as 200
-                ' CR. The amount goes into TtlDr or TtlCr so the period totals include it, but
-                ' only when earlier entries exist.
+                ' CR.
                 nBalance = Math.Round(LBal1 - LBal2, 2)
                 If nBalance > 0.0 Then
                     LBalType = "DR"
-                    TtlDr = TtlDr + nBalance
                 Else
                     LBalType = "CR"
                     nBalance = 0.0 - nBalance
-                    TtlCr = TtlCr + nBalance
                 End If
             End If
             If CurrDr.IsClosed = False Then CurrDr.Close()
+            ' The opening amount, from the master alone or with earlier entries, goes into TtlDr
+            ' or TtlCr so the period totals include it.
+            If LBalType = "DR" Then TtlDr = TtlDr + nBalance Else TtlCr = TtlCr + nBalance
             ' The opening row is added only when the opening balance is not zero.
             If nBalance <> 0.0 Then
                 dgv.Rows.Add()
