@@ -387,22 +387,22 @@ Partial Public Class trnSaleBarcode
         ' These four deletes run outside the Try, so a failure here reaches the click handler and
         ' the confirmation message is not shown. Stock is returned from DeleteGrid, not from
         ' Item_Trn, so removing the item rows first loses nothing the loop needs.
-        CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM Item_Trn WHERE Cno=?", CurrConn, CurrTrans)
         SetParameters(CurrCmd, xControlNo)
         CurrCmd.ExecuteNonQuery()
         CurrCmd.Parameters.Clear()
 
-        CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno=?", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM Ledger_Trn WHERE Cno=?", CurrConn, CurrTrans)
         SetParameters(CurrCmd, xControlNo)
         CurrCmd.ExecuteNonQuery()
         CurrCmd.Parameters.Clear()
 
-        CurrCmd = New OleDbCommand("DELETE FROM CONSOLIDATE_TRN WHERE Cno=?", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM CONSOLIDATE_TRN WHERE Cno=?", CurrConn, CurrTrans)
         SetParameters(CurrCmd, xControlNo)
         CurrCmd.ExecuteNonQuery()
         CurrCmd.Parameters.Clear()
 
-        CurrCmd = New OleDbCommand("DELETE FROM Cash_Trn WHERE Cno=?", CurrConn)
+        CurrCmd = New OleDbCommand("DELETE FROM Cash_Trn WHERE Cno=?", CurrConn, CurrTrans)
         SetParameters(CurrCmd, xControlNo)
         CurrCmd.ExecuteNonQuery()
         CurrCmd.Parameters.Clear()
@@ -427,7 +427,7 @@ Partial Public Class trnSaleBarcode
                     ' A row with zero weight returns no stock at all, even if it carries a
                     ' quantity or gem weight.
                     If xWt <> 0 Then
-                        CurrCmd = New OleDbCommand("Select * FROM Item_Mas Where Itm_Code=? ", CurrConn)
+                        CurrCmd = New OleDbCommand("Select * FROM Item_Mas Where Itm_Code=? ", CurrConn, CurrTrans)
                         SetParameters(CurrCmd, xItmCode)
                         CurrDr = CurrCmd.ExecuteReader()
                         CurrCmd.Parameters.Clear()
@@ -447,7 +447,7 @@ Partial Public Class trnSaleBarcode
                                 CurrDr.Close()
                             End If
                             CurrCmd = New OleDbCommand("UPDATE Item_Mas SET Itm_QBal=?, Itm_WBal=?," _
-                                                     & "Itm_PureWt=?,Itm_GemBal=? WHERE Itm_Code=?", CurrConn)
+                                                     & "Itm_PureWt=?,Itm_GemBal=? WHERE Itm_Code=?", CurrConn, CurrTrans)
                             SetParameters(CurrCmd, xReturnQty, xReturnWt, xReturnPureWt, xReturnGemWt, xItmCode)
                             CurrCmd.ExecuteNonQuery()
                             CurrCmd.Parameters.Clear()

@@ -141,12 +141,6 @@ Partial Public Class trnSaleBarcode
             MsgBox("This voucher is already saved.")
             Exit Sub
         End If
-        If Flag = 2 Then
-            ' DeleteEntries runs before BeginTransaction below, so the Rollback in the Catch does
-            ' not undo it.
-            DeleteEntries()
-        End If
-
         LinkLedger = xPartyType
 
         ' The connection is reopened so the transaction starts on a fresh connection. Every
@@ -162,6 +156,11 @@ Partial Public Class trnSaleBarcode
             ModificationEntries("MODIFY")
         End If
         Try
+            ' A modified voucher's old rows are deleted and its stock returned on this
+            ' transaction, so the Rollback in the Catch brings them back.
+            If Flag = 2 Then
+                DeleteEntries()
+            End If
             If Flag = 1 Then
                 ' New voucher numbers are left-padded to six characters, so "42" becomes "000042".
                 ' Longer input keeps only the rightmost six characters.

@@ -204,6 +204,14 @@ Public Class RetailTests
                    Assert.Equal("GIFT", One("SELECT * FROM Consolidate_Trn")("Cn_Narr"))
                    Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
                    Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' Modified again, its save failing (the customers' table gone): the bill keeps its rows and stock.
+                   Dim posted = Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count
+                   g.cmdEdit.PerformClick()
+                   Session.Scalar("DROP TABLE Customer_Mas")
+                   g.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                   Assert.Equal(posted, Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count)
+                   Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Ui.Answers.Enqueue(DialogResult.Yes)
                    g.cmdDelete.PerformClick()
                    Assert.Contains("Records Delete!", Messages)
