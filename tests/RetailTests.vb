@@ -204,6 +204,14 @@ Public Class RetailTests
                    Assert.Equal("GIFT", One("SELECT * FROM Consolidate_Trn")("Cn_Narr"))
                    Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
                    Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' Modified again, its save failing (the customers' table gone): the bill keeps its rows and stock.
+                   Dim posted = Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count
+                   g.cmdEdit.PerformClick()
+                   Session.Scalar("DROP TABLE Customer_Mas")
+                   g.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                   Assert.Equal(posted, Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count)
+                   Assert.Equal(90.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Ui.Answers.Enqueue(DialogResult.Yes)
                    g.cmdDelete.PerformClick()
                    Assert.Contains("Records Delete!", Messages)
@@ -550,10 +558,20 @@ Public Class RetailTests
                    Assert.Equal("P1", One("SELECT * FROM Item_Trn WHERE VType='SERVICE'")("Itm_Code"))
                    Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Ld_AmtDr FROM Ledger_Trn WHERE Pr_Code='CS'")))
                    Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Ld_AmtCr FROM Ledger_Trn WHERE Pr_Code='S005'")))
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='CS'")))
+                   Assert.Equal(500.0, CDbl(Session.Scalar("SELECT Pr_CAmtCr FROM Party_Mas WHERE Pr_Code='S005'")))
                    Assert.Equal("SERVICE CHARGES", Session.Scalar("SELECT Message2 FROM Sale_Message"))
                    ' The bill goes to the viewer at once (an MDI child of the program's main window).
                    Assert.Equal("SERVICE CHARGES", ReportName)
                    Assert.Equal(ct("Cno"), LedgerCno)
+                   ' An edited bill whose save fails (the ledgers' table gone) keeps its old lines and postings.
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdEdit.PerformClick()
+                   Session.Scalar("DROP TABLE Party_Mas")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn WHERE VType='SERVICE'").Rows.Count)
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -662,6 +680,17 @@ Public Class RetailTests
                    Assert.Equal(169000.0, CDbl(Session.Scalar("SELECT CN_SGSTTaxableAmt FROM Consolidate_Trn")))
                    Assert.Equal(169000.0, CDbl(Session.Scalar("SELECT Sum(Tr_TaxableAmt) FROM Item_Trn")))
                    Assert.Equal(79529.41, CDbl(Session.Scalar("SELECT Tr_TaxableAmt FROM Item_Trn WHERE SLNO=1")))
+                   Ui.CloseAll()
+                   ' A silver line with no making type after the gold line's making of 5000 is saved at
+                   ' its metal value alone, as the screen totals it.
+                   f = Sale("9800000003", "MOHAN LAL")
+                   SaleLine(f, "150", "100", "SILVER")
+                   f.ItemGrid(13, 1).Value = ""
+                   f.ItemGrid.CurrentCell = f.ItemGrid(16, 1)
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("95000", f.txtTaxableAmt.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(15000.0, CDbl(Session.Scalar("SELECT i.Tr_TaxableAmt FROM Item_Trn i, Cash_Trn c WHERE i.Cno=c.Cno AND c.Name='MOHAN LAL' AND i.SLNO=2")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -817,6 +846,7 @@ Public Class RetailTests
                    For Each t In {"Consolidate_Trn", "Item_Trn", "Ledger_Trn"}
                        Assert.Equal(0, Session.Rows("SELECT * FROM " & t).Rows.Count)
                    Next
+                   Assert.Equal(0.0, CDbl(Session.Scalar("SELECT Pr_CAmtDr FROM Party_Mas WHERE Pr_Code='CS'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
