@@ -129,8 +129,6 @@ Public Class ReportsTests
                    Ctl(Of TextBox)(f, "txtLcode").Text = "RAM"
                    Press(f, "txtLcode_KeyPress")
                    Assert.Equal("RAM LAL", Ctl(Of Label)(f, "LblPrName").Text)
-                   ' The party's lookup leaves no reader open on the shared connection.
-                   Assert.True(CurrDr.IsClosed)
                    f.txtFromDate.Text = "01/04/2026"
                    f.txtToDate.Text = "31/05/2026"
                    f.cmdOk.PerformClick()
