@@ -359,12 +359,12 @@ Public Class trnCashRecdKachhi
             If CurrDr.HasRows = True Then
                 CurrDr.Read()
                 Dim xLabourAdjusted, xFineSilverAdjusted As Double
-                ' This adds this receipt to the sale's running totals, taking an edited receipt's
-                ' old figures back first. For example, 800 labour already adjusted plus 400 now
-                ' gives 1200.
+                ' This adds this receipt to the sale's running totals, taking back first the old
+                ' figures of a receipt edited or saved again. For example, 800 labour already
+                ' adjusted plus 400 now gives 1200.
                 xLabourAdjusted = Val(CurrDr.Item("LabourAdjusted").ToString) + Val(txtClearLabour.Text)
                 xFineSilverAdjusted = Val(CurrDr.Item("FineSilverAdjusted").ToString) + Val(txtClearSilver.Text)
-                If Flag = 2 Then xLabourAdjusted = xLabourAdjusted - xOldLabour : xFineSilverAdjusted = xFineSilverAdjusted - xOldSilver
+                If Flag = 2 Or xUpdate Then xLabourAdjusted = xLabourAdjusted - xOldLabour : xFineSilverAdjusted = xFineSilverAdjusted - xOldSilver
                 CurrCmd.CommandText = "Update Consolidate_Trn" & " Set LabourAdjusted=" & xLabourAdjusted & ",FineSilverAdjusted=" & xFineSilverAdjusted & " WHERE VType='KACHHI SALE' And FIN_YR=? And VchrNo=? "
                 If CurrDr.IsClosed = False Then CurrDr.Close()
                 CurrCmd.Parameters.Clear()
