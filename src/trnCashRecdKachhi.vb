@@ -160,6 +160,14 @@ Public Class trnCashRecdKachhi
          xOldLabour = Val(txtClearLabour.Text) : xOldSilver = Val(txtClearSilver.Text)
          txtSilverRate.Text = Val(CurrDr.Item("Bhav").ToString)
 
+      Else
+         ' A number with no receipt is shown as a new one dated today, so the receipt shown
+         ' before is not saved again under it.
+         Dim xVchrNo As String = txtVoucherNo.Text
+         ClearFields()
+         txtVoucherNo.Text = xVchrNo : dtpVoucherDate.Value = Date.Now.Date
+         txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
+         xControlno = "" : xOldLabour = 0 : xOldSilver = 0
       End If : CurrDr.Close()
 
 
