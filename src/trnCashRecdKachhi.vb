@@ -57,6 +57,7 @@ Public Class trnCashRecdKachhi
       Flag = 1
       Call GetVchrNo()
       txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
+      dtpVoucherDate.Value = Date.Now.Date
       txtVoucherNo.Focus()
    End Sub
    Private Sub ClearFields()
@@ -159,7 +160,7 @@ Public Class trnCashRecdKachhi
          txtClearSilver.Text = Val(CurrDr.Item("FineSilverAdjusted").ToString)
          xOldLabour = Val(txtClearLabour.Text) : xOldSilver = Val(txtClearSilver.Text)
          txtSilverRate.Text = Val(CurrDr.Item("Bhav").ToString)
-
+         dtpVoucherDate.Value = CurrDr.Item("Vchrdt")
       Else
          ' A number with no receipt is shown as a new one dated today, so the receipt shown
          ' before is not saved again under it.

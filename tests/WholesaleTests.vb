@@ -266,6 +266,7 @@ Public Class WholesaleTests
                    f.txtAmount.Text = "520"
                    Assert.Equal("20", f.txtClearLabour.Text)
                    Assert.Equal("10", f.txtClearSilver.Text)
+                   f.dtpVoucherDate.Value = New Date(2026, 5, 2)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The Voucher has been saved.", Messages)
                    Dim r = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI'").Rows(0)
@@ -274,6 +275,33 @@ Public Class WholesaleTests
                    Dim sale = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI SALE'").Rows(0)
                    Assert.Equal(20.0, CDbl(sale("LabourAdjusted")))
                    Assert.Equal(10.0, CDbl(sale("FineSilverAdjusted")))
+                   ' On a new screen, Next from receipt 1 onto a number with no receipt shows none, and a receipt entered there is dated today.
+                   f = Ui.Menu(Of trnCashRecdKachhi)(Function(m) m.mnuCashDepositKachhi)
+                   f.cmdTop.PerformClick()
+                   f.cmdNext.PerformClick()
+                   Assert.Equal("000002", f.txtVoucherNo.Text)
+                   Assert.Equal("", f.txtAmount.Text & f.txtRefNo.Text & f.txtCsName.Text)
+                   f.txtRefNo.Text = "1"
+                   Press(f, "txtRefNo_KeyPress")
+                   f.txtSilverRate.Text = "50"
+                   f.txtAmount.Text = "50"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000002'")))
+                   ' Receipt 1, found with Top after New and saved again, keeps its date and the sale's figures stay; the next new receipt is dated today.
+                   f.cmdAdd.PerformClick()
+                   f.cmdTop.PerformClick()
+                   f.cmdSave.PerformClick()
+                   sale = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI SALE'").Rows(0)
+                   Assert.Equal(20.0, CDbl(sale("LabourAdjusted")))
+                   Assert.Equal(11.0, CDbl(sale("FineSilverAdjusted")))
+                   Assert.Equal(New Date(2026, 5, 2), CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000001'")))
+                   f.cmdAdd.PerformClick()
+                   f.txtRefNo.Text = "1"
+                   Press(f, "txtRefNo_KeyPress")
+                   f.txtSilverRate.Text = "50"
+                   f.txtAmount.Text = "50"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000003'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
