@@ -123,6 +123,8 @@ Public Class trnIssueMfgr
             CurrCmd.Parameters.AddWithValue("?", txtRefNo.Text)
         End If
         CurrDr = CurrCmd.ExecuteReader
+        ' A number with no voucher has no lines, so the lines of the voucher shown before stay out.
+        xControlNo = ""
         If CurrDr.HasRows Then
             CurrDr.Read()
             ' Flag 2 marks a voucher loaded from the database, 1 a new one from cmdAdd, 3 one just
@@ -471,7 +473,7 @@ Public Class trnIssueMfgr
 
     Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
         ' This steps the number by one rather than to the next stored voucher, so a missing number
-        ' shows no header and an empty grid.
+        ' shows an empty grid under the header shown before.
         txtRefNo.Text = Val(txtRefNo.Text) - 1
         Call MoveFields()
     End Sub
