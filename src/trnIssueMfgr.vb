@@ -385,6 +385,11 @@ Public Class trnIssueMfgr
             End If
             CurrCmd.CommandType = CommandType.Text
             CurrCmd.ExecuteNonQuery()
+            ' A voucher saved again replaces its lines, so they are not stored twice.
+            CurrCmd.CommandText = "DELETE FROM Item_Trn WHERE Cno=?"
+            CurrCmd.Parameters.Clear()
+            CurrCmd.Parameters.AddWithValue("?", xControlNo)
+            CurrCmd.ExecuteNonQuery()
 
             For RwNo = 0 To dgvIssue.Rows.Count - 1
                 Na = ""
