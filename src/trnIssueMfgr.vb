@@ -64,6 +64,9 @@ Public Class trnIssueMfgr
         DeleteGrid.Rows.Clear()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
+        ' The save reads the picker, so a new voucher starts on today, not on the date of the one
+        ' shown before.
+        dtpVoucherDate.Value = Date.Now.Date
         ClearFields()
         Flag = 1
         GetRefNo()
@@ -132,7 +135,7 @@ Public Class trnIssueMfgr
             Flag = 2
             xControlNo = CurrDr("Cno").ToString
             txtVoucherDate.Text = Format(CurrDr("Vchrdt"), "dd/MM/yyyy")
-
+            dtpVoucherDate.Value = CurrDr("Vchrdt")
 
             txtRefNo.Text = CurrDr("VchrNo").ToString
             txtCsCode.Text = CurrDr("Pr_Code").ToString

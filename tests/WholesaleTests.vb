@@ -569,6 +569,7 @@ Public Class WholesaleTests
                    Assert.Equal("SILVER PAYAL", f.dgvIssue(0, 0).Value)
                    EnterAt(f, "dgvIssue", 4, 0)
                    Assert.Equal("247.5", f.dgvIssue(4, 0).Value.ToString)
+                   f.dtpVoucherDate.Value = New Date(2026, 5, 1)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The Issue has been saved.", Messages)
                    Dim r = Session.Rows("SELECT * FROM Item_Trn WHERE VType='METAL ISSUE'").Rows(0)
@@ -576,9 +577,23 @@ Public Class WholesaleTests
                    Assert.Equal(247.5, CDbl(r("Tr_PureWIss")))
                    Assert.Equal("FIRST", r("Tr_Nrr"))
                    Assert.Equal("SIL1", r("Itm_Code"))
+                   ' The next voucher starts with no lines; voucher 1, opened by number and saved again, keeps its one line and its date.
+                   f.txtCsCode.Text = "P1"
+                   Press(f, "txtCsCode_KeyPress")
+                   Assert.Null(f.dgvIssue(0, 0).Value)
+                   f.dtpVoucherDate.Value = New Date(2026, 5, 2)
                    f.txtRefNo.Text = "1"
                    Press(f, "txtRefNo_KeyPress")
                    Assert.Equal("SIL1", f.dgvIssue(11, 0).Value)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn WHERE VType='METAL ISSUE'").Rows.Count)
+                   Assert.Equal(New Date(2026, 5, 1), CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='METAL ISSUE'")))
+                   ' The next voucher, given no date, is dated today and not as voucher 1.
+                   f.txtCsCode.Text = "P1"
+                   Press(f, "txtCsCode_KeyPress")
+                   Cells(f.dgvIssue, 0, "SILVER PAYAL", "10")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='METAL ISSUE' And VchrNo='2'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
