@@ -46,6 +46,9 @@ Public Class trnCreateJob
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Flag = 1
+        ' The save reads the picker, so a new job starts on today, not on the date of the one
+        ' shown before.
+        dtpDate.Value = Date.Now.Date
         Call ClearFields()
         Call GetRefNumber()
         txtRefNo.Focus()
@@ -65,7 +68,8 @@ Public Class trnCreateJob
         strSQL = "Select * From Mfgr_Jobs WHERE Jobno=" & Val(txtRefNo.Text) & " "
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
-        ' When no row matches, the other fields keep whatever they showed before.
+        ' When no row matches, the other fields are emptied and the date picker set to today, as for
+        ' a new job, so the job shown before is not saved again under this number.
         If CurrDr.HasRows = True Then
             CurrDr.Read()
 
@@ -75,6 +79,13 @@ Public Class trnCreateJob
             txtRemark.Text = CurrDr.Item("Remark").ToString
             txtDate.Text = Format(CurrDr.Item("StartDate"), "dd/MM/yyyy")
             dtpDate.Value = CurrDr.Item("StartDate")
+        Else
+            dtpDate.Value = Date.Now.Date
+            txtDate.Clear()
+            txtProcess.Clear()
+            txtWeight.Clear()
+            txtRemark.Clear()
+            cmbMetal.Text = ""
         End If
         CurrDr.Close()
         ' This closes the connection, so every caller reopens it when it finds it closed.
@@ -221,7 +232,7 @@ Public Class trnCreateJob
 
     Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
         ' This steps the number by exactly 1 and does not skip to the next existing job. With a
-        ' gap, the number changes but the other fields keep the previous job.
+        ' gap, the number changes and the other fields are emptied.
         txtRefNo.Text = (Val(txtRefNo.Text) - 1).ToString
         MoveFields()
     End Sub

@@ -531,6 +531,7 @@ Public Class WholesaleTests
                    f.txtProcess.Text = "CHAIN MAKING"
                    f.cmbMetal.Text = "SILVER"
                    f.txtWeight.Text = "500"
+                   f.dtpDate.Value = New Date(2026, 5, 1)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The PROCESS has been saved.", Messages)
                    Assert.Equal("2", f.txtRefNo.Text)
@@ -547,8 +548,21 @@ Public Class WholesaleTests
                    Assert.Contains(Messages, Function(m) m.Contains("Mfgr_Jobs"))
                    Assert.Equal("RING MAKING", f.txtProcess.Text)
                    Ui.Menu(Of MainForm)(Function(m) m.mnuChgData)
+                   f.dtpDate.Value = New Date(2026, 5, 2)
                    f.cmdSave.PerformClick()
                    Assert.Equal("RING MAKING", Session.Scalar("SELECT JobName FROM Mfgr_Jobs WHERE JobNo=2"))
+                   ' Next from the last job onto a number with no job shows empty fields, and a job entered there starts today, as does a new job after job 1 is shown.
+                   f.cmdBottom.PerformClick()
+                   f.cmdNext.PerformClick()
+                   Assert.Equal("3", f.txtRefNo.Text)
+                   Assert.Equal("", f.txtProcess.Text & f.txtWeight.Text & f.cmbMetal.Text)
+                   f.txtProcess.Text = "BANGLE"
+                   f.cmdSave.PerformClick()
+                   f.cmdTop.PerformClick()
+                   f.cmdAdd.PerformClick()
+                   f.txtProcess.Text = "ANKLET"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal({Date.Today, Date.Today}, Session.Rows("SELECT StartDate FROM Mfgr_Jobs WHERE JobNo>2 ORDER BY JobNo").Rows.Cast(Of DataRow).Select(Function(x) CDate(x(0))).ToArray())
                    Ui.CloseAll()
                End Sub)
     End Sub
