@@ -57,6 +57,7 @@ Public Class trnCashRecdKachhi
       Flag = 1
       Call GetVchrNo()
       txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
+      dtpVoucherDate.Value = Date.Now.Date
       txtVoucherNo.Focus()
    End Sub
    Private Sub ClearFields()
@@ -159,7 +160,15 @@ Public Class trnCashRecdKachhi
          txtClearSilver.Text = Val(CurrDr.Item("FineSilverAdjusted").ToString)
          xOldLabour = Val(txtClearLabour.Text) : xOldSilver = Val(txtClearSilver.Text)
          txtSilverRate.Text = Val(CurrDr.Item("Bhav").ToString)
-
+         dtpVoucherDate.Value = CurrDr.Item("Vchrdt")
+      Else
+         ' A number with no receipt is shown as a new one dated today, so the receipt shown
+         ' before is not saved again under it.
+         Dim xVchrNo As String = txtVoucherNo.Text
+         ClearFields()
+         txtVoucherNo.Text = xVchrNo : dtpVoucherDate.Value = Date.Now.Date
+         txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
+         xControlno = "" : xOldLabour = 0 : xOldSilver = 0
       End If : CurrDr.Close()
 
 
@@ -359,12 +368,12 @@ Public Class trnCashRecdKachhi
             If CurrDr.HasRows = True Then
                 CurrDr.Read()
                 Dim xLabourAdjusted, xFineSilverAdjusted As Double
-                ' This adds this receipt to the sale's running totals, taking an edited receipt's
-                ' old figures back first. For example, 800 labour already adjusted plus 400 now
-                ' gives 1200.
+                ' This adds this receipt to the sale's running totals, taking back first the old
+                ' figures of a receipt edited or saved again. For example, 800 labour already
+                ' adjusted plus 400 now gives 1200.
                 xLabourAdjusted = Val(CurrDr.Item("LabourAdjusted").ToString) + Val(txtClearLabour.Text)
                 xFineSilverAdjusted = Val(CurrDr.Item("FineSilverAdjusted").ToString) + Val(txtClearSilver.Text)
-                If Flag = 2 Then xLabourAdjusted = xLabourAdjusted - xOldLabour : xFineSilverAdjusted = xFineSilverAdjusted - xOldSilver
+                If Flag = 2 Or xUpdate Then xLabourAdjusted = xLabourAdjusted - xOldLabour : xFineSilverAdjusted = xFineSilverAdjusted - xOldSilver
                 CurrCmd.CommandText = "Update Consolidate_Trn" & " Set LabourAdjusted=" & xLabourAdjusted & ",FineSilverAdjusted=" & xFineSilverAdjusted & " WHERE VType='KACHHI SALE' And FIN_YR=? And VchrNo=? "
                 If CurrDr.IsClosed = False Then CurrDr.Close()
                 CurrCmd.Parameters.Clear()

@@ -64,6 +64,9 @@ Public Class trnIssueMfgr
         DeleteGrid.Rows.Clear()
     End Sub
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
+        ' The save reads the picker, so a new voucher starts on today, not on the date of the one
+        ' shown before.
+        dtpVoucherDate.Value = Date.Now.Date
         ClearFields()
         Flag = 1
         GetRefNo()
@@ -123,6 +126,8 @@ Public Class trnIssueMfgr
             CurrCmd.Parameters.AddWithValue("?", txtRefNo.Text)
         End If
         CurrDr = CurrCmd.ExecuteReader
+        ' A number with no voucher has no lines, so the lines of the voucher shown before stay out.
+        xControlNo = ""
         If CurrDr.HasRows Then
             CurrDr.Read()
             ' Flag 2 marks a voucher loaded from the database, 1 a new one from cmdAdd, 3 one just
@@ -130,7 +135,7 @@ Public Class trnIssueMfgr
             Flag = 2
             xControlNo = CurrDr("Cno").ToString
             txtVoucherDate.Text = Format(CurrDr("Vchrdt"), "dd/MM/yyyy")
-
+            dtpVoucherDate.Value = CurrDr("Vchrdt")
 
             txtRefNo.Text = CurrDr("VchrNo").ToString
             txtCsCode.Text = CurrDr("Pr_Code").ToString
@@ -383,6 +388,11 @@ Public Class trnIssueMfgr
             End If
             CurrCmd.CommandType = CommandType.Text
             CurrCmd.ExecuteNonQuery()
+            ' A voucher saved again replaces its lines, so they are not stored twice.
+            CurrCmd.CommandText = "DELETE FROM Item_Trn WHERE Cno=?"
+            CurrCmd.Parameters.Clear()
+            CurrCmd.Parameters.AddWithValue("?", xControlNo)
+            CurrCmd.ExecuteNonQuery()
 
             For RwNo = 0 To dgvIssue.Rows.Count - 1
                 Na = ""
@@ -471,7 +481,7 @@ Public Class trnIssueMfgr
 
     Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrevious.Click
         ' This steps the number by one rather than to the next stored voucher, so a missing number
-        ' shows no header and an empty grid.
+        ' shows an empty grid under the header shown before.
         txtRefNo.Text = Val(txtRefNo.Text) - 1
         Call MoveFields()
     End Sub

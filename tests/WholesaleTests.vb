@@ -266,6 +266,7 @@ Public Class WholesaleTests
                    f.txtAmount.Text = "520"
                    Assert.Equal("20", f.txtClearLabour.Text)
                    Assert.Equal("10", f.txtClearSilver.Text)
+                   f.dtpVoucherDate.Value = New Date(2026, 5, 2)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The Voucher has been saved.", Messages)
                    Dim r = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI'").Rows(0)
@@ -274,6 +275,33 @@ Public Class WholesaleTests
                    Dim sale = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI SALE'").Rows(0)
                    Assert.Equal(20.0, CDbl(sale("LabourAdjusted")))
                    Assert.Equal(10.0, CDbl(sale("FineSilverAdjusted")))
+                   ' On a new screen, Next from receipt 1 onto a number with no receipt shows none, and a receipt entered there is dated today.
+                   f = Ui.Menu(Of trnCashRecdKachhi)(Function(m) m.mnuCashDepositKachhi)
+                   f.cmdTop.PerformClick()
+                   f.cmdNext.PerformClick()
+                   Assert.Equal("000002", f.txtVoucherNo.Text)
+                   Assert.Equal("", f.txtAmount.Text & f.txtRefNo.Text & f.txtCsName.Text)
+                   f.txtRefNo.Text = "1"
+                   Press(f, "txtRefNo_KeyPress")
+                   f.txtSilverRate.Text = "50"
+                   f.txtAmount.Text = "50"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000002'")))
+                   ' Receipt 1, found with Top after New and saved again, keeps its date and the sale's figures stay; the next new receipt is dated today.
+                   f.cmdAdd.PerformClick()
+                   f.cmdTop.PerformClick()
+                   f.cmdSave.PerformClick()
+                   sale = Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='KACHHI SALE'").Rows(0)
+                   Assert.Equal(20.0, CDbl(sale("LabourAdjusted")))
+                   Assert.Equal(11.0, CDbl(sale("FineSilverAdjusted")))
+                   Assert.Equal(New Date(2026, 5, 2), CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000001'")))
+                   f.cmdAdd.PerformClick()
+                   f.txtRefNo.Text = "1"
+                   Press(f, "txtRefNo_KeyPress")
+                   f.txtSilverRate.Text = "50"
+                   f.txtAmount.Text = "50"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000003'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -503,6 +531,7 @@ Public Class WholesaleTests
                    f.txtProcess.Text = "CHAIN MAKING"
                    f.cmbMetal.Text = "SILVER"
                    f.txtWeight.Text = "500"
+                   f.dtpDate.Value = New Date(2026, 5, 1)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The PROCESS has been saved.", Messages)
                    Assert.Equal("2", f.txtRefNo.Text)
@@ -519,8 +548,21 @@ Public Class WholesaleTests
                    Assert.Contains(Messages, Function(m) m.Contains("Mfgr_Jobs"))
                    Assert.Equal("RING MAKING", f.txtProcess.Text)
                    Ui.Menu(Of MainForm)(Function(m) m.mnuChgData)
+                   f.dtpDate.Value = New Date(2026, 5, 2)
                    f.cmdSave.PerformClick()
                    Assert.Equal("RING MAKING", Session.Scalar("SELECT JobName FROM Mfgr_Jobs WHERE JobNo=2"))
+                   ' Next from the last job onto a number with no job shows empty fields, and a job entered there starts today, as does a new job after job 1 is shown.
+                   f.cmdBottom.PerformClick()
+                   f.cmdNext.PerformClick()
+                   Assert.Equal("3", f.txtRefNo.Text)
+                   Assert.Equal("", f.txtProcess.Text & f.txtWeight.Text & f.cmbMetal.Text)
+                   f.txtProcess.Text = "BANGLE"
+                   f.cmdSave.PerformClick()
+                   f.cmdTop.PerformClick()
+                   f.cmdAdd.PerformClick()
+                   f.txtProcess.Text = "ANKLET"
+                   f.cmdSave.PerformClick()
+                   Assert.Equal({Date.Today, Date.Today}, Session.Rows("SELECT StartDate FROM Mfgr_Jobs WHERE JobNo>2 ORDER BY JobNo").Rows.Cast(Of DataRow).Select(Function(x) CDate(x(0))).ToArray())
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -541,6 +583,7 @@ Public Class WholesaleTests
                    Assert.Equal("SILVER PAYAL", f.dgvIssue(0, 0).Value)
                    EnterAt(f, "dgvIssue", 4, 0)
                    Assert.Equal("247.5", f.dgvIssue(4, 0).Value.ToString)
+                   f.dtpVoucherDate.Value = New Date(2026, 5, 1)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The Issue has been saved.", Messages)
                    Dim r = Session.Rows("SELECT * FROM Item_Trn WHERE VType='METAL ISSUE'").Rows(0)
@@ -548,9 +591,23 @@ Public Class WholesaleTests
                    Assert.Equal(247.5, CDbl(r("Tr_PureWIss")))
                    Assert.Equal("FIRST", r("Tr_Nrr"))
                    Assert.Equal("SIL1", r("Itm_Code"))
+                   ' The next voucher starts with no lines; voucher 1, opened by number and saved again, keeps its one line and its date.
+                   f.txtCsCode.Text = "P1"
+                   Press(f, "txtCsCode_KeyPress")
+                   Assert.Null(f.dgvIssue(0, 0).Value)
+                   f.dtpVoucherDate.Value = New Date(2026, 5, 2)
                    f.txtRefNo.Text = "1"
                    Press(f, "txtRefNo_KeyPress")
                    Assert.Equal("SIL1", f.dgvIssue(11, 0).Value)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn WHERE VType='METAL ISSUE'").Rows.Count)
+                   Assert.Equal(New Date(2026, 5, 1), CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='METAL ISSUE'")))
+                   ' The next voucher, given no date, is dated today and not as voucher 1.
+                   f.txtCsCode.Text = "P1"
+                   Press(f, "txtCsCode_KeyPress")
+                   Cells(f.dgvIssue, 0, "SILVER PAYAL", "10")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='METAL ISSUE' And VchrNo='2'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
