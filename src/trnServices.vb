@@ -307,7 +307,6 @@ Public Class trnServices
                 GroupCode = CurrDr("Grp_Code")
             End If
             CurrDr.Close()
-            CorrectLedgerBalance("CS")   'correct ledger party bal
             ' Two postings for the same amount: a debit to CS and a credit to S005, each naming
             ' the other side in LD_FROM. The amount is txtTotalAmount, so service tax is not
             ' posted.
@@ -331,7 +330,6 @@ Public Class trnServices
                 CurrDr.Close()
             Else : CurrDr.Close()
             End If
-            CorrectLedgerBalance("S005")   'correct ledger party bal
 
             CurrCmd.CommandText = "insert Into Ledger_Trn(COMPANY_CODE,CNO,CDT,VTYPE,GRP_CODE,PR_CODE,VCHRNO,VCHRDT,LD_AMTDR,LD_AMTCR,LD_FROM,LD_NRTN,FIN_YR,LD_CQ,LD_CHQDEP,LD_DEPDT,LD_BANKDT,LD_CHQNO,LD_CHQDT,LD_DISC,SLNO,LD_RECODT,LD_BOUNCE) Values (?, ?, '" & Today & "', 'SERVICES', ?, 'S005', ?, '" & dtpVoucherDate.Value.Date & "', '0', " & Val(txtTotalAmount.Text) & ", 'CS', '-', ?,'-','-','" & dtpVoucherDate.Value.Date & "','" & dtpVoucherDate.Value.Date & "','-','" & dtpVoucherDate.Value.Date & "','0','0','" & dtpVoucherDate.Value.Date & "','N')"
             CurrCmd.Parameters.Clear()
@@ -342,9 +340,9 @@ Public Class trnServices
             CurrCmd.Parameters.AddWithValue("@FinYr", FinYear)
             CurrCmd.ExecuteNonQuery()
             CurrTrans.Commit()
-            ' The two ledgers' balances are corrected again now that their postings are saved.
-            CorrectLedgerBalance("CS")
-            CorrectLedgerBalance("S005")
+            ' The two ledgers' balances are corrected once their postings are saved.
+            CorrectLedgerBalance("CS")   'correct ledger party bal
+            CorrectLedgerBalance("S005")   'correct ledger party bal
             Console.WriteLine("The records has been saved.")
 
             CurrConn.Close()
