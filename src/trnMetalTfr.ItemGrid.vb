@@ -117,6 +117,7 @@ Partial Public Class trnMetalTfr
                 Unit = ItemGrid.Item(1, i).Value
                 MetalName = ItemGrid.Item(2, i).Value
                 Qty = Val(ItemGrid.Item(3, i).Value)
+                Pcs = Pcs + Qty
                 PcWt = Val(ItemGrid.Item(4, i).Value)
                 Purity = Val(ItemGrid.Item(5, i).Value)
                 xAlloy = Val(ItemGrid.Item(6, i).Value)

@@ -499,6 +499,7 @@ Public Class RetailTests
                    f.ItemGrid.CurrentCell = f.ItemGrid(10, 0)
                    Hit(f, "ItemGrid_KeyPress")
                    Assert.Equal("6412", f.txtGross.Text)
+                   Assert.Equal("1", f.txtPcs.Text)
                    f.cmdSave.PerformClick()
                    Assert.Contains("The STOCK TRANSFER has been saved.", Messages)
                    Dim ct = One("SELECT * FROM Consolidate_Trn")
