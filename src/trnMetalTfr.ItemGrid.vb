@@ -291,7 +291,7 @@ Partial Public Class trnMetalTfr
                 ItemGrid.Item(7, cRow).Value = Val(ItemGrid.Item(4, cRow).Value) * (Val(ItemGrid.Item(5, cRow).Value) + Val(ItemGrid.Item(6, cRow).Value)) / 100
             End If
 
-            If cCol >= 10 Then
+            If cCol >= 10 AndAlso e.KeyCode = Keys.Enter Then
                 MetalName = ItemGrid.Item(2, cRow).Value
                 If MetalName = "GOLD" Then
                     ItemGrid.Item(9, cRow).Value = 10

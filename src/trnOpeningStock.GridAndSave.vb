@@ -109,7 +109,7 @@ Partial Public Class trnOpeningStock
                     ItemGrid.Item(8, cRow).Value = 1
                 End If
             End If
-            If cCol >= 9 Then
+            If cCol >= 9 AndAlso e.KeyCode = Keys.Enter Then
                 ' Uses the MetalName set by an earlier step, not the one read from the grid here.
                 If MetalName = "GOLD" Then
                     ItemGrid.Item(8, cRow).Value = 10

@@ -351,6 +351,10 @@ Public Class RetailTests
                    Assert.Equal("GOLD", f.ItemGrid(2, 0).Value)
                    Cells(f.ItemGrid, 0, 3, "2", 4, "50", 5, "91.6", 6, "0", 7, "7000")
                    f.ItemGrid.CurrentCell = f.ItemGrid(9, 0)
+                   ' An arrow key into the pure weight column neither adds a line nor moves on.
+                   Hit(f, "ItemGrid_KeyUp", New KeyEventArgs(Keys.Right))
+                   Assert.Equal(1, f.ItemGrid.Rows.Count)
+                   Assert.Equal(9, f.ItemGrid.CurrentCell.ColumnIndex)
                    Hit(f, "ItemGrid_KeyPress")
                    Assert.Equal("32060", f.txtGross.Text)
                    f.cmdSave.PerformClick()
@@ -497,6 +501,10 @@ Public Class RetailTests
                    Assert.Contains("SelectBatch", ModalForms)
                    Cells(f.ItemGrid, 0, 2, "GOLD", 3, "1", 4, "10", 5, "91.6", 6, "0", 8, "7000")
                    f.ItemGrid.CurrentCell = f.ItemGrid(10, 0)
+                   ' An arrow key into the amount column neither adds a line nor moves on.
+                   Hit(f, "ItemGrid_KeyUp", New KeyEventArgs(Keys.Right))
+                   Assert.Equal(1, f.ItemGrid.Rows.Count)
+                   Assert.Equal(10, f.ItemGrid.CurrentCell.ColumnIndex)
                    Hit(f, "ItemGrid_KeyPress")
                    Assert.Equal("6412", f.txtGross.Text)
                    Assert.Equal("1", f.txtPcs.Text)
