@@ -60,6 +60,7 @@ Partial Public Class trnMetalTfr
             ItemGrid.Item(1, cRow).Value = IIf(Not IsDBNull(CurrDr.Item("Itm_Pack")), CurrDr.Item("Itm_Pack"), "-")
             ItemGrid.Item(9, cRow).Value = 1
             ItemGrid.Item(11, cRow).Value = IIf(Not IsDBNull(CurrDr.Item("Itm_Code")), CurrDr.Item("Itm_Code"), "-")
+            CurrDr.Close()
             ' Column 2 marks a found item and triggers batch selection. A miss sets column 0 so
             ' focus returns to the name cell.
             cCol = 2
