@@ -379,8 +379,8 @@ xNext:
 
 
     Private Sub cmdRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemove.Click
-        ' Totals are recomputed after the row leaves the grid.
-        ItemGrid.Rows.Remove(ItemGrid.CurrentRow)
+        ' Totals are recomputed after the row leaves the grid. An empty grid has no current row.
+        If ItemGrid.CurrentRow IsNot Nothing Then ItemGrid.Rows.Remove(ItemGrid.CurrentRow)
         CalculateTotals()
     End Sub
 

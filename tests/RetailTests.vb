@@ -527,6 +527,8 @@ Public Class RetailTests
                    Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    ' A new voucher after it is saved as voucher 2 beside voucher 1, not over its header.
                    f.cmdAdd.PerformClick()
+                   ' Remove on its still empty grid removes nothing and goes on.
+                   f.cmdRemove.PerformClick()
                    f.txtCsCode.Text = "K1"
                    Hit(f, "txtCsCode_KeyPress")
                    f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
