@@ -223,13 +223,13 @@ Public Class trnSampleIssue
 
             ' DeleteGrid keeps each line's quantities as they were loaded, so DeleteEntries
             ' reverses stock by the saved figures even after the user edits rows in ItemGrid.
-            ' The weight is the one column 5 was read from; both saves keep the pure weight in
-            ' Tr_PureWIss.
+            ' The weight is the one column 5 was read from, and the pure weight comes from the
+            ' column its save wrote, Tr_PureWRec for a receive and Tr_PureWIss for an issue.
             DeleteGrid.Rows.Add()
             DeleteGrid.Item(0, i).Value = CurrDr.Item("Itm_Code").ToString
             DeleteGrid.Item(1, i).Value = CurrDr.Item("Tr_QIss").ToString
             DeleteGrid.Item(2, i).Value = ItemGrid.Item(5, i).Value
-            DeleteGrid.Item(3, i).Value = CurrDr.Item("Tr_PureWIss").ToString
+            DeleteGrid.Item(3, i).Value = CurrDr.Item(If(cVType = "SAMPLE RECEIVE", "Tr_PureWRec", "Tr_PureWIss")).ToString
 
             DeleteGrid.Item(4, i).Value = i + 1
             DeleteGrid.Item(5, i).Value = CurrDr.Item("StoneWt").ToString
@@ -878,9 +878,9 @@ Line2:
 
                     If cVType = "SAMPLE RECEIVE" Then
                         CurrCmd.Parameters.Clear()
-                        ' Receive lines fill Tr_QRec and Tr_Wrec. The parameters are the same
-                        ' thirteen, in the same order, as on the issue path.
-                        CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Itm_Pack,Tr_Metal,Tr_QRec,Tr_Wrec,Tr_Purity,Tr_Wstg,Tr_TrdCp,Making_Charges,Tr_IGST,Tr_Dis,Tr_RatePer,MakingPer,Tr_PureWRec,Tr_PureWIss,SlNo,StoneWt,StoneRate,StonePurity,StoneName,Tr_Nrr,Tr_HSNCode,Tr_DaysRate,Tr_Remark) VALUES (?,?,'" & CurrDate & "',?, ?,?,'" & vDate & "',?,?, ?, " & xPcs & ", " & Qty & ", " & Purity & ", " & xAlloy & ", " & Rate & "," & Making & ", " & Tax & ",'0', " & DivBy & ", ?," & 0 & "," & xPureWt & "," & (i + 1) & ", " & xStoneWt & ", " & xStoneRate & "," & 0 & ",?,?,?," & DaysRate & ",?) "
+                        ' Receive lines fill Tr_QRec, Tr_Wrec and Tr_PureWRec. The parameters
+                        ' are the same thirteen, in the same order, as on the issue path.
+                        CurrCmd.CommandText = "INSERT INTO Item_Trn (Company_Code,Cno,Cdt,VType,Pr_Code,VchrNo,VchrDt,Itm_Code,Itm_Pack,Tr_Metal,Tr_QRec,Tr_Wrec,Tr_Purity,Tr_Wstg,Tr_TrdCp,Making_Charges,Tr_IGST,Tr_Dis,Tr_RatePer,MakingPer,Tr_PureWRec,Tr_PureWIss,SlNo,StoneWt,StoneRate,StonePurity,StoneName,Tr_Nrr,Tr_HSNCode,Tr_DaysRate,Tr_Remark) VALUES (?,?,'" & CurrDate & "',?, ?,?,'" & vDate & "',?,?, ?, " & xPcs & ", " & Qty & ", " & Purity & ", " & xAlloy & ", " & Rate & "," & Making & ", " & Tax & ",'0', " & DivBy & ", ?," & xPureWt & "," & 0 & "," & (i + 1) & ", " & xStoneWt & ", " & xStoneRate & "," & 0 & ",?,?,?," & DaysRate & ",?) "
                         CurrCmd.Parameters.AddWithValue("?", CompCode & "")
                         CurrCmd.Parameters.AddWithValue("?", xControlNo & "")
                         CurrCmd.Parameters.AddWithValue("?", cVType & "")

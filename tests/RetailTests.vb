@@ -475,6 +475,7 @@ Public Class RetailTests
                    Assert.Equal("Approval Goods Receive", f.HeaderText.Text)
                    Assert.Equal("SAMPLE RECEIVE", One("SELECT * FROM Consolidate_Trn")("VType"))
                    Assert.Equal(5.0, CDbl(Session.Scalar("SELECT Tr_WRec FROM Item_Trn")))
+                   Assert.Equal(4.58, CDbl(Session.Scalar("SELECT Tr_PureWRec FROM Item_Trn")))
                    Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Ui.CloseAll()
                End Sub)
