@@ -596,6 +596,9 @@ Line2:
             CurrCmd.Parameters.AddWithValue("?", FinYear & "")
             CurrDr = CurrCmd.ExecuteReader
 
+            ' A number with no voucher has no lines, so the lines of the voucher shown before stay
+            ' out, as in MoveFields.
+            xControlNo = ""
             If CurrDr.HasRows = True Then
                 CurrDr.Read()
                 Flag = 2

@@ -461,6 +461,14 @@ Public Class RetailTests
                    Hit(f, "txtRefNo_KeyPress")
                    f.cmdDelete.PerformClick()
                    Assert.Equal(96.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' Voucher 2 shown, then a number with no voucher: no lines are shown, and Delete takes nothing away.
+                   f.txtVoucherNo.Text = "2"
+                   Hit(f, "txtRefNo_KeyPress")
+                   f.txtVoucherNo.Text = "7"
+                   Hit(f, "txtRefNo_KeyPress")
+                   Assert.Equal(0, f.ItemGrid.Rows.Count)
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
