@@ -78,8 +78,9 @@ Public Class trnIssueMfgr
                 CurrConn.Open()
             End If
 
-            ' Numbers run separately for each voucher type and financial year.
-            strSQL = "Select Max(Vchrno) as ID FROM Consolidate_Trn WHERE VType='" & cVType & "' And FIN_YR='" & FinYear & "'"
+            ' Numbers run separately for each voucher type and financial year. VchrNo is text, so
+            ' Val makes Max compare numbers and 11 follows 10, not "9".
+            strSQL = "Select Max(Val(Vchrno)) as ID FROM Consolidate_Trn WHERE VType='" & cVType & "' And FIN_YR='" & FinYear & "'"
             CurrCmd = New OleDb.OleDbCommand(strSQL, CurrConn)
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then

@@ -608,6 +608,14 @@ Public Class WholesaleTests
                    Cells(f.dgvIssue, 0, "SILVER PAYAL", "10")
                    f.cmdSave.PerformClick()
                    Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='METAL ISSUE' And VchrNo='2'")))
+                   ' After voucher 10 the next is 11.
+                   For k = 3 To 10
+                       f.txtCsCode.Text = "P1"
+                       Press(f, "txtCsCode_KeyPress")
+                       Cells(f.dgvIssue, 0, "SILVER PAYAL", "10")
+                       f.cmdSave.PerformClick()
+                   Next
+                   Assert.Equal("11", f.txtRefNo.Text)
                    Ui.CloseAll()
                End Sub)
     End Sub
