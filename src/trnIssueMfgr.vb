@@ -325,10 +325,11 @@ Public Class trnIssueMfgr
 
         BillLedger = False
         ' The control number keys the header and every line of this voucher. It joins the
-        ' financial year, party code, upper-cased ref no and voucher type, so party "P1" with ref
-        ' "7" gives FinYear & "P17METAL ISSUE". A different party with the same ref no gets a
-        ' different key.
-        xControlNo = FinYear & txtCsCode.Text & UCase(txtRefNo.Text) & cVType
+        ' financial year, party code, upper-cased ref no padded to six places and voucher type,
+        ' so party "P1" with ref "7" gives FinYear & "P1000007METAL ISSUE". The fixed width keeps
+        ' party "P1" with ref "23" apart from party "P12" with ref "3". A different party with the
+        ' same ref no gets a different key.
+        xControlNo = FinYear & txtCsCode.Text & Microsoft.VisualBasic.Right("000000" & UCase(txtRefNo.Text), 6) & cVType
         If Flag = 3 Then
             MsgBox("This voucher is already saved.")
             Exit Sub

@@ -608,7 +608,7 @@ Public Class WholesaleTests
                    Cells(f.dgvIssue, 0, "SILVER PAYAL", "10")
                    f.cmdSave.PerformClick()
                    Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='METAL ISSUE' And VchrNo='2'")))
-                   ' After voucher 10 the next is 11.
+                   ' After voucher 10 the next is 11; party P's voucher 11 leaves party P1's voucher 1 as it was.
                    For k = 3 To 10
                        f.txtCsCode.Text = "P1"
                        Press(f, "txtCsCode_KeyPress")
@@ -616,6 +616,13 @@ Public Class WholesaleTests
                        f.cmdSave.PerformClick()
                    Next
                    Assert.Equal("11", f.txtRefNo.Text)
+                   Exec("INSERT INTO Party_Mas (Pr_Code,Pr_Name,Grp_Code,Company_Code,City_Name) VALUES ('P','PREM','014','001','JAIPUR')")
+                   f.txtCsCode.Text = "P"
+                   Press(f, "txtCsCode_KeyPress")
+                   Cells(f.dgvIssue, 0, "SILVER PAYAL", "10")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal("P1", Session.Scalar("SELECT Pr_Code FROM Consolidate_Trn WHERE VType='METAL ISSUE' And VchrNo='1'"))
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn WHERE VType='METAL ISSUE' And VchrNo='1' And Itm_Code='SIL1'").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
