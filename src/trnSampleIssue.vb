@@ -1155,6 +1155,8 @@ Line2:
             txtCsPhone.Text = CurrDr.Item("Pr_Phone").ToString
             xGrpCode = CurrDr.Item("Grp_Code").ToString
         Else
+            ' No group, so the callers' approval-party check stops on an unknown code too.
+            xGrpCode = ""
             MsgBox("No Customer available.")
             txtCsCode.Focus()
             Exit Sub

@@ -485,6 +485,12 @@ Public Class RetailTests
                    Assert.Equal(5.0, CDbl(Session.Scalar("SELECT Tr_WRec FROM Item_Trn")))
                    Assert.Equal(4.58, CDbl(Session.Scalar("SELECT Tr_PureWRec FROM Item_Trn")))
                    Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' The next voucher, to a party code that does not exist, is not saved.
+                   f.cmdAdd.PerformClick()
+                   f.txtCsCode.Text = "A9"
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("No Customer available.", Messages)
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
