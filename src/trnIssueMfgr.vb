@@ -78,8 +78,9 @@ Public Class trnIssueMfgr
                 CurrConn.Open()
             End If
 
-            ' Numbers run separately for each voucher type and financial year.
-            strSQL = "Select Max(Vchrno) as ID FROM Consolidate_Trn WHERE VType='" & cVType & "' And FIN_YR='" & FinYear & "'"
+            ' Numbers run separately for each voucher type and financial year. VchrNo is text, so
+            ' Val makes Max compare numbers and 11 follows 10, not "9".
+            strSQL = "Select Max(Val(Vchrno)) as ID FROM Consolidate_Trn WHERE VType='" & cVType & "' And FIN_YR='" & FinYear & "'"
             CurrCmd = New OleDb.OleDbCommand(strSQL, CurrConn)
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
@@ -324,10 +325,11 @@ Public Class trnIssueMfgr
 
         BillLedger = False
         ' The control number keys the header and every line of this voucher. It joins the
-        ' financial year, party code, upper-cased ref no and voucher type, so party "P1" with ref
-        ' "7" gives FinYear & "P17METAL ISSUE". A different party with the same ref no gets a
-        ' different key.
-        xControlNo = FinYear & txtCsCode.Text & UCase(txtRefNo.Text) & cVType
+        ' financial year, party code, upper-cased ref no padded to six places and voucher type,
+        ' so party "P1" with ref "7" gives FinYear & "P1000007METAL ISSUE". The fixed width keeps
+        ' party "P1" with ref "23" apart from party "P12" with ref "3". A different party with the
+        ' same ref no gets a different key.
+        xControlNo = FinYear & txtCsCode.Text & Microsoft.VisualBasic.Right("000000" & UCase(txtRefNo.Text), 6) & cVType
         If Flag = 3 Then
             MsgBox("This voucher is already saved.")
             Exit Sub

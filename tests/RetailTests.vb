@@ -465,6 +465,14 @@ Public Class RetailTests
                    Hit(f, "txtRefNo_KeyPress")
                    f.cmdDelete.PerformClick()
                    Assert.Equal(96.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' Voucher 2 shown, then a number with no voucher: no lines are shown, and Delete takes nothing away.
+                   f.txtVoucherNo.Text = "2"
+                   Hit(f, "txtRefNo_KeyPress")
+                   f.txtVoucherNo.Text = "7"
+                   Hit(f, "txtRefNo_KeyPress")
+                   Assert.Equal(0, f.ItemGrid.Rows.Count)
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -479,7 +487,14 @@ Public Class RetailTests
                    Assert.Equal("Approval Goods Receive", f.HeaderText.Text)
                    Assert.Equal("SAMPLE RECEIVE", One("SELECT * FROM Consolidate_Trn")("VType"))
                    Assert.Equal(5.0, CDbl(Session.Scalar("SELECT Tr_WRec FROM Item_Trn")))
+                   Assert.Equal(4.58, CDbl(Session.Scalar("SELECT Tr_PureWRec FROM Item_Trn")))
                    Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' The next voucher, to a party code that does not exist, is not saved.
+                   f.cmdAdd.PerformClick()
+                   f.txtCsCode.Text = "A9"
+                   f.cmdSave.PerformClick()
+                   Assert.Contains("No Customer available.", Messages)
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
