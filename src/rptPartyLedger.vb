@@ -291,6 +291,7 @@ Public Class RptPartyLedger
                 Grid.Item(3, CurrentRow).Value = Format(amttotaldr, "0.00")
                 Grid.Item(4, CurrentRow).Value = Format(amttotalcr, "0.00")
             End If
+            CurrDr.Close()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
