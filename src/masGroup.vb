@@ -272,6 +272,7 @@ Public Class masGroup
             CurrCmd.ExecuteNonQuery()
             MessageBox.Show("Record Delete!")
         End If
+        CurrDr.Close()
         Call FillDataInGrid()
         Flag = 0
     End Sub
