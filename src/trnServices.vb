@@ -299,7 +299,7 @@ Public Class trnServices
             '           ACCESS LEDGERTRN FILE
             CurrCmd.CommandText = "Select Grp_Code from Party_mas Where Pr_Code=?"       'GET GROUPCODE
             CurrCmd.Parameters.Clear()
-            CurrCmd.Parameters.AddWithValue("@PrCode", txtCashCode.Text)
+            CurrCmd.Parameters.AddWithValue("@PrCode", "CS")
             CurrDr = CurrCmd.ExecuteReader
             If CurrDr.HasRows Then
                 CurrDr.Read()
@@ -379,8 +379,19 @@ Public Class trnServices
     End Sub
 
     Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
-        Call DeleteEntries()
-        Call DeleteLedgerEntries()
+        ' The bill's rows and postings are deleted on one transaction, so an error part way undoes
+        ' the delete and is shown instead of the success message.
+        If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+        CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
+        Try
+            Call DeleteEntries()
+            Call DeleteLedgerEntries()
+            CurrTrans.Commit()
+        Catch ex As Exception
+            CurrTrans.Rollback()
+            MessageBox.Show(ex.Message)
+            Exit Sub
+        End Try
         ' The two ledgers' balances are corrected again now that their postings are gone.
         CorrectLedgerBalance("CS")
         CorrectLedgerBalance("S005")
@@ -441,7 +452,8 @@ Public Class trnServices
 
     ''' <summary>
     ''' Each posting's party balance is corrected through CorrectLedgerBalance before all ledger
-    ''' rows for this Cno and company are deleted.
+    ''' rows for this Cno and company are deleted. An error is shown and passed on to the caller,
+    ''' which rolls back.
     ''' </summary>
     Private Sub DeleteLedgerEntries()
         Dim PrCode As String
@@ -469,6 +481,7 @@ Public Class trnServices
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message + " Error in Delete Ledger")
+            Throw
         End Try
     End Sub
 

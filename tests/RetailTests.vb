@@ -564,6 +564,18 @@ Public Class RetailTests
                    ' The bill goes to the viewer at once (an MDI child of the program's main window).
                    Assert.Equal("SERVICE CHARGES", ReportName)
                    Assert.Equal(ct("Cno"), LedgerCno)
+                   ' Saved again, the cash sale posting keeps the cash sale ledger's group; an edited
+                   ' bill whose old postings cannot be deleted (held elsewhere) is not saved with them twice.
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal("005", Session.Scalar("SELECT Grp_Code FROM Ledger_Trn WHERE Pr_Code='CS'"))
+                   Session.Scalar("CREATE TRIGGER Held BEFORE DELETE ON Ledger_Trn BEGIN SELECT RAISE(ABORT, 'held'); END")
+                   f.txtVoucherNo.Text = "1"
+                   Hit(f, "txtVoucherNo_KeyPress")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Ledger_Trn").Rows.Count)
+                   Session.Scalar("DROP TRIGGER Held")
                    ' An edited bill whose save fails (the ledgers' table gone) keeps its old lines and postings.
                    f.txtVoucherNo.Text = "1"
                    Hit(f, "txtVoucherNo_KeyPress")
@@ -842,6 +854,12 @@ Public Class RetailTests
                    Assert.Equal("RAVI", f.txtCustName.Text)
                    Assert.Equal("P1", f.Grid(0, 0).Value)
                    Assert.Equal("500", f.Grid(4, 0).Value.ToString)
+                   ' A delete whose postings cannot be deleted (held elsewhere) keeps the whole bill.
+                   Session.Scalar("CREATE TRIGGER Held BEFORE DELETE ON Ledger_Trn BEGIN SELECT RAISE(ABORT, 'held'); END")
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Consolidate_Trn").Rows.Count)
+                   Assert.DoesNotContain("Service Bill Deleted.", Messages)
+                   Session.Scalar("DROP TRIGGER Held")
                    f.cmdDelete.PerformClick()
                    For Each t In {"Consolidate_Trn", "Item_Trn", "Ledger_Trn"}
                        Assert.Equal(0, Session.Rows("SELECT * FROM " & t).Rows.Count)
