@@ -19,7 +19,7 @@ Public Class frmBackupRestore
         cmbAuthMethod.Text = "SQL Server Authentication"
         cmbDatabaseName.Text = myDataBaseName
 
-        FolderName = Application.StartupPath & "DataBackup"
+        FolderName = Application.StartupPath & "\DataBackup"
         If (Directory.Exists(FolderName)) Then
         Else
             Directory.CreateDirectory(FolderName)
@@ -154,20 +154,20 @@ Public Class frmBackupRestore
         ProgressBar1.Value += 2
         If ProgressBar1.Value = 100 Then
             Timer1.Dispose()
+            Me.Close()
         End If
-        Me.Close()
     End Sub
     Private Sub btnRestore_Click(sender As Object, e As EventArgs) Handles btnRestore.Click
         Timer1.Enabled = True
         Try
             Dim ServerPath As String
             ServerPath = myServerName & "\sqlexpress"
-            SqlString = "Data Source=" & ServerPath & ";Initial Catalog=" & cmbDatabaseName.Text & ";User ID=" & txtUserName.Text & ";Password=" & txtPass.Text & ";Timeout=30;MultipleActiveResultSets=True"
+            SqlString = "Data Source=" & ServerPath & ";Initial Catalog=master;User ID=" & txtUserName.Text & ";Password=" & txtPass.Text & ";Timeout=30;MultipleActiveResultSets=True"
             SqlCon = New SqlConnection(SqlString)
             Try
                 SqlCon.Open()
             Catch ex As Exception
-                SqlString = "Data Source=" & myServerName & ";Initial Catalog=" & cmbDatabaseName.Text & ";User ID=" & txtUserName.Text & ";Password=" & txtPass.Text & ";Timeout=30;MultipleActiveResultSets=True"
+                SqlString = "Data Source=" & myServerName & ";Initial Catalog=master;User ID=" & txtUserName.Text & ";Password=" & txtPass.Text & ";Timeout=30;MultipleActiveResultSets=True"
                 SqlCon.ConnectionString = SqlString
                 SqlCon.Open()
             End Try

@@ -85,8 +85,11 @@ Public Class UtilitiesTests
         Ui.Run(Sub()
                    Start()
                    myDataBaseName = MainData ' as GetData leaves it for an Access company
+                   ' The backups go to the folder DataBackup inside the program's folder.
+                   Dim folder As String = IO.Path.Combine(Application.StartupPath, "DataBackup")
+                   If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
                    Dim f = Ui.Menu(Of frmBackupRestore)(Function(m) m.mnuBackRest)
-                   Dim copy As String = IO.Path.Combine(f.txtBackupPath.Text, IO.Path.GetFileName(MainData) & " " & Now.ToString("dd-MM-yyyy"))
+                   Dim copy As String = IO.Path.Combine(folder, IO.Path.GetFileName(MainData) & " " & Now.ToString("dd-MM-yyyy"))
                    f.btnBackup.PerformClick()
                    Assert.Empty(Ui.Messages)
                    Assert.False(IO.File.Exists(copy))
@@ -100,8 +103,13 @@ Public Class UtilitiesTests
                        d.CopyTo(data)
                    End Using
                    Assert.Equal(IO.File.ReadAllBytes(MainData), data.ToArray())
+                   ' A restore, with no SQL Server here, says so; the screen stays open while its progress runs.
+                   f.btnRestore.PerformClick()
+                   Ui.Pump()
+                   Assert.Single(Ui.Messages)
+                   Assert.False(f.IsDisposed)
                    Ui.CloseAll()
-               End Sub)
+               End Sub, 120) ' the restore waits out its 30 s connect timeout on both servers it tries
     End Sub
 
     <Fact>
