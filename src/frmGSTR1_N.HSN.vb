@@ -110,7 +110,7 @@ Partial Public Class frmGSTR1_N
                 xCgstPer = Math.Round(xIgstPer / 2, 2)
                 totQty = Math.Round(Qty + Free, 2)
                 xTotAmt = Rate * Qty
-                xTotQty = xTotQty + Qty + Free
+                xTotQty = xTotQty + IIf(cVType = "CREDIT NOTE" And xCnClConv = "Y" And xBillSeries = "SR", -(Qty + Free), Qty + Free)
                 xTotAmt = Rate * Qty
                 ' Local sales ("L") split the tax evenly into central and state parts. All other
                 ' sales put the full tax in the integrated column. Each half is rounded on its
@@ -127,8 +127,8 @@ Partial Public Class frmGSTR1_N
                     End If
                 End If
                 ' Only credit notes with Cn_ClConv "Y" and series SR are counted, and they are
-                ' counted as negatives. Other credit notes keep the zeroed figures. Their quantity
-                ' and Rate*Qty still reach xTotQty and xNilRated.
+                ' counted as negatives, their quantity too. Other credit notes keep the zeroed
+                ' figures. Their quantity and Rate*Qty still reach xTotQty and xNilRated.
                 If cVType = "CREDIT NOTE" And xCnClConv = "Y" And xBillSeries = "SR" Then
                     If TaxType = "L" Then
                         ' The tax is negated before halving so the central and state parts also

@@ -458,6 +458,15 @@ Public Class GstTests
                    Gstr1(False)
                    Assert.Equal({"7113,ARTICLES OF JEWELLERY OF PRECIOUS METAL,GMS, 17, 140080, 136000,3, 2880, 600, 600, 0"},
                                 File.ReadAllLines(Exported("DEMO JEWELLERS_01042026_30042026_GSTR1_HSN.csv")).Skip(1))
+                   ' A sale return of 2 grams converted into the return takes its weight off as it takes off its value and tax.
+                   Exec("INSERT INTO Consolidate_Trn (Cno,Cdt,VType,VchrNo,VchrDt,Fin_Yr,Pr_Code,Cn_Net,Cn_Canc,Company_Code,Bill_Series,Cn_ClConv,Cn_LC) " &
+                        "VALUES ('CN21','4/25/2026','CREDIT NOTE','000021','4/25/2026',?,'P1',16480,'N','001','SR','Y','L')", FinYear)
+                   Exec("INSERT INTO Item_Trn (Company_Code,Cno,VType,VchrNo,VchrDt,Itm_Code,Tr_Igst,Tr_PureWRec,Tr_TrdCp,Tr_TaxableAmt,Tr_TaxAmt,Tr_HsnCode,Tr_Canc) " &
+                        "VALUES ('001','CN21','CREDIT NOTE','000021','4/25/2026','G001',3,2,8000,16000,480,'7113','N')")
+                   Gstr1(True)
+                   Using wb As New XLWorkbook(Exported("DEMO JEWELLERS_GSTR 1_01042026_30042026.xlsx"))
+                       Assert.Equal("7113|ARTICLES OF JEWELLERY OF PRECIOUS METAL|GMS|15|123600|3|120000|2880|360|360|0", RowText(wb.Worksheet("hsn"), 5, 11))
+                   End Using
                    Ui.CloseAll()
                End Sub)
     End Sub
