@@ -447,12 +447,12 @@ Public Class rptGSTVchrWise
             End If
             TaxType = CurrDr.Item("Cn_LC").ToString
             ' Voucher-level slab totals start from zero for each Cno.
-            tIGSTAmt0 = 0 : tIgstAmt_25 = 0 : tIgstAmt3 = 0 : tIGSTAmt5 = 0 : tIGSTAmt12 = 0 : tIGSTAmt18 = 0 : tIGSTAmt28 = 0 : tIGSTTax5 = 0 : tIGSTTax12 = 0 : tIGSTTax18 = 0 : tIGSTTax28 = 0 : tSGSTAmt0 = 0 : tSGSTAmt_25 = 0 : tSGSTAmt3 = 0 : tSGSTAmt5 = 0 : tSGSTAmt12 = 0 : tSGSTAmt18 = 0 : tSGSTAmt28 = 0 : tSGSTTax5 = 0 : tSGSTTax12 = 0 : tSGSTTax18 = 0 : tSGSTTax28 = 0 : tCGSTAmt0 = 0 : tCGSTAmt_25 = 0 : tCGSTAmt3 = 0 : tCGSTAmt5 = 0 : tCGSTAmt12 = 0 : tCGSTAmt18 = 0 : tCGSTAmt28 = 0 : tCGSTTax5 = 0 : tCGSTTax12 = 0 : tCGSTTax18 = 0 : tCGSTTax28 = 0 : tGross = 0 : GrandTotal = 0 : tDisc = 0 : GTotal = 0
+            tIGSTAmt0 = 0 : tIgstAmt_25 = 0 : tIgstAmt3 = 0 : tIGSTAmt5 = 0 : tIGSTAmt12 = 0 : tIGSTAmt18 = 0 : tIGSTAmt28 = 0 : tIgstTax_25 = 0 : tIgstTax3 = 0 : tIGSTTax5 = 0 : tIGSTTax12 = 0 : tIGSTTax18 = 0 : tIGSTTax28 = 0 : tSGSTAmt0 = 0 : tSGSTAmt_25 = 0 : tSGSTAmt3 = 0 : tSGSTAmt5 = 0 : tSGSTAmt12 = 0 : tSGSTAmt18 = 0 : tSGSTAmt28 = 0 : tSGSTTax_25 = 0 : tSGSTTax3 = 0 : tSGSTTax5 = 0 : tSGSTTax12 = 0 : tSGSTTax18 = 0 : tSGSTTax28 = 0 : tCGSTAmt0 = 0 : tCGSTAmt_25 = 0 : tCGSTAmt3 = 0 : tCGSTAmt5 = 0 : tCGSTAmt12 = 0 : tCGSTAmt18 = 0 : tCGSTAmt28 = 0 : tCGSTTax_25 = 0 : tCGSTTax3 = 0 : tCGSTTax5 = 0 : tCGSTTax12 = 0 : tCGSTTax18 = 0 : tCGSTTax28 = 0 : tGross = 0 : GrandTotal = 0 : tDisc = 0 : GTotal = 0
             CurrCmd = New System.Data.OleDb.OleDbCommand("SELECT * FROM Item_Trn WHERE VType='" & cVType & "'  And Cno='" & xCno & "' And Tr_Canc<>'Y' ", CurrConn)
             dr1 = CurrCmd.ExecuteReader
             Do While dr1.Read
                 Try
-                    xDis1 = 0 : xDis2 = 0 : xItems += 1 : xIGSTAmt0 = 0 : xIgstAmt_25 = 0 : xIgstAmt3 = 0 : xIGSTAmt5 = 0 : xIGSTAmt12 = 0 : xIGSTAmt18 = 0 : xIGSTAmt28 = 0 : xIGSTTax5 = 0 : xIGSTTax12 = 0 : xIGSTTax18 = 0 : xIGSTTax28 = 0 : xSGSTAmt0 = 0 : xSGSTAmt_25 = 0 : xSGSTAmt3 = 0 : xSGSTAmt5 = 0 : xSGSTAmt12 = 0 : xSGSTAmt18 = 0 : xSGSTAmt28 = 0 : xSGSTTax5 = 0 : xSGSTTax12 = 0 : xSGSTTax18 = 0 : xSGSTTax28 = 0 : xCGSTAmt0 = 0 : xCGSTAmt_25 = 0 : xCGSTAmt3 = 0 : xCGSTAmt5 = 0 : xCGSTAmt12 = 0 : xCGSTAmt18 = 0 : xCGSTAmt28 = 0 : xCGSTTax5 = 0 : xCGSTTax12 = 0 : xCGSTTax18 = 0 : xCGSTTax28 = 0
+                    xDis1 = 0 : xDis2 = 0 : xItems += 1 : xIGSTAmt0 = 0 : xIgstAmt_25 = 0 : xIgstAmt3 = 0 : xIGSTAmt5 = 0 : xIGSTAmt12 = 0 : xIGSTAmt18 = 0 : xIGSTAmt28 = 0 : xIgstTax_25 = 0 : xIgstTax3 = 0 : xIGSTTax5 = 0 : xIGSTTax12 = 0 : xIGSTTax18 = 0 : xIGSTTax28 = 0 : xSGSTAmt0 = 0 : xSGSTAmt_25 = 0 : xSGSTAmt3 = 0 : xSGSTAmt5 = 0 : xSGSTAmt12 = 0 : xSGSTAmt18 = 0 : xSGSTAmt28 = 0 : xSGSTTax_25 = 0 : xSGSTTax3 = 0 : xSGSTTax5 = 0 : xSGSTTax12 = 0 : xSGSTTax18 = 0 : xSGSTTax28 = 0 : xCGSTAmt0 = 0 : xCGSTAmt_25 = 0 : xCGSTAmt3 = 0 : xCGSTAmt5 = 0 : xCGSTAmt12 = 0 : xCGSTAmt18 = 0 : xCGSTAmt28 = 0 : xCGSTTax_25 = 0 : xCGSTTax3 = 0 : xCGSTTax5 = 0 : xCGSTTax12 = 0 : xCGSTTax18 = 0 : xCGSTTax28 = 0
                     ' Issue and receipt quantities are added, so a line counts whichever column it
                     ' was booked in.
                     Qty = Val(dr1.Item("Tr_Qiss").ToString) + Val(dr1.Item("Tr_Qrec").ToString)
@@ -498,15 +498,15 @@ Public Class rptGSTVchrWise
                     End If
                     If TaxType = "L" Then
                         If xIgstPer = 0 Then xSGSTAmt0 = xGross
-                        If xIgstPer = 0.25 Then xSGSTAmt_25 = xGross : xSGSTAmt_25 = Math.Round((xSGSTAmt_25 * xIgstPer) / 100, 2)
-                        If xIgstPer = 3 Then xSGSTAmt3 = xGross : xSGSTAmt3 = Math.Round((xSGSTAmt3 * xIgstPer) / 100, 2)
+                        If xIgstPer = 0.25 Then xSGSTAmt_25 = xGross : xSGSTTax_25 = Math.Round((xSGSTAmt_25 * xSgstPer) / 100, 2)
+                        If xIgstPer = 3 Then xSGSTAmt3 = xGross : xSGSTTax3 = Math.Round((xSGSTAmt3 * xSgstPer) / 100, 2)
                         If xIgstPer = 5 Then xSGSTAmt5 = xGross : xSGSTTax5 = Math.Round((xSGSTAmt5 * xSgstPer) / 100, 2)
                         If xIgstPer = 12 Then xSGSTAmt12 = xGross : xSGSTTax12 = Math.Round((xSGSTAmt12 * xSgstPer) / 100, 2)
                         If xIgstPer = 18 Then xSGSTAmt18 = xGross : xSGSTTax18 = Math.Round((xSGSTAmt18 * xSgstPer) / 100, 2)
                         If xIgstPer = 28 Then xSGSTAmt28 = xGross : xSGSTTax28 = Math.Round((xSGSTAmt28 * xSgstPer) / 100, 2)
                         If xIgstPer = 0 Then xCGSTAmt0 = xGross
-                        If xIgstPer = 0.25 Then xCGSTAmt_25 = xGross : xCGSTAmt_25 = Math.Round((xCGSTAmt_25 * xIgstPer) / 100, 2)
-                        If xIgstPer = 3 Then xCGSTAmt3 = xGross : xCGSTAmt3 = Math.Round((xCGSTAmt3 * xIgstPer) / 100, 2)
+                        If xIgstPer = 0.25 Then xCGSTAmt_25 = xGross : xCGSTTax_25 = Math.Round((xCGSTAmt_25 * xCgstPer) / 100, 2)
+                        If xIgstPer = 3 Then xCGSTAmt3 = xGross : xCGSTTax3 = Math.Round((xCGSTAmt3 * xCgstPer) / 100, 2)
                         If xIgstPer = 5 Then xCGSTAmt5 = xGross : xCGSTTax5 = Math.Round((xCGSTAmt5 * xCgstPer) / 100, 2)
                         If xIgstPer = 12 Then xCGSTAmt12 = xGross : xCGSTTax12 = Math.Round((xCGSTAmt12 * xCgstPer) / 100, 2)
                         If xIgstPer = 18 Then xCGSTAmt18 = xGross : xCGSTTax18 = Math.Round((xCGSTAmt18 * xCgstPer) / 100, 2)
