@@ -309,9 +309,8 @@ Partial Public Class MainForm
     Public Sub AutoBackup()
 
         Try
-            ' StartupPath has no trailing separator, so the folder name is appended straight onto
-            ' it, e.g. "C:\App" becomes "C:\AppDataBackup".
-            Dim strFolder As String = Application.StartupPath + "DataBackup"
+            ' The folder DataBackup inside the program's folder, as in the backup and restore screen.
+            Dim strFolder As String = Application.StartupPath + "\DataBackup"
             Dim MyFile As String
             If System.IO.Directory.Exists(strFolder) Then
             Else

@@ -542,7 +542,7 @@ Public Class UtilitiesTests
                    Assert.Equal({"Are you sure,you want to Exit application."}, Ui.Messages)
                    Assert.False(main.IsDisposed)
                    ' Answered Yes, the backup runs before the program ends; without SQL Server it says so.
-                   Dim folder As String = Application.StartupPath & "DataBackup"
+                   Dim folder As String = IO.Path.Combine(Application.StartupPath, "DataBackup")
                    If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
                    main.AutoBackup()
                    Assert.Equal(2, Ui.Messages.Count)
