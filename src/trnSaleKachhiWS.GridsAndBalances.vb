@@ -18,11 +18,11 @@ Partial Public Class trnSaleKachhiWS
 
         ' Item rows are deleted before the consolidated row for the same control number.
         strSQL = "DELETE FROM Item_Trn WHERE Cno=?"
-        CurrCmd = New OleDb.OleDbCommand(strSQL, CurrConn)
+        CurrCmd = New OleDb.OleDbCommand(strSQL, CurrConn, CurrTrans)
         CurrCmd.Parameters.AddWithValue("?", If(xControlno, ""))
         CurrCmd.ExecuteNonQuery()
         strSQL = "DELETE FROM Consolidate_Trn WHERE Cno=?"
-        CurrCmd = New OleDb.OleDbCommand(strSQL, CurrConn)
+        CurrCmd = New OleDb.OleDbCommand(strSQL, CurrConn, CurrTrans)
         CurrCmd.Parameters.AddWithValue("?", If(xControlno, ""))
         CurrCmd.ExecuteNonQuery()
         Dim i As Integer = 0

@@ -34,20 +34,18 @@ Partial Public Class trnSaleKachhiWS
             Exit Sub
         End If
 
-        ' This runs before BeginTransaction below.
-        If Flag = 2 Then
-            DeleteRecord()
-        End If
-
         If CurrConn.State = ConnectionState.Open Then CurrConn.Close()
         CurrConn.ConnectionString = CurrString
         CurrConn.Open()
-        ' The header and every item line go through this one transaction. Any exception before
-        ' Commit rolls all of them back together.
+        ' The delete of a loaded voucher, the header and every item line go through this one
+        ' transaction. Any exception before Commit rolls all of them back together.
         CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
         CurrCmd.Connection = CurrConn
         CurrCmd.Transaction = CurrTrans
         Try
+            If Flag = 2 Then
+                DeleteRecord()
+            End If
             CurrCmd.Parameters.Clear()
             CurrCmd.CommandText = "Select Cno FROM  Consolidate_Trn Where Cno=? "
             CurrCmd.Parameters.AddWithValue("?", xControlno)

@@ -136,6 +136,11 @@ Public Class WholesaleTests
                    f.cmdSave.PerformClick()
                    Assert.Equal(109.35, CDbl(Session.Scalar("SELECT NetFineMetal FROM Consolidate_Trn WHERE VType='KACHHI SALE'")))
                    Assert.Equal(2, Session.Rows("SELECT * FROM Item_Trn WHERE VType='KACHHI SALE'").Rows.Count)
+                   ' Modified again with the received line's rate cleared, the save fails and the sale keeps its lines.
+                   f.cmdEdit.PerformClick()
+                   f.dgvRecd(8, 0).Value = ""
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(3, Session.Rows("SELECT Cno FROM Item_Trn UNION ALL SELECT Cno FROM Consolidate_Trn").Rows.Count)
                    f.cmdTop.PerformClick()
                    Ui.Answers.Enqueue(DialogResult.Yes)
                    f.cmdDelete.PerformClick()
