@@ -301,16 +301,6 @@ Public Class trnCashRecdKachhi
             Exit Sub
         End If
 
-        ' This delete runs before BeginTransaction, so it is not part of the commit below.
-        ' Afterwards the existence check finds no row, and the modified voucher is inserted again.
-        If Flag = 2 Then
-            ' Edit button clicked. Let's delete the old voucher as we already have xControlNo 
-            If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
-            CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn)
-            CurrCmd.Parameters.AddWithValue("@Cno", xControlno & "")
-            CurrCmd.ExecuteNonQuery()
-        End If
-
         If CurrConn.State = ConnectionState.Open Then CurrConn.Close()
         CurrConn.ConnectionString = CurrString
         CurrConn.Open()
@@ -326,6 +316,15 @@ Public Class trnCashRecdKachhi
         If xControlno = "" Then xControlno = Trim(CompCode) & Trim(FinYear) & Trim(txtVoucherNo.Text) & Trim(txtCsCode.Text) & "RECK"
 
         Try
+            ' This delete runs on the transaction, so a failed save brings the old voucher back.
+            ' Afterwards the existence check finds no row, and the modified voucher is inserted again.
+            If Flag = 2 Then
+                ' Edit button clicked. Let's delete the old voucher as we already have xControlNo 
+                If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
+                CurrCmd = New OleDbCommand("DELETE FROM Consolidate_Trn WHERE Cno=?", CurrConn, CurrTrans)
+                CurrCmd.Parameters.AddWithValue("@Cno", xControlno & "")
+                CurrCmd.ExecuteNonQuery()
+            End If
             Dim xUpdate As Boolean
             CurrCmd.Parameters.Clear()
             CurrCmd.CommandText = "Select Cno FROM Consolidate_Trn Where CNo=? "
@@ -392,6 +391,7 @@ Public Class trnCashRecdKachhi
             CurrConn.Close()
 
         Catch ex As Exception
+            CurrTrans.Rollback()
             MsgBox(ex.Message)
         End Try
 

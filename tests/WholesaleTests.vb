@@ -347,6 +347,11 @@ Public Class WholesaleTests
                    f.txtVoucherNo.Text = "1"
                    Press(f, "txtVoucherNo_KeyPress")
                    Assert.Equal("10", f.txtAmount.Text)
+                   ' Modified again while the sale cannot be written, the save fails and receipt 1 stays.
+                   f.cmdEdit.PerformClick()
+                   Session.Scalar("CREATE TRIGGER Fail BEFORE UPDATE ON Consolidate_Trn WHEN NEW.VType='KACHHI SALE' BEGIN SELECT RAISE(ABORT, 'disk full'); END")
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(2, Session.Rows("SELECT * FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI'").Rows.Count)
                    Ui.CloseAll()
                End Sub)
     End Sub
