@@ -283,6 +283,7 @@ Public Class trnSampleIssue
             ' On success the cursor moves to the Description column. On a miss, cCol is set to 0
             ' and the cursor is left where it was.
             cCol = 2
+            CurrDr.Close()
         Else
             CurrDr.Close()
             cCol = 0
@@ -452,6 +453,7 @@ Line2:
                 ItemGrid.Item(9, cRow).Value = 1
             End If
         End If
+        CurrDr.Close()
 
 
     End Sub
@@ -1157,6 +1159,7 @@ Line2:
         Else
             ' No group, so the callers' approval-party check stops on an unknown code too.
             xGrpCode = ""
+            CurrDr.Close()
             MsgBox("No Customer available.")
             txtCsCode.Focus()
             Exit Sub
