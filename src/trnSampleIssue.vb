@@ -197,10 +197,10 @@ Public Class trnSampleIssue
             ItemGrid.Item(1, i).Value = CurrDr.Item("Itm_Pack").ToString
             ItemGrid.Item(2, i).Value = CurrDr.Item("Tr_Nrr").ToString
             ItemGrid.Item(3, i).Value = CurrDr.Item("Tr_Metal").ToString
-            ItemGrid.Item(4, i).Value = CurrDr.Item("Tr_Qrec").ToString
+            ItemGrid.Item(4, i).Value = CurrDr.Item(If(cVType = "SAMPLE RECEIVE", "Tr_QRec", "Tr_QIss")).ToString
 
-            ' Weight column 5 is read from Tr_Wrec for a receive and from Tr_Wiss for an issue,
-            ' matching the column each save path writes.
+            ' Pieces (column 4) and weight column 5 are read from Tr_QRec and Tr_Wrec for a receive
+            ' and from Tr_QIss and Tr_Wiss for an issue, matching the columns each save path writes.
             If cVType = "SAMPLE RECEIVE" Then ItemGrid.Item(5, i).Value = CurrDr.Item("Tr_Wrec").ToString
             If cVType = "SAMPLE ISSUE" Then ItemGrid.Item(5, i).Value = CurrDr.Item("Tr_Wiss").ToString
 

@@ -463,6 +463,7 @@ Public Class RetailTests
                    Hit(f, "txtRefNo_KeyPress")
                    f.txtVoucherNo.Text = "1"
                    Hit(f, "txtRefNo_KeyPress")
+                   Assert.Equal("1", CStr(f.ItemGrid(4, 0).Value))
                    f.cmdDelete.PerformClick()
                    Assert.Equal(96.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    ' Voucher 2 shown, then a number with no voucher: no lines are shown, and Delete takes nothing away.
