@@ -641,6 +641,7 @@ Line2:
         ClearFields()
 
         ItemGrid.Rows.Clear()
+        DeleteGrid.Rows.Clear()
         GetRefNumber()
 
         txtVoucherDate.Text = Format(Date.Now.Date, "dd/MM/yyyy")
@@ -961,8 +962,10 @@ Line2:
 
     Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEdit.Click
 
-        ' Modify only re-enables Save and sets Flag 2, so the next save deletes and rewrites the
-        ' voucher already shown.
+        ' Modify re-enables Save and sets Flag 2, so the next save deletes and rewrites the
+        ' voucher already shown. A voucher saved in this session (Flag 3) is first reloaded, so
+        ' DeleteGrid holds the lines that save stored and the next save reverses those.
+        If Flag = 3 Then MoveFields()
         Flag = 2
         txtCsCode.Focus()
         cmdSave.Enabled = True

@@ -474,6 +474,12 @@ Public Class RetailTests
                    Assert.Equal(0, f.ItemGrid.Rows.Count)
                    f.cmdDelete.PerformClick()
                    Assert.Equal(2, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
+                   ' Voucher 2 shown, then New: Delete on the blank voucher gives back none of voucher 2's stock.
+                   f.txtVoucherNo.Text = "2"
+                   Hit(f, "txtRefNo_KeyPress")
+                   f.cmdAdd.PerformClick()
+                   f.cmdDelete.PerformClick()
+                   Assert.Equal(96.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                    Ui.CloseAll()
                End Sub)
     End Sub
@@ -490,6 +496,11 @@ Public Class RetailTests
                    Assert.Equal(5.0, CDbl(Session.Scalar("SELECT Tr_WRec FROM Item_Trn")))
                    Assert.Equal(4.58, CDbl(Session.Scalar("SELECT Tr_PureWRec FROM Item_Trn")))
                    Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   ' Modify straight after the save and save again: the 5 g comes back once, not twice.
+                   f.cmdEdit.PerformClick()
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(100.0, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
+                   Assert.Equal(1, Session.Rows("SELECT * FROM Item_Trn").Rows.Count)
                    ' The next voucher, to a party code that does not exist, is not saved.
                    f.cmdAdd.PerformClick()
                    f.txtCsCode.Text = "A9"
