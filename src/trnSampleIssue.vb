@@ -976,12 +976,14 @@ Line2:
         If MessageBox.Show("Are you sure. Want to delete the bill ?", "Deletion", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             ' This deletes the header and lines of the voucher on screen and reverses its stock
             ' from DeleteGrid, on one transaction, so an error part way undoes both and is shown
-            ' instead of the success message; the screen is not cleared.
+            ' instead of the success message; the screen is not cleared, but DeleteGrid is, so a
+            ' second Delete or a later save does not reverse the same stock again.
             If CurrConn.State = ConnectionState.Closed Then CurrConn.Open()
             CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
             Try
                 DeleteEntries()
                 CurrTrans.Commit()
+                DeleteGrid.Rows.Clear()
                 MessageBox.Show("Records Delete!")
             Catch ex As Exception
                 CurrTrans.Rollback()

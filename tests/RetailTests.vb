@@ -764,6 +764,7 @@ Public Class RetailTests
                        Assert.Equal(saved, CDbl(Session.Scalar("SELECT Itm_WBal FROM Item_Mas")))
                        Hit(f, "txtRefNo_KeyPress")
                        f.cmdDelete.PerformClick()
+                       f.cmdDelete.PerformClick() ' a second Delete gives back nothing more
                        Dim im = One("SELECT * FROM Item_Mas")
                        Assert.Equal(100.0, CDbl(im("Itm_WBal")))
                        Assert.Equal(100.0, CDbl(im("Itm_PureWt")))
