@@ -105,6 +105,7 @@ Public Class trnServices
             ' throws and the catch shows the message.
             CurrDr.Read()
             txtServTaxPer.Text = CurrDr("ServiceTaxPer").ToString
+            CurrDr.Close()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message + " Error in GetVchrNo.")
@@ -207,7 +208,7 @@ Public Class trnServices
         End If
 
         ' The connection is closed and reopened before BeginTransaction, which also closes any
-        ' reader left open by GetVchrNo.
+        ' reader left open by a failed GetVchrNo.
         CurrConn.ConnectionString = CurrString
         CurrConn.Open()
         CurrTrans = CurrConn.BeginTransaction(IsolationLevel.ReadCommitted)
@@ -517,8 +518,10 @@ Public Class trnServices
             txtTotalAmount.Text = CurrDr("Cn_Net").ToString
             txtCashCode.Text = CurrDr("Pr_Code").ToString           'Customer Code
             txtCustName.Text = CurrDr("Cn_Person").ToString
+            CurrDr.Close()
             Call GridValue()
         Else
+            CurrDr.Close()
             txtVoucherDate.Focus()
         End If
     End Sub
@@ -545,6 +548,7 @@ Public Class trnServices
             Grid.Item(4, cRow).Value = Val(Grid.Item(2, cRow).Value) * Val(Grid.Item(3, cRow).Value)
             cRow = cRow + 1
         End While
+        CurrDr.Close()
     End Sub
 
     Private Sub txtServTaxPer_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtServTaxPer.KeyPress
@@ -597,6 +601,7 @@ Public Class trnServices
                         Grid.CurrentCell = Grid.Item(0, cRow)
                         Grid.Rows.Item(cRow).Cells(0).Selected = True
                     End If
+                    CurrDr.Close()
                 End If
                 ' Enter in the Total column totals the bill, adds a row and moves to its Code
                 ' cell.
