@@ -180,7 +180,7 @@ Public Class trnCashRecdKachhi
       If CurrDr.HasRows = True Then
          CurrDr.Read()
          SaleFound = True
-         txtVoucherDate.Text = Format(CurrDr.Item("Vchrdt"), "dd/MM/yyyy")
+         txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
          txtRefNo.Text = CurrDr.Item("VchrNo").ToString
          txtCsCode.Text = CurrDr.Item("Pr_Code").ToString
          txtOldBalAmt.Text = CurrDr.Item("CN_NET").ToString
@@ -234,7 +234,7 @@ Public Class trnCashRecdKachhi
       If CurrDr.HasRows = True Then
          CurrDr.Read()
          SaleFound = True
-         txtVoucherDate.Text = Format(CurrDr.Item("Vchrdt"), "dd/MM/yyyy")
+         txtVoucherDate.Text = Format(dtpVoucherDate.Value, "dd/MM/yyyy")
          txtRefNo.Text = CurrDr.Item("VchrNo").ToString
          txtCsCode.Text = CurrDr.Item("Pr_Code").ToString
          txtOldBalAmt.Text = CurrDr.Item("CN_NET").ToString

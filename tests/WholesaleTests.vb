@@ -307,6 +307,15 @@ Public Class WholesaleTests
                    f.txtAmount.Text = "50"
                    f.cmdSave.PerformClick()
                    Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000003'")))
+                   ' Receipt 1 found by its number, with Enter on its date and sale number, shows and keeps its own date, not the sale's.
+                   f.cmdAdd.PerformClick()
+                   f.txtVoucherNo.Text = "1"
+                   Press(f, "txtVoucherNo_KeyPress")
+                   Press(f, "txtVoucherDate_KeyPress")
+                   Press(f, "txtRefNo_KeyPress")
+                   Assert.Equal("02/05/2026", f.txtVoucherDate.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(New Date(2026, 5, 2), CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000001'")))
                    Ui.CloseAll()
                End Sub)
     End Sub
