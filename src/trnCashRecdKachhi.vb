@@ -492,10 +492,10 @@ Public Class trnCashRecdKachhi
          If CurrDr.HasRows = True Then
             CurrDr.Read()
             txtCsName.Text = CurrDr.Item("Pr_Name")
-            txtCsAddress.Text = CurrDr.Item("Pr_Address")
-            txtCsCity.Text = CurrDr.Item("City_Name")
-            txtCsPin.Text = CurrDr.Item("City_Pin")
-            txtCsPhone.Text = CurrDr.Item("Pr_Phone")
+            txtCsAddress.Text = CurrDr.Item("Pr_Address").ToString
+            txtCsCity.Text = CurrDr.Item("City_Name").ToString
+            txtCsPin.Text = CurrDr.Item("City_Pin").ToString
+            txtCsPhone.Text = CurrDr.Item("Pr_Phone").ToString
             txtAmount.Focus()
          Else
             CurrDr.Close()

@@ -316,6 +316,11 @@ Public Class WholesaleTests
                    Assert.Equal("02/05/2026", f.txtVoucherDate.Text)
                    f.cmdSave.PerformClick()
                    Assert.Equal(New Date(2026, 5, 2), CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000001'")))
+                   ' A party with no address, city, pin or phone stored is taken with those blank.
+                   Exec("INSERT INTO Party_Mas (Pr_Code,Pr_Name,Grp_Code,Company_Code) VALUES ('P2','SHYAM','014','001')")
+                   f.txtCsCode.Text = "P2"
+                   Press(f, "txtCsCode_KeyPress")
+                   Assert.Equal("SHYAM", f.txtCsName.Text & f.txtCsAddress.Text)
                    Ui.CloseAll()
                End Sub)
     End Sub
