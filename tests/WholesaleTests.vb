@@ -307,6 +307,20 @@ Public Class WholesaleTests
                    f.txtAmount.Text = "50"
                    f.cmdSave.PerformClick()
                    Assert.Equal(Date.Today, CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000003'")))
+                   ' Receipt 1 found by its number, with Enter on its date and sale number, shows and keeps its own date, not the sale's.
+                   f.cmdAdd.PerformClick()
+                   f.txtVoucherNo.Text = "1"
+                   Press(f, "txtVoucherNo_KeyPress")
+                   Press(f, "txtVoucherDate_KeyPress")
+                   Press(f, "txtRefNo_KeyPress")
+                   Assert.Equal("02/05/2026", f.txtVoucherDate.Text)
+                   f.cmdSave.PerformClick()
+                   Assert.Equal(New Date(2026, 5, 2), CDate(Session.Scalar("SELECT VchrDt FROM Consolidate_Trn WHERE VType='CASH RECD KACHHI' And VchrNo='000001'")))
+                   ' A party with no address, city, pin or phone stored is taken with those blank.
+                   Exec("INSERT INTO Party_Mas (Pr_Code,Pr_Name,Grp_Code,Company_Code) VALUES ('P2','SHYAM','014','001')")
+                   f.txtCsCode.Text = "P2"
+                   Press(f, "txtCsCode_KeyPress")
+                   Assert.Equal("SHYAM", f.txtCsName.Text & f.txtCsAddress.Text)
                    Ui.CloseAll()
                End Sub)
     End Sub
