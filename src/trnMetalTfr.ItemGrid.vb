@@ -188,6 +188,7 @@ Partial Public Class trnMetalTfr
                 ItemGrid.Item(9, cRow).Value = 1
             End If
         Else
+            GoldGm = 0 : SilverGm = 0
             If MetalName = "GOLD" Then
                 ItemGrid.Item(9, cRow).Value = 10
             ElseIf MetalName = "SILVER" Then
@@ -243,13 +244,14 @@ Partial Public Class trnMetalTfr
             End If
 
             ' Enter at column 10 or beyond finishes the row: totals are recalculated, and a blank
-            ' row is added only when the last row already holds an item.
+            ' row is added only when the last row already holds an item. A new voucher keeps the
+            ' quote weight GetMetalRate read for the day; the default stands in when none was read.
             If cCol >= 10 Then
                 MetalName = ItemGrid.Item(2, cRow).Value
                 If MetalName = "GOLD" Then
-                    ItemGrid.Item(9, cRow).Value = 10
+                    ItemGrid.Item(9, cRow).Value = If(Flag = 1 AndAlso GoldGm <> 0, GoldGm, 10)
                 ElseIf MetalName = "SILVER" Then
-                    ItemGrid.Item(9, cRow).Value = 1000
+                    ItemGrid.Item(9, cRow).Value = If(Flag = 1 AndAlso SilverGm <> 0, SilverGm, 1000)
                 Else
                     ItemGrid.Item(9, cRow).Value = 1
                 End If
@@ -262,7 +264,7 @@ Partial Public Class trnMetalTfr
                     ' An empty grid makes the last-row lookup throw, and a row is added instead.
                     ItemGrid.Rows.Add()
                 End Try
-                ItemGrid.CurrentCell = ItemGrid.Item(0, cRow + 1)
+                ItemGrid.CurrentCell = ItemGrid.Item(0, Math.Min(cRow + 1, ItemGrid.RowCount - 1))
             End If
         End If
     End Sub
@@ -295,9 +297,9 @@ Partial Public Class trnMetalTfr
             If cCol >= 10 AndAlso e.KeyCode = Keys.Enter Then
                 MetalName = ItemGrid.Item(2, cRow).Value
                 If MetalName = "GOLD" Then
-                    ItemGrid.Item(9, cRow).Value = 10
+                    ItemGrid.Item(9, cRow).Value = If(Flag = 1 AndAlso GoldGm <> 0, GoldGm, 10)
                 ElseIf MetalName = "SILVER" Then
-                    ItemGrid.Item(9, cRow).Value = 1000
+                    ItemGrid.Item(9, cRow).Value = If(Flag = 1 AndAlso SilverGm <> 0, SilverGm, 1000)
                 Else
                     ItemGrid.Item(9, cRow).Value = 1
                 End If
@@ -309,7 +311,7 @@ Partial Public Class trnMetalTfr
                 Catch ex As Exception
                     ItemGrid.Rows.Add()
                 End Try
-                ItemGrid.CurrentCell = ItemGrid.Item(0, cRow + 1)
+                ItemGrid.CurrentCell = ItemGrid.Item(0, Math.Min(cRow + 1, ItemGrid.RowCount - 1))
             End If
             If e.KeyData = Keys.Home Then
                 cCol = 0

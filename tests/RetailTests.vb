@@ -546,6 +546,10 @@ Public Class RetailTests
                    f.cmdRemove.PerformClick()
                    f.txtCsCode.Text = "K1"
                    Hit(f, "txtCsCode_KeyPress")
+                   ' Enter in the amount column of the still blank line goes back to its name.
+                   f.ItemGrid.CurrentCell = f.ItemGrid(10, 0)
+                   Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal(0, f.ItemGrid.CurrentCell.ColumnIndex)
                    f.ItemGrid.CurrentCell = f.ItemGrid(1, 0)
                    PickFirstItem()
                    Hit(f, "ItemGrid_KeyPress")
@@ -765,8 +769,8 @@ Public Class RetailTests
     Public Sub J37_MetalTransferTakesTheDaysRateAndItsDeleteReturnsTheStock()
         Ui.Run(Sub()
                    Session.Start()
-                   ' The seed's rate row is dated; the voucher looks up the rate of its own date, today.
-                   Session.Scalar("UPDATE DailyRatesMas SET Today_date=?", Date.Today)
+                   ' The seed's rate row is dated; the voucher looks up the rate of its own date, today, here quoted per gram.
+                   Session.Scalar("UPDATE DailyRatesMas SET Today_date=?, GoldGm=1", Date.Today)
                    AddItem("G101", "GOLD RING", "GOLD", 100)
                    AddParty("K1", "KARIGAR", "006", "JAIPUR", "")
                    Dim f = Ui.Menu(Of trnMetalTfr)(Function(m) m.mnuMetalPayment)
@@ -782,6 +786,7 @@ Public Class RetailTests
                    Assert.Equal("0", f.ItemGrid(6, 0).Value)
                    f.ItemGrid.CurrentCell = f.ItemGrid(10, 0)
                    Hit(f, "ItemGrid_KeyPress")
+                   Assert.Equal("687000", f.txtGross.Text)
                    f.cmdSave.PerformClick()
                    f.txtVoucherNo.Text = "1"
                    Hit(f, "txtVoucherNo_KeyPress")
