@@ -600,8 +600,9 @@ Public Class rptGroupedPnL
         If CurrDr.IsClosed = False Then CurrDr.Close()
 
 
-        ' Each distinct gold sale bill in the range is processed once. Its weight comes from
-        ' Print_file and its value from Ledger_Trn rows with Grp_Code '003'.
+        ' Each distinct gold sale bill in the range is processed once. Its weight comes from its gold
+        ' lines in Print_file and its value from Ledger_Trn rows with Grp_Code '003' posted for gold
+        ' or for no metal, so a bill that also holds silver adds its silver only to the silver sale.
         strSQL = "SELECT Distinct Cno FROM Item_Trn WHERE Tr_Metal='GOLD' And (VType='SALE INVOICE') And (Vchrdt BETWEEN " & FromDateString & " And " & ToDateString & ") And Itm_Code<>'' Order By Cno"
         CurrCmd = New OleDbCommand(strSQL, CurrConn)
         CurrDr = CurrCmd.ExecuteReader
@@ -612,7 +613,7 @@ Public Class rptGroupedPnL
             Dim CmdProc As OleDbCommand
             Dim DrProc As OleDbDataReader
 
-            CmdProc = New OleDbCommand("SELECT * FROM Print_file WHERE Cno=? ", CurrConn)
+            CmdProc = New OleDbCommand("SELECT * FROM Print_file WHERE Cno=? And Tr_Metal='GOLD' ", CurrConn)
             CmdProc.Parameters.AddWithValue("@Cno", sBill)
             DrProc = CmdProc.ExecuteReader
             Do While DrProc.Read
@@ -626,7 +627,7 @@ Public Class rptGroupedPnL
             ' A bill's sale value is credit minus debit over its '003' ledger rows, rounded to 2
             ' places. Example: Cr 52000, Dr 2000 gives 50000. GSTAmt starts at the Double default
             ' of 0.
-            CmdProc = New OleDbCommand("SELECT * FROM Ledger_Trn WHERE Cno=? And Grp_Code='003' ", CurrConn)
+            CmdProc = New OleDbCommand("SELECT * FROM Ledger_Trn WHERE Cno=? And Grp_Code='003' And (Ld_Metal='GOLD' Or Ld_Metal Is Null) ", CurrConn)
             CmdProc.Parameters.AddWithValue("@Cno", sBill)
             DrProc = CmdProc.ExecuteReader
             Do While DrProc.Read
@@ -652,7 +653,7 @@ Public Class rptGroupedPnL
             Dim CmdProc As OleDbCommand
             Dim DrProc As OleDbDataReader
 
-            CmdProc = New OleDbCommand("SELECT * FROM Print_file WHERE Cno=? ", CurrConn)
+            CmdProc = New OleDbCommand("SELECT * FROM Print_file WHERE Cno=? And Tr_Metal='SILVER' ", CurrConn)
             CmdProc.Parameters.AddWithValue("@Cno", sBill)
             DrProc = CmdProc.ExecuteReader
             Do While DrProc.Read
@@ -663,7 +664,7 @@ Public Class rptGroupedPnL
             Loop
             DrProc.Close()
 
-            CmdProc = New OleDbCommand("SELECT * FROM Ledger_Trn WHERE Cno=? And Grp_Code='003' ", CurrConn)
+            CmdProc = New OleDbCommand("SELECT * FROM Ledger_Trn WHERE Cno=? And Grp_Code='003' And (Ld_Metal='SILVER' Or Ld_Metal Is Null) ", CurrConn)
             CmdProc.Parameters.AddWithValue("@Cno", sBill)
             DrProc = CmdProc.ExecuteReader
             Do While DrProc.Read
