@@ -544,6 +544,7 @@ Public Class rptGSTVchrWise
                     MessageBox.Show(ex.Message + "  Calculate Totals")
                 End Try
             Loop
+            dr1.Close()
             GrandTotal = Math.Round(tGross - tDisc - tScmDis + tIGSTTax5 + tIGSTTax12 + tIGSTTax18 + tIGSTTax28 + tSGSTTax5 + tSGSTTax12 + tSGSTTax18 + tSGSTTax28 + tCGSTTax5 + tCGSTTax12 + tCGSTTax18 + tCGSTTax28, 2)
             GrandTotal = Math.Round(GrandTotal - DrCrAmt + tSe, 2)
             ' Taxable totals include the 0% slab; tax totals cover only the slabs that carry tax.
@@ -558,6 +559,7 @@ Public Class rptGSTVchrWise
             CurrCmd = New System.Data.OleDb.OleDbCommand("UPDATE consolidate_Trn SET Cn_IgstTaxableAmt=" & tIGSTTaxable & ",Cn_IgstAmt=" & tIGSTAmt & ",Cn_SgstTaxableAmt=" & tSGSTTaxable & ",Cn_SgstAmt=" & tSGSTAmt & ",Cn_CgstTaxableAmt=" & tCGSTTaxable & ",Cn_CgstAmt=" & tCGSTAmt & " WHERE Cno='" & xCno & "' ", CurrConn)
             CurrCmd.ExecuteNonQuery()
         Loop
+        CurrDr.Close()
     End Sub
 
     ''' <summary>
