@@ -331,7 +331,7 @@ Module MainModule
         Return SysDateFormate
     End Function
 
-    Private strFilename As String                 'Holder for the INI filename
+    Private strFilename As String = Application.StartupPath & "\CONFIG.INI" 'Holder for the INI filename
 
     Public ReadOnly Property FileName() As String
         Get
