@@ -267,7 +267,7 @@ Module MainModule
         Dim RootDir As String
 
         CreateDir = "DOWNLOADFILES"
-        RootDir = Application.StartupPath.Substring(0, 10)
+        RootDir = Microsoft.VisualBasic.Left(Application.StartupPath, 10)
         FolderName = ApplPath + CreateDir
 
         If System.IO.Directory.Exists(FolderName) Then
