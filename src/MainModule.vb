@@ -267,7 +267,7 @@ Module MainModule
         Dim RootDir As String
 
         CreateDir = "DOWNLOADFILES"
-        RootDir = Application.StartupPath.Substring(0, 10)
+        RootDir = Microsoft.VisualBasic.Left(Application.StartupPath, 10)
         FolderName = ApplPath + CreateDir
 
         If System.IO.Directory.Exists(FolderName) Then
@@ -331,7 +331,7 @@ Module MainModule
         Return SysDateFormate
     End Function
 
-    Private strFilename As String                 'Holder for the INI filename
+    Private strFilename As String = Application.StartupPath & "\CONFIG.INI" 'Holder for the INI filename
 
     Public ReadOnly Property FileName() As String
         Get
