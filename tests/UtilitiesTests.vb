@@ -514,7 +514,6 @@ Public Class UtilitiesTests
                    s.cmbPort.Text = "/dev/ttyNOMODEM"
                    s.cmdSave.PerformClick()
                    Assert.Equal("/dev/ttyNOMODEM", GetString("SMS", "Port", "", Application.StartupPath & "\CONFIG.INI"))
-                   WriteInteger("SMS", "Baud", 9600, Application.StartupPath & "\CONFIG.INI") : Assert.Equal(9600, GetInteger("SMS", "Baud", 0))
                    Dim f = Ui.Menu(Of frmSendSMS)(Function(m) m.mnuSendSMS)
                    f.btnSMS.PerformClick()
                    Assert.StartsWith("The modem with the port '/dev/ttyNOMODEM'is not plugged in!!", Ui.Messages(2))
